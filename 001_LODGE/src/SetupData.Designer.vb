@@ -1,0 +1,157 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class SetupData
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+        If Disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(Disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    Public WithEvents _data_1 As System.Windows.Forms.TextBox
+    Public WithEvents _data_0 As System.Windows.Forms.TextBox
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents Shape1 As System.Windows.Forms.Label
+    Friend WithEvents BtnExit As System.Windows.Forms.Button
+    Friend WithEvents BtnUpdate As System.Windows.Forms.Button
+    Public WithEvents data As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+    Public ToolTip1 As System.Windows.Forms.ToolTip
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SetupData))
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me._data_1 = New System.Windows.Forms.TextBox()
+        Me._data_0 = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Shape1 = New System.Windows.Forms.Label()
+        Me.data = New Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray(Me.components)
+        Me.BtnExit = New System.Windows.Forms.Button()
+        Me.BtnUpdate = New System.Windows.Forms.Button()
+        CType(Me.data, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        '_data_1
+        '
+        Me._data_1.AcceptsReturn = True
+        Me._data_1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me._data_1.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me._data_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._data_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.data.SetIndex(Me._data_1, CType(1, Short))
+        Me._data_1.Location = New System.Drawing.Point(112, 40)
+        Me._data_1.MaxLength = 0
+        Me._data_1.Name = "_data_1"
+        Me._data_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._data_1.Size = New System.Drawing.Size(217, 20)
+        Me._data_1.TabIndex = 3
+        Me._data_1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        '_data_0
+        '
+        Me._data_0.AcceptsReturn = True
+        Me._data_0.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me._data_0.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me._data_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._data_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.data.SetIndex(Me._data_0, CType(0, Short))
+        Me._data_0.Location = New System.Drawing.Point(112, 168)
+        Me._data_0.MaxLength = 0
+        Me._data_0.Name = "_data_0"
+        Me._data_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._data_0.Size = New System.Drawing.Size(41, 20)
+        Me._data_0.TabIndex = 1
+        Me._data_0.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.Location = New System.Drawing.Point(32, 40)
+        Me.Label1.Name = "Label1"
+        Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1.Size = New System.Drawing.Size(121, 17)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Description"
+        '
+        'Shape1
+        '
+        Me.Shape1.BackColor = System.Drawing.SystemColors.Control
+        Me.Shape1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Shape1.Location = New System.Drawing.Point(16, 16)
+        Me.Shape1.Name = "Shape1"
+        Me.Shape1.Size = New System.Drawing.Size(329, 129)
+        Me.Shape1.TabIndex = 5
+        '
+        'BtnExit
+        '
+        Me.BtnExit.BackColor = System.Drawing.Color.White
+        Me.BtnExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnExit.Font = New System.Drawing.Font("Century Gothic", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnExit.Location = New System.Drawing.Point(153, 93)
+        Me.BtnExit.Name = "BtnExit"
+        Me.BtnExit.Size = New System.Drawing.Size(79, 40)
+        Me.BtnExit.TabIndex = 14
+        Me.BtnExit.Tag = "Cancel"
+        Me.BtnExit.Text = "Exit"
+        Me.BtnExit.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.BtnExit.UseVisualStyleBackColor = False
+        '
+        'BtnUpdate
+        '
+        Me.BtnUpdate.BackColor = System.Drawing.Color.White
+        Me.BtnUpdate.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnUpdate.Font = New System.Drawing.Font("Century Gothic", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnUpdate.ImageAlign = System.Drawing.ContentAlignment.TopLeft
+        Me.BtnUpdate.Location = New System.Drawing.Point(236, 93)
+        Me.BtnUpdate.Name = "BtnUpdate"
+        Me.BtnUpdate.Size = New System.Drawing.Size(93, 40)
+        Me.BtnUpdate.TabIndex = 13
+        Me.BtnUpdate.Tag = "Update"
+        Me.BtnUpdate.Text = "Update"
+        Me.BtnUpdate.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
+        Me.BtnUpdate.UseVisualStyleBackColor = False
+        '
+        'SetupData
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(362, 157)
+        Me.Controls.Add(Me.BtnExit)
+        Me.Controls.Add(Me.BtnUpdate)
+        Me.Controls.Add(Me._data_1)
+        Me.Controls.Add(Me._data_0)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Shape1)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(3, 29)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "SetupData"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Update Setup"
+        CType(Me.data, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+End Class

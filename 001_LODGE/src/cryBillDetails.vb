@@ -1,0 +1,88 @@
+''' <summary>
+''' Typed wrapper over the embedded cryBillDetails.rpt layout, which has five sections in a fixed
+''' order.
+''' </summary>
+Public Class cryBillDetails
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+
+    ''' <summary>
+    ''' The setter ignores assignments. This name must follow the .rpt file name.
+    ''' </summary>
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "cryBillDetails.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing 
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            '  Do nothing 
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Must match the namespace plus the embedded file name, or loading fails.
+    ''' </summary>
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "LODGE.cryBillDetails.rpt"
+        End Get
+        Set(ByVal value As String)
+            '  Do nothing
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The names are not positions: Section8 is index 0 and Section10 is index 2. Hidden from
+    ''' serialization and the property grid.
+    ''' </summary>
+    <Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), Global.System.ComponentModel.BrowsableAttribute(false)> _
+    Public ReadOnly Property Section8() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(0)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), Global.System.ComponentModel.BrowsableAttribute(false)> _
+    Public ReadOnly Property Section6() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(1)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), Global.System.ComponentModel.BrowsableAttribute(false)> _
+    Public ReadOnly Property Section10() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(2)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), Global.System.ComponentModel.BrowsableAttribute(false)> _
+    Public ReadOnly Property Section9() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            Return Me.ReportDefinition.Sections(3)
+        End Get
+    End Property
+
+    <Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden), Global.System.ComponentModel.BrowsableAttribute(false)> _
+    Public ReadOnly Property Section7() As CrystalDecisions.CrystalReports.Engine.Section
+        Get
+            ' Index 4 requires at least five sections. Inserting or removing one shifts which
+            ' section each property returns.
+            Return Me.ReportDefinition.Sections(4)
+        End Get
+    End Property
+
+
+End Class

@@ -1,0 +1,259 @@
+Partial Class frmAccAllocDataSelect
+#Region "Windows Form Designer generated code "
+	Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing AndAlso components IsNot Nothing Then
+			components.Dispose()
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	Private components As System.ComponentModel.IContainer
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.components = New System.ComponentModel.Container
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmAccAllocDataSelect))
+		Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
+		Me.cmdClose = New System.Windows.Forms.Button
+		Me.cmdExit = New System.Windows.Forms.Button
+		Me.txtFCost = New System.Windows.Forms.TextBox
+		Me._data_99 = New System.Windows.Forms.TextBox
+		Me.Text1 = New System.Windows.Forms.TextBox
+		Me._data_0 = New System.Windows.Forms.TextBox
+		Me.Text2 = New System.Windows.Forms.TextBox
+		Me.Combo1 = New System.Windows.Forms.ComboBox
+		Me._data_3 = New System.Windows.Forms.TextBox
+		Me._data_2 = New System.Windows.Forms.TextBox
+		Me._data_1 = New System.Windows.Forms.TextBox
+		Me.Label12 = New System.Windows.Forms.Label
+		Me.Label8 = New System.Windows.Forms.Label
+		Me.Label3 = New System.Windows.Forms.Label
+		Me.Shape3 = New System.Windows.Forms.Label
+		Me.data = New Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray(components)
+		CType(Me.data, System.ComponentModel.ISupportInitialize).BeginInit()
+		Me.SuspendLayout()
+		Me.cmdClose.BackColor = System.Drawing.Color.White
+		Me.cmdClose.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdClose.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdClose.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdClose.Location = New System.Drawing.Point(280, 96)
+		Me.cmdClose.Name = "cmdClose"
+		Me.cmdClose.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdClose.Size = New System.Drawing.Size(81, 57)
+		Me.cmdClose.TabIndex = 16
+		Me.cmdClose.Text = "&Exit"
+		Me.cmdClose.UseVisualStyleBackColor = False
+		Me.cmdExit.BackColor = System.Drawing.Color.White
+		Me.cmdExit.Cursor = System.Windows.Forms.Cursors.Default
+		Me.cmdExit.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.cmdExit.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.cmdExit.Location = New System.Drawing.Point(192, 96)
+		Me.cmdExit.Name = "cmdExit"
+		Me.cmdExit.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.cmdExit.Size = New System.Drawing.Size(81, 57)
+		Me.cmdExit.TabIndex = 15
+		Me.cmdExit.Text = "&Undo"
+		Me.cmdExit.UseVisualStyleBackColor = False
+		Me.txtFCost.AcceptsReturn = True
+		Me.txtFCost.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me.txtFCost.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.txtFCost.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.txtFCost.ForeColor = System.Drawing.Color.Black
+		Me.txtFCost.Location = New System.Drawing.Point(109, 56)
+		Me.txtFCost.MaxLength = 8
+		Me.txtFCost.Name = "txtFCost"
+		Me.txtFCost.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.txtFCost.Size = New System.Drawing.Size(81, 22)
+		Me.txtFCost.TabIndex = 14
+		Me.txtFCost.Text = "0.00"
+		Me.txtFCost.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+		Me._data_99.AcceptsReturn = True
+		Me._data_99.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me._data_99.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._data_99.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._data_99.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.data.SetIndex(Me._data_99, CType(99, Short))
+		Me._data_99.Location = New System.Drawing.Point(720, 248)
+		Me._data_99.MaxLength = 0
+		Me._data_99.Name = "_data_99"
+		Me._data_99.ReadOnly = True
+		Me._data_99.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._data_99.Size = New System.Drawing.Size(241, 22)
+		Me._data_99.TabIndex = 13
+		Me._data_99.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+		Me.Text1.AcceptsReturn = True
+		Me.Text1.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me.Text1.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.Text1.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Text1.ForeColor = System.Drawing.Color.Black
+		Me.Text1.Location = New System.Drawing.Point(109, 24)
+		Me.Text1.MaxLength = 8
+		Me.Text1.Name = "Text1"
+		Me.Text1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Text1.Size = New System.Drawing.Size(241, 22)
+		Me.Text1.TabIndex = 2
+		Me._data_0.AcceptsReturn = True
+		Me._data_0.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me._data_0.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._data_0.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(178, Byte))
+		Me._data_0.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.data.SetIndex(Me._data_0, CType(0, Short))
+		Me._data_0.Location = New System.Drawing.Point(109, 24)
+		Me._data_0.MaxLength = 0
+		Me._data_0.Name = "_data_0"
+		Me._data_0.ReadOnly = True
+		Me._data_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._data_0.Size = New System.Drawing.Size(241, 22)
+		Me._data_0.TabIndex = 0
+		Me.Text2.AcceptsReturn = True
+		Me.Text2.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me.Text2.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me.Text2.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Text2.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.Text2.Location = New System.Drawing.Point(528, 600)
+		Me.Text2.MaxLength = 8
+		Me.Text2.Name = "Text2"
+		Me.Text2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Text2.Size = New System.Drawing.Size(241, 22)
+		Me.Text2.TabIndex = 9
+		Me.Text2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+		Me.Text2.Visible = False
+		Me.Combo1.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me.Combo1.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Combo1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+		Me.Combo1.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Combo1.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.Combo1.Location = New System.Drawing.Point(720, 280)
+		Me.Combo1.Name = "Combo1"
+		Me.Combo1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Combo1.Size = New System.Drawing.Size(241, 25)
+		Me.Combo1.TabIndex = 1
+		Me._data_3.AcceptsReturn = True
+		Me._data_3.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me._data_3.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._data_3.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._data_3.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.data.SetIndex(Me._data_3, CType(3, Short))
+		Me._data_3.Location = New System.Drawing.Point(488, 560)
+		Me._data_3.MaxLength = 0
+		Me._data_3.Name = "_data_3"
+		Me._data_3.ReadOnly = True
+		Me._data_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._data_3.Size = New System.Drawing.Size(49, 22)
+		Me._data_3.TabIndex = 7
+		Me._data_3.Text = "VACANT"
+		Me._data_3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+		Me._data_2.AcceptsReturn = True
+		Me._data_2.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me._data_2.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._data_2.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._data_2.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.data.SetIndex(Me._data_2, CType(2, Short))
+		Me._data_2.Location = New System.Drawing.Point(360, 656)
+		Me._data_2.MaxLength = 0
+		Me._data_2.Name = "_data_2"
+		Me._data_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._data_2.Size = New System.Drawing.Size(241, 22)
+		Me._data_2.TabIndex = 4
+		Me._data_2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+		Me._data_1.AcceptsReturn = True
+		Me._data_1.BackColor = System.Drawing.Color.FromARGB(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+		Me._data_1.Cursor = System.Windows.Forms.Cursors.IBeam
+		Me._data_1.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me._data_1.ForeColor = System.Drawing.SystemColors.WindowText
+		Me.data.SetIndex(Me._data_1, CType(1, Short))
+		Me._data_1.Location = New System.Drawing.Point(528, 632)
+		Me._data_1.MaxLength = 0
+		Me._data_1.Name = "_data_1"
+		Me._data_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me._data_1.Size = New System.Drawing.Size(241, 22)
+		Me._data_1.TabIndex = 3
+		Me._data_1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+		Me.Label12.BackColor = System.Drawing.Color.Transparent
+		Me.Label12.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label12.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label12.ForeColor = System.Drawing.Color.Black
+		Me.Label12.Location = New System.Drawing.Point(19, 56)
+		Me.Label12.Name = "Label12"
+		Me.Label12.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label12.Size = New System.Drawing.Size(80, 17)
+		Me.Label12.TabIndex = 12
+		Me.Label12.Text = "Cost"
+		Me.Label8.BackColor = System.Drawing.Color.Transparent
+		Me.Label8.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label8.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label8.ForeColor = System.Drawing.Color.Black
+		Me.Label8.Location = New System.Drawing.Point(19, 24)
+		Me.Label8.Name = "Label8"
+		Me.Label8.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label8.Size = New System.Drawing.Size(80, 17)
+		Me.Label8.TabIndex = 11
+		Me.Label8.Text = "Allocation"
+		Me.Label3.BackColor = System.Drawing.SystemColors.Control
+		Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Label3.Font = New System.Drawing.Font("Century Gothic", 9!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.Label3.Location = New System.Drawing.Point(264, 656)
+		Me.Label3.Name = "Label3"
+		Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.Label3.Size = New System.Drawing.Size(105, 25)
+		Me.Label3.TabIndex = 6
+		Me.Label3.Text = "Room Rate"
+		Me.Shape3.BackColor = System.Drawing.SystemColors.Control
+		Me.Shape3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+		Me.Shape3.Location = New System.Drawing.Point(8, 8)
+		Me.Shape3.Name = "Shape3"
+		Me.Shape3.Size = New System.Drawing.Size(369, 161)
+		Me.Shape3.TabIndex = 23
+		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+		Me.BackColor = System.Drawing.SystemColors.Control
+		Me.ClientSize = New System.Drawing.Size(383, 175)
+		Me.ControlBox = False
+		Me.Controls.Add(Me.cmdClose)
+		Me.Controls.Add(Me.cmdExit)
+		Me.Controls.Add(Me.txtFCost)
+		Me.Controls.Add(Me._data_99)
+		Me.Controls.Add(Me.Text1)
+		Me.Controls.Add(Me._data_0)
+		Me.Controls.Add(Me.Text2)
+		Me.Controls.Add(Me.Combo1)
+		Me.Controls.Add(Me._data_3)
+		Me.Controls.Add(Me._data_2)
+		Me.Controls.Add(Me._data_1)
+		Me.Controls.Add(Me.Label12)
+		Me.Controls.Add(Me.Label8)
+		Me.Controls.Add(Me.Label3)
+		Me.Controls.Add(Me.Shape3)
+		Me.Cursor = System.Windows.Forms.Cursors.Default
+		Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+		Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+		Me.Location = New System.Drawing.Point(3, 29)
+		Me.MaximizeBox = False
+		Me.MinimizeBox = False
+		Me.Name = "frmAccAllocDataSelect"
+		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.ShowIcon = False
+		Me.ShowInTaskbar = False
+		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+		Me.Text = "Update Account Allocation"
+		CType(Me.data, System.ComponentModel.ISupportInitialize).EndInit()
+		Me.ResumeLayout(False)
+		Me.PerformLayout()
+	End Sub
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	Public WithEvents cmdClose As System.Windows.Forms.Button
+	Public WithEvents cmdExit As System.Windows.Forms.Button
+	Public WithEvents txtFCost As System.Windows.Forms.TextBox
+	Public WithEvents _data_99 As System.Windows.Forms.TextBox
+	Public WithEvents Text1 As System.Windows.Forms.TextBox
+	Public WithEvents _data_0 As System.Windows.Forms.TextBox
+	Public WithEvents Text2 As System.Windows.Forms.TextBox
+	Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+	Public WithEvents _data_3 As System.Windows.Forms.TextBox
+	Public WithEvents _data_2 As System.Windows.Forms.TextBox
+	Public WithEvents _data_1 As System.Windows.Forms.TextBox
+	Public WithEvents Label12 As System.Windows.Forms.Label
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents Shape3 As System.Windows.Forms.Label
+	Public WithEvents data As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+#End Region 
+End Class

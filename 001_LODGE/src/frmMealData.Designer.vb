@@ -1,0 +1,286 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmMealData
+#Region "Windows Form Designer generated code "
+	Public Sub New()
+		MyBase.New()
+		InitializeComponent()
+	End Sub
+	Protected Overrides Sub Dispose(ByVal Disposing As Boolean)
+		If Disposing AndAlso components IsNot Nothing Then
+			components.Dispose()
+		End If
+		MyBase.Dispose(Disposing)
+	End Sub
+	Private components As System.ComponentModel.IContainer
+	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMealData))
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.Combo1 = New System.Windows.Forms.ComboBox()
+        Me._data_2 = New System.Windows.Forms.TextBox()
+        Me._data_1 = New System.Windows.Forms.TextBox()
+        Me._data_0 = New System.Windows.Forms.TextBox()
+        Me._data_3 = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1x = New System.Windows.Forms.Label()
+        Me.Shape1 = New System.Windows.Forms.Label()
+        Me.data = New Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray(Me.components)
+        Me.MainMenu1 = New System.Windows.Forms.MainMenu(Me.components)
+        Me.mnuMenu = New System.Windows.Forms.MenuItem()
+        Me.mnuBuffet = New System.Windows.Forms.MenuItem()
+        Me.mnuPlatein = New System.Windows.Forms.MenuItem()
+        Me.cmdExit = New System.Windows.Forms.Button()
+        Me.cmdClose = New System.Windows.Forms.Button()
+        CType(Me.data, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Combo1
+        '
+        Me.Combo1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Combo1.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Combo1.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Combo1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Combo1.Items.AddRange(New Object() {"Buffet", "Plate-in"})
+        Me.Combo1.Location = New System.Drawing.Point(200, 40)
+        Me.Combo1.Name = "Combo1"
+        Me.Combo1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Combo1.Size = New System.Drawing.Size(121, 25)
+        Me.Combo1.TabIndex = 5
+        Me.Combo1.Visible = False
+        '
+        '_data_2
+        '
+        Me._data_2.AcceptsReturn = True
+        Me._data_2.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me._data_2.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me._data_2.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._data_2.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.data.SetIndex(Me._data_2, CType(2, Short))
+        Me._data_2.Location = New System.Drawing.Point(152, 72)
+        Me._data_2.MaxLength = 0
+        Me._data_2.Multiline = True
+        Me._data_2.Name = "_data_2"
+        Me._data_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._data_2.Size = New System.Drawing.Size(353, 81)
+        Me._data_2.TabIndex = 7
+        Me._data_2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        '_data_1
+        '
+        Me._data_1.AcceptsReturn = True
+        Me._data_1.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me._data_1.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me._data_1.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._data_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.data.SetIndex(Me._data_1, CType(1, Short))
+        Me._data_1.Location = New System.Drawing.Point(152, 40)
+        Me._data_1.MaxLength = 0
+        Me._data_1.Name = "_data_1"
+        Me._data_1.ReadOnly = True
+        Me._data_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._data_1.Size = New System.Drawing.Size(41, 22)
+        Me._data_1.TabIndex = 6
+        Me._data_1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        '_data_0
+        '
+        Me._data_0.AcceptsReturn = True
+        Me._data_0.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me._data_0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me._data_0.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me._data_0.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._data_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.data.SetIndex(Me._data_0, CType(0, Short))
+        Me._data_0.Location = New System.Drawing.Point(272, 128)
+        Me._data_0.MaxLength = 0
+        Me._data_0.Name = "_data_0"
+        Me._data_0.ReadOnly = True
+        Me._data_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._data_0.Size = New System.Drawing.Size(201, 22)
+        Me._data_0.TabIndex = 0
+        Me._data_0.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        '_data_3
+        '
+        Me._data_3.AcceptsReturn = True
+        Me._data_3.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me._data_3.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me._data_3.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._data_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.data.SetIndex(Me._data_3, CType(3, Short))
+        Me._data_3.Location = New System.Drawing.Point(152, 160)
+        Me._data_3.MaxLength = 8
+        Me._data_3.Name = "_data_3"
+        Me._data_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._data_3.Size = New System.Drawing.Size(249, 22)
+        Me._data_3.TabIndex = 8
+        Me._data_3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label4
+        '
+        Me.Label4.BackColor = System.Drawing.SystemColors.Control
+        Me.Label4.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label4.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label4.Location = New System.Drawing.Point(40, 160)
+        Me.Label4.Name = "Label4"
+        Me.Label4.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label4.Size = New System.Drawing.Size(105, 17)
+        Me.Label4.TabIndex = 4
+        Me.Label4.Text = "Price"
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.SystemColors.Control
+        Me.Label3.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label3.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label3.Location = New System.Drawing.Point(40, 72)
+        Me.Label3.Name = "Label3"
+        Me.Label3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label3.Size = New System.Drawing.Size(105, 17)
+        Me.Label3.TabIndex = 3
+        Me.Label3.Text = "Description"
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Label2.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label2.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.Location = New System.Drawing.Point(160, 128)
+        Me.Label2.Name = "Label2"
+        Me.Label2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label2.Size = New System.Drawing.Size(105, 17)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "Meal Type Code"
+        '
+        'Label1x
+        '
+        Me.Label1x.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1x.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Label1x.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1x.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Label1x.Location = New System.Drawing.Point(40, 40)
+        Me.Label1x.Name = "Label1x"
+        Me.Label1x.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Label1x.Size = New System.Drawing.Size(105, 25)
+        Me.Label1x.TabIndex = 1
+        Me.Label1x.Text = "Meal Type"
+        '
+        'Shape1
+        '
+        Me.Shape1.BackColor = System.Drawing.SystemColors.Control
+        Me.Shape1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Shape1.Location = New System.Drawing.Point(16, 16)
+        Me.Shape1.Name = "Shape1"
+        Me.Shape1.Size = New System.Drawing.Size(513, 232)
+        Me.Shape1.TabIndex = 13
+        '
+        'MainMenu1
+        '
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuMenu})
+        '
+        'mnuMenu
+        '
+        Me.mnuMenu.Index = 0
+        Me.mnuMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuBuffet, Me.mnuPlatein})
+        Me.mnuMenu.Text = "&Meal Type"
+        Me.mnuMenu.Visible = False
+        '
+        'mnuBuffet
+        '
+        Me.mnuBuffet.Index = 0
+        Me.mnuBuffet.Text = "Buffet"
+        '
+        'mnuPlatein
+        '
+        Me.mnuPlatein.Index = 1
+        Me.mnuPlatein.Text = "Plate-in"
+        '
+        'cmdExit
+        '
+        Me.cmdExit.BackColor = System.Drawing.Color.White
+        Me.cmdExit.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdExit.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdExit.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdExit.Location = New System.Drawing.Point(344, 192)
+        Me.cmdExit.Name = "cmdExit"
+        Me.cmdExit.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdExit.Size = New System.Drawing.Size(81, 49)
+        Me.cmdExit.TabIndex = 11
+        Me.cmdExit.Text = "&Undo"
+        Me.cmdExit.UseVisualStyleBackColor = False
+        '
+        'cmdClose
+        '
+        Me.cmdClose.BackColor = System.Drawing.Color.White
+        Me.cmdClose.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdClose.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdClose.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdClose.Location = New System.Drawing.Point(432, 192)
+        Me.cmdClose.Name = "cmdClose"
+        Me.cmdClose.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdClose.Size = New System.Drawing.Size(81, 49)
+        Me.cmdClose.TabIndex = 10
+        Me.cmdClose.Text = "&Exit"
+        Me.cmdClose.UseVisualStyleBackColor = False
+        '
+        'frmMealData
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(530, 257)
+        Me.Controls.Add(Me.cmdExit)
+        Me.Controls.Add(Me.cmdClose)
+        Me.Controls.Add(Me.Combo1)
+        Me.Controls.Add(Me._data_2)
+        Me.Controls.Add(Me._data_1)
+        Me.Controls.Add(Me._data_0)
+        Me.Controls.Add(Me._data_3)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1x)
+        Me.Controls.Add(Me.Shape1)
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Location = New System.Drawing.Point(3, 29)
+        Me.MaximizeBox = False
+        Me.Menu = Me.MainMenu1
+        Me.MinimizeBox = False
+        Me.Name = "frmMealData"
+        Me.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ShowIcon = False
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Update Foods"
+        CType(Me.data, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+	Public ToolTip1 As System.Windows.Forms.ToolTip
+	Public WithEvents cmdExit As System.Windows.Forms.Button
+	Public WithEvents cmdClose As System.Windows.Forms.Button
+	Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+	Public WithEvents _data_2 As System.Windows.Forms.TextBox
+	Public WithEvents _data_1 As System.Windows.Forms.TextBox
+	Public WithEvents _data_0 As System.Windows.Forms.TextBox
+	Public WithEvents _data_3 As System.Windows.Forms.TextBox
+	Public WithEvents Label4 As System.Windows.Forms.Label
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents Label1x As System.Windows.Forms.Label
+	Public WithEvents Shape1 As System.Windows.Forms.Label
+	Public WithEvents data As Microsoft.VisualBasic.Compatibility.VB6.TextBoxArray
+	Public WithEvents mnuBuffet As System.Windows.Forms.MenuItem
+	Public WithEvents mnuPlatein As System.Windows.Forms.MenuItem
+	Public WithEvents mnuMenu As System.Windows.Forms.MenuItem
+	Public MainMenu1 As System.Windows.Forms.MainMenu
+#End Region 
+End Class

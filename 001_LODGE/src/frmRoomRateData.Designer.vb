@@ -1,0 +1,51 @@
+Partial Class frmRoomRateData
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents optDaily As System.Windows.Forms.RadioButton
+    Public WithEvents optWeekly As System.Windows.Forms.RadioButton
+    Public WithEvents Text2 As System.Windows.Forms.TextBox
+    Public WithEvents Combo1 As System.Windows.Forms.ComboBox
+    Public WithEvents _data_3 As System.Windows.Forms.TextBox
+    Public WithEvents _data_2 As System.Windows.Forms.TextBox
+    Public WithEvents _data_1 As System.Windows.Forms.TextBox
+    Public WithEvents Label22 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents Label19 As System.Windows.Forms.Label
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label15 As System.Windows.Forms.Label
+    Public WithEvents Label14 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label12 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Label11 As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Shape5 As System.Windows.Forms.Label
+    Public WithEvents Shape4 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents TxtDesctiption As System.Windows.Forms.TextBox
+    Public WithEvents _data_0 As System.Windows.Forms.TextBox
+    Public WithEvents LblDescription As System.Windows.Forms.Label
+    Public WithEvents chkVat As System.Windows.Forms.CheckBox
+    Public WithEvents chkHideRate As System.Windows.Forms.CheckBox
+    Public WithEvents chkDisabled As System.Windows.Forms.CheckBox
+    Public WithEvents Label24 As System.Windows.Forms.Label
+    Public WithEvents chkDefaultRate As System.Windows.Forms.CheckBox
+    Public WithEvents Label23 As System.Windows.Forms.Label
+    Public WithEvents txtChargTLevy As System.Windows.Forms.TextBox
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents ComboRoomType As System.Windows.Forms.ComboBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents dtFrom As System.Windows.Forms.DateTimePicker
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents dtTo As System.Windows.Forms.DateTimePicker
+    Public WithEvents cmdLoadRoomCategories As System.Windows.Forms.Button
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Public WithEvents ChkIsRoomWiseRate As System.Windows.Forms.CheckBox
+    Public WithEvents Shape3 As System.Windows.Forms.Label
+End Class
