@@ -29,7 +29,7 @@ Friend Class Bar2
 	Dim ar As Short
 	Dim tp As Short
 	Dim Change As Short
-	Dim totcharj As Short
+	Dim totcharj As Decimal
 	Dim datenow As String
 	Dim TransType As String
 	Dim nad As String
@@ -97,8 +97,8 @@ Friend Class Bar2
         Dim response As Short
         response = MsgBox("Are you sure do you want to cancel this transaction, All details will be deleted. ", MsgBoxStyle.YesNo)
         If response = MsgBoxResult.Yes Then
-            Cnn.Execute("delete * from bar_details where bar_trans_no = " & txtsearch.Text)
-            Cnn.Execute("delete * from bar where bar_trans_no = " & txtsearch.Text)
+            Cnn.Execute("delete from bar_details where bar_trans_no = " & txtsearch.Text)
+            Cnn.Execute("delete from bar where bar_trans_no = " & txtsearch.Text)
             rs.Requery()
             Close()
             frmBar.Command1.Text = "<< Cancel <<"
@@ -118,7 +118,7 @@ Friend Class Bar2
         Change = 0
         totcharj = 0
         Call check_RS()
-        rs.Open("Select * from bar_details", Cnn)
+        rs.Open("Select * from bar_details where bar_trans_no = " & Val(txtsearch.Text), Cnn)
         Call fill2()
         c = 1
         Call check_RS2()
@@ -143,6 +143,8 @@ Friend Class Bar2
         Option1.Checked = True
         lbldate.Text = Today
         bar = "payment"
+        ' The receipt number takes the transaction code, which is known only from here on.
+        lblORNo.Text = datenow & Label11.Text & Label12.Text
     End Sub
 
     Private Sub fill22()
@@ -241,7 +243,8 @@ Friend Class Bar2
     End Sub
 	
 	Private Sub txtGID_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtGID.TextChanged
-		
+		' A walk-in (the designer's text) has no guest row to show.
+		If Not IsNumeric(txtGID.Text) Then Exit Sub
 		Call check_RStemp()
 		rstemp.Open("select * from guest where guest_id = " & txtGID.Text, Cnn)
 		Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
@@ -296,5 +299,52 @@ Friend Class Bar2
 		
 ErrHandler: 
 	End Sub
-	
+
+    ''' <summary>
+    ''' Lists the lines of the open rs (bar_details): transaction no., item no., quantity and amount.
+    ''' </summary>
+    Private Sub fill2()
+        Dim n As Short
+        lvtran.ListItems.Clear()
+        Do While Not rs.EOF
+            lst = lvtran.ListItems.Add(, , rs.Fields(0).Value)
+            For n = 1 To 3
+                lst.SubItems(n) = CStr(rs.Fields(n).Value)
+            Next
+            rs.MoveNext()
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Delete/Void Line: the line selected in lvtran leaves the order, and the order total, the
+    ''' room's new charge total and the list are worked out again.
+    ''' </summary>
+    Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If lvtran.SelectedItem Is Nothing Then
+            MsgBox("Please select a line to delete/void...", MsgBoxStyle.Information, "4LODGE")
+            Exit Sub
+        End If
+        If MsgBox("Are you sure do you want to delete/void this line? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        VoidLine("bar_details", "bar_trans_no", "liquor_no", lvtran.SelectedItem)
+        Call check_RS1()
+        rs1.Open("select sum(amount) from bar_details where bar_trans_no = " & Val(txtsearch.Text), Cnn)
+        Dim s As Decimal = IIf(IsDBNull(rs1.Fields(0).Value), 0, rs1.Fields(0).Value)
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = Cnn
+        cmd.CommandText = "update bar set total = ? where bar_trans_no = ?"
+        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , s))
+        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , Val(txtsearch.Text)))
+        cmd.Execute()
+        lblTP.Text = s
+        frmBar.TotalAmount = s
+        totcharj = Val(tot.Text) + s
+        totalcharj.Text = totcharj
+        Call check_RS()
+        rs.Open("select * from bar_details where bar_trans_no = " & Val(txtsearch.Text), Cnn)
+        Call fill2()
+    End Sub
+
+    Private Sub lvtran_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Command3_Click(Command3, New System.EventArgs())
+    End Sub
 End Class

@@ -90,12 +90,11 @@ Partial Friend Class EditReservation_NEW
                 StartDay = IIf(DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))
                 DateX = datelbl.Text
                 ' aa gets rows 0 to StartDay. Column 0 holds a date and column 1 a marker: S for
-                ' check-in, E for check-out, A for the nights in between. The loop fills rows 0 to
-                ' StartDay - 1, from check-in up to the night before check-out. Example: the 10th
-                ' to the 13th gives 10 S, 11 A, 12 A.
+                ' check-in, E for check-out, A for the nights in between. Example: the 10th to the
+                ' 13th gives 10 S, 11 A, 12 A, 13 E.
                 ReDim aa(StartDay, 1)
 
-                For dn = 0 To StartDay - 1
+                For dn = 0 To StartDay
                     If DateX = CDate(datelbl.Text) Then
                         aa(dn, 0) = DateX
                         aa(dn, 1) = "S"
@@ -1272,9 +1271,10 @@ Partial Friend Class EditReservation_NEW
     ''' <summary>
     ''' Builds a text command on Cnn with one input parameter per value. The values bind in order to
     ''' the "?" placeholders, so their count must match the number of "?" in sql. Numbers
-    ''' concatenated straight into sql are not parameters and do not count.
+    ''' concatenated straight into sql are not parameters and do not count. Public: a call whose
+    ''' sql joins in a field value is bound at run time, which finds public members only.
     ''' </summary>
-    Private Function BuildCommand(ByVal sql As String, ByVal ParamArray values() As String) As ADODB.Command
+    Public Function BuildCommand(ByVal sql As String, ByVal ParamArray values() As String) As ADODB.Command
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = Cnn
         cmd.CommandType = ADODB.CommandTypeEnum.adCmdText

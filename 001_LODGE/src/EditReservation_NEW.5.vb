@@ -103,7 +103,7 @@ Partial Friend Class EditReservation_NEW
 		
 	End Sub
 	
-	Private Sub cmbNational_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cmbNational_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbNational.Leave
 		txtAddress.Focus
 	End Sub
 
@@ -161,7 +161,7 @@ Partial Friend Class EditReservation_NEW
         End Try
     End Sub
 
-    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         Guest = "old"
         Frame3.Visible = True
     End Sub

@@ -73,7 +73,7 @@ EH:
     End Sub
 
 
-    Private Sub txtCellNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCellNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtCellNo.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Codes 0 through 8 pass along with backspace, so other low control characters are kept
         ' too.
@@ -102,7 +102,7 @@ EH:
         End If
     End Sub
 
-    Private Sub txtFaxNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtFaxNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFaxNo.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii <= 8 Then '//Allow only 0-9 and Backspace keys
         Else
@@ -142,7 +142,7 @@ EH:
     Private Sub txtsearch_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
 
-    Private Sub txtLN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtLN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtLN.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' The Not covers only the digit range, so digits are dropped and letters, punctuation and
         ' codes 0-8 get through.
@@ -156,7 +156,7 @@ EH:
         End If
     End Sub
 
-    Private Sub txtFN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtFN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFN.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If Not (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii <= 8 Then
         Else
@@ -168,7 +168,7 @@ EH:
         End If
     End Sub
 
-    Private Sub txtMI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtMI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMI.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If Not (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii <= 8 Then
         Else
@@ -198,7 +198,7 @@ EH:
         End If
     End Sub
 
-    Private Sub txtAge_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAge_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAge.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii <= 8 Then '//Allow only 0-9 and Backspace keys
         Else
@@ -240,7 +240,7 @@ EH:
         End If
     End Sub
 
-    Private Sub txtTelNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTelNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtTelNo.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If (KeyAscii >= 48 And KeyAscii <= 57) Or KeyAscii <= 8 Then '//Allow only 0-9 and Backspace keys
         Else

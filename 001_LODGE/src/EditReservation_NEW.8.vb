@@ -514,7 +514,7 @@ ErrorHandler:
     ''' Builds a text command on Cnn whose ? placeholders are bound, in order, to the values given.
     ''' The number and order of values must match the placeholders in the SQL.
     ''' </summary>
-    Private Function BuildCommand(ByVal sql As String, ByVal ParamArray values() As Object) As ADODB.Command
+    Public Function BuildCommand(ByVal sql As String, ByVal ParamArray values() As Object) As ADODB.Command
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = Cnn
         cmd.CommandType = ADODB.CommandTypeEnum.adCmdText

@@ -7,9 +7,9 @@ Imports LODGE.LicensingServicereference
 Module LicenseMgmt
     Public LoginSucceeded As Boolean
     Public licenseClient As LicensingClient
-    Public serviceHostAddress As String
-    Private WithEvents objWebClient As System.Net.WebClient
-    Private encryptObj As EncodingByteArray
+    Public serviceHostAddress As String = System.Configuration.ConfigurationManager.AppSettings("LicenceServiceHost")
+    Private WithEvents objWebClient As New System.Net.WebClient
+    Private encryptObj As New EncodingByteArray
     Friend ServerNotFoundMessage As String
     Public IsTrial As Boolean
     Public TrialExpired As Boolean
@@ -42,8 +42,10 @@ Module LicenseMgmt
         Dim licensingServiceBinding As New BasicHttpBinding(BasicHttpSecurityMode.TransportCredentialOnly)
         licensingServiceBinding.Security.Transport.ClientCredentialType = HttpClientCredentialType.Windows
 
-        Dim licenseServiceAddress As New EndpointAddress("http://203.0.113.10/CYRETIALicense/Licensing.svc")
+        Dim licenseServiceAddress As New EndpointAddress(System.Configuration.ConfigurationManager.AppSettings("LicenseServiceUrl"))
         licenseClient = New LicensingClient(licensingServiceBinding, licenseServiceAddress)
+        ' Windows sends the logged-on user for Windows authentication by itself; Mono needs the name given.
+        licenseClient.ClientCredentials.UserName.UserName = Environment.UserName
         If licenseServiceAddress.ToString.ToLower.Contains("dev") Then MsgBox("Development Environment!")
     End Sub
 
@@ -112,7 +114,7 @@ Module LicenseMgmt
         Return "0.0.0.0"
     End Function
 
-    Private connectionString As String
+    Private connectionString As String = "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("LicenceDbServer") & ";Initial Catalog=CYRETIALicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
     Private cmd As SqlCommand
     Private cn As SqlConnection
     Public Function GetApplicationVersionOnCloud(ByVal AppType As String) As String
@@ -181,7 +183,7 @@ Module LicenseMgmt
             IO.File.Delete(path & "4LODGESQLEXEUpgrades.exe")
         End If
         frmShowDownloadProgress.Show()
-        objWebClient.DownloadFileAsync(New Uri("http://203.0.113.10/CYRETIAUpdate/4LODGESQLEXEUpgrades.exe"), path & "4LODGESQLEXEUpgrades.exe")
+        objWebClient.DownloadFileAsync(New Uri(System.Configuration.ConfigurationManager.AppSettings("UpgradeDownloadUrl")), path & "4LODGESQLEXEUpgrades.exe")
     End Function
     Public Sub Write4LODGEUGFile()
         Dim path As String = "C:\4LODGE\4LODGE.ug" 'text File to read as string value
@@ -524,7 +526,7 @@ Module LicenseMgmt
                 WriteLog("veri-dt is verified..")
 
                 ' NOTE: 30= no. of days to extend as re-verify period
-                If DateAdd(DateInterval.Day, 30, veridt_db) <= Date.UtcNow.Date Then
+                If DateAdd(DateInterval.Day, 30, CDate(veridt_db)) <= Date.UtcNow.Date Then
 
                     '--------- re-verification on cloud is only possible via tablet...so just give a warning message---------
                     WriteLog("re veri is required..")

@@ -455,6 +455,7 @@ L1:
             For fieldIndex = 0 To rs.Fields.Count - 1 Step 1
                 csvQuery = csvQuery & """" & rs.Fields(fieldIndex).Name & """" & ","
             Next
+            PrintLine(1, Left(csvQuery, Len(csvQuery) - 1))
 
             While (Not rs.EOF)
                 csvQuery = ""
@@ -512,24 +513,24 @@ L1:
 
     End Sub
     Public Function RsToDataSet(ByVal rs As ADODB.Recordset) As DataSet
-        Dim da As System.Data.OleDb.OleDbDataAdapter
         Dim ds As New DataSet
-        da = New System.Data.OleDb.OleDbDataAdapter
-        da.Fill(ds, rs, "Table1")
+        ds.Tables.Add(RsToDataTable(rs, "Table1"))
 
         Return ds
     End Function
 
     Public Function RsToDataTable(ByVal rs As ADODB.Recordset, Optional ByVal TableName As String = "temp") As DataTable
-        Dim da As New System.Data.OleDb.OleDbDataAdapter
-        Dim ds As New DataSet
-        da.Fill(ds, rs, TableName)
-        ' An empty TableName returns the first table the fill produced.
-        If TableName = "" Then
-            Return ds.Tables(0)
-        Else
-            Return ds.Tables(TableName)
-        End If
+        ' The table is built from the recordset's fields, from the current row to the end.
+        Dim dt As New DataTable(TableName)
+        Dim fld As ADODB.Field
+        For Each fld In rs.Fields
+            dt.Columns.Add(fld.Name, GetType(Object))
+        Next
+        Do Until rs.EOF
+            dt.Rows.Add((From f As ADODB.Field In rs.Fields Select f.Value).ToArray())
+            rs.MoveNext()
+        Loop
+        Return dt
 
     End Function
 

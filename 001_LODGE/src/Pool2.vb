@@ -29,7 +29,7 @@ Friend Class Pool2
 	Dim Change As Short
     Public o As Short
     Public c As Short
-    Dim totcharj As Short
+    Dim totcharj As Decimal
 	Dim datenow As String
     Dim TransType As String
 
@@ -54,8 +54,7 @@ Friend Class Pool2
         rs.Open("select * from room_transaction where room_no = " & SqlText(cboRoomNo.Text), Cnn)
 
         tot.Text = rs.Fields(5).Value
-        ' totcharj is a Short, so a room charge total above 32767 raises an overflow here. For
-        ' example, a field value of 1200 plus "350" gives 1550.
+        ' The room's charges so far plus this tab: a field value of 1200 plus "350" gives 1550.
         totcharj = rs.Fields(5).Value + lblTP.Text
         totalcharj.Text = CStr(totcharj)
 
@@ -130,8 +129,8 @@ Friend Class Pool2
 		If MsgBox("Are you sure do you want to cancel this transaction, All details will be deleted. ", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 			
 			' Details are removed before the pool header row that they belong to.
-			Cnn.Execute("delete * from pool_details where pool_trans_no = " & SqlNumber(txtsearch.Text))
-			Cnn.Execute("delete * from pool where pool_trans_no = " & SqlNumber(txtsearch.Text))
+			Cnn.Execute("delete from pool_details where pool_trans_no = " & SqlNumber(txtsearch.Text))
+			Cnn.Execute("delete from pool where pool_trans_no = " & SqlNumber(txtsearch.Text))
 			rs.Requery()
 			Me.Close()
 			
@@ -160,7 +159,7 @@ Friend Class Pool2
 		
 
 		check_RS()
-		rs.Open("Select * from pool_details", Cnn)
+		rs.Open("Select * from pool_details where pool_trans_no = " & Val(txtsearch.Text), Cnn)
 		fill2()
 
 		
@@ -196,12 +195,14 @@ Friend Class Pool2
 
         Option1.Checked = True
         Option2.Checked = False
-        Option3.Checked = True
+        Option3.Checked = False
         Command1.Enabled = True
         lbldate.Text = Today
         ' Assigned after the option settings above have run their handlers, so Save always starts
         ' in payment mode.
         bar = "payment"
+        ' The receipt number takes the transaction code, which is known only from here on.
+        lblORNo.Text = datenow & Label11.Text & Label12.Text
 
     End Sub
 	Private Sub fill22()
@@ -323,6 +324,8 @@ Friend Class Pool2
         End If
     End Sub
     Private Sub txtGID_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtGID.TextChanged
+        ' A walk-in (the designer's text) has no guest row to show.
+        If Not IsNumeric(txtGID.Text) Then Exit Sub
         check_RStemp()
         rstemp.Open("select * from guest where guest_id = " & SqlNumber(txtGID.Text), Cnn)
         ' Shows the guest as "field1, field2 field3." using columns 1 to 3 of the guest row.
@@ -379,4 +382,53 @@ Friend Class Pool2
         End If
 Last: 
 	End Sub
+
+    ''' <summary>
+    ''' Lists the lines of the open rs (pool_details): transaction no., item no., quantity and amount.
+    ''' </summary>
+    Private Sub fill2()
+        Dim n As Short
+        lvtran.ListItems.Clear()
+        Do While Not rs.EOF
+            lst = lvtran.ListItems.Add(, , rs.Fields(0).Value)
+            For n = 1 To 3
+                lst.SubItems(n) = CStr(rs.Fields(n).Value)
+            Next
+            rs.MoveNext()
+        Loop
+    End Sub
+
+    ''' <summary>
+    ''' Delete/Void Line: the line selected in lvtran leaves the order, and the order total, the
+    ''' room's new charge total and the list are worked out again.
+    ''' </summary>
+    Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If lvtran.SelectedItem Is Nothing Then
+            MsgBox("Please select a line to delete/void...", MsgBoxStyle.Information, "4LODGE")
+            Exit Sub
+        End If
+        If MsgBox("Are you sure do you want to delete/void this line? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        VoidLine("pool_details", "pool_trans_no", "swimmingpool_no", lvtran.SelectedItem)
+        Call check_RS1()
+        rs1.Open("select sum(amount) from pool_details where pool_trans_no = " & Val(txtsearch.Text), Cnn)
+        Dim s As Decimal = IIf(IsDBNull(rs1.Fields(0).Value), 0, rs1.Fields(0).Value)
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = Cnn
+        cmd.CommandText = "update pool set total = ? where pool_trans_no = ?"
+        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , s))
+        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , Val(txtsearch.Text)))
+        cmd.Execute()
+        lblTP.Text = s
+        Label9.Text = FormatNumber(s, 0)
+        frmPool.Gtotal = s
+        totcharj = Val(tot.Text) + s
+        totalcharj.Text = totcharj
+        Call check_RS()
+        rs.Open("select * from pool_details where pool_trans_no = " & Val(txtsearch.Text), Cnn)
+        Call fill2()
+    End Sub
+
+    Private Sub lvtran_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Command3_Click(Command3, New System.EventArgs())
+    End Sub
 End Class

@@ -58,7 +58,7 @@ Partial Friend Class Reservation_NEW
 			If ValidDataT = True Then
 				
 				Dim TotalDays As Short
-				TotalDays = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, datelbl.Text, CDate(txtEndDate.Text)) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, datelbl.Text, CDate(txtEndDate.Text)))
+				TotalDays = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))
 				Dim DtLoop
 				Dim S As Integer
 				
@@ -145,7 +145,7 @@ Partial Friend Class Reservation_NEW
 					rstemp.MoveNext()
 				Loop 
 				
-				TotalDays = DateDiff(Microsoft.VisualBasic.DateInterval.Day, datelbl.Text, CDate(txtEndDate.Text))
+				TotalDays = DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text))
 				If TotalDays = 0 Then TotalDays = 1
 				
 				
@@ -197,7 +197,7 @@ Partial Friend Class Reservation_NEW
 				End If
 				
 				Dim TotalDays2 As Short
-				TotalDays2 = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, datelbl.Text, CDate(txtEndDate.Text)) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, datelbl.Text, CDate(txtEndDate.Text)))
+				TotalDays2 = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))
 				
 				Dim DtLoop2 As Short
 				

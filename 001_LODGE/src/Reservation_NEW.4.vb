@@ -271,6 +271,7 @@ Partial Friend Class Reservation_NEW
                 GenerateReport(T, False, True)
             End If
 
+            SavedExec = True
             Me.Dispose()
 
             frmMain.fill.Visible = False

@@ -230,6 +230,7 @@ Partial Friend Class Reservation_NEW
     End Sub
     Private Sub Reservation_NEW_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
         If Not SavedExec Then
+            RollBack()
         End If
     End Sub
     Private Sub l_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles l.DblClick

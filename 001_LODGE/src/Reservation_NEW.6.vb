@@ -20,7 +20,7 @@ Partial Friend Class Reservation_NEW
 			' nights. A same-day checkout gives 0, which is shown as 1 night. If no checkout date
 			' is set yet, CDate fails here, the handler resumes past this line, and the night
 			' count keeps its old value.
-			lblNights.Text = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), 1, 1) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), 1, 1))
+			lblNights.Text = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 		End If
 		Exit Sub
 RedditMovieError:
@@ -39,7 +39,7 @@ RedditMovieError:
 			MonthView2.Visible = False
 			' Same rule as the arrival calendar: 3rd to 5th is 2 nights, and a same-day stay
 			' counts as 1.
-			lblNights.Text = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), 1, 1) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), 1, 1))
+			lblNights.Text = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1))
 		End If
 		Exit Sub
 RedditMovieError:

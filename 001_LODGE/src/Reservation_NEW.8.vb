@@ -115,7 +115,7 @@ Partial Class Reservation_NEW
                 cnn.Execute(" Delete from room_reservation_rate_builder_tran where room_res_no = " & lblTransCode.Text)
 
 
-                Str = "insert into room_reservation_rate_builder_tran (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select " & "" & lblTransCode.Text & ", '" & Replace(lblRoomNo.Text, "'", "''") & "', rate_builder.rateBuilderID, rate_builder.rateBuilderRateID, rate_builder.rateBuilderAllocatedAccID, rate_builder.rateBuilderAllocatedAccPrice, rate_builder.rateBuilderWType, rate_builder.rateBuilderAType, rate_builder.rateBuilderAdults from rate_builder where (((rate_builder.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & "));"
+                Str = "insert into room_reservation_rate_builder_tran (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select " & "" & lblTransCode.Text & ", '" & Replace(lblRoomNo.Text, "'", "''") & "', rate_builder.rateBuilderID, rate_builder.rateBuilderRateID, rate_builder.rateBuilderAllocatedAccID, rate_builder.rateBuilderAllocatedAccPrice, rate_builder.rateBuilderWType, rate_builder.rateBuilderAType, rate_builder.rateBuilderAdults from rate_builder where (((rate_builder.rateBuilderRateID)=" & rs2.Fields("rateID").Value & "));"
                 cnn.Execute(Str)
 
             End If

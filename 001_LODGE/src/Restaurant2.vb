@@ -180,12 +180,18 @@ Friend Class Restaurant2
         Loop
 
         ' Checking this option raises Option2_CheckedChanged, which reads lblTP and txtGID. Both
-        ' must already be filled from the order before this line runs.
-        Option2.Checked = True
+        ' must already be filled from the order before this line runs. A walk-in (guest number
+        ' "0") has no stay to charge and is charged for confirmation under a reference name.
+        If lblGNo.Text = "0" Then
+            totalcharj.Text = lblTP.Text
+            Option3.Checked = True
+        Else
+            Option2.Checked = True
+        End If
         Command1.Enabled = True
         lbldate.Text = Today
         ' Set after the option event so that "charge" is the mode on open.
-        bar = "charge"
+        If lblGNo.Text <> "0" Then bar = "charge"
 
     End Sub
     Private Sub fill22()
@@ -215,7 +221,7 @@ Friend Class Restaurant2
         End If
     End Sub
     Private Sub Option2_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Option2.CheckedChanged
-        If eventSender.Checked Then
+        If eventSender.Checked And lblGNo.Text <> "0" Then
             bar = "charge"
             Frame4.Visible = True
             Frame1.Visible = False
@@ -301,5 +307,52 @@ Friend Class Restaurant2
                 MsgBox("There occured an error!")
             End Try
         End If
+    End Sub
+    ''' <summary>
+    ''' Lists the order lines of the open rs (restaurant_order_details): transaction no., food
+    ''' no., quantity and amount.
+    ''' </summary>
+    Private Sub fill2()
+        Dim i As Short
+        lvtran.ListItems.Clear()
+        Do While Not rs.EOF
+            lst = lvtran.ListItems.Add(, , rs.Fields(0).Value)
+            For i = 1 To 3
+                lst.SubItems(i) = CStr(rs.Fields(i).Value)
+            Next
+            rs.MoveNext()
+        Loop
+    End Sub
+    ''' <summary>
+    ''' Delete/Void Line: the line selected in lvtran leaves the order, and the order total,
+    ''' the room's new charge total and the list are worked out again.
+    ''' </summary>
+    Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        If lvtran.SelectedItem Is Nothing Then
+            MsgBox("Please select a line to delete/void...", MsgBoxStyle.Information, "4LODGE")
+            Exit Sub
+        End If
+        If MsgBox("Are you sure do you want to delete/void this line? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        VoidLine("restaurant_order_details", "restaurant_trans_no", "food_no", lvtran.SelectedItem)
+        check_RS1()
+        rs1.Open("select sum(amount) from restaurant_order_details where restaurant_trans_no = " & Val(Restaurant_Trans_No), Cnn)
+        Dim s As Decimal = IIf(IsDBNull(rs1.Fields(0).Value), 0, rs1.Fields(0).Value)
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = Cnn
+        cmd.CommandText = "update restaurantorder set total = ? where restaurant_trans_no = ?"
+        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , s))
+        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , Val(Restaurant_Trans_No)))
+        cmd.Execute()
+        lblTP.Text = s
+        LblTotal.Text = FormatNumber(s, 2)
+        totcharj = Val(tot.Text) + s
+        totalcharj.Text = totcharj
+        frmRestaurant.TotalAmount = s
+        check_RS()
+        rs.Open("select * from restaurant_order_details where restaurant_trans_no = " & Val(Restaurant_Trans_No), Cnn)
+        fill2()
+    End Sub
+    Private Sub lvtran_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Command3_Click(Command3, New System.EventArgs())
     End Sub
 End Class

@@ -200,7 +200,7 @@ Friend Class SetupDB
             value = defolt
         End If
 
-        data(1).Text = value
+        data(0).Text = value
 
         check_RS1()
         rs1 = getRSLocal("select Company_BackupPath from Company")

@@ -18,9 +18,10 @@ Friend Class frmAccAlloc
         irbWType = rbWType
         irbAType = rbAType
         irbAdult = rbAdult
+        irbAccID = 0
         Me.ShowDialog()
-        ' irbAccID is set only by a double-click in pick mode and is never cleared here, so
-        ' closing without a pick returns the last value held, 0 on a new form.
+        ' irbAccID is set only by a double-click in pick mode, so closing without a pick
+        ' returns 0.
         fillType = irbAccID
     End Function
     Sub fill()

@@ -59,7 +59,7 @@ Friend Class frmAddGuest
         start.cb = Len(start)
 
         ' Start the shelled application: 
-        ret = CreateProcessA(vbNullString, cmdline, 0, 0, 1, NORMAL_PRIORITY_CLASS, 0, vbNullString, start, proc)
+        ret = CreateProcessA("", cmdline, 0, 0, 1, NORMAL_PRIORITY_CLASS, 0, "", start, proc)
         ' Wait for the shelled application to finish: 
         ret = WaitForSingleObject(proc.hProcess, 1)
         Call GetExitCodeProcess(proc.hProcess, ret)
@@ -98,8 +98,8 @@ Friend Class frmAddGuest
                 Key.SetValue("LastUser", UserName)
                 Key.SetValue("Server", ServerName)
                 Key.SetValue("Database", strDatabase)
-                Key.SetValue("username", UserName)
-                Key.SetValue("password", Password)
+                Key.SetValue("UserName", UserName)
+                Key.SetValue("Password", Password)
                 Key.SetValue("Trusted_Connection", IIf(windowsAuth, "Yes", "No")) 'Set To "Yes" to Use Windows Authentication    
             End If
             AddDSN = True
@@ -149,7 +149,7 @@ Friend Class frmAddGuest
                     rs = getRS(strSql4)
                     da = New OleDb.OleDbDataAdapter
                     ds = New DataSet
-                    da.Fill(ds, rs, "tableExist")
+                    ds.Tables.Add(RsToDataTable(rs, "tableExist"))
                     If ds.Tables("tableExist").Rows.Count > 0 Then
 
                     Else
@@ -188,6 +188,8 @@ Friend Class frmAddGuest
 
                 frmMain.setDayEndRange()
                 frmMain.ShowDialog()
+                ' The hidden login form is the application's main form: closing it ends the program.
+                Me.Close()
             Else
                 MsgBox("Invalid User/Password. Please try again.")
                 Text1.Focus()

@@ -51,7 +51,7 @@ Public Class frmBanqDashBoard
                                  " FROM banquet_reservation R " & _
                                  " LEFT JOIN banquet_res_details R1 ON R.banquet_res_no=R1.banquet_res_no " & _
                                  " LEFT JOIN banquet B ON B.banquet_no=R1.banquet_no " & _
-                                 " Where R.Paid=0 AND Cast(R.reservation_date as Date)='" & CType(Grd1.Rows(i).Cells(0).Value, Date) & "' AND " & _
+                                 " Where R.Paid=0 AND Cast(R.date_reserved as Date)='" & CType(Grd1.Rows(i).Cells(0).Value, Date) & "' AND " & _
                                  "B.location + '(' + B.pax + ')'='" & Replace(Grd1.Columns(j).HeaderText, "'", "''") & "'"
                         check_RS2()
                         With rs2
@@ -75,17 +75,17 @@ Public Class frmBanqDashBoard
             Else
                 For i = 1 To 24
                     If i <= 11 Then
-                        Grd1.Rows.Add(i.ToString + " " + "AM" + " - " + (i + 1).ToString + " " + "AM")
+                        Grd1.Rows.Add(i.ToString + " " + "AM" + " - " + (i + 1).ToString + " " + IIf(i = 11, "PM", "AM"))
                         ' The row Tag holds the slot as two times joined by "-", which is split
                         ' apart when placing reservations. For i = 1 it is "1:00:00 AM-2:00:00
                         ' AM".
-                        Grd1.Rows(i - 1).Cells(0).Tag = i.ToString + ":" + "00" + ":" + "00" + " " + "AM" + "-" + (i + 1).ToString + ":" + "00" + ":" + "00" + " " + "AM"
+                        Grd1.Rows(i - 1).Cells(0).Tag = i.ToString + ":" + "00" + ":" + "00" + " " + "AM" + "-" + (i + 1).ToString + ":" + "00" + ":" + "00" + " " + IIf(i = 11, "PM", "AM")
                     ElseIf i = 12 Then
                         Grd1.Rows.Add(i.ToString + " " + "PM" + " - " + (i - 12 + 1).ToString + " " + "PM")
                         Grd1.Rows(i - 1).Cells(0).Tag = i.ToString + ":" + "00" + ":" + "00" + " " + "PM" + "-" + (i - 12 + 1).ToString + ":" + "00" + ":" + "00" + " " + "PM"
                     ElseIf i > 12 And i < 24 Then
-                        Grd1.Rows.Add((i - 12).ToString + " " + "PM" + " - " + (i - 12 + 1).ToString + " " + "PM")
-                        Grd1.Rows(i - 1).Cells(0).Tag = (i - 12).ToString + ":" + "00" + ":" + "00" + " " + "PM" + "-" + (i - 12 + 1).ToString + ":" + "00" + ":" + "00" + " " + "PM"
+                        Grd1.Rows.Add((i - 12).ToString + " " + "PM" + " - " + IIf(i = 23, "12 AM", (i - 12 + 1).ToString + " " + "PM"))
+                        Grd1.Rows(i - 1).Cells(0).Tag = (i - 12).ToString + ":" + "00" + ":" + "00" + " " + "PM" + "-" + IIf(i = 23, "11:59:59 PM", (i - 12 + 1).ToString + ":" + "00" + ":" + "00" + " " + "PM")
                     ElseIf i = 24 Then
                         Grd1.Rows.Add((i - 12).ToString + " " + "AM" + " - " + (i - 24 + 1).ToString + " " + "AM")
                         Grd1.Rows(i - 1).Cells(0).Tag = (i - 12).ToString + ":" + "00" + ":" + "00" + " " + "AM" + "-" + (i - 24 + 1).ToString + ":" + "00" + ":" + "00" + " " + "AM"
@@ -98,7 +98,7 @@ Public Class frmBanqDashBoard
                                  " FROM banquet_reservation R " & _
                                  " LEFT JOIN banquet_res_details R1 ON R.banquet_res_no=R1.banquet_res_no " & _
                                  " LEFT JOIN banquet B ON B.banquet_no=R1.banquet_no " & _
-                                 " Where R.Paid=0 AND Cast(R.reservation_date as Date)='" & CType(dtStart.Text, Date) & "' AND " & _
+                                 " Where R.Paid=0 AND Cast(R.date_reserved as Date)='" & CType(dtStart.Text, Date) & "' AND " & _
                                  "B.location + '(' + B.pax + ')'='" & Replace(Grd1.Columns(j).HeaderText, "'", "''") & "'"
                     check_RS2()
                     With rs2

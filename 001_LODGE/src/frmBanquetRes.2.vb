@@ -345,7 +345,7 @@ find:
 
     End Sub
 
-    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.Leave
         Dim mydate2, mytime2 As Object
         ' CDate throws InvalidCastException unless txtDateReserved holds a valid date. The
         ' resulting TimeStart keeps the exact minutes, so "1:30 PM" gives the reserved date at

@@ -1,7 +1,7 @@
 Partial Friend Class frmBanquetRes
     Inherits System.Windows.Forms.Form
 
-    Private Sub Combo1_Enter(sender As Object, e As EventArgs)
+    Private Sub Combo1_Enter(sender As Object, e As EventArgs) Handles Combo1.Enter
         ' Start and end times are combined with this date, so a date must be present before a time
         ' is picked.
         If IsDate(txtDateReserved.Text) = True Then
@@ -11,7 +11,7 @@ Partial Friend Class frmBanquetRes
         End If
     End Sub
 
-    Private Sub Combo2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Combo2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Combo2.Leave
         ' The end time is placed on the reserved date by default.
         Dim tEnd As Object = CDate(txtDateReserved.Text) & " " & Combo2.Text
         If Combo1.Text <> "" Then
@@ -139,7 +139,7 @@ Partial Friend Class frmBanquetRes
         End If
     End Sub
 
-    Private Sub Combo2_Enter(sender As Object, e As EventArgs)
+    Private Sub Combo2_Enter(sender As Object, e As EventArgs) Handles Combo2.Enter
         ' Same date-first rule as the start time picker.
         If IsDate(txtDateReserved.Text) = True Then
         Else

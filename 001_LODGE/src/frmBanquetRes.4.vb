@@ -19,7 +19,7 @@ Partial Class frmBanquetRes
                 End If
 
                 If CDate(txtConfirmDate.Text) < Now.Date Then
-                    MessageBox.Show(Me, "Reservation Date should not be less that current Date")
+                    MessageBox.Show(Me, "Confirmation Date should not be less that current Date")
                     Exit Sub
                 End If
 
@@ -38,13 +38,20 @@ Partial Class frmBanquetRes
 
                 check_RS()
                 rs.Open("select * from banquet_reservation  Where Paid=0 order by banquet_res_no asc", Cnn)
-                While Not rs.EOF And rs1.EOF
-                    If (CDate(txtDateReserved.Text).Date = CDate(rs("date_reserved").Value).Date And Combo1.Value.TimeOfDay = CDate(rs("time_start").Value).TimeOfDay) And lblBanquetNo.Text = rs1("banquet_no").Value Then
-                        MsgBox("1" & "Conflict Detected, Please check your Reservation System", MsgBoxStyle.Information, "Conflict Detected")
-                        rs.MoveLast()
-                        rs.MoveNext()
-                        Exit Sub
-                    End If
+                ' Each unpaid booking is checked against the hall of each of its detail lines.
+                While Not rs.EOF And Not rs1.EOF
+                    rs1.MoveFirst()
+                    Do While Not rs1.EOF
+                        If rs1("banquet_res_no").Value = rs("banquet_res_no").Value And (CDate(txtDateReserved.Text).Date = CDate(rs("date_reserved").Value).Date And Combo1.Value.TimeOfDay = CDate(rs("time_start").Value).TimeOfDay) And lblBanquetNo.Text = rs1("banquet_no").Value Then
+                            MsgBox("1" & "Conflict Detected, Please check your Reservation System", MsgBoxStyle.Information, "Conflict Detected")
+                            rs.MoveLast()
+                            rs.MoveNext()
+                            Exit Sub
+                        End If
+                        rs1.MoveNext()
+                    Loop
+                    rs1.MoveFirst()
+                    rs.MoveNext()
                 End While
 
                 ' Validation runs before any insert, so a rejected booking writes nothing.
@@ -67,13 +74,13 @@ Partial Class frmBanquetRes
                 If rs1.RecordCount = 0 Then
                     Dim decId = GetDecID()
 
-                    ' The same decId goes on the reservation and the deposit row. txtClient.Tag is
-                    ' inserted unquoted, so it must hold a numeric guest id.
-                    Cnn.Execute("INSERT INTO banquet_reservation (banquet_res_no, reservation_date, client_name, address, contact_no, date_reserved, time_start, time_end, function_no, setup_no, backdrop, meal_total, confirmation_date, time_served, status, banquet_res_DeclarationID, banquet_res_PersonID, guest_id) VALUES (" & brn & ", '" & QuoteSql(lblDate.Text) & "', '" & QuoteSql(txtClient.Text) & "', '" & QuoteSql(txtAddress.Text) & "', '" & QuoteSql(txtContactNo.Text) & "', '" & CDate(txtDateReserved.Text).Date & "', '" & CDate(Combo1.Text) & "', '" & CDate(Combo2.Text) & "', '" & QuoteSql(lblFno.Text) & "', '" & QuoteSql(lblSetupNo.Text) & "', '" & QuoteSql(txtBackdrop.Text) & "', '" & QuoteSql(Label26.Text) & "', '" & CDate(txtConfirmDate.Text) & "', '" & CDate(txtTimeServed.Text) & "', '" & QuoteSql(Status) & "', " & decId & ", " & UserID & ", " & CStr(txtClient.Tag) & ")")
+                    ' The same decId goes on the reservation and the deposit row. txtClient.Tag holds
+                    ' the guest id of a client picked from the guest list; a typed client has none (0).
+                    Cnn.Execute("INSERT INTO banquet_reservation (banquet_res_no, reservation_date, client_name, address, contact_no, date_reserved, time_start, time_end, function_no, setup_no, backdrop, meal_total, confirmation_date, time_served, status, banquet_res_DeclarationID, banquet_res_PersonID, guest_id) VALUES (" & brn & ", '" & QuoteSql(lblDate.Text) & "', '" & QuoteSql(txtClient.Text) & "', '" & QuoteSql(txtAddress.Text) & "', '" & QuoteSql(txtContactNo.Text) & "', '" & CDate(txtDateReserved.Text).Date & "', '" & CDate(Combo1.Text) & "', '" & CDate(Combo2.Text) & "', '" & QuoteSql(lblFno.Text) & "', '" & QuoteSql(lblSetupNo.Text) & "', '" & QuoteSql(txtBackdrop.Text) & "', '" & QuoteSql(Label26.Text) & "', '" & CDate(txtConfirmDate.Text) & "', '" & CDate(txtTimeServed.Text) & "', '" & QuoteSql(Status) & "', " & decId & ", " & UserID & ", " & Val(txtClient.Tag) & ")")
 
                     ' The room fields are set to 0, room_no takes the banquet hall number, and
                     ' banquet_res_no ties the deposit to this reservation.
-                    Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,cash,card,cheque,cdebit,deposit_DeclarationID,deposit_PersonID,room_trans_id,room_res_id,banquet_res_no) values (0, " & 0 & ", '" & QuoteSql(CStr(txtClient.Tag)) & "', '" & QuoteSql(lblBanquetNo.Text) & "', '" & QuoteSql(lblDate.Text) & "', " & CDec(txtDep.Text) & ", " & g_SplitCash & ", " & g_SplitCredit & ", " & g_SplitCheque & ", " & g_SplitDebit & ", " & decId & ", " & UserID & ", " & 0 & ", 0," & brn & ")")
+                    Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,cash,card,cheque,cdebit,deposit_DeclarationID,deposit_PersonID,room_trans_id,room_res_id,banquet_res_no) values (0, " & 0 & ", '" & Val(txtClient.Tag) & "', '" & QuoteSql(lblBanquetNo.Text) & "', '" & QuoteSql(lblDate.Text) & "', " & CDec(txtDep.Text) & ", " & g_SplitCash & ", " & g_SplitCredit & ", " & g_SplitCheque & ", " & g_SplitDebit & ", " & decId & ", " & UserID & ", " & 0 & ", 0," & brn & ")")
 
                     GenerateReport(brn)
 
@@ -91,5 +98,27 @@ Partial Class frmBanquetRes
     Private Function QuoteSql(ByVal value As String) As String
         Return Replace(value, "'", "''")
     End Function
+
+    ''' <summary>
+    ''' Lists the detail lines of booking brn in lvtran (hall, engineering, meal, quantity, amount)
+    ''' and puts their total in Label26, which the booking header stores as meal_total.
+    ''' </summary>
+    Private Sub fill2()
+        TotalAmount = 0
+        lvtran.ListItems.Clear()
+        check_RS2()
+        rs2.Open("select b.location, e.description, m.description, d.quantity, d.amount from banquet_res_details d left join banquet b on b.banquet_no = d.banquet_no left join engineering e on e.eng_no = d.engineering_no left join meal m on m.meal_no = d.meal_no where d.banquet_res_no = " & brn, Cnn)
+        Do While Not rs2.EOF
+            lst = lvtran.ListItems.Add(, , rs2.Fields(0).Value & "")
+            lst.SubItems(1) = rs2.Fields(1).Value & ""
+            lst.SubItems(2) = rs2.Fields(2).Value & ""
+            lst.SubItems(3) = FormatNumber(rs2.Fields(3).Value, 2)
+            lst.SubItems(4) = FormatNumber(rs2.Fields(4).Value, 2)
+            TotalAmount = TotalAmount + rs2.Fields(4).Value
+            rs2.MoveNext()
+        Loop
+        ' No grouping: the text goes into the header's meal_total as it stands.
+        Label26.Text = FormatNumber(TotalAmount, 2, , , TriState.False)
+    End Sub
 
 End Class

@@ -42,7 +42,7 @@ Partial Friend Class frmBanquetRes
         CType(Report.ReportDefinition.Sections("Section8").ReportObjects("lblCTel"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = UCase(txtContactNo.Text)
         CType(Report.ReportDefinition.Sections("Section8").ReportObjects("lblDear"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "Dear " & UCase(txtClient.Text)
         CType(Report.ReportDefinition.Sections("Section6").ReportObjects("lblFunction"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = cboFunc.Text
-        CType(Report.ReportDefinition.Sections("Section6").ReportObjects("lblSetup"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = cboFunc.Text
+        CType(Report.ReportDefinition.Sections("Section6").ReportObjects("lblSetup"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = cboSetup.Text
         CType(Report.ReportDefinition.Sections("Section6").ReportObjects("lblBackDrop"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = txtBackdrop.Text
         CType(Report.ReportDefinition.Sections("Section6").ReportObjects("lblLocation"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = cboLoc.Text
         CType(Report.ReportDefinition.Sections("Section6").ReportObjects("lblPAX"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = lblCap.Text
@@ -74,7 +74,7 @@ Partial Friend Class frmBanquetRes
             fileContents = Replace(fileContents, "#2", ": " & rs1.Fields("Company_AccountNumber").Value & " Bank Name: " & rs1.Fields("Company_BankName").Value)
             ' lblAmount must hold a number here, because an empty label makes CDec raise.
             fileContents = Replace(fileContents, "#3", FormatCurrency(CDec(lblAmount.Text), 2))
-            fileContents = Replace(fileContents, "#4", Today + rs1.Fields("Company_DepositDays").Value)
+            fileContents = Replace(fileContents, "#4", Today.AddDays(rs1.Fields("Company_DepositDays").Value))
             f = CDec(lblAmount.Text)
             fileContents = Replace(fileContents, "#5", FormatCurrency((f * rs1.Fields("Company_DepositPercent").Value) / 100, 2))
             fileContents = Replace(fileContents, vbCrLf, vbCr)

@@ -12,7 +12,7 @@ Partial Friend Class frmBanquetRes
 		MealPrice = IIf(lblMealPrice.Text = "", 0, lblMealPrice.Text)
 		MealQTY = IIf(txtQuantity.Text = "", 0, txtQuantity.Text)
 		amount = MealQTY * MealPrice
-		lblAmount.Text = FormatNumber(amount, 2)
+		lblAmount.Text = FormatNumber(amount, 2, , , TriState.False)
 
 Thing1:
 	End Sub
@@ -28,7 +28,7 @@ Thing1:
 		MealPrice = IIf(lblMealPrice.Text = "", 0, Val(Replace(Replace(lblMealPrice.Text, ",", ""), ".", "")) / 100)
 		MealQTY = IIf(txtQuantity.Text = "", 0, txtQuantity.Text)
 		amount = MealQTY * MealPrice
-		lblAmount.Text = FormatNumber(amount, 2)
+		lblAmount.Text = FormatNumber(amount, 2, , , TriState.False)
 		
 Thing1: 
 	End Sub

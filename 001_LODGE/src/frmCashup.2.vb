@@ -88,7 +88,7 @@ Partial Friend Class frmCashup
                     End If
                     If rstemp.Fields("cheque").Value > 0 Then
                         gDeclaration.chequeCount += 1
-                        gDeclaration.chequeServer = CDec(rstemp.Fields("cheque").Value)
+                        gDeclaration.chequeServer = CDec(rstemp.Fields("cheque").Value) + gDeclaration.chequeServer
                     End If
                     gDeclarationTotalCount += 1
                     gDeclarationTotalServer += rstemp.Fields("total").Value
@@ -167,11 +167,11 @@ Partial Friend Class frmCashup
                     End If
                     If rstemp.Fields("cheque").Value > 0 Then
                         gDeclaration.chequeCount = gDeclaration.chequeCount + 1S
-                        gDeclaration.chequeServer = CDec(rstemp.Fields("cheque").Value)
+                        gDeclaration.chequeServer = CDec(rstemp.Fields("cheque").Value) + gDeclaration.chequeServer
                     End If
                     If rstemp.Fields("deposit").Value > 0 Then
                         gDeclaration.depositCount = gDeclaration.depositCount + 1S
-                        gDeclaration.depositServer = CDec(rstemp.Fields("deposit").Value)
+                        gDeclaration.depositServer = CDec(rstemp.Fields("deposit").Value) + gDeclaration.depositServer
                     End If
                     rstemp.MoveNext()
                 Loop

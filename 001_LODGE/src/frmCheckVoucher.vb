@@ -50,7 +50,7 @@ Public Class frmCheckVoucher
             ' were counted.
             sql = "SELECT POS_Name,'' as VoucherNumber,'' as Status FROM pos WHERE POS_IPAddress<>'localhost' and POS_Name <>'server'"
             rs = getRS(sql)
-            oDA.Fill(oDs, rs, "POS")
+            oDs.Tables.Add(RsToDataTable(rs, "POS"))
             If oDs.Tables.Count = 0 Then
                 Return
             End If

@@ -7,7 +7,7 @@ Public Class frmCheckforUpdate
     ''' other value downloads straight away.
     ''' </summary>
     Public intDownloadUpdate As Integer = 0
-    Dim connectionString As String = "Data Source=203.0.113.10;Initial Catalog=CYRETIALicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
+    Dim connectionString As String = "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("LicenceDbServer") & ";Initial Catalog=CYRETIALicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
     Dim cmd As New SqlClient.SqlCommand
     Dim cn As New SqlClient.SqlConnection(connectionString)
     ''' <summary>
@@ -67,8 +67,8 @@ Public Class frmCheckforUpdate
         ' Any failing line is skipped. For example, a version with fewer than three parts leaves
         ' the label showing "Version".
         On Error Resume Next
-        Dim appFeatures As String = licenseClient.GetApplicationFeaturesOnCloud("4LODGE")
-        Dim appVersion As String = licenseClient.GetApplicationVersionOnCloud("4LODGE")
+        Dim appFeatures As String = LicenseMgmt.GetApplicationFeaturesOnCloud("4LODGE")
+        Dim appVersion As String = LicenseMgmt.GetApplicationVersionOnCloud("4LODGE")
         Dim vArr() As String = appVersion.Split(".")
         txtfeatures.Text = appFeatures
         Dim strUpdateCommet As String = GetUpdateCommentOnCloud()

@@ -112,7 +112,7 @@ Partial Friend Class frmCheckin_NEW
             Dim sMsg As String
             ValidDataT = False
             ' The caption includes the "&" accelerator marker, so the comparison must keep it.
-            If cmdOK.Text = "&Check In" Then
+            If cmdSummUpdate.Text = "&Check In" Then
                 If lblRoomNo.Text = "" Then
                     lvroom.Focus()
                     sMsg = "Please enter the Room Number..."

@@ -97,8 +97,8 @@ Partial Friend Class frmCheckin_NEW
                         If arrDates(daystay, 1) = "E" Then
                         Else
                             MsgBox("Conflict Detected, Please check Reservation Period is already been used for Room No " & rstemp.Fields("room_no").Value, MsgBoxStyle.Information, "Conflict Detected")
-                            rs.MoveLast()
-                            rs.MoveNext()
+                            rstemp.MoveLast()
+                            rstemp.MoveNext()
                             'Getting Out Of Loop
                             Exit Sub
                         End If
@@ -107,8 +107,8 @@ Partial Friend Class frmCheckin_NEW
                             GoTo nextcheck
                         Else
                             MsgBox("Conflict Detected, Please check Reservation Period is already been used for Room No " & rstemp.Fields("room_no").Value, MsgBoxStyle.Information, "Conflict Detected")
-                            rs.MoveLast()
-                            rs.MoveNext()
+                            rstemp.MoveLast()
+                            rstemp.MoveNext()
                             'Getting Out Of Loop
                             Exit Sub
                         End If

@@ -1,13 +1,6 @@
 Partial Friend Class frmCheckin_NEW
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Doubles single quotes so text can sit inside a quoted SQL literal. Values joined without
-    ''' quotes do not pass through here.
-    ''' </summary>
-    Private Function SqlText(value As String) As String
-        Return Replace(value, "'", "''")
-    End Function
 
     Private Sub cmdSummUpdate_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdSummUpdate.Click
         Dim ID As Object, hKey As Object
@@ -168,14 +161,14 @@ Partial Friend Class frmCheckin_NEW
     Private Sub cmbSex_Leave(eventSender As Object, eventArgs As EventArgs)
     End Sub
 
-    Private Sub cmbNational_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmbNational_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs) Handles cmbNational.SelectedIndexChanged
         txtAddress.Focus()
     End Sub
 
     Private Sub cmbSex_SelectedIndexChanged(eventSender As Object, eventArgs As EventArgs)
     End Sub
 
-    Private Sub cmbNational_Leave(eventSender As Object, eventArgs As EventArgs)
+    Private Sub cmbNational_Leave(eventSender As Object, eventArgs As EventArgs) Handles cmbNational.Leave
         txtAddress.Focus()
     End Sub
 
@@ -240,7 +233,7 @@ Partial Friend Class frmCheckin_NEW
         End Try
     End Sub
 
-    Private Sub Command4_Click(eventSender As Object, eventArgs As EventArgs)
+    Private Sub Command4_Click(eventSender As Object, eventArgs As EventArgs) Handles Command4.Click
         Guest = "old"
         Frame3.Visible = True
     End Sub

@@ -5,7 +5,7 @@ Partial Friend Class frmCheckin_NEW
 	Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Copies the rate of the room's type into the temp rate row for this transaction, then
+    ''' Copies the rate of the room's type into the rate row for this transaction, then
     ''' rebuilds that transaction's rate-builder rows.
     ''' </summary>
     Private Sub CreateRoomReservationRates()
@@ -26,13 +26,13 @@ Partial Friend Class frmCheckin_NEW
             ' ends up in the Catch below.
             AddFieldParam(cmd, rs.Fields("typeID"))
             rs2.Open(cmd)
-            ' With no rate for the room type, the method stops before any temp table is touched,
-            ' so earlier temp rows stay as they were.
+            ' With no rate for the room type, the method stops before any rate table is touched,
+            ' so earlier rate rows stay as they were.
             If rs2.RecordCount = 0 Then Exit Sub
 
             ' Placeholders bind by position: the 18 rate columns first, then room_no, then
             ' room_trans_no, 20 parameters in all.
-            SQL = " Update room_transaction_rate_tran_temp" & _
+            SQL = " Update room_transaction_rate_tran" & _
                   " set rateID = ?" & _
                   ",typeID = ?" & _
                   ",rateCode = ?" & _
@@ -68,13 +68,13 @@ Partial Friend Class frmCheckin_NEW
 
 
             'remove existing account allocations...
-            cmd = CreateTextCommand(" Delete from room_transaction_rate_builder_tran_temp where room_trans_no = ?")
+            cmd = CreateTextCommand(" Delete from room_transaction_rate_builder_tran where room_trans_no = ?")
             AddTextParam(cmd, lblTransCode.Text)
             cmd.Execute()
 
             ' The delete above runs first so that running this again for the same transaction does
             ' not duplicate builder rows.
-            SQL = "insert into room_transaction_rate_builder_tran_temp (room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) " & _
+            SQL = "insert into room_transaction_rate_builder_tran (room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) " & _
                   "select ?, ?, rate_builder.rateBuilderID, rate_builder.rateBuilderRateID, rate_builder.rateBuilderAllocatedAccID, rate_builder.rateBuilderAllocatedAccPrice, rate_builder.rateBuilderWType, rate_builder.rateBuilderAType, rate_builder.rateBuilderAdults " & _
                   "from rate_builder " & _
                   "where (((rate_builder.rateBuilderRateID)= ?));"
@@ -84,7 +84,7 @@ Partial Friend Class frmCheckin_NEW
             ' WHERE, unlike the Update above.
             AddTextParam(cmd, lblTransCode.Text)
             AddTextParam(cmd, lblRoomNo.Text)
-            AddFieldParam(cmd, rstemp.Fields("rateID"))
+            AddFieldParam(cmd, rs2.Fields("rateID"))
             cmd.Execute()
 
 
@@ -138,7 +138,7 @@ Partial Friend Class frmCheckin_NEW
         MonthView2.Visible = False
         ' Nights are whole days from arrival to departure, and a same-day stay counts as 1.
         ' Arriving on the 10th and leaving on the 13th gives 3.
-        lblNights.Text = IIf(DateDiff(DateInterval.Day, datelbl.Text, txtEndDate.Text) = 0, 1, DateDiff(DateInterval.Day, datelbl.Text, txtEndDate.Text))
+        lblNights.Text = IIf(DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))
         Exit Sub
 Err_Renamed:
         Resume Next
@@ -178,7 +178,7 @@ Err_Renamed:
     Private Sub txtAddress_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
     End Sub
 
-    Private Sub txtCellNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCellNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtCellNo.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Keys.D0 to D9 equal the codes of '0' to '9' (48 to 57) and Keys.Back is 8, so digits and
         ' codes 0 to 8, Backspace among them, pass. Any other key is marked Handled and never
@@ -203,7 +203,7 @@ Err_Renamed:
         MyLostFocus(txtDep, 2)
     End Sub
 
-    Private Sub txtFaxNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtFaxNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFaxNo.KeyPress
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii >= System.Windows.Forms.Keys.D0 And KeyAscii <= System.Windows.Forms.Keys.D9 Or KeyAscii <= System.Windows.Forms.Keys.Back Then
         Else
@@ -240,7 +240,7 @@ Err_Renamed:
 
     End Sub
 
-    Private Sub txtLN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtLN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtLN.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' The test is inverted for name fields: any key that is not a digit passes, and digits are
@@ -253,7 +253,7 @@ Err_Renamed:
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub txtFN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtFN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFN.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If Not (KeyAscii >= System.Windows.Forms.Keys.D0 And KeyAscii <= System.Windows.Forms.Keys.D9) Or KeyAscii <= System.Windows.Forms.Keys.Back Then
@@ -264,7 +264,7 @@ Err_Renamed:
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub txtMI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtMI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMI.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If Not (KeyAscii >= System.Windows.Forms.Keys.D0 And KeyAscii <= System.Windows.Forms.Keys.D9) Or KeyAscii <= System.Windows.Forms.Keys.Back Then
@@ -295,7 +295,7 @@ Err_Renamed:
         End If
 
     End Sub
-    Private Sub txtAge_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtAge_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAge.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii >= System.Windows.Forms.Keys.D0 And KeyAscii <= System.Windows.Forms.Keys.D9 Or KeyAscii <= System.Windows.Forms.Keys.Back Then
@@ -338,7 +338,7 @@ Err_Renamed:
             eventArgs.Handled = True
         End If
     End Sub
-    Private Sub txtTelNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtTelNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtTelNo.KeyPress
 
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         If KeyAscii >= System.Windows.Forms.Keys.D0 And KeyAscii <= System.Windows.Forms.Keys.D9 Or KeyAscii <= System.Windows.Forms.Keys.Back Then

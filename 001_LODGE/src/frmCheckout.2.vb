@@ -23,8 +23,8 @@ Partial Friend Class frmCheckout
         Try
 
             ' Cancel leaves every table untouched.
-            If MsgBox("Are you sure, you want to Checkout this Customer? If you want to Preview first please click on Preview.", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                frmSplitTender.ShowDialog()
+            If splitCO OrElse MsgBox("Are you sure, you want to Checkout this Customer? If you want to Preview first please click on Preview.", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
+                If Not splitCO Then frmSplitTender.ShowDialog()
 
                 ' The split must cover the total less the deposit, or the checkout stops before
                 ' any write. For example, total 1200 and deposit 200 need splits summing to at
@@ -97,7 +97,10 @@ Partial Friend Class frmCheckout
 
                             iCustomerID = rstemp.Fields("CustomerID").Value
 
-                            If MsgBox("Do you wish to see the Detailed View of transactions?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "4POS Transactions") = MsgBoxResult.No Then
+                            If splitCO Then
+                                GenerateBILLPOSsplitCOAccom(CInt(RTNo.Text))
+                                GenerateBILLPOSsplitCOExtra(iCustomerID)
+                            ElseIf MsgBox("Do you wish to see the Detailed View of transactions?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "4POS Transactions") = MsgBoxResult.No Then
                                 GenerateBILLPOS(rstemp.Fields("CustomerID").Value, False)
                             Else
                                 GenerateBILLPOSD(rstemp.Fields("CustomerID").Value, False)
@@ -146,7 +149,7 @@ Partial Friend Class frmCheckout
 
                         Else
 
-                            frmDLL.GenerateBILL(CShort(RTNo.Text), bolInv)
+                            BillStay()
 
                         End If
 
@@ -154,7 +157,7 @@ Partial Friend Class frmCheckout
                     Else
                         ' If the pricing connection cannot be opened, the stay bill is printed
                         ' instead of the shop bill.
-                        frmDLL.GenerateBILL(CShort(RTNo.Text), bolInv)
+                        BillStay()
                     End If
 
                     ' The form is disposed before the main calendar is hidden, refilled and shown

@@ -13,6 +13,7 @@ Partial Friend Class frmCheckout
         Dim fs As New Scripting.FileSystemObject
         Dim rptDoc, strsql, elkz As Object, blnEntrohr As Boolean, horamaxo, horaminio As String
         Try
+            rptDoc = New cryBillingPOS
             Call check_RS1()
             ' The company row fills the header and supplies the tax rate and tax label used
             ' further down.
@@ -24,7 +25,7 @@ Partial Friend Class frmCheckout
                 "WHERE (((CustomerTransaction.CustomerTransaction_Done)=0) AND ((Sale.Sale_PaymentType)=5) AND ((Customer.CustomerID)= " & rtn & "));"
 
             Call check_RS()
-            rs = getRS(strsql)
+            rs = getRS_Pricing(strsql)
 
             ' When no sales match, the report table gets no data source.
             If rs.BOF Or rs.EOF Then

@@ -6,7 +6,7 @@ Friend Class FrmCompanyContactDetailsForWhatsApp
     Inherits System.Windows.Forms.Form
     Dim rs As ADODB.Recordset
     Private connectionString As String =
-        "Data Source=203.0.113.10;Initial Catalog=4POSLicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
+        "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("LicenceDbServer") & ";Initial Catalog=4POSLicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
 
     Private cmd As New SqlCommand
 

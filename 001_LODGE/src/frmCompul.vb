@@ -69,8 +69,7 @@ Friend Class frmCompul
             Next
 
             Call ShowDialog()
-            ' An empty result, whether from Exit or from checking every item, keeps the previous
-            ' sCompul.
+            ' An empty result (Exit) keeps the previous sCompul; with every item checked it is ",".
             If localCompul <> "" Then sCompul = localCompul
         Catch ex As Exception
             WriteLog("There occured some error while Loading data_frmCompul_getCompul" & vbNewLine & ex.Message)
@@ -95,7 +94,7 @@ Friend Class frmCompul
                 Next
                 ' The leading comma turns "A,B," into ",A,B," so each name is comma-bounded, as
                 ' the search in getCompul expects.
-                If localCompul <> "" Then localCompul = "," & localCompul
+                localCompul = "," & localCompul
                 Me.Dispose()
             End If
         Catch ex As Exception

@@ -326,7 +326,6 @@ next_line:
         If rs1.Fields("Company_TaxPer").Value > 0 Then
 
             x = CDec(frmCheckout.TotalPayable.Text) - CDec(frmCheckout.lbldep.Text)
-            x = FormatCurrency(IIf(x <= 0, 0, x) * rs1.Fields("Company_TaxPer").Value / 100, 2)
             x = IIf(x <= 0, 0, x)
             x = FormatCurrency(x * 1 - x * 1 / (1 + (rs1.Fields("Company_TaxPer").Value / 100)), 2)
             lHeight = gObject.CurrentY

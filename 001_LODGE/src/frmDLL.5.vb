@@ -15,7 +15,7 @@ Partial Friend Class frmDLL
         Dim cutofftime, NightAud As String
         Dim fso As New Scripting.FileSystemObject
         Dim CalPeriod As Object
-        Dim rptDCO As Object
+        Dim rptDCO As Object = New cryBillingPOS
 
         check_RS1()
         ' rs1 stays open until the tax block reads Company_TaxPer, so rs1 must not be reopened

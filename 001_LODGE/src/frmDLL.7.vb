@@ -291,7 +291,6 @@ SkipPrinterLogo:
         ' The tax line appears only when the company tax percentage is above zero.
         If rs1("Company_TaxPer").Value > 0 Then
             vat = CDec(frmCheckout.TotalPayable.Text) - CDec(frmCheckout.lbldep.Text)
-            vat = FormatCurrency((IIf(vat <= 0, 0, vat) * rs1("Company_TaxPer").Value) / 100, 2)
             vat = IIf(vat <= 0, 0, vat)
             vat = FormatCurrency((vat * 1) - ((vat * 1) / (1 + (rs1("Company_TaxPer").Value / 100))), 2)
 

@@ -9,7 +9,7 @@ Partial Friend Class frmDLL
     ''' This fills the cash-up report from a declaration and its float items, then shows it modally.
     ''' The declaration is only read here.
     ''' </summary>
-    Private Sub printDeclarationA4(ByRef lDeclaration As declaration)
+    Public Sub printDeclarationA4(ByRef lDeclaration As declaration)
         ' Both running totals start at zero and are built only from the rows placed on the report.
         Dim totalCoin As Decimal
         Dim oDeclarationItem As floatItem

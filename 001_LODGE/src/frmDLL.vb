@@ -3,11 +3,6 @@ Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility
 Partial Friend Class frmDLL
     Inherits System.Windows.Forms.Form
 
-    Private Structure DOCINFO2
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPWStr)> Dim pDocName As String
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPWStr)> Dim pOutputFile As String
-        <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPWStr)> Dim pDatatype As String
-    End Structure
 
 
     <System.Runtime.InteropServices.DllImport("winspool.drv", EntryPoint:="ClosePrinter", ExactSpelling:=True, CharSet:=System.Runtime.InteropServices.CharSet.Ansi, SetLastError:=True)>
@@ -211,6 +206,9 @@ Partial Friend Class frmDLL
 
     Public Sub New()
         InitializeComponent()
+        ' The form is only used through its default instance and never shown, so the printer
+        ' settings its Load reads are read here.
+        frmDLL_Load(Me, EventArgs.Empty)
     End Sub
 
     'Form overrides dispose to clean up the component list.

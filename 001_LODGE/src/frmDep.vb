@@ -134,6 +134,8 @@ ErrorHandler:
 		GuestID = Guest
 		rNo = RoomNo
 		
+		' The tender only returns the amounts; this form writes the deposit.
+		pyEmptyDeposit = True
 		check_RS1()
 		' Same key as the update's where clause, so edit mode always targets the row found here.
 		rs1.Open("select * from deposit where room_res_no = " & CStr(CShort(roomRes)) & " and guest_id = " & CStr(CShort(Guest)) & " and room_no = '" & SqlText(RoomNo) & "'", Cnn)
@@ -142,15 +144,14 @@ ErrorHandler:
 			' The stored deposit is offered as the amount due in the split dialog.
 			frmSplitTenderDep.lblDue.Text = FormatNumber(rs1.Fields("deposit").Value, 2)
 			frmSplitTenderDep.ShowDialog()
-			' The split total is scaled by 100, e.g. split parts summing to 12.50 show as 1,250.00
-			' here.
-			data(1).Text = FormatNumber((g_SplitCash + g_SplitDebit + g_SplitCheque + g_SplitCredit) * 100, 2)
+			' The split total is the deposit, e.g. split parts summing to 12.50 show as 12.50 here.
+			data(1).Text = FormatNumber((g_SplitCash + g_SplitDebit + g_SplitCheque + g_SplitCredit), 2, , , TriState.False)
 		Else
 			frmSplitTenderDep.lblDue.Text = "0.00"
 			frmSplitTenderDep.ShowDialog()
-			' Same scaling as above, assigned without FormatNumber, so 12.50 shows as 1250.
-			data(1).Text = (g_SplitCash + g_SplitDebit + g_SplitCheque + g_SplitCredit) * 100
+			' Same as above, assigned without FormatNumber.
+			data(1).Text = (g_SplitCash + g_SplitDebit + g_SplitCheque + g_SplitCredit)
 		End If
-		
+		pyEmptyDeposit = False
 	End Sub
 End Class

@@ -64,17 +64,17 @@ Partial Friend Class frmEditCheckin_NEW
                 For i = 0 To nights - 1
                     If startDate = CDate(datelbl.Text) Then
 
-                        room_nightlist(nights, 0) = startDate
-                        room_nightlist(nights, 1) = "S"
+                        room_nightlist(i, 0) = startDate
+                        room_nightlist(i, 1) = "S"
 
                     ElseIf startDate = CDate(txtEndDate.Text) Then
 
-                        room_nightlist(nights, 0) = startDate
-                        room_nightlist(nights, 1) = "E"
+                        room_nightlist(i, 0) = startDate
+                        room_nightlist(i, 1) = "E"
 
                     Else
-                        room_nightlist(nights, 0) = startDate
-                        room_nightlist(nights, 1) = "A"
+                        room_nightlist(i, 0) = startDate
+                        room_nightlist(i, 1) = "A"
 
                     End If
 
@@ -103,8 +103,8 @@ Partial Friend Class frmEditCheckin_NEW
                             Else
                                 If strReservationNo <> rstemp.Fields("room_res_no").Value Then
                                     MsgBox("Conflict Detected, Please check Reservation Period is already been used for Room No " & rstemp.Fields("room_no").Value, MsgBoxStyle.Information, "Conflict Detected")
-                                    rs.MoveLast()
-                                    rs.MoveNext()
+                                    rstemp.MoveLast()
+                                    rstemp.MoveNext()
                                     Exit Sub
                                 End If
                             End If
@@ -115,8 +115,8 @@ Partial Friend Class frmEditCheckin_NEW
                             Else
                                 If strReservationNo <> rstemp.Fields("room_res_no").Value Then
                                     MsgBox("Conflict Detected, Please check Reservation Period is already been used for Room No " & rstemp.Fields("room_no").Value, MsgBoxStyle.Information, "Conflict Detected")
-                                    rs.MoveLast()
-                                    rs.MoveNext()
+                                    rstemp.MoveLast()
+                                    rstemp.MoveNext()
                                     Exit Sub
                                 End If
                             End If

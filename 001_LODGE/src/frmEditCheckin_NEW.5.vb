@@ -97,13 +97,13 @@ Partial Friend Class frmEditCheckin_NEW
     Private Sub cmbSex_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
-    Private Sub cmbNational_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbNational_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbNational.SelectedIndexChanged
         txtAddress.Focus()
     End Sub
     Private Sub cmbSex_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 
     End Sub
-    Private Sub cmbNational_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmbNational_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmbNational.Leave
         txtAddress.Focus()
     End Sub
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
@@ -158,7 +158,7 @@ Partial Friend Class frmEditCheckin_NEW
             LODGE.WriteLog("There occured an error in frmEditCheckin_NEW->Command3_Click() !.. " & vbNewLine & ex.Message)
         End Try
     End Sub
-    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
         Guest = "old"
         Frame3.Visible = True
     End Sub

@@ -186,7 +186,7 @@ err_Renamed:
 		
 	End Sub
 
-	Private Sub txtCellNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtCellNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtCellNo.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		' Keys.D0 to Keys.D9 are 48 to 57, the same codes as the characters "0" to "9". And binds
 		' tighter than Or, so digits pass, and so do codes up to 8, which covers Backspace.
@@ -216,7 +216,7 @@ EventExitSub:
 	End Sub
 	
 	
-	Private Sub txtFaxNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtFaxNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFaxNo.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9 Or KeyAscii <= Keys.Back Then
 			GoTo EventExitSub
@@ -254,7 +254,7 @@ EventExitSub:
 
 	End Sub
 
-	Private Sub txtLN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtLN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtLN.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		' Name fields invert the digit test: any non-digit passes and only "0" to "9" are dropped.
 		If Not (KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9) Or KeyAscii <= Keys.Back Then
@@ -268,7 +268,7 @@ EventExitSub:
 
 	End Sub
 	
-	Private Sub txtFN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtFN_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtFN.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If Not (KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9) Or KeyAscii <= Keys.Back Then
 			GoTo EventExitSub
@@ -280,7 +280,7 @@ EventExitSub:
 		End If
 	End Sub
 	
-	Private Sub txtMI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtMI_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtMI.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		
 		If Not (KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9) Or KeyAscii <= Keys.Back Then
@@ -313,7 +313,7 @@ EventExitSub:
 EventExitSub: 
 	End Sub
 
-	Private Sub txtAge_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtAge_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtAge.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9 Or KeyAscii <= Keys.Back Then
 			GoTo EventExitSub
@@ -358,7 +358,7 @@ EventExitSub:
 		End If
 	End Sub
 
-	Private Sub txtTelNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs)
+	Private Sub txtTelNo_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtTelNo.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If KeyAscii >= Keys.D0 And KeyAscii <= Keys.D9 Or KeyAscii <= Keys.Back Then
 			GoTo EventExitSub

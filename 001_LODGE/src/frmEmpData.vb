@@ -40,7 +40,7 @@ Friend Class frmEmpData
 #End Region 
 	
     Private Sub BtnUpdate_Click(ByVal sender As Object, ByVal e1 As System.EventArgs) Handles BtnExit.Click, BtnUpdate.Click
-        Dim IDOki As Object
+        Dim IDOki As Object = FrmStaffData
         Select Case sender.Tag
 
             Case "Cancel"

@@ -307,7 +307,7 @@ L0:
             MonthView1.Visible = False
             ' A same-day stay counts as one night. For example, in on the 3rd and out on the 5th
             ' gives 2.
-            lblNights.Text = IIf(DateDiff(DateInterval.Day, datelbl.Text, txtEndDate.Text) = 0, 1, DateDiff(DateInterval.Day, datelbl.Text, txtEndDate.Text))
+            lblNights.Text = IIf(DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))
         End If
         Exit Sub
 L0:
@@ -325,7 +325,7 @@ L0:
         Else
             txtEndDate.Text = MonthView2.Value
             MonthView2.Visible = False
-            lblNights.Text = IIf(DateDiff(DateInterval.Day, datelbl.Text, txtEndDate.Text) = 0, 1, DateDiff(DateInterval.Day, datelbl.Text, txtEndDate.Text))
+            lblNights.Text = IIf(DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))
         End If
         Exit Sub
 L0:

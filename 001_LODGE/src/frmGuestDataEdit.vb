@@ -110,6 +110,7 @@ Friend Class frmGuestDataEdit
                     ' if the guest ID box is not numeric; the Catch only logs it, and the form
                     ' stays open.
                     NewCommand("update guest set first_name = ?, last_name = ?, MI = ?, Address = ?, Age = ?, Sex = ?, Nationality = ?, tel_no = ?, Company = ?, cell_no = ?, fax_no = ?, email = ? where guest_id = ?", txtFN.Text, txtLN.Text, txtMI.Text, txtAddress.Text, txtAge.Text, Combo2.Text, Combo3.Text, txtTelNo.Text, txtCompany.Text, txtCellNo.Text, txtFaxNo.Text, txtEmail.Text, CInt(data(0).Text)).Execute()
+                    CheckChanges()
                 ElseIf frmGuestData.mowd = "add" Then
                     ' On insert, a blank cell or fax number is stored as "0" and a blank e-mail as
                     ' "none". The UPDATE above stores those fields exactly as typed. The guest_id

@@ -90,7 +90,7 @@ ErrorHandler:
     End Sub
 
     Public Sub mnuD_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        Form1.ShowDialog(Me)
+        FrmAbout.ShowDialog(Me)
         Exit Sub
     End Sub
 

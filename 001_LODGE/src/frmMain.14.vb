@@ -42,19 +42,19 @@ Partial Friend Class frmMain
 			' characters of the stored value, so "2230" and "22:30" both give 22:30:00 today; a
 			' NULL gives midnight. The date text comes from Today and is parsed back by CDate in
 			' the same culture.
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Left(rstemp.Fields("Company_NightAudit").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Right(rstemp.Fields("Company_NightAudit").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_NightAudit = CDate(strCompany_NightAudit)
 			strCompany_NightAudit = Today
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), 0, Left(rstemp.Fields("Company_NightAudit_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), 0, Right(rstemp.Fields("Company_NightAudit_CutOff").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_NightAudit_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_NightAudit_CutOff").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_NightAudit_CutOff = CDate(strCompany_NightAudit)
 			strCompany_NightAudit = Today
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Left(rstemp.Fields("Company_CO_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_CO_CutOff = CDate(strCompany_NightAudit)
 			strCompany_NightAudit = Today
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), 0, Left(rstemp.Fields("Company_CI_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), 0, Right(rstemp.Fields("Company_CI_CutOff").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_CI_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_CI_CutOff").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_CI_CutOff = CDate(strCompany_NightAudit)
 
@@ -62,7 +62,9 @@ Partial Friend Class frmMain
 
 
         End If
+        FormLoading_NightAudit = True
         NightAuditRun(False)
+        FormLoading_NightAudit = False
 		lblVersion.Text = "Version: " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
 		loadMenu()
 		btnToday_Click(btnToday, Nothing)

@@ -7,7 +7,7 @@ Imports CrystalDecisions.Shared
 Imports System.Management
 Imports MySharedFunctions
 
-Partial Public Class frmMain
+Partial Friend Class frmMain
         Inherits System.Windows.Forms.Form
 
     Private Sub mnuRptVATReport_Click_OLD()

@@ -249,7 +249,7 @@ Partial Friend Class frmMain
         Try
             ' Today is the last day of the month when tomorrow is day 1. For example, day 31 plus
             ' one gives day 1.
-            If Day(DateTime.FromOADate((Now).ToOADate() + 1)) = 1 Then
+            If DateAndTime.Day(DateTime.FromOADate((Now).ToOADate() + 1)) = 1 Then
                 ' vbOKCancel (1) plus vbAbortRetryIgnore (2) makes 3, the Yes/No/Cancel set. This
                 ' is why the reply is compared with vbYes.
                 If MsgBox("This is the last day of the month!" & vbCrLf & vbCrLf & "Do you want to do the Month End Now?", vbOKCancel + vbQuestion + vbAbortRetryIgnore, "Month End Run") = vbYes Then

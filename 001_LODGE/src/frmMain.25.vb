@@ -73,9 +73,10 @@ Partial Friend Class frmMain
                     MsgBox("There occured an error while taking backup. Night Audit Process will not continue. Please contact 4Lodge Support Team." & ex.Message)
                     Exit Sub
                 End Try
-                Cnn.Execute("update room_transaction_night_audit set room_night_audit_done=1, NightAuditID=" & rstemp.Fields("night_auditID").Value & " where room_night_audit_date = '" & Today() & "'")
                 check_RS2()
                 rs2.Open("SELECT MAX(night_auditID) AS id From night_audit;", Cnn)
+                ' Today's postings take the open audit's ID, the same ID the report is run for.
+                Cnn.Execute("update room_transaction_night_audit set room_night_audit_done=1, NightAuditID=" & rs2.Fields("id").Value & " where room_night_audit_date = '" & Today() & "'")
                 NightAuditReport(rs2.Fields("id").Value)
                 ' This row becomes the open audit date that the next run measures from.
                 Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" + CStr(Today.AddDays(1)) + "', " + CStr(MonthEndId) + ")")
@@ -149,7 +150,7 @@ Partial Friend Class frmMain
                 ' day. The loop starts the day after the open audit date.
                 For nadts = CDate(S1).ToOADate + 1 To lastNightAuditDate.ToOADate Step +1
                     'Run NightAudit for these dates
-                    Cnn.Execute("if not exists(select * from night_audit where night_audit_Date='" & (Date.FromOADate(nadts)) & "') insert into night_audit (night_audit_Date) values ('" & (Date.FromOADate(nadts)) & "')")
+                    Cnn.Execute("if not exists(select * from night_audit where night_audit_Date='" & (Date.FromOADate(nadts)) & "') insert into night_audit (night_audit_Date, MonthEndId) values ('" & (Date.FromOADate(nadts)) & "', " & CStr(MonthEndId) & ")")
                     check_RS2()
                     rs2.Open("SELECT MAX(night_auditID) AS id From night_audit;", Cnn)
                     Dim autoNADocID As Integer = rs2.Fields("id").Value

@@ -22,7 +22,7 @@ Partial Friend Class frmMain
 
     Dim gDayEndStart As Integer
     Dim gDayEndEnd As Integer
-    Sub cmdLoad_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Sub cmdLoad_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLoad.Click
         Dim obj As New Scripting.FileSystemObject
         Dim myObject As Object
         Dim rst As ADODB.Recordset
@@ -179,7 +179,7 @@ Partial Friend Class frmMain
     End Sub
 
 
-    Private Sub DTPicker1_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub DTPicker1_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _DTPicker1_0.Validated, _DTPicker1_1.Validated
 
         setDayEndRange()
 

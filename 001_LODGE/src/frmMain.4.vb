@@ -330,7 +330,7 @@ Partial Friend Class frmMain
 		cboLocation.SelectedIndex = 0
 	End Sub
 	
-	Private Sub cboLocation_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub cboLocation_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboLocation.SelectedIndexChanged
 		On Error Resume Next
 		' Index 0 is "All Location", which maps to an empty RoomLocation, meaning no location
 		' filter.

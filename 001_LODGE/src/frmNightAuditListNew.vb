@@ -93,7 +93,7 @@ Friend Class frmNightAuditListNew
         ' double-click; descending ID order puts the newest audit first.
         gRS = getRS("SELECT night_auditID, Format([night_audit_Date],'ddd dd MMM yyyy') AS theDay FROM Night_Audit ORDER BY night_auditID DESC;")
         ' The table name passed here must match the name used to read it back below.
-        dataAdapter.Fill(dataset, gRS, "Company")
+        dataset.Tables.Add(RsToDataTable(gRS, "Company"))
         ' A row count of zero converts to False, which clears the grid instead of showing an empty
         ' table.
         If (dataset.Tables("Company").Rows.Count) Then

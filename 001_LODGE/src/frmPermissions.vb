@@ -112,13 +112,13 @@ Friend Class frmPermissions
                     val_ = rs.Fields("Rpbit").Value
                 ElseIf BitType = 6 Then
                     typee = "Checked In"
-                    val_ = rs.Fields("UnCbit").Value
+                    val_ = rs.Fields("CIBit").Value
                 ElseIf BitType = 7 Then
                     typee = "Confirmed Reservations"
                     val_ = rs.Fields("Cbit").Value
                 ElseIf BitType = 8 Then
                     typee = "Unconfirmed Reservations"
-                    val_ = rs.Fields("CIBit").Value
+                    val_ = rs.Fields("UnCbit").Value
 
 
                 End If
@@ -196,11 +196,11 @@ Friend Class frmPermissions
             ElseIf BitType = 5 Then
                 Cnn.Execute("UPDATE User_Login SET ReportingSecuritBit = " & val_ & " WHERE (((User_ID)=" & gID & "));")
             ElseIf BitType = 6 Then
-                Cnn.Execute("UPDATE User_Login SET UnconfirmedReservationsSecuritBit = " & val_ & " WHERE (((User_ID)=" & gID & "));")
+                Cnn.Execute("UPDATE User_Login SET CheckedInReservationsSecuritBit = " & val_ & " WHERE (((User_ID)=" & gID & "));")
             ElseIf BitType = 7 Then
                 Cnn.Execute("UPDATE User_Login SET ConfirmedReservationsSecuritBit = " & val_ & " WHERE (((User_ID)=" & gID & "));")
             ElseIf BitType = 8 Then
-                Cnn.Execute("UPDATE User_Login SET CheckedInReservationsSecuritBit = " & val_ & " WHERE (((User_ID)=" & gID & "));")
+                Cnn.Execute("UPDATE User_Login SET UnconfirmedReservationsSecuritBit = " & val_ & " WHERE (((User_ID)=" & gID & "));")
             End If
         Catch ex As Exception
             MsgBox("There occured an error!.. " + ex.Message)

@@ -2,9 +2,12 @@ Imports System.Net
 
 
 Public Class frmPingCheck
-    Public PingTest As Boolean = False
+    ' Shared, because a passed check disposes the form before the caller reads the result.
+    Public Shared PingTest As Boolean = False
     Private Sub PinCheck_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The pings run on thread pool threads so the form can keep showing progress.
+        ' The pings run on thread pool threads so the form can keep showing progress. Each check
+        ' counts its own 20 results.
+        QueueResult = New Concurrent.ConcurrentQueue(Of PingItem)
         For i As Integer = 1 To 20
             Threading.ThreadPool.QueueUserWorkItem(AddressOf PingCheck, i)
         Next

@@ -41,7 +41,7 @@ Friend Class frmRegister
     Private Declare Function InternetGetConnectedState Lib "wininet.dll" _
     (ByRef connDescription As Integer, ByVal ReservedValue As Integer) As Boolean
 
-    Dim connectionString As String = "Data Source=203.0.113.10;Initial Catalog=CYRETIALicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
+    Dim connectionString As String = "Data Source=" & System.Configuration.ConfigurationManager.AppSettings("LicenceDbServer") & ";Initial Catalog=CYRETIALicence;Persist Security Info=True;User ID=<db-user>;Password=<db-password>"
     Dim cmd As New SqlCommand
     Dim cn As New SqlConnection(connectionString)
 
@@ -715,8 +715,8 @@ Friend Class frmRegister
         ' Contains is case-sensitive, so a path written with a capital drive letter does not count
         ' as the default server folder. The online check is skipped only when the database is
         ' elsewhere and neither default data file exists.
-        If Not serverPath.Contains("c:\elveRioServer\") Then
-            If Not (IO.File.Exists("c:\elveRioServer\SQLData\[ELVERIO].mdf") Or IO.File.Exists("c:\elveRioServer\SQLData\ELVERIO.mdf")) Then
+        If Not serverPath.Contains("c:\4LodgeServer\") Then
+            If Not (IO.File.Exists("c:\4LodgeServer\SQLData\[4LODGE].mdf") Or IO.File.Exists("c:\4LodgeServer\SQLData\4LODGE.mdf")) Then
                 SecurityCheck = True
                 Return True
             End If

@@ -193,7 +193,7 @@ Friend Class frmReportShow
                             ' Uploadfile's result is only tested for being non-empty.
                             If Uploadfile(AttachmentPath) <> "" Then
                                 Dim URL2 As String
-                                URL2 = "http://203.0.113.10/4POSWUP/" & WVoucherNo & "/WhatsApp/" & System.IO.Path.GetFileName(AttachmentPath)
+                                URL2 = System.Configuration.ConfigurationManager.AppSettings("WhatsAppUploadUrl") & WVoucherNo & "/WhatsApp/" & System.IO.Path.GetFileName(AttachmentPath)
                                 Dim WhatsApp As New POSWhatsApp.WhatsApp
                                 If WhatsApp.SendMessage((WCountryCode & ToMobileNo).Trim, "4poscash", "4pos_url1," & URL2 & "") = True Then
                                     MsgBox("Whatsup Sent successfully to : " & ToMobileNo)
@@ -225,7 +225,7 @@ Friend Class frmReportShow
                         If WVoucherNo <> "" AndAlso (WCountryCode & ToMobileNo).Trim <> "" Then
                             If Uploadfile(AttachmentPath) <> "" Then
                                 Dim URL2 As String
-                                URL2 = "http://203.0.113.10/4POSWUP/" & WVoucherNo & "/WhatsApp/" & System.IO.Path.GetFileName(AttachmentPath)
+                                URL2 = System.Configuration.ConfigurationManager.AppSettings("WhatsAppUploadUrl") & WVoucherNo & "/WhatsApp/" & System.IO.Path.GetFileName(AttachmentPath)
                                 Dim WhatsApp As New POSWhatsApp.WhatsApp
                                 If WhatsApp.SendMessage((WCountryCode & ToMobileNo).Trim, "4poscash", "4pos_url1," & URL2 & "") = True Then
                                     MsgBox("Whatsup Sent successfully to : " & ToMobileNo)
@@ -259,7 +259,7 @@ Friend Class frmReportShow
                         If WVoucherNo <> "" AndAlso (WCountryCode & ToMobileNo).Trim <> "" Then
                             If Uploadfile(AttachmentPath) <> "" Then
                                 Dim URL2 As String
-                                URL2 = "http://203.0.113.10/4POSWUP/" & WVoucherNo & "/WhatsApp/" & System.IO.Path.GetFileName(AttachmentPath)
+                                URL2 = System.Configuration.ConfigurationManager.AppSettings("WhatsAppUploadUrl") & WVoucherNo & "/WhatsApp/" & System.IO.Path.GetFileName(AttachmentPath)
                                 Dim WhatsApp As New POSWhatsApp.WhatsApp
                                 If WhatsApp.SendMessage((WCountryCode & ToMobileNo).Trim, "4poscash", "4pos_url1," & URL2 & "") = True Then
                                     MsgBox("Whatsup Sent successfully to : " & ToMobileNo)

@@ -41,16 +41,16 @@ Partial Friend Class frmReports
         rstemp.Open("exec qryComp", Cnn) 'Get Company Name
         Dim CompName As String
         CompName = rstemp.Fields("Company_Name").Value
-        Dim frmOrigSealedDispatch As Object
+        Dim frmOrigSealedDispatch As Object = New rdcReport("Outstanding Deposits")
         frmOrigSealedDispatch.txtCompanyName.SetText(rstemp.Fields("Company_Name"))
         check_RStemp()
 
         Dim strsql As String
         ' LOS counts days from date_reserved to lenght_of_stay, e.g. the 1st to the 4th gives 3.
         ' TDEP totals the reservation's deposits. Exp1 is always 0.
-        strsql = "SELECT room_reservation.room_res_no, Sum(room_reservation_night_audit.room_night_audit_total) AS SumOfroom_night_audit_total, DateDiff('d',DateValue([room_reservation.date_reserved]),DateValue([room_reservation.lenght_of_stay])) AS LOS, room_reservation.room_no, room_reservation.status, (SELECT SUM(deposit.deposit) FROM deposit WHERE deposit.room_res_no = room_reservation.room_res_no) AS TDEP, 0 AS Exp1, room_reservation.rate_new, guest.guest_id, guest.first_name, guest.last_name, guest.tel_no, room_reservation.date_reserved, room_reservation.lenght_of_stay "
+        strsql = "SELECT room_reservation.room_res_no, Sum(room_reservation_night_audit.room_night_audit_total) AS SumOfroom_night_audit_total, DateDiff(day,room_reservation.date_reserved,room_reservation.lenght_of_stay) AS LOS, room_reservation.room_no, room_reservation.status, (SELECT SUM(deposit.deposit) FROM deposit WHERE deposit.room_res_no = room_reservation.room_res_no) AS TDEP, 0 AS Exp1, room_reservation.rate_new, guest.guest_id, guest.first_name, guest.last_name, guest.tel_no, room_reservation.date_reserved, room_reservation.lenght_of_stay "
         strsql = strsql & "FROM (room_reservation INNER JOIN room_reservation_night_audit ON room_reservation.room_res_no = room_reservation_night_audit.room_res_no) INNER JOIN guest ON room_reservation.guest_id = guest.guest_id "
-        strsql = strsql & "GROUP BY room_reservation.room_res_no, DateDiff('d',DateValue([room_reservation.date_reserved]),DateValue([room_reservation.lenght_of_stay])), room_reservation.room_no, room_reservation.status, room_reservation.rate_new, guest.guest_id, guest.first_name, guest.last_name, guest.tel_no, room_reservation.date_reserved, room_reservation.lenght_of_stay "
+        strsql = strsql & "GROUP BY room_reservation.room_res_no, DateDiff(day,room_reservation.date_reserved,room_reservation.lenght_of_stay), room_reservation.room_no, room_reservation.status, room_reservation.rate_new, guest.guest_id, guest.first_name, guest.last_name, guest.tel_no, room_reservation.date_reserved, room_reservation.lenght_of_stay "
         ' Keeps only reservations whose summed deposits are below their summed night-audit
         ' charges. One with no deposit rows gives a Null sum, fails the comparison and is left
         ' out.
@@ -88,7 +88,7 @@ Partial Friend Class frmReports
         rstemp.Open("exec qryComp", Cnn) 'Get Company Name
         Dim CompName As String
         CompName = rstemp.Fields("Company_Name").Value
-        Dim frmDepositReport As Object
+        Dim frmDepositReport As Object = New rdcReport("Transaction Report")
         frmDepositReport.txtCompanyName.SetText(rstemp.Fields("Company_Name"))
         check_RStemp()
 

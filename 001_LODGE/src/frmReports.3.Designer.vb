@@ -96,6 +96,8 @@ Friend Partial Class frmReports
 		Me.Command13 = New System.Windows.Forms.Button
 		Me.Frame26 = New System.Windows.Forms.GroupBox
 		Me.DTPicker8 = New System.Windows.Forms.DateTimePicker
+		Me.DTPicker9 = New System.Windows.Forms.DateTimePicker
+		Me.DTPicker10 = New System.Windows.Forms.DateTimePicker
 		Me.Frame14 = New System.Windows.Forms.GroupBox
 		Me.Frame12 = New System.Windows.Forms.GroupBox
 		Me.Text3 = New System.Windows.Forms.TextBox
@@ -987,6 +989,7 @@ Friend Partial Class frmReports
 		'Frame27
 		'
 		Me.Frame27.BackColor = System.Drawing.SystemColors.Control
+		Me.Frame27.Controls.Add(Me.DTPicker9)
 		Me.Frame27.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Frame27.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Frame27.Location = New System.Drawing.Point(40, 32)
@@ -1014,6 +1017,7 @@ Friend Partial Class frmReports
 		'Frame28
 		'
 		Me.Frame28.BackColor = System.Drawing.SystemColors.Control
+		Me.Frame28.Controls.Add(Me.DTPicker10)
 		Me.Frame28.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
 		Me.Frame28.ForeColor = System.Drawing.SystemColors.ControlText
 		Me.Frame28.Location = New System.Drawing.Point(40, 80)
@@ -1023,6 +1027,18 @@ Friend Partial Class frmReports
 		Me.Frame28.TabIndex = 74
 		Me.Frame28.TabStop = False
 		Me.Frame28.Text = "Enter End Date"
+		'
+		'DTPicker9
+		'
+		Me.DTPicker9.Location = New System.Drawing.Point(8, 16)
+		Me.DTPicker9.Name = "DTPicker9"
+		Me.DTPicker9.Size = New System.Drawing.Size(113, 20)
+		'
+		'DTPicker10
+		'
+		Me.DTPicker10.Location = New System.Drawing.Point(8, 16)
+		Me.DTPicker10.Name = "DTPicker10"
+		Me.DTPicker10.Size = New System.Drawing.Size(113, 20)
 		'
 		'Frame17
 		'

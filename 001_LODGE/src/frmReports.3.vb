@@ -15,7 +15,7 @@ Partial Friend Class frmReports
     Public Sub GenerateVATReport(ByRef startDate As DateTime, ByRef finishdate As DateTime)
         'object needed for the report
         Dim CurrObj As Object
-        Dim obj_Ctl As Object
+        Dim obj_Ctl As Object = New rptCollection("VAT Report", "lblComp,lblStart,lblFinish,lblSI,lblSE,lblSET,lblT")
         Dim i As Object
 
         Dim comp As String
@@ -131,7 +131,7 @@ Partial Friend Class frmReports
     Public Sub GenerateRestaurantYearly(ByRef TheYear As Short)
         'object needed for the report
         Dim CurrObj As Object
-        Dim obj_Ctl As Object
+        Dim obj_Ctl As Object = New rptCollection("Restaurant Yearly Collection", "lblComp,lblyear")
         Dim i As Object
         Dim comp As String
 

@@ -17,7 +17,7 @@ Partial Friend Class frmReports
 		comp = rs.Fields("Company_Name").Value
 		
 		Dim rptx As Object
-        Dim rptBarDaily As Object
+        Dim rptBarDaily As Object = New rptCollection("Bar Daily Collection", "lblComp,lblDate")
         check_RS()
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = Cnn
@@ -69,7 +69,7 @@ Partial Friend Class frmReports
 		comp = rs.Fields("Company_Name").Value
 		
 		Dim rptx As Object
-        Dim rptPoolDaily As Object
+        Dim rptPoolDaily As Object = New rptCollection("Pool Daily Collection", "lblComp,lblDate")
         check_RS()
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = Cnn
@@ -108,7 +108,7 @@ Partial Friend Class frmReports
 		comp = rs.Fields("Company_Name").Value
 		
 		Dim rptx As Object
-        Dim rptRestPeriodic As Object
+        Dim rptRestPeriodic As Object = New rptCollection("Restaurant Periodic Collection", "lblComp,lblStart,lblFinish")
 		
 		check_RS()
         Dim cmd As New ADODB.Command

@@ -9,6 +9,7 @@ Partial Friend Class frmReports
         rs.Open("exec qryComp", Cnn)
         Dim CompanyName As String = CStr(rs.Fields("Company_Name").Value)
         Dim MyControl, Section4 As Object
+        Section4 = New rptCollection("Bar Periodic Collection", "lblComp,lblStart,lblFinish")
         ' CompanyName is copied to a string first because rs is reused here for the report data.
         check_RS()
 
@@ -63,6 +64,7 @@ Partial Friend Class frmReports
         rs.Open("exec qryComp", Cnn)
         Dim CompanyName As String = CStr(rs.Fields("Company_Name").Value)
         Dim MyControl, Section4 As Object
+        Section4 = New rptCollection("Pool Periodic Collection", "lblComp,lblStart,lblFinish")
         check_RS()
 
         rs.Open("exec poolPer '" & startDate & "','" & finishdate & "'", Cnn)
@@ -111,7 +113,7 @@ Partial Friend Class frmReports
         End If
         ' The month is the list position plus one: index 0 gives 1. Text typed into the box that
         ' matches no item leaves SelectedIndex at -1, which gives 0.
-        GenerateRestaurantMonthly(CShort(Text2.Text), CShort(Combo1.SelectedIndex + 1))
+        GenerateRestaurantMonthly(CShort(Combo1.SelectedIndex + 1), CShort(Text2.Text))
     End Sub
 
     Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
@@ -122,10 +124,11 @@ Partial Friend Class frmReports
             Exit Sub
         End If
 
-        GenerateBarMonthly(CShort(Text4.Text), CShort(Combo2.SelectedIndex + 1))
+        GenerateBarMonthly(CShort(Combo2.SelectedIndex + 1), CShort(Text4.Text))
     End Sub
     Public Sub GenerateBarMonthly(ByRef themonth As Short, ByRef TheYear As Short)
         Dim MyControl, Section4 As Object
+        Section4 = New rptCollection("Bar Monthly Collection", "lblComp,lblmonth,lblyear")
         check_RS()
         rs.Open("exec qryComp", Cnn)
         Dim CompanyName As String = CStr(rs.Fields("Company_Name").Value)
@@ -167,7 +170,7 @@ Partial Friend Class frmReports
             MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        GeneratePoolMonthly(CShort(Text5.Text), CShort(Combo3.SelectedIndex + 1))
+        GeneratePoolMonthly(CShort(Combo3.SelectedIndex + 1), CShort(Text5.Text))
 
     End Sub
 End Class

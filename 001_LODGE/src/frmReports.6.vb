@@ -24,7 +24,7 @@ Partial Friend Class frmReports
 		' PoolMonthly <month>,<year>".
 		rs1.Open("exec PoolMonthly " & themonth & "," & TheYear, Cnn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 		
-		Dim reportApp As Object
+		Dim reportApp As Object = New rptCollection("Pool Monthly Collection", "lblComp,lblmonth,lblyear")
 		Dim report As Object
 		Dim i As Object
 		
@@ -88,7 +88,7 @@ Partial Friend Class frmReports
 		check_RS()
 		rs.Open("exec PoolYearly " & TheYear, Cnn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 		
-		Dim reportApp As Object
+		Dim reportApp As Object = New rptCollection("Pool Yearly Collection", "lblComp,lblyear")
 		Dim report As Object
 		Dim i As Object
 		
@@ -137,7 +137,7 @@ Partial Friend Class frmReports
 		check_RS()
 		rs.Open("exec BarYearly " & TheYear, Cnn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockReadOnly)
 		
-		Dim reportApp As Object
+		Dim reportApp As Object = New rptCollection("Bar Yearly Collection", "lblComp,lblyear")
 		Dim report As Object
 		Dim i As Object
 		

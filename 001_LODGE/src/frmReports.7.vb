@@ -8,7 +8,7 @@ Partial Friend Class frmReports
 
         Dim SectionItem, Section As Object
         Dim CompanyName As String
-        Dim Kpi4ODGER As Object
+        Dim Kpi4ODGER As Object = New rptCollection("Restaurant Monthly Collection", "lblComp,lblmonth,lblyear")
 
         check_RS()
         rs.Open("exec qryComp", Cnn)
@@ -54,7 +54,7 @@ Partial Friend Class frmReports
 
         Dim SectionItem, Section As Object
         Dim CompanyName As String
-        Dim Kpi4ODGER As Object
+        Dim Kpi4ODGER As Object = New rptCollection("Restaurant Daily Collection", "lblComp,lblDate")
 
         check_RS()
         rs.Open("exec qryComp", Cnn)
@@ -90,7 +90,7 @@ Partial Friend Class frmReports
         Dim deposit, total As Decimal
         Dim SectionItem, Section As Object
         Dim CompanyName As String
-        Dim Kpi4ODGER As Object
+        Dim Kpi4ODGER As Object = New rptCollection("Daily Hotel Collection", "lblDate,lblComp", "lblST,lblDep")
 
         check_RS()
         rs.Open("exec qryComp", Cnn)

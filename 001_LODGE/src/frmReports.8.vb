@@ -14,6 +14,7 @@ Partial Friend Class frmReports
         Companyname = rs.Fields("Company_Name").Value
         Dim deposit, total As Decimal
         Dim i, report As Object
+        report = New rptCollection("Weekly Hotel Collection", "lblComp,lblStart,lblFinish", "lblST,lblDep")
         check_RStemp()
         With rstemp
             .Open("exec WeeklyDeposit '" & startDate & "','" & finishdate & "'", Cnn)

@@ -39,7 +39,7 @@ Partial Friend Class frmReports
         rs.Open("exec Monthly " & themonth & "," & TheYear, Cnn)
 
         Dim i As Object
-        Dim theReport As Object
+        Dim theReport As Object = New rptCollection("Monthly Hotel Collection", "lblmonth,lblyear,lblComp", "lblST,lblDep")
         Dim x As Object = theReport
         x.DataSource = rs
         With x.Sections("Section4").Controls
@@ -109,7 +109,7 @@ Partial Friend Class frmReports
         rs.Open("exec Yearly " & TheYear, Cnn)
 
         Dim i As Object
-        Dim theReport As Object
+        Dim theReport As Object = New rptCollection("Yearly Hotel Collection", "lblComp,lblyear", "lblST,lblDep")
         Dim x As Object = theReport
         x.DataSource = rs
         With x.Sections("Section4").Controls

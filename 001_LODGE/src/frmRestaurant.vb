@@ -118,7 +118,7 @@ Friend Class frmRestaurant
 
                 lst = l.Items.Add(rstemp.Fields(1).Value)
 
-                lst.SubItems.AddRange({rstemp.Fields(2).Value, rstemp.Fields(3).Value})
+                lst.SubItems.AddRange(New String() {rstemp.Fields(2).Value, rstemp.Fields(3).Value})
                 nr = nr + 1
                 rstemp.MoveNext()
                 l.Items.Add("Total Amount ").SubItems.Add(TotalAmount)
@@ -388,7 +388,7 @@ DivByZero:
             lst = l.Items.Add(rs2.Fields(0).Value)
             ' A null room no. or guest id shows as empty. The name column is added only when the
             ' guest is found.
-            lst.SubItems.AddRange({IIf(IsDBNull(rs2.Fields(3).Value), "", rs2.Fields(3).Value), IIf(IsDBNull(rs2.Fields(2).Value), "", rs2.Fields(2).Value)})
+            lst.SubItems.AddRange(New String() {IIf(IsDBNull(rs2.Fields(3).Value), "", rs2.Fields(3).Value), IIf(IsDBNull(rs2.Fields(2).Value), "", rs2.Fields(2).Value)})
             check_RStemp()
             rstemp.Open("select last_name, first_name, mi from guest where guest_id = " & rs2.Fields(2).Value, Cnn)
             If rstemp.RecordCount = 0 Then

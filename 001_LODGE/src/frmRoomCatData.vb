@@ -189,6 +189,7 @@ Friend Class frmRoomCatData
                 RoomCate = rstemp(2).Value
                 _data_1.Text = strCode
                 _data_2.Text = RoomCate
+                fillType()
             End If
         Catch ex As Exception
             WriteLog("There occured some error while Loading data_frmRoomCatData_DisplayForEdit" & Environment.NewLine & ex.Message)

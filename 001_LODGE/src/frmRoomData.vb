@@ -111,7 +111,7 @@ Friend Class frmRoomData
 
             'Housing Keeping ********************************************
 
-            If lblDB.Text = "Connected!" And lblLink.Text = "Linked" Then
+            If openConnection_Pricing() And lblLink.Text = "Linked" Then
 
                 If openConnection() Then
                     check_RStemp()
@@ -316,16 +316,18 @@ Friend Class frmRoomData
         Dim sqlDA As New OleDbDataAdapter
         Dim dataS As New DataSet
         rs2.Open("select * from room_type Order by typeid", Cnn)
-        sqlDA.Fill(dataS, rs2, "room_type")
+        dataS.Tables.Add(RsToDataTable(rs2, "room_type"))
         Combo1.DataSource = dataS.Tables("room_type")
         Combo1.DisplayMember = "typeDesc"
         Combo1.ValueMember = "typeid"
 
         ' The position of each entry is the HKType code that gets saved. Reordering these lines
         ' changes the meaning of stored rooms.
+        If cmbHKType.Items.Count = 0 Then
         cmbHKType.Items.Insert(0, "Per Stay")
         cmbHKType.Items.Insert(1, "Per Night")
         cmbHKType.Items.Insert(2, "Per Week")
+        End If
 
     End Sub
 

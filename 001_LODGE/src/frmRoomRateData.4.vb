@@ -9,7 +9,7 @@ Partial Friend Class frmRoomRateData
     ''' weekend and extra-guest prices in rate_builder, then updates room_rate and refreshes the
     ''' rate list.
     ''' </summary>
-    Private Sub cmdClose_Click_OLD()
+    Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
         Dim D As Object
         Dim f As Object
         Dim FlgDated(,) As String
@@ -35,9 +35,8 @@ Partial Friend Class frmRoomRateData
         ReDim FlgDated(_len, 1)
 
         _idx = 0
-        ' Column 1 flags each date as S (start), E (end) or A (between). A flag row is written
-        ' only when From is before To.
-        If dtFrom.Value < dtTo.Value Then
+        ' Column 1 flags each date of the period as S (start), E (end) or A (between).
+        For dd As Double = dtFrom.Value.ToOADate To dtTo.Value.ToOADate : D = Date.FromOADate(dd)
             If D = dtFrom.Value Then
                 FlgDated(_idx, 0) = D
                 FlgDated(_idx, 1) = "S"
@@ -49,7 +48,7 @@ Partial Friend Class frmRoomRateData
                 FlgDated(_idx, 1) = "A"
             End If
             _idx = _idx + 1
-        End If
+        Next
 
         ' This is the ID of the rate being edited. CLng throws if the text is not numeric.
         lRateID = CLng(_data_3.Text)
@@ -253,7 +252,7 @@ Partial Friend Class frmRoomRateData
         ' By this point every one of the twelve price boxes is non-empty, because each check above
         ' either filled it or left the method. Single quotes in the description are doubled. The
         ' dates go in as DateTime text in the current culture's default format.
-        Cnn.Execute("update room_rate set typeID = " & rNo & ", rateFromDate = '" & dtFrom.Value & "', rateToDate = '" & dtTo.Value & "', rateDesc = '" & Replace(_data_0.Text, "'", "''") & "', rateAvailToUseSun = " & chkSun.CheckState & ", rateAvailToUseMon = " & chkMon.CheckState & ", rateAvailToUseTue = " & chkTue.CheckState & ", rateAvailToUseWed = " & chkWed.CheckState & ", rateAvailToUseThu = " & chkThu.CheckState & ", rateAvailToUseFri = " & chkFri.CheckState & ", rateAvailToUseSat = " & chkSat.CheckState & ", rateChargeType = " & iRType & ", rateTaxable = " & chkVat.CheckState & ", rateShowOnRegCard = " & chkHideRate.CheckState & ", rateChildNotChargable = " & CShort(IIf(txtNoChild.Text = "", 0, txtNoChild.Text)) & ", rateWDay1Adult = " & CDec(txtWD1Ad.Text) & ", rateWDay2Adult = " & CDec(txtWD2Ad.Text) & ", rateWDay3Adult = " & CDec(txtWD3Ad.Text) & ", rateWDay4Adult = " & CDec(txtWD4Ad.Text) & ", rateWDayExtraAdult = " & CDec(txtWDXAd.Text) & ", rateWDayExtraChild = " & CDec(txtWDXCh.Text) & ", rateWEnd1Adult = " & CDec(txtWE1Ad.Text) & ", rateWEnd2Adult = " & CDec(txtWE2Ad.Text) & ", rateWEnd3Adult = " & CDec(txtWE3Ad.Text) & ", rateWEnd4Adult = " & CDec(txtWE4Ad.Text) & ", rateWEndExtraAdult = " & CDec(txtWEXAd.Text) & ", rateWEndExtraChild = " & CDec(txtWEXCh.Text) & ", rate_disabled = " & chkDisabled.CheckState & " where rateID = " & lRateID)
+        Cnn.Execute("update room_rate set typeID = " & rNo & ", rateFromDate = '" & dtFrom.Value & "', rateToDate = '" & dtTo.Value & "', rateDesc = '" & Replace(_data_0.Text, "'", "''") & "', rateAvailToUseSun = " & chkSun.CheckState & ", rateAvailToUseMon = " & chkMon.CheckState & ", rateAvailToUseTue = " & chkTue.CheckState & ", rateAvailToUseWed = " & chkWed.CheckState & ", rateAvailToUseThu = " & chkThu.CheckState & ", rateAvailToUseFri = " & chkFri.CheckState & ", rateAvailToUseSat = " & chkSat.CheckState & ", rateChargeType = " & iRType & ", rateTaxable = " & chkVat.CheckState & ", rateShowOnRegCard = " & chkHideRate.CheckState & ", rateChildNotChargable = " & CShort(IIf(txtNoChild.Text = "", 0, txtNoChild.Text)) & ", rateWDay1Adult = " & CDec(txtWD1Ad.Text) & ", rateWDay2Adult = " & CDec(txtWD2Ad.Text) & ", rateWDay3Adult = " & CDec(txtWD3Ad.Text) & ", rateWDay4Adult = " & CDec(txtWD4Ad.Text) & ", rateWDayExtraAdult = " & CDec(txtWDXAd.Text) & ", rateWDayExtraChild = " & CDec(txtWDXCh.Text) & ", rateWEnd1Adult = " & CDec(txtWE1Ad.Text) & ", rateWEnd2Adult = " & CDec(txtWE2Ad.Text) & ", rateWEnd3Adult = " & CDec(txtWE3Ad.Text) & ", rateWEnd4Adult = " & CDec(txtWE4Ad.Text) & ", rateWEndExtraAdult = " & CDec(txtWEXAd.Text) & ", rateWEndExtraChild = " & CDec(txtWEXCh.Text) & ", rate_disabled = " & chkDisabled.CheckState & ", rateDefault = " & chkDefaultRate.CheckState & ", IsRoomWiseRate = " & ChkIsRoomWiseRate.CheckState & ", rate_ChargeTourLevy = " & CDec(IIf(txtChargTLevy.Text = "", 0, txtChargTLevy.Text)) & " where rateID = " & lRateID)
         check_RS()
         ' The rate recordset is reopened before the list form is refilled, and the window closes
         ' only after the UPDATE has run.

@@ -146,6 +146,6 @@ Partial Friend Class frmRoomRateData
 
     Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
         ' This stores the item data of the selected entry, not its list position.
-        sNo = GetItemData(Combo1, Combo1.SelectedIndex)
+        sNo = Microsoft.VisualBasic.Compatibility.VB6.Support.GetItemData(Combo1, Combo1.SelectedIndex)
     End Sub
 End Class

@@ -266,5 +266,103 @@ Dim StatusV As String
         End Try
     End Sub
 
-    
+    ''' <summary>
+    ''' Lists the open stays of rs (fields 0-3: trans. no., date, guest id, room no., then the
+    ''' charges so far) in lvtran; a stay already checked out cannot be transferred and is left out.
+    ''' </summary>
+    Sub fillt()
+        Try
+            Dim i As Short
+            lvtran.ListItems.Clear()
+            Do While rs.EOF = False
+                If rs.Fields("status").Value <> 1 Then
+                    lst = lvtran.ListItems.Add(, , rs.Fields(0))
+                    For i = 1 To 3
+                        lst.SubItems(i) = VB.IIf(IsDBNull(rs.Fields(i).Value), "", rs.Fields(i).Value)
+                    Next
+                    lst.SubItems(4) = FormatNumber(rs.Fields("total_charges").Value, 2)
+                End If
+                rs.MoveNext()
+            Loop
+            Label4.Text = lblRoomNo.Text
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmRoomTransfer->fillt() !.. " & vbCrLf & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The transfer: the stay in RTNo leaves its room for the vacant room double-clicked in lvroom.
+    ''' The stay, its rates and its nights not yet audited take the new room; the old room becomes
+    ''' VACANT, the new one OCCUPIED, and room_transfer keeps the stay's number. Charges hang on the
+    ''' stay number and so move with it.
+    ''' </summary>
+    Private Sub lvroom_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+        Try
+            If lvroom.SelectedItem Is Nothing Then Exit Sub
+            If Not IsNumeric(RTNo.Text) Then
+                MsgBox("Select the guest to transfer first...", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+            Dim newRoom As String = lvroom.SelectedItem.Text
+            Dim oldRoom As String
+            Call check_RStemp()
+            rstemp.Open("select * from room_transaction where room_trans_no = " & CLng(RTNo.Text), Cnn)
+            If rstemp.RecordCount = 0 OrElse rstemp.Fields("status").Value = 1 Then
+                MsgBox("This guest has already checked out...", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+            oldRoom = rstemp.Fields("room_no").Value
+            If newRoom = oldRoom Then
+                MsgBox("The guest is already in room " & newRoom & "...", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+            Call check_RStemp()
+            rstemp.Open(TransferCommand("select status from room where room_no = ?", newRoom))
+            If rstemp.RecordCount = 0 OrElse UCase(rstemp.Fields("status").Value & "") <> StatusV Then
+                MsgBox("Room " & newRoom & " is not vacant...", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+            If MsgBox("Transfer the guest in room " & oldRoom & " to room " & newRoom & "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, ZenteBex) = MsgBoxResult.No Then Exit Sub
+
+            TransferCommand("update room_transaction set room_no = ? where room_trans_no = ?", newRoom, CLng(RTNo.Text)).Execute()
+            TransferCommand("update room_transaction_rate set room_no = ? where room_trans_no = ?", newRoom, CLng(RTNo.Text)).Execute()
+            TransferCommand("update room_transaction_night_audit set room_no = ? where room_trans_no = ? and room_night_audit_done = 0", newRoom, CLng(RTNo.Text)).Execute()
+            TransferCommand("update room set status = ? where room_no = ?", StatusV, oldRoom).Execute()
+            TransferCommand("update room set status = ? where room_no = ?", Status, newRoom).Execute()
+            TransferCommand("insert into room_transfer (room_trans_no) values (?)", CLng(RTNo.Text)).Execute()
+            AuditTrack(oldRoom & Label6.Text & newRoom & " (" & RTNo.Text & ")")
+
+            lblRoomNo.Text = newRoom
+            Call check_RS()
+            rs.Open("Select * from room_transaction ", Cnn)
+            Call fillt()
+            Call check_RS1()
+            rs1.Open("select * from room order by room_no asc", Cnn)
+            Call fill()
+            MsgBox("Room " & oldRoom & Label6.Text & newRoom, MsgBoxStyle.Information, ZenteBex)
+            frmMain.fillCal()
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmRoomTransfer->lvroom_DblClick() !.. " & vbCrLf & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A text command on Cnn whose "?" markers take the values in order (text or number).
+    ''' </summary>
+    Private Function TransferCommand(ByVal sql As String, ByVal ParamArray values() As Object) As ADODB.Command
+        Dim cmd As New ADODB.Command
+        cmd.ActiveConnection = Cnn
+        cmd.CommandText = sql
+        For Each value As Object In values
+            If TypeOf value Is String Then
+                cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(Len(value), 1), value))
+            Else
+                cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, ADODB.ParameterDirectionEnum.adParamInput, , value))
+            End If
+        Next
+        Return cmd
+    End Function
+
 End Class

@@ -414,7 +414,7 @@ Partial Friend Class frmSplitTender
                     If CDec(lblCash.Text) >= CDec(lblChange.Text) Then
                         lblCash.Text = FormatNumber(CDec(lblCash.Text) - CDec(lblChange.Text), 2)
 
-                    ElseIf CDec(lblCash.Text) <= 0 Then
+                    Else
                         MsgBox("You are not allowed to do cash-back transaction." & vbCrLf & vbCrLf & "Cards amount or Checks amount are not allowd bigger then Due amount.", MsgBoxStyle.Critical, "Wrong Amount Tendered!")
                         Exit Sub
                     End If

@@ -26,11 +26,11 @@ Friend Class frmSplitTenderBanq
 	Private Sub cmdAccount_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAccount.Click
 		Dim lngCustID As Integer
 		
-		frmSplitTender.lblCash.Text = "0.00"
-		frmSplitTender.lblCheque.Text = "0.00"
-		frmSplitTender.lblCredit.Text = "0.00"
-		frmSplitTender.lblDebit.Text = "0.00"
-		frmSplitTender.lblChange.Text = "0.00"
+		lblCash.Text = "0.00"
+		lblCheque.Text = "0.00"
+		lblCredit.Text = "0.00"
+		lblDebit.Text = "0.00"
+		lblChange.Text = "0.00"
 		
 		
 		g_SplitCash = 0
@@ -46,10 +46,10 @@ Friend Class frmSplitTenderBanq
 			
 			' The account path runs only when something is due. It puts the whole due amount on
 			' account and finishes at once.
-			If CDec(frmSplitTender.lblDue.Text) > 0 Then 
+			If CDec(lblDue.Text) > 0 Then 
 				
                 iCustID = lngCustID
-				g_SplitAccount = CDec(frmSplitTender.lblDue.Text)
+				g_SplitAccount = CDec(lblDue.Text)
 				pyAccountSplit = True
 				
 				
@@ -98,9 +98,9 @@ Friend Class frmSplitTenderBanq
             strSQL = strSQL & _
            "SELECT " & iCustID & " AS Customer, 4 AS [type], " & _
            "Company.Company_DayEndID, Company.Company_MonthEndID, " & _
-           "0 AS referenceID, Now() AS [Date], '" & _
-           Replace("4LODGE Account DBT for Room: " & frmCheckout.RoomNo.Text & " TrasNo " & frmCheckout.RTNo.Text, "'", "''") & _
-           "' AS description, " & CDec(frmSplitTender.lblDue.Text) & _
+           "0 AS referenceID, getdate() AS [Date], '" & _
+           Replace("4LODGE Account DBT for Room: " & frmConfirmation.RoomNo.Text & " TrasNo " & frmConfirmation.RTNo.Text, "'", "''") & _
+           "' AS description, " & CDec(lblDue.Text) & _
            " AS amount, '" & _
            Replace("4LODGE Account DBT", "'", "''") & _
            "' AS reference, '" & _
@@ -125,12 +125,12 @@ Friend Class frmSplitTenderBanq
         lngLast = rstemp.Fields("id").Value
 
         ' Null buckets are set to 0 first so that the Decimal reads below get numbers.
-        cnnDBPricing.Execute("UPDATE Customer INNER JOIN CustomerTransaction ON Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID SET Customer.Customer_Current = 0 WHERE (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_Current) Is Null));")
-        cnnDBPricing.Execute("UPDATE Customer INNER JOIN CustomerTransaction ON Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID SET Customer.Customer_30Days = 0 WHERE (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_30Days) Is Null));")
-        cnnDBPricing.Execute("UPDATE Customer INNER JOIN CustomerTransaction ON Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID SET Customer.Customer_60Days = 0 WHERE (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_60Days) Is Null));")
-        cnnDBPricing.Execute("UPDATE Customer INNER JOIN CustomerTransaction ON Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID SET Customer.Customer_90Days = 0 WHERE (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_90Days) Is Null));")
-        cnnDBPricing.Execute("UPDATE Customer INNER JOIN CustomerTransaction ON Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID SET Customer.Customer_120Days = 0 WHERE (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_120Days) Is Null));")
-        cnnDBPricing.Execute("UPDATE Customer INNER JOIN CustomerTransaction ON Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID SET Customer.Customer_150Days = 0 WHERE (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_150Days) Is Null));")
+        cnnDBPricing.Execute("UPDATE Customer SET Customer.Customer_Current = 0 FROM CustomerTransaction WHERE Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID AND (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_Current) Is Null));")
+        cnnDBPricing.Execute("UPDATE Customer SET Customer.Customer_30Days = 0 FROM CustomerTransaction WHERE Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID AND (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_30Days) Is Null));")
+        cnnDBPricing.Execute("UPDATE Customer SET Customer.Customer_60Days = 0 FROM CustomerTransaction WHERE Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID AND (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_60Days) Is Null));")
+        cnnDBPricing.Execute("UPDATE Customer SET Customer.Customer_90Days = 0 FROM CustomerTransaction WHERE Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID AND (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_90Days) Is Null));")
+        cnnDBPricing.Execute("UPDATE Customer SET Customer.Customer_120Days = 0 FROM CustomerTransaction WHERE Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID AND (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_120Days) Is Null));")
+        cnnDBPricing.Execute("UPDATE Customer SET Customer.Customer_150Days = 0 FROM CustomerTransaction WHERE Customer.CustomerID = CustomerTransaction.CustomerTransaction_CustomerID AND (((CustomerTransaction.CustomerTransactionID)=" & lngLast & ") AND ((Customer.Customer_150Days) Is Null));")
 
         Call check_RStemp()
 
@@ -293,7 +293,7 @@ Friend Class frmSplitTenderBanq
 		If Me.ActiveForm Is Nothing Then Exit Sub
 		
 		' The focus is forced only when the active form's lowercased name equals this literal.
-		If LCase(Me.ActiveForm.Name) = "frmsplittender" Then
+		If LCase(Me.ActiveForm.Name) = "frmsplittenderbanq" Then
 			txtAction.Focus()
 		End If
 	End Sub
@@ -450,6 +450,8 @@ Friend Class frmSplitTenderBanq
 		ElseIf dblSum < CDec(lblDue.Text) Then 
 			Exit Sub
 		End If
+		' An account sale posts the whole due to the debtor chosen in cmdAccount.
+		If pyAccountSplit Then cmdProcessCustomerTransaction(iCustID, 4)
 		
 		
 		

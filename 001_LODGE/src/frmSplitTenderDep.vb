@@ -107,6 +107,8 @@ Friend Class frmSplitTenderDep
             lblChange.Text = "0.00"
             ShowDialog()
         End If
+        ' The caller writes the banquet deposit itself; later deposits are written here again.
+        pyEmptyDeposit = False
     End Sub
 
     Private Sub cmdDeposit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDeposit.Click

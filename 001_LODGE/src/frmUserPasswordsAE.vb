@@ -119,11 +119,11 @@ Friend Class frmUserPasswordsAE
                 rs.Fields("Supervisor").Value = chkSupervisor.CheckState
                 rs.Fields("Supervisor_Password").Value = txtSupervisorPassword.Text
                 rs.Fields("user_night_audit").Value = chkRunNightAudit.CheckState
-                blnuserSupervisor = IIf(chkSupervisor.CheckState = System.Windows.Forms.CheckState.Checked, True, False)
-                blnUser_Night_Audit = IIf(chkRunNightAudit.CheckState = System.Windows.Forms.CheckState.Checked, True, False)
+                If UserID = Module1.UserID Then blnuserSupervisor = IIf(chkSupervisor.CheckState = System.Windows.Forms.CheckState.Checked, True, False)
+                If UserID = Module1.UserID Then blnUser_Night_Audit = IIf(chkRunNightAudit.CheckState = System.Windows.Forms.CheckState.Checked, True, False)
                 check_RStemp()
                 rstemp.Open("SELECT * FROM User_login Where Disabled = 0 ", Cnn)
-                If rstemp.RecordCount = 1 Then
+                If rstemp.RecordCount = 1 And Not blnAdd Then
                     If rs.Fields("disabled").Value And Check1.CheckState Then
                         Me.Close()
                     ElseIf rs.Fields("disabled").Value And Not Check1.CheckState Then

@@ -7,13 +7,13 @@ Partial Friend Class frmViewArchive
         Dim x As Short
         Dim totalprice As Decimal
         Dim grandtotal As Decimal
-        If telvovex = "guapo" Then
+        If ronald = "guapo" Then
             If Label2.Text = "" Then GoTo bye
             If DTPicker1.Value < Today Then
                 MsgBox("Checkout Date cannot be updated due to passed date!", MsgBoxStyle.Information)
                 Exit Sub
             End If
-            Dim tempdays As Short = DateDiff(DateInterval.Day, datelbl.Text, DTPicker1.Value)
+            Dim tempdays As Short = DateDiff(DateInterval.Day, CDate(datelbl.Text), DTPicker1.Value)
             If tempdays = 0 Then
                 GoTo bye
             ElseIf tempdays < 0 Then
@@ -23,11 +23,12 @@ Partial Friend Class frmViewArchive
                 Cnn.Execute("update room_reservation set lenght_of_stay = '" & DTPicker1.Value & "' where date_reserved = '" & datelbl.Tag & "' and lenght_of_stay = '" & datelbl.Text & "' and room_no = '" & Label2.Text & "' and status = 'CHECKED-IN'")
                 Call fillt()
                 MsgBox("Checkout Date in transaction Updated!", MsgBoxStyle.Information)
-                telvovex = "pangit"
+                ronald = "pangit"
             Else
                 'check conflict in reservation & transaction
+                ReDim myints(tempdays, 1)
                 tempdays = 0
-                For myday = CInt(datelbl.Text) To DTPicker1.Value
+                For dd As Double = CDate(datelbl.Text).ToOADate To DTPicker1.Value.ToOADate : myday = Date.FromOADate(dd)
                     If myday = CDate(datelbl.Text) Then
                         myints(tempdays, 0) = CStr(myday)
                         myints(tempdays, 1) = "S"
@@ -90,14 +91,14 @@ Partial Friend Class frmViewArchive
                     Next
                     rstemp.MoveNext()
                 Loop
-                tempdays = DateDiff(DateInterval.Day, datelbl.Text, DTPicker1.Value)
+                tempdays = DateDiff(DateInterval.Day, CDate(datelbl.Text), DTPicker1.Value)
                 If tempdays = 0 Then
                     GoTo bye
                 End If
                 Dim tempstr As Object
                 tempstr = strno
                 Dim tempdaysvar As Short = 0
-                For myday = CInt(datelbl.Text) To DTPicker1.Value
+                For dd As Double = CDate(datelbl.Text).ToOADate To DTPicker1.Value.ToOADate : myday = Date.FromOADate(dd)
                     If tempdaysvar >= tempdays Then
                         Exit For
                     End If
@@ -200,9 +201,9 @@ Partial Friend Class frmViewArchive
                 Cnn.Execute("update room_reservation set lenght_of_stay = '" & DTPicker1.Value & "' where date_reserved = '" & datelbl.Tag & "' and lenght_of_stay = '" & datelbl.Text & "' and room_no = '" & Label2.Text & "' and status = 'CHECKED-IN'")
                 Call fillt()
                 MsgBox("Checkout Date in transaction Updated!", MsgBoxStyle.Information)
-                telvovex = "pangit"
+                ronald = "pangit"
                 Application.DoEvents()
-                GenerateRePrint(CShort(Val(lstView.SelectedItem.Text)))
+                GenerateRePrint(CShort(Val(l.SelectedItem.Text)))
                 Application.DoEvents()
             End If
         End If

@@ -15,13 +15,13 @@ Partial Friend Class frmViewArchive
                     Exit Sub
                 End If
                 Dim dif As Int16 = DateDiff(DateInterval.Day, CDate(datelbl.Text), DTPicker2.Value)
-                Dim dim1(dif, 1) As String
+                Dim dim1(Math.Max(dif, 0), 1) As String
 
-                If dif <= 0 Then
+                If dif = 0 Then
                     MsgBox("Checkout Date cannot be updated!", MsgBoxStyle.OkOnly)
                     Exit Sub
                 ElseIf dif < 0 Then
-                    Cnn.Execute("delete from room_reservation_night_audit where room_res_no = " & strnoo & " and room_night_audit_date >= '" & DTPicker1.Value & "'")
+                    Cnn.Execute("delete from room_reservation_night_audit where room_res_no = " & strnoo & " and room_night_audit_date >= '" & DTPicker2.Value & "'")
                     Cnn.Execute("update room_reservation set lenght_of_stay = '" & DTPicker2.Value & "' where room_res_no = " & strnoo)
                     filll()
                     MsgBox("Checkout Date in reservation Updated!", MsgBoxStyle.Information)
@@ -29,7 +29,7 @@ Partial Friend Class frmViewArchive
                     Exit Sub
                 Else
                     dif = 0
-                    For dt1 As Object = CInt(datelbl.Text) To (DTPicker2.Value) Step 1
+                    For dd As Double = CDate(datelbl.Text).ToOADate To DTPicker2.Value.ToOADate Step 1 : Dim dt1 As Object = Date.FromOADate(dd)
                         If dt1 = CDate(datelbl.Text) Then
                             dim1(dif, 0) = dt1
                             dim1(dif, 1) = "S"
@@ -105,7 +105,7 @@ Partial Friend Class frmViewArchive
 
                     Dim Ctotal As Decimal
                     Dim ab As Int16 = 0
-                    For dt1 As Object = CInt(datelbl.Text) To (DTPicker2.Value) Step 1
+                    For dd As Double = CDate(datelbl.Text).ToOADate To DTPicker2.Value.ToOADate Step 1 : Dim dt1 As Object = Date.FromOADate(dd)
                         If ab >= oldnog Then Exit For
                         ''tranferring guest records
                         check_RStemp()

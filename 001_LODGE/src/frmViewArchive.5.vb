@@ -3,7 +3,7 @@ Option Explicit On
 Partial Friend Class frmViewArchive
 	Inherits System.Windows.Forms.Form
 	
-    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click
+    Private Sub Command4_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command4.Click, Command2.Click
         Me.Close()
     End Sub
 	

@@ -9,7 +9,7 @@ Partial Friend Class frmViewArchive
     ''' company table, guest and stay details, then a payment-request letter from a template file.
     ''' </summary>
     Private Sub GenerateRePrint(ByRef resNo As Object)
-        Dim r As Object
+        Dim r As Object = New cryReservation
 
         Dim strFullName As String
         Dim fso As New Scripting.FileSystemObject

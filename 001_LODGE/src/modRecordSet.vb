@@ -4,6 +4,7 @@ Module modRecordSet
 
     Public cnnDB As ADODB.Connection
     Public cnnDBPricing As ADODB.Connection
+    Public cnnDBreport As ADODB.Connection
     Public cnnDB1 As ADODB.Connection
     Public cnnIns As ADODB.Connection
     Public gDisp As Boolean
@@ -79,6 +80,41 @@ Module modRecordSet
         getRS = New ADODB.Recordset
         getRS.CursorLocation = ADODB.CursorLocationEnum.adUseClient
         getRS.Open(sql, cnnDB, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+    End Function
+
+    Public Function getRSreport(ByRef sql As Object) As ADODB.Recordset
+        getRSreport = New ADODB.Recordset
+        getRSreport.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+        getRSreport.Open(sql, cnnDBreport, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+    End Function
+
+    ''' <summary>
+    ''' Opens cnnDBreport on the logged-on user's report database Lodgereport(UserID), on the server and
+    ''' login of the main database. An open connection is kept; a closed one is opened again.
+    ''' </summary>
+    Public Function openConnectionReport() As Boolean
+        Dim lDatabase As String
+        lDatabase = "Lodgereport" & UserID
+        Try
+            If Not cnnDBreport Is Nothing Then
+                If cnnDBreport.State = ADODB.ObjectStateEnum.adStateOpen Then Return True
+            End If
+            cnnDBreport = New ADODB.Connection
+            If StrConnectionProvider = "" Then
+                InitilizeConnectionString()
+            End If
+
+            cnnDBreport.CommandTimeout = 300
+            cnnDBreport.ConnectionTimeout = 300
+            cnnDBreport.CursorLocation = ADODB.CursorLocationEnum.adUseClient
+
+            cnnDBreport.ConnectionString = StrConnectionProvider & "Initial Catalog=" & lDatabase & ";"
+            cnnDBreport.Open()
+            Return True
+        Catch ex As Exception
+            Call WriteLog("An error occured_openConnectionReport" & Environment.NewLine & ex.Message)
+            Return False
+        End Try
     End Function
 
     Public Function getRS_Pricing(sql As Object) As ADODB.Recordset

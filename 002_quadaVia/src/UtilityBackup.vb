@@ -325,8 +325,8 @@ Partial Module UtilityBackup
             Dim recordsetClsid As New System.Guid("00000535-0000-0010-8000-00AA006D2EA4")
             Dim oRs As ADODB.Recordset
             Dim ostrConnection As String
-            oConR = Activator.CreateInstance(System.Type.GetTypeFromCLSID(connectionClsid))
-            oRs = Activator.CreateInstance(System.Type.GetTypeFromCLSID(recordsetClsid))
+            oConR = CreateObject("ADODB.Connection")
+            oRs = CreateObject("ADODB.Recordset")
             datT = New DataTable
 
             ostrConnection = StrConnectionProvider & "Initial Catalog=Pricing;"

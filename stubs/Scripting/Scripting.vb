@@ -1,6 +1,5 @@
 Imports LODGE
 Namespace Global.Scripting
-<System.Runtime.InteropServices.TypeIdentifier("420b2830-e718-11cf-893d-00a0c9054228", "Scripting.Tristate")>  _
 Public Enum Tristate As Integer
 	TristateTrue = -1
 	
@@ -15,7 +14,6 @@ Public Enum Tristate As Integer
 	
 End Enum
 
-<System.Runtime.InteropServices.TypeIdentifier("420b2830-e718-11cf-893d-00a0c9054228", "Scripting.IOMode")>  _
 Public Enum IOMode As Integer
 	ForReading = 1
 	

@@ -16,7 +16,7 @@ Public Interface IListItems
 	''' Index is a VARIANT passed ByRef, so either a position or a key string can be given.
 	''' </summary>
 	<System.Runtime.InteropServices.DispId(0)>  _
-	Default ReadOnly Property ControlDefault(<System.Runtime.InteropServices.In(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)> ByRef Index As Object) As <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)> ListItem
+	Default ReadOnly Property ControlDefault(<System.Runtime.InteropServices.In(), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Struct)> ByVal Index As Object) As <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.Interface)> ListItem
 	
 	''' <summary>
 	''' All five arguments are optional VARIANTs passed ByRef, and omitted ones take the control's

@@ -1,0 +1,134 @@
+Partial Friend Class frmCheckin_NEW
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Opens a walk-in check-in for the room and date of the selected calendar cell (today when no
+    ''' date column is selected), set up as the "add another reservation" branch of cmdSummUpdate
+    ''' sets up the next booking, with a new stay row and the default rate of the room's type
+    ''' (CreateRD), whose number the Undo button deletes.
+    ''' </summary>
+    Private Sub frmCheckin_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Try
+            g_SplitCash = 0
+            g_SplitDebit = 0
+            g_SplitCheque = 0
+            g_SplitCredit = 0
+            TransType = "Room Transaction"
+            TotalAmount = 0
+            Status = "OCCUPIED"
+            lblDate.Text = Today
+            If nCol = 0 Then
+                datelbl.Text = Today
+            Else
+                datelbl.Text = Date.FromOADate(frmMain.fill.GetColumnDate(nCol))
+            End If
+            txtEndDate.Text = ""
+            lblRoomNo.Text = arrTag(nRow, 1)
+            lblGuestCode.Text = ""
+            lblGuestCodeInv.Text = ""
+            lblGC.Text = ""
+            txtDep.Text = "0.00"
+            lblRoomRate.Text = "UNKNOWN"
+
+            fill()
+            check_RS()
+            rs.Open("select * from transaction_type", Cnn)
+            While Not rs.EOF
+                If TransType = rs.Fields("Description").Value Then
+                    Label18.Text = rs.Fields("trans_code").Value
+                End If
+                rs.MoveNext()
+            End While
+            cmbNational.Items.Clear()
+            check_RS2()
+            rs2.Open("select * from country order by cName", Cnn)
+            While Not rs2.EOF
+                cmbNational.Items.Add(rs2.Fields("cName").Value)
+                rs2.MoveNext()
+            End While
+
+            blnAdd = True
+            Call CreateRD()
+            ShowRoomRate()
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmCheckin_NEW->frmCheckin_NEW_Load() !.. " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A room picked from the room list. An occupied room is refused. After "add another
+    ''' reservation" the form holds no room and no stay: the pick starts a new stay with the room
+    ''' type's default rate (CreateRD). Otherwise the stay's rate rows move to the room picked
+    ''' (CreateRoomReservationRates).
+    ''' </summary>
+    Private Sub lvroom_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvroom.ClickEvent
+        Try
+            If lvroom.SelectedItem Is Nothing Then Exit Sub
+            If lvroom.SelectedItem.Text = lblRoomNo.Text Then Exit Sub
+            check_RStemp()
+            rstemp.Open(RoomCommand("select status from room where room_no = ?", lvroom.SelectedItem.Text))
+            If rstemp.RecordCount <> 0 Then
+                If rstemp.Fields("status").Value & "" = "OCCUPIED" Then
+                    MsgBox("Room No. " & lvroom.SelectedItem.Text & " is occupied.", MsgBoxStyle.Information)
+                    Exit Sub
+                End If
+            End If
+            If lblRoomNo.Text = "" Then
+                lblRoomNo.Text = lvroom.SelectedItem.Text
+                blnAdd = True
+                Call CreateRD()
+            Else
+                lblRoomNo.Text = lvroom.SelectedItem.Text
+                Call CreateRoomReservationRates()
+            End If
+            ShowRoomRate()
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmCheckin_NEW->lvroom_ClickEvent() !.. " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>The room's type and the rate this stay holds in its rate rows.</summary>
+    Private Sub ShowRoomRate()
+        check_RStemp()
+        rstemp.Open(RoomCommand("select room_type.typeDesc from room inner join room_type on room.typeID = room_type.typeID where room.room_no = ?", lblRoomNo.Text))
+        lblRoomNoCat.Text = If(rstemp.RecordCount = 0, "", rstemp.Fields("typeDesc").Value & "")
+        check_RStemp()
+        rstemp.Open(RoomCommand("select rateID, rateDesc, rateWDay1Adult from room_transaction_rate_tran where room_trans_no = ?", lblTransCode.Text))
+        If rstemp.RecordCount <> 0 Then
+            lblRoomRate.Text = rstemp.Fields("rateDesc").Value & "  " & "@" & "  " & FormatCurrency(rstemp.Fields("rateWDay1Adult").Value, 2)
+            lblRoomRate.Tag = rstemp.Fields("rateID").Value
+        Else
+            lblRoomRate.Text = "UNKNOWN"
+        End If
+    End Sub
+
+    Private Function RoomCommand(ByVal sql As String, ByVal value As String) As ADODB.Command
+        Dim cmd As ADODB.Command = CreateTextCommand(sql)
+        AddTextParam(cmd, value)
+        Return cmd
+    End Function
+
+    ''' <summary>Prints the summary as the form shows it.</summary>
+    Private Sub cmdPSumm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPSumm.Click
+        Dim PrintForm1 As New Microsoft.VisualBasic.PowerPacks.Printing.PrintForm
+        PrintForm1.Form = Me
+        PrintForm1.PrintAction = System.Drawing.Printing.PrintAction.PrintToPrinter
+        PrintForm1.Print()
+    End Sub
+
+    ''' <summary>
+    ''' The registration card (sign-in sheet) of stay transNo: e-mailed to the guest when bEmail,
+    ''' else shown when bShow.
+    ''' </summary>
+    Private Sub GenerateReport(ByVal transNo As Short, ByVal bEmail As Boolean, Optional ByVal bShow As Boolean = True)
+        Try
+            If bEmail Or bShow Then RegistrationCard(transNo, bEmail)
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmCheckin_NEW->GenerateReport() !.. " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
+End Class

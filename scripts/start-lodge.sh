@@ -1,0 +1,42 @@
+#!/usr/bin/env bash
+# Starts the lodge program the way an installed machine would run it:
+# installs what is missing, starts the SQL Server stand-in (MariaDB) and creates the databases if missing,
+# builds the program, lays out the run folder run/lodge (it stands for the machine: files under their literal
+# Windows names such as "C:\4LodgeServer\DB.Ini", the launchers of programs the code starts by path) and runs
+# the program under Mono (under xvfb-run when there is no display).
+set -euo pipefail
+ROOT="$(cd "$(dirname "$0")/.." && pwd)"
+cd "$ROOT"
+scripts/install-deps.sh
+scripts/mariadb.sh start
+scripts/db-create.sh
+dotnet build 001_LODGE/src/LODGE.vbproj -v q -nologo -c Release
+RUN="$ROOT/run/lodge"
+mkdir -p "$RUN"
+cp -r 001_LODGE/src/bin/Release/net48/. "$RUN/"
+if [ -f stubs/native/build.sh ]; then bash stubs/native/build.sh "$RUN"; fi
+# The backup utility under the two literal names the program checks with File.Exists (a file of that name in the
+# working folder), and started by Shell, which Mono resolves with "\" as "/" (a launcher under c:/4Lodge/ that
+# runs scripts/start-backup.sh).
+dotnet build 002_quadaVia/src/quadaVia.vbproj -v q -nologo -c Release
+Q="$ROOT/002_quadaVia/src/bin/Release/net48"
+for name in 'C:\4LODGE\quadaVia.exe' 'c:\4Lodge\quadavia.exe'; do
+  cp "$Q/quadaVia.exe" "$RUN/$name"
+  nested="$RUN/${name//\\//}"
+  mkdir -p "$(dirname "$nested")"
+  printf '#!/bin/sh\nexec "%s/scripts/start-backup.sh" "$@"\n' "$ROOT" > "$nested"
+  chmod +x "$nested"
+done
+for f in stubs/launchers/*; do [ -f "$f" ] && cp "$f" "$RUN/$(basename "$f")" && chmod +x "$RUN/$(basename "$f")"; done
+# The installer's DB.Ini: the server and the login of the SQL Server stand-in, the password encrypted with the
+# program's own Encryption64 (read back by frmAddGuest, which then writes the DSN itself).
+if [ ! -f "$RUN/C:\\4LodgeServer\\DB.Ini" ]; then
+  PASS="$(cd "$RUN" && csharp -r:LODGE.exe -e "print(LODGE.Encryption64.encryptString(\"${LODGE_DB_PASS:-Lodge2026}\"))")"
+  printf 'Server=(local)\r\nUserName=%s\r\nPassword=%s\r\n' "${LODGE_DB_USER:-sa}" "$PASS" > "$RUN/C:\\4LodgeServer\\DB.Ini"
+fi
+# The mail sink stands for the SMTP server the program sends through (App.config SmtpHost/SmtpPort).
+if ! (exec 3<>/dev/tcp/127.0.0.1/2525) 2>/dev/null; then
+  (python3 stubs/mailsink/mailsink.py "$ROOT/run/mail" 2525 >/dev/null 2>&1 &)
+fi
+cd "$RUN"
+if [ -z "${DISPLAY:-}" ]; then exec xvfb-run -a mono LODGE.exe "$@"; else exec mono LODGE.exe "$@"; fi

@@ -1,0 +1,157 @@
+' Area C (check-in and edit check-in): each job through the forms' own handlers, as a user drives
+' them, against the test database (rooms, rate and guest of RoomFixture in AreaRTests.vb); then the
+' rules the jobs rest on.
+Imports System.Windows.Forms
+Imports LODGE
+
+<Collection("Program")>
+Public Class AreaCTests
+
+    ''' <summary>A walk-in of guest 1 into the room of the selected cell, made up to the summary ("Next").</summary>
+    Private Function CheckIn(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As frmCheckin_NEW
+        SelectCell(roomNo)
+        Dim f As New frmCheckin_NEW
+        f.Show()
+        f.lblGuestCode.Text = "1"
+        f.datelbl.Text = arrival
+        f.txtEndDate.Text = departure
+        f.lblNights.Text = (departure - arrival).Days
+        f.txtAdults.Value = adults
+        f.txtChilds.Value = children
+        f.cmdClose.PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>Room 101 checked in from Friday for two nights; the stay's number.</summary>
+    Private Function Stay(ByVal fri As Date) As Integer
+        CheckIn(fri, fri.AddDays(2), 2, 0).cmdSummUpdate.PerformClick()
+        Return CInt(TestDb.Scalar("select max(room_trans_no) from room_transaction"))
+    End Function
+
+    Private Function OpenEdit(ByVal transNo As Integer) As frmEditCheckin_NEW
+        SelectCell("101", CStr(transNo))
+        Dim f As New frmEditCheckin_NEW
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub WalkIn_LeavesTheStayItsRatesNightlyChargesDepositAndTheRoomOccupied()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim f = CheckIn(fri, fri.AddDays(2), 2, 1)
+            g_SplitCash = 100
+            f.txtDep.Text = "100.00"
+            f.cmdSummUpdate.PerformClick()
+            Dim transNo = TestDb.Scalar("select max(room_trans_no) from room_transaction")
+            Assert.Equal("101", TestDb.Scalar("select room_no from room_transaction where room_trans_no = " & transNo))
+            Assert.Equal(fri.AddDays(2), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & transNo)))
+            Assert.Equal(RateID, CInt(TestDb.Scalar("select rateID from room_transaction_rate where room_trans_no = " & transNo)))
+            ' Friday at the weekday price, Saturday at the weekend price, the one child free, the levy kept.
+            Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
+            Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+            Assert.Equal(Levy, CDec(TestDb.Scalar("select max(room_night_audit_TLevy) from room_transaction_night_audit where room_trans_no = " & transNo)))
+            Assert.Equal(100D, CDec(TestDb.Scalar("select sum(deposit) from deposit where room_trans_no = " & transNo)))
+            Assert.Equal(1, Count("select count(*) from archive where room_trans_no = " & transNo))
+            Assert.Equal("OCCUPIED", TestDb.Scalar("select status from room where room_no = '101'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WalkIn_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            CheckIn(fri, fri.AddDays(2), 3, 2)
+            Dim transNo = TestDb.Scalar("select max(room_trans_no) from room_transaction")
+            Assert.Equal(Day1 + Day2 + DayExtra + DayChild, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
+            Assert.Equal(End1 + End2 + EndExtra + EndChild, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WalkIn_RefusesAnOccupiedRoomFromTheRoomList()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Stay(fri)
+            SelectCell("102")
+            Dim f As New frmCheckin_NEW
+            f.Show()
+            d.Said.Clear()
+            ClickRow(f.lvroom, "101")
+            Assert.True(d.SaidAny("is occupied"))
+            Assert.Equal("102", f.lblRoomNo.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WalkIn_IsRefusedOverAReservationOfTheRoom()
+        Seed()
+        Dim fri = NextFriday()
+        Cnn.Execute("insert into room_reservation (guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (1, '101', '" & Today & "', '" & fri.AddDays(1) & "', '" & fri.AddDays(3) & "', 'Confirmed')")
+        Using d As New Dialogs(DialogResult.OK)
+            Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(0, Count("select count(*) from room_transaction_night_audit"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditStay_MovesItToAnotherRoom_CopiesTheEditedRatesBack_AndFreesTheOldRoom()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim transNo = Stay(fri)
+            Dim f = OpenEdit(transNo)
+            Assert.Equal("101", f.lblRoomNo.Text)
+            Assert.Equal(8, Count("select count(*) from room_transaction_rate_builder_tran_temp where room_trans_no = " & transNo))
+            ClickRow(f.lvroom, "102")
+            f.txtEndDate.Text = fri.AddDays(3)
+            f.cmdClose.PerformClick()
+            f.cmdSummUpdate.PerformClick()
+            Assert.Equal("102", TestDb.Scalar("select room_no from room_transaction where room_trans_no = " & transNo))
+            Assert.Equal(3, Count("select count(*) from room_transaction_night_audit where room_trans_no = " & transNo & " and room_no = '102'"))
+            Assert.Equal(1, Count("select count(*) from room_transaction_rate where room_trans_no = " & transNo & " and room_no = '102'"))
+            Assert.Equal(0, Count("select count(*) from room_transaction_rate_tran_temp"))
+            Assert.Equal("OCCUPIED", TestDb.Scalar("select status from room where room_no = '102'"))
+            Assert.Equal("VACANT", TestDb.Scalar("select status from room where room_no = '101'"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditStay_IsRefusedWhenALaterNightMeetsAReservation()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim transNo = Stay(fri)
+            Cnn.Execute("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (50, 1, '101', '" & Today & "', '" & fri.AddDays(3) & "', '" & fri.AddDays(5) & "', 'Confirmed')")
+            Dim f = OpenEdit(transNo)
+            d.Said.Clear()
+            f.txtEndDate.Text = fri.AddDays(5)
+            f.cmdClose.PerformClick()
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(fri.AddDays(2), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & transNo)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationCard_ShowsTheStayGuestRateAndDeposit()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
+            g_SplitCash = 50
+            f.txtDep.Text = "50.00"
+            f.cmdSummUpdate.PerformClick()
+            Dim r = CType(d.Reports.Single(), cryRegistration)
+            Assert.Equal("JOHN SMITH", r.lblName.Text)
+            Assert.Equal("101", r.lblRoomNo.Text)
+            Assert.Equal("Double Room", r.lblRoomType.Text)
+            Assert.Equal("Standard", r.lblRate.Text)
+            Assert.Equal("2", r.lblLOS.Text)
+            Assert.Equal(FormatCurrency(50, 2), r.lbldep.Text)
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,394 @@
+' Area R (reservations and guests): each job through the forms' own handlers, as a user drives them
+' (fields set, buttons clicked), against the test database; then the rules the jobs rest on.
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LODGE
+
+''' <summary>
+''' What the reservation and check-in tests share: a room type with rooms 101 and 102 (two adults
+''' each), a default rate over the coming year built from rate-builder rows, a guest, and a hand on
+''' the modal boxes a step opens.
+''' </summary>
+Friend Module RoomFixture
+    ' Price of the rate: weekday / weekend, per adult position, extra adult and child.
+    Public Const Day1 As Decimal = 100, Day2 As Decimal = 80, DayExtra As Decimal = 50, DayChild As Decimal = 30
+    Public Const End1 As Decimal = 150, End2 As Decimal = 120, EndExtra As Decimal = 70, EndChild As Decimal = 40
+    Public Const Levy As Decimal = 5
+    Public RateID As Integer
+
+    ''' <summary>The test database with the rooms, the rate (covering from today to rateTo) and guest 1.</summary>
+    Public Sub Seed(Optional ByVal rateTo As Date = Nothing)
+        TestDb.Reset()
+        If rateTo = Nothing Then rateTo = Today.AddDays(365)
+        Cnn.Execute("insert into room_type (typeCode, typeDesc) values ('DBL', 'Double Room')")
+        Dim typeID = TestDb.Scalar("select max(typeID) from room_type")
+        Cnn.Execute("insert into room (room_no, typeID, status, maxAdult) values ('101', " & typeID & ", 'VACANT', 2)")
+        Cnn.Execute("insert into room (room_no, typeID, status, maxAdult) values ('102', " & typeID & ", 'VACANT', 2)")
+        Cnn.Execute("insert into room_rate (typeID, rateCode, rateFromDate, rateToDate, rateDesc, rateChildNotChargable, rateWDay1Adult, rateWEnd1Adult, rate_ChargeTourLevy, rateDefault) values (" &
+                    typeID & ", 'STD', '" & Today.AddDays(-1) & "', '" & rateTo & "', 'Standard', 1, " & Day1 & ", " & End1 & ", " & Levy & ", 1)")
+        RateID = TestDb.Scalar("select max(rateID) from room_rate")
+        ' rateBuilderWType 0 weekday / 1 weekend, AType 0 adult / 1 child, Adults = position (0 = extra).
+        For Each b In {({0, 0, 1, Day1}), ({0, 0, 2, Day2}), ({0, 0, 0, DayExtra}), ({0, 1, 0, DayChild}),
+                       ({1, 0, 1, End1}), ({1, 0, 2, End2}), ({1, 0, 0, EndExtra}), ({1, 1, 0, EndChild})}
+            Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) values (" &
+                        RateID & ", 1, " & b(3) & ", " & b(0) & ", " & b(1) & ", " & b(2) & ")")
+        Next
+        Cnn.Execute("insert into guest (guest_id, last_name, first_name, mi, address, age, sex, nationality, tel_no, company, cell_no, fax_no, email, tax_no) values (1, 'Smith', 'John', 'A', '1 Main Road', '40', 'Male', 'Kenya', '123', 'Acme', '0', '0', 'john@example.com', 'Nill')")
+        Cnn.Execute("insert into country (cName) values ('Kenya')")
+    End Sub
+
+    ''' <summary>The next Friday at least a week ahead: a stay from it has a weekday night, then Saturday.</summary>
+    Public Function NextFriday() As Date
+        Dim d = Today.AddDays(7)
+        While d.DayOfWeek <> DayOfWeek.Friday
+            d = d.AddDays(1)
+        End While
+        Return d
+    End Function
+
+    ''' <summary>The calendar cell the main window hands the forms: the room's row, no date column.</summary>
+    Public Sub SelectCell(ByVal roomNo As String, Optional ByVal data As String = "")
+        ReDim arrTag(1, 2)
+        ReDim arrData(1, 2)
+        arrTag(0, 1) = roomNo
+        arrData(0, 0) = data
+        nRow = 0
+        nCol = 0
+    End Sub
+
+    ''' <summary>A row click on a list: the row is selected and the control's click raised.</summary>
+    Public Sub ClickRow(ByVal list As AxMSComctlLib.AxListView, ByVal text As String)
+        For Each row As ListViewItem In list.Items
+            row.Selected = (row.Text = text)
+        Next
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+    End Sub
+
+    Public Function Count(ByVal sql As String) As Integer
+        Return CInt(TestDb.Scalar(sql))
+    End Function
+
+    ''' <summary>The lines the program's audit trail (AuditTrack) wrote today.</summary>
+    Public Function AuditText() As String
+        Dim file = serverPath & "\Log\4LodgeLog" & Now.ToString("yyyyMMdd") & ".txt"
+        Return If(IO.File.Exists(file), IO.File.ReadAllText(file), "")
+    End Function
+End Module
+
+''' <summary>
+''' Answers every modal box (message boxes, the report viewer) opened while it lives with one
+''' result, and keeps what they said and the reports the viewer was given.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+    Private WithEvents Tick As New Timer With {.Interval = 50}
+    Private ReadOnly Answer As DialogResult
+    Public ReadOnly Said As New List(Of String)
+    Public ReadOnly Reports As New List(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)
+
+    Public Sub New(ByVal answer As DialogResult)
+        Me.Answer = answer
+        Tick.Start()
+    End Sub
+
+    Private Sub Close(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            Dim text = f.Text
+            For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
+            Next
+            Said.Add(text)
+            If TypeOf f Is frmReportShow Then Reports.Add(CType(f, frmReportShow).mReport)
+            f.DialogResult = Answer
+        Next
+    End Sub
+
+    Public Function SaidAny(ByVal part As String) As Boolean
+        Return Said.Any(Function(s) s.Contains(part))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Tick.Stop()
+        Tick.Dispose()
+    End Sub
+End Class
+
+<Collection("Program")>
+Public Class AreaRTests
+
+    ''' <summary>A new reservation of room 101 for guest 1, made up to the summary ("Next").</summary>
+    Private Function Reserve(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As Reservation_NEW
+        SelectCell(roomNo)
+        Dim f As New Reservation_NEW
+        f.Show()
+        f.lblGuestCode.Text = "1"
+        f.datelbl.Text = arrival
+        f.txtEndDate.Text = departure
+        f.lblNights.Text = (departure - arrival).Days
+        f.txtAdults.Value = adults
+        f.txtChilds.Value = children
+        f.cmdClose.PerformClick()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub NewReservation_SavesTheBookingItsRateAndEachNightPriced()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim f = Reserve(fri, fri.AddDays(2), 2, 1)
+            f.cmdSummUpdate.PerformClick()
+            Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
+            Assert.Equal("Not Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
+            Assert.Equal("101", TestDb.Scalar("select room_no from room_reservation where room_res_no = " & resNo))
+            Assert.Equal(1, CInt(TestDb.Scalar("select guest_id from room_reservation where room_res_no = " & resNo)))
+            Assert.Equal(RateID, CInt(TestDb.Scalar("select rateID from room_reservation_rate where room_res_no = " & resNo)))
+            ' Friday is priced as a weekday, Saturday as weekend; the one child is free.
+            Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
+            Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+            Assert.Equal(Levy, CDec(TestDb.Scalar("select max(room_night_audit_TLevy) from room_reservation_night_audit where room_res_no = " & resNo)))
+            Assert.Equal(0, Count("select count(*) from room_reservation_rate_tran where room_res_no = " & resNo))
+            Assert.Equal(1, Count("select count(*) from room_reservation"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewReservation_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Reserve(fri, fri.AddDays(2), 3, 2)
+            Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
+            Assert.Equal(Day1 + Day2 + DayExtra + DayChild, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
+            Assert.Equal(End1 + End2 + EndExtra + EndChild, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewReservation_OpensOnTheCellsRoomWithTheDefaultRate_AndUndoRemovesOnlyItsOwnRow()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Reserve(fri, fri.AddDays(2), 2, 0).cmdSummUpdate.PerformClick()
+            Dim kept = TestDb.Scalar("select max(room_res_no) from room_reservation")
+            SelectCell("102")
+            Dim f As New Reservation_NEW
+            f.Show()
+            Assert.Equal("102", f.lblRoomNo.Text)
+            Assert.Equal("Double Room", f.lblRoomNoCat.Text)
+            Assert.Equal(RateID, CInt(f.lblRoomRate.Tag))
+            Assert.Equal(CStr(Today), f.datelbl.Text)
+            Assert.Equal(2, Count("select count(*) from room_reservation"))
+            f.cmdExit.PerformClick()
+            Assert.Equal(1, Count("select count(*) from room_reservation"))
+            Assert.Equal(kept, TestDb.Scalar("select room_res_no from room_reservation"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewReservation_ClosedBeforeReserving_LeavesNothingBehind()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim f = Reserve(fri, fri.AddDays(2), 2, 0)
+            Assert.Equal(2, Count("select count(*) from room_reservation_night_audit"))
+            f.Close()
+            Assert.Equal(0, Count("select count(*) from room_reservation"))
+            Assert.Equal(0, Count("select count(*) from room_reservation_night_audit"))
+            Assert.Equal(0, Count("select count(*) from room_reservation_rate_tran"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewReservation_IsRefusedWhenNoRateCoversANight()
+        Seed(NextFriday())
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.OK)
+            Dim f = Reserve(fri, fri.AddDays(2), 2, 0)
+            Assert.True(d.SaidAny("You do not have any Room Rate available"))
+            Assert.False(f.frmSumm.Visible)
+            Assert.Equal(0, Count("select count(*) from room_reservation_night_audit"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewReservation_IsRefusedOverAnotherBookingOfTheRoom()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Reserve(fri, fri.AddDays(3), 2, 0).cmdSummUpdate.PerformClick()
+            d.Said.Clear()
+            Dim f = Reserve(fri.AddDays(1), fri.AddDays(2), 2, 0)
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(3, Count("select count(*) from room_reservation_night_audit"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoomList_MovesTheNewReservationToTheRoomPicked()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            SelectCell("101")
+            Dim f As New Reservation_NEW
+            f.Show()
+            ClickRow(f.lvroom, "102")
+            Assert.Equal("102", f.lblRoomNo.Text)
+            Assert.Equal("102", TestDb.Scalar("select room_no from room_reservation_rate_tran where room_res_no = " & f.lblTransCode.Text))
+            Assert.Equal(8, Count("select count(*) from room_reservation_rate_builder_tran where room_no = '102' and room_res_no = " & f.lblTransCode.Text))
+        End Using
+    End Sub
+
+    ''' <summary>Reservation of room 101 from Friday for two nights, saved; its number.</summary>
+    Private Function Booked(ByVal fri As Date) As Integer
+        Reserve(fri, fri.AddDays(2), 2, 0).cmdSummUpdate.PerformClick()
+        Return CInt(TestDb.Scalar("select max(room_res_no) from room_reservation"))
+    End Function
+
+    Private Function OpenEdit(ByVal resNo As Integer) As EditReservation_NEW
+        SelectCell("101", CStr(resNo))
+        Dim f As New EditReservation_NEW
+        f.Show()
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub EditReservation_RepricesTheLongerStayAndWritesTheChangeToTheAuditTrail()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim resNo = Booked(fri)
+            Dim f = OpenEdit(resNo)
+            Assert.Equal("Not Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
+            Assert.Equal(CStr(resNo), f.lblTransCode.Text)
+            Assert.Equal(8, Count("select count(*) from room_reservation_rate_builder_tran_temp where room_res_no = " & resNo))
+            f.txtEndDate.Text = fri.AddDays(3)
+            f.cmdClose.PerformClick()
+            f.cmdSummUpdate.PerformClick()
+            Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
+            Assert.Equal(3, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
+            Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))
+            Assert.Equal(0, Count("select count(*) from room_reservation_rate_tran_temp"))
+            Assert.Contains("has  made the following changes", AuditText())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditReservation_IsRefusedWhenTheNewDepartureFallsInAnotherBooking()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim first = Booked(fri)
+            Reserve(fri.AddDays(3), fri.AddDays(6), 2, 0).cmdSummUpdate.PerformClick()
+            Dim f = OpenEdit(first)
+            d.Said.Clear()
+            f.txtEndDate.Text = fri.AddDays(5)
+            f.cmdClose.PerformClick()
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(fri.AddDays(2), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & first)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReservationLetter_IsAQuotationUntilADepositIsHeld()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim resNo = Booked(fri)
+            d.Reports.Clear()
+            LODGE.My.MyProject.Forms.EditReservation_NEW.GenerateReport(resNo, False)
+            Dim r = CType(d.Reports.Single(), cryReservation)
+            Assert.Equal("Quotation for your reservation", r.lblInv.Text)
+            Assert.Equal("2", r.lblLOS.Text)
+            Assert.Equal("JOHN SMITH", r.lblName.Text)
+            Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 100)")
+            d.Reports.Clear()
+            LODGE.My.MyProject.Forms.EditReservation_NEW.GenerateReport(resNo, False)
+            Assert.NotEqual("Quotation for your reservation", CType(d.Reports.Single(), cryReservation).lblInv.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GroupReservation_ReservesTheAllocatedRoomForTheGroupGuest()
+        Seed()
+        Dim fri = NextFriday()
+        SelectCell("101")
+        Using d As New Dialogs(DialogResult.OK)
+            Dim f As New frmGroupReservation
+            f.Show()
+            f.txtGuestID.Text = "1"
+            f.datelbl.Text = fri
+            f.txtEndDate.Text = fri.AddDays(2)
+            f.cmd_Next.PerformClick()
+            ClickRow(f.lvroom, "102")
+            f.Command1.PerformClick()
+            Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
+            Assert.Equal("102", TestDb.Scalar("select room_no from room_reservation where room_res_no = " & resNo))
+            Assert.Equal(1, CInt(TestDb.Scalar("select inv_guest_id from room_reservation where room_res_no = " & resNo)))
+            Assert.Equal(Day1 + End1, CDec(TestDb.Scalar("select sum(room_night_audit_total) from room_reservation_night_audit where room_res_no = " & resNo)))
+            Assert.Equal(CStr(resNo), f.lblReservationNo.Text)
+            ' The same room over the same nights is refused.
+            ClickRow(f.lvroom, "102")
+            f.Command1.PerformClick()
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(1, Count("select count(*) from room_reservation"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BanquetCheckout_ListsConfirmedUnpaidBookings_AndBillsTheBalanceAfterDeposits()
+        Seed()
+        For Each b In {"1, 'Confirmed', 0", "2, 'Not Confirmed', 0", "3, 'Confirmed', 1"}
+            Cnn.Execute("insert into banquet_reservation (banquet_res_no, client_name, date_reserved, status, paid) select " & Split(b, ",")(0) & ", 'Acme', '" & Today & "', " & Split(b, ",")(1) & ", " & Split(b, ",")(2))
+        Next
+        Cnn.Execute("insert into banquet_res_details (banquet_res_no, banquet_no, engineering_no, meal_no, quantity, amount) values (1, 4, 0, 0, 1, 1000)")
+        Cnn.Execute("insert into banquet_res_details (banquet_res_no, banquet_no, engineering_no, meal_no, quantity, amount) values (1, 4, 0, 0, 10, 500)")
+        Cnn.Execute("insert into deposit (banquet_res_no, guest_id, room_no, deposit) values (1, 0, '4', 300)")
+        bBanquetOut = True
+        Using d As New Dialogs(DialogResult.OK)
+            Dim f As New frmConfirmation
+            f.Show()
+            Assert.Equal({"1"}, f.lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+            ClickRow(f.lv, "1")
+            Assert.Equal(2, f.brd.Items.Count)
+            Assert.Equal("1500.00", f.Label8.Text)
+            Assert.Equal("300.00", f.lbldep.Text)
+            Assert.Equal("1200.00", f.TotalPayable.Text)
+            f.cmdPreview.PerformClick()
+            Dim r = CType(d.Reports.Single(), cryBillingBanquet)
+            Assert.Equal("PRO-FORMA INVOICE", CType(r.Section6.ReportObjects("lblInv"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)
+            Assert.Equal(FormatCurrency(1200, 2), CType(r.Section9.ReportObjects("lblBalance"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GuestEdit_SavesTheGuestAndWritesTheChangeToTheAuditTrail()
+        Seed()
+        LODGE.My.MyProject.Forms.frmGuestData.mowd = "edit"
+        check_RS()
+        rs.Open("select * from guest", Cnn)
+        Dim f As New frmGuestDataEdit
+        f.Show()
+        f.data(0).Text = "1"
+        f.fillType()
+        f.txtLN.Text = "Smyth"
+        f.cmdClose.PerformClick()
+        Assert.Equal("Smyth", TestDb.Scalar("select last_name from guest where guest_id = 1"))
+        Assert.Contains("LastName: from Smith to  Smyth", AuditText())
+    End Sub
+
+    <Fact>
+    Public Sub CountryData_AddsTheCountry()
+        Seed()
+        LODGE.My.MyProject.Forms.frmCountry.mowd = "add"
+        check_RS()
+        rs.Open("select * from country order by cName asc", Cnn)
+        Dim f As New frmCountryData
+        f.Show()
+        f.data(1).Text = "Ghana"
+        f.cmdClose.PerformClick()
+        Assert.Equal(1, Count("select count(*) from country where cName = 'Ghana'"))
+    End Sub
+End Class
