@@ -14,8 +14,7 @@ CREATE TABLE IF NOT EXISTS Report (
   Report_NAStartDate DATETIME NULL,
   Report_NAEndID INT NULL,
   Report_NAEndDate DATETIME NULL,
-  Report_Heading VARCHAR(255) NULL,
-  PRIMARY KEY (ReportID)
+  Report_Heading VARCHAR(255) NULL
 );
 
 CREATE TABLE IF NOT EXISTS aroom_transaction LIKE `4lodge`.room_transaction;

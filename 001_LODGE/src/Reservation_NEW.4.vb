@@ -272,11 +272,11 @@ Partial Friend Class Reservation_NEW
             End If
 
             SavedExec = True
-            Me.Dispose()
 
             frmMain.fill.Visible = False
             frmMain.fillCal()
             frmMain.fill.Visible = True
+            Me.Dispose()
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in Reservation_NEW->cmdSummUpdate_Click() !.. " & vbNewLine & ex.Message)

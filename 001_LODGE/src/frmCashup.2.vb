@@ -283,6 +283,8 @@ Partial Friend Class frmCashup
 		
 		'show the declaration form
 		frmDeclare.ShowDialog()
+		' A completed declaration ends the cash-up, as Exit does.
+		If gDeclaration.complete Then Me.Dispose()
 		
 	End Sub
 	

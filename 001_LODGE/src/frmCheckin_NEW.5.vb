@@ -147,11 +147,11 @@ Partial Friend Class frmCheckin_NEW
             Else
                 GenerateReport(T, False, True)
             End If
-            Me.Dispose()
 
             frmMain.fill.Visible = False
             frmMain.fillCal()
             frmMain.fill.Visible = True
+            Me.Dispose()
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in frmCheckin_NEW->cmdSummUpdate_Click() !.. " & vbCrLf & ex.Message)

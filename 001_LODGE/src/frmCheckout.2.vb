@@ -160,13 +160,14 @@ Partial Friend Class frmCheckout
                         BillStay()
                     End If
 
-                    ' The form is disposed before the main calendar is hidden, refilled and shown
-                    ' again.
-                    Me.Dispose()
-
+                    ' The main calendar is hidden, refilled and shown again, then the form is
+                    ' disposed (disposed first, its dialog would not return under Mono once the
+                    ' calendar lets the message loop run).
                     frmMain.fill.Visible = False
                     frmMain.fillCal()
                     frmMain.fill.Visible = True
+
+                    Me.Dispose()
 
                     Exit Sub
                 Else

@@ -12,7 +12,7 @@ Partial Friend Class frmDLL
 
     Public Sub printDeposit(ByVal depID As Short)
 
-        Dim NumStr As String
+        Dim NumStr As String = ""
         Dim A As Integer : Dim B As Integer
         Dim blnGraphics As Boolean
         Dim PA4str As String

@@ -221,7 +221,7 @@ Partial Friend Class frmDLL
         Dim tmp As Object
         Dim check As Printer
 
-        tmp = getRegKey("a4Type")
+        tmp = getRegKey("A4type")
 
         If tmp = "" Then
             a4type = 0

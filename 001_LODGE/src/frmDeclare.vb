@@ -30,7 +30,6 @@ Friend Class frmDeclare
 		' The completed declaration is printed (shown in the report viewer).
 		frmDLL.printDeclarationA4(frmCashup.gDeclaration)
 		Me.Dispose()
-		frmCashup.Dispose()
 	End Sub
 
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click

@@ -83,12 +83,11 @@ Partial Friend Class frmEditCheckin_NEW
             If MessageBox.Show(Me, "Do you wish to email the reservation quote now?", "Email", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 GenerateReport(T, True)
             End If
-            ' After Dispose only frmMain is touched, so the calendar is rebuilt from the rows
-            ' written above.
-            Me.Dispose()
+            ' The calendar is rebuilt from the rows written above, then the form is disposed.
             frmMain.fill.Visible = False
             frmMain.fillCal()
             frmMain.fill.Visible = True
+            Me.Dispose()
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             LODGE.WriteLog("There occured an error in frmEditCheckin_NEW->cmdSummUpdate_Click() !.. " & vbNewLine & ex.Message)

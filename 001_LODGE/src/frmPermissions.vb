@@ -47,7 +47,7 @@ Friend Class frmPermissions
 
 
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub frmPermissions_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

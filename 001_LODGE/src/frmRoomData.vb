@@ -14,7 +14,7 @@ Friend Class frmRoomData
 	
 	Dim RoomCode As Short
 	Dim arrR As Object
-	Dim rNo As String
+	Dim rNo As Object
 	Dim sNo As String
     Dim iHKType As Short
     Dim iRType As Short

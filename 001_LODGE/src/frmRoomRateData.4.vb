@@ -258,7 +258,7 @@ Partial Friend Class frmRoomRateData
         ' only after the UPDATE has run.
         rs.Open("select * from room_rate order by typeID asc", Cnn)
         My.Forms.frmRoomRate.fill()
-        Me.Close()
+        Me.Dispose()
     End Sub
 
 End Class

@@ -34,8 +34,8 @@ Partial Friend Class frmRoomRateData
         ' WType, AType, Adults. If they drift apart, the box shows the total of a different case
         ' from the one just edited.
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 1, Cnn)
-        ' Sum returns no value when no rate_builder rows match this case.
-        txtWD1Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        ' Sum returns no value when no rate_builder rows match this case; Val makes that 0.
+        txtWD1Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         ' The second pass turns an empty text into 0.00, so the box always holds a two-decimal
         ' number. For example, 1234.5 shows as 1,234.50 where the locale groups digits with
         ' commas.
@@ -47,7 +47,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 2, Cnn)
-        txtWD2Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWD2Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWD2Ad.Text = FormatNumber(IIf(txtWD2Ad.Text = "", 0, txtWD2Ad.Text), 2)
     End Sub
 
@@ -56,7 +56,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 3, Cnn)
-        txtWD3Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWD3Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWD3Ad.Text = FormatNumber(IIf(txtWD3Ad.Text = "", 0, txtWD3Ad.Text), 2)
     End Sub
 
@@ -65,7 +65,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 4, Cnn)
-        txtWD4Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWD4Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWD4Ad.Text = FormatNumber(IIf(txtWD4Ad.Text = "", 0, txtWD4Ad.Text), 2)
     End Sub
 
@@ -75,7 +75,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0, Cnn)
-        txtWDXAd.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWDXAd.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWDXAd.Text = FormatNumber(IIf(txtWDXAd.Text = "", 0, txtWDXAd.Text), 2)
     End Sub
 
@@ -85,7 +85,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0, Cnn)
-        txtWDXCh.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWDXCh.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWDXCh.Text = FormatNumber(IIf(txtWDXCh.Text = "", 0, txtWDXCh.Text), 2)
     End Sub
 
@@ -94,7 +94,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 1, Cnn)
-        txtWE1Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWE1Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWE1Ad.Text = FormatNumber(IIf(txtWE1Ad.Text = "", 0, txtWE1Ad.Text), 2)
     End Sub
 
@@ -103,7 +103,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 2, Cnn)
-        txtWE2Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWE2Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWE2Ad.Text = FormatNumber(IIf(txtWE2Ad.Text = "", 0, txtWE2Ad.Text), 2)
     End Sub
 
@@ -112,7 +112,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 3, Cnn)
-        txtWE3Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWE3Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWE3Ad.Text = FormatNumber(IIf(txtWE3Ad.Text = "", 0, txtWE3Ad.Text), 2)
     End Sub
 
@@ -121,7 +121,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 4, Cnn)
-        txtWE4Ad.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWE4Ad.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWE4Ad.Text = FormatNumber(IIf(txtWE4Ad.Text = "", 0, txtWE4Ad.Text), 2)
     End Sub
 
@@ -130,7 +130,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0, Cnn)
-        txtWEXAd.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWEXAd.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWEXAd.Text = FormatNumber(IIf(txtWEXAd.Text = "", 0, txtWEXAd.Text), 2)
     End Sub
 
@@ -140,7 +140,7 @@ Partial Friend Class frmRoomRateData
         frmRoomRateAccAlloc.ShowDialog(frmMain)
         Call check_RStemp()
         rstemp.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from rate_builder where rateBuilderRateID = " & CInt(_data_3.Text) & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0, Cnn)
-        txtWEXCh.Text = FormatNumber(rstemp.Fields("Ttotal").Value, 2)
+        txtWEXCh.Text = FormatNumber(Val(rstemp.Fields("Ttotal").Value & ""), 2)
         txtWEXCh.Text = FormatNumber(IIf(txtWEXCh.Text = "", 0, txtWEXCh.Text), 2)
     End Sub
 

@@ -18,6 +18,7 @@ Partial Friend Class frmRoomRateData
             If blnAdd = True Then
                 Me.Text = "Create Rate Information"
                 LoadCombo()
+                rNo = ComboRoomType.SelectedValue
                 _data_0.TabIndex = 0
                 ComboRoomType.TabIndex = 1
                 dtFrom.Value() = Today

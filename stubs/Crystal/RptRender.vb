@@ -127,7 +127,7 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             Dim cn As Object = Nothing
             Dim own As Boolean = False
             If layout.Connection.StartsWith("@") Then
-                cn = ProgramGlobal(layout.Connection.Substring(1))
+                cn = ProgramGlobal(doc.GetType().Assembly, layout.Connection.Substring(1))
                 If cn Is Nothing Then Throw New InvalidOperationException(doc.Name & ": the program has no open connection " & layout.Connection)
             Else
                 Dim t As Type = Type.GetType("ADODB.Connection, ADODB")
@@ -146,10 +146,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             End Try
         End Sub
 
-        ''' <summary>A Public Shared field or property of that name in the program (entry assembly).</summary>
-        Private Shared Function ProgramGlobal(ByVal name As String) As Object
-            Dim asm As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
-            If asm Is Nothing Then Return Nothing
+        ''' <summary>A Public Shared field or property of that name in the program (the report class's assembly).</summary>
+        Private Shared Function ProgramGlobal(ByVal asm As Reflection.Assembly, ByVal name As String) As Object
             Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.IgnoreCase
             Dim types() As Type
             Try

@@ -169,13 +169,13 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
 
         ' ItemData of a list/combo item: what a ListBoxItem carries, 0 for a plain item.
         Public Function GetItemData(ByVal LB As Control, ByVal ListIndex As Integer) As Integer
-            Dim item As Object = CObj(LB).Items(ListIndex)
+            Dim item As Object = CObj(LB).Items.Item(ListIndex)
             If TypeOf item Is ListBoxItem Then Return CType(item, ListBoxItem).ItemData
             Return 0
         End Function
 
         Public Function GetItemString(ByVal LB As Control, ByVal ListIndex As Integer) As String
-            Dim item As Object = CObj(LB).Items(ListIndex)
+            Dim item As Object = CObj(LB).Items.Item(ListIndex)
             Return CType(LB, ListControl).GetItemText(item)
         End Function
 

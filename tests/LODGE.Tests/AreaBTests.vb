@@ -1,0 +1,397 @@
+' Area B: banquet bookings, halls and lookup lists, meals, extra charges and outlets (JOBS B1-B12),
+' through the program's own forms against the test database; modal windows are answered by OBDialogs
+' (AreaOTests.vb).
+Imports System.Windows.Forms
+
+Friend Module BData
+    ''' <summary>
+    ''' A hall "Main Hall" (100 pax), a function, a set-up, an engineering option, the meal types
+    ''' Buffet and Plate-In with a buffet meal "Roast" at 85.00, and extra-charge items Coffee (20.00)
+    ''' and Sandwich (45.50).
+    ''' </summary>
+    Public Sub SeedBanquet()
+        Exec("insert into banquet (banquet_no, location, pax) values (1, 'Main Hall', '100')")
+        Exec("insert into [function] (function_no, description) values (1, 'Wedding')")
+        Exec("insert into setup (setup_no, description) values (1, 'Theatre')")
+        Exec("insert into engineering (eng_no, description) values (1, 'Sound')")
+        Exec("insert into meal_type (mealtype_no, description) values (1, 'Buffet')")
+        Exec("insert into meal_type (mealtype_no, description) values (2, 'Plate-In')")
+        Exec("insert into meal (meal_no, mealtype_no, description, price) values (1, 1, 'Roast', 85)")
+        Exec("insert into food (food_no, description, price) values (1, 'Coffee', 20)")
+        Exec("insert into food (food_no, description, price) values (2, 'Sandwich', 45.50)")
+    End Sub
+
+    ''' <summary>An unpaid booking 1 of the Main Hall on the day, from 11:30 to 14:00.</summary>
+    Public Sub SeedBooking(ByVal day As Date)
+        Exec("insert into banquet_reservation (banquet_res_no, reservation_date, client_name, address, contact_no, date_reserved, time_start, time_end, function_no, setup_no, backdrop, meal_total, confirmation_date, time_served, status, guest_id, Paid) values (1, " & D(Today) & ", 'Beta Club', 'Hill Road', '555', " & D(day) & ", '" & day.ToString("yyyy-MM-dd") & " 11:30:00', '" & day.ToString("yyyy-MM-dd") & " 14:00:00', 1, 1, 'Red', 850, " & D(day) & ", '" & day.ToString("yyyy-MM-dd") & " 12:00:00', 'Not Confirmed', 0, 0)")
+        Exec("insert into banquet_res_details (banquet_res_no, banquet_no, engineering_no, meal_no, quantity, amount) values (1, 1, 1, 1, 10, 850)")
+    End Sub
+
+    ''' <summary>
+    ''' The booking form (default instance) filled as a user would: client, the day at 11:30-14:00,
+    ''' the first function, set-up, hall, engineering and Buffet meal, quantity 10.
+    ''' </summary>
+    Public Function BookingForm(ByVal day As Date) As LODGE.frmBanquetRes
+        LODGE.My.MyProject.Forms.frmBanquetRes = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmBanquetRes
+        f.Show()
+        f.txtClient.Text = "Acme"
+        f.txtAddress.Text = "2 Long Street"
+        f.txtContactNo.Text = "555 0100"
+        f.txtDateReserved.Value = day
+        f.Combo1.Value = day.Date.AddHours(11.5)
+        f.Combo2.Value = day.Date.AddHours(14)
+        f.txtTimeServed.Value = day.Date.AddHours(12)
+        f.txtConfirmDate.Value = Today.AddDays(5)
+        f.cboFunc.SelectedIndex = 0
+        f.cboSetup.SelectedIndex = 0
+        f.cboLoc.SelectedIndex = 0
+        f.cboEng.SelectedIndex = 0
+        f.cboMealType.SelectedIndex = 0
+        f.cboMealDes.SelectedIndex = 0
+        f.txtQuantity.Text = "10"
+        f.txtBackdrop.Text = "Blue"
+        Return f
+    End Function
+
+    ''' <summary>The extra-charges form on stay 1 (Restaurant2 settles what it takes).</summary>
+    Public Function ChargesForm(ByVal walkIn As Boolean) As LODGE.frmRestaurant
+        LODGE.My.MyProject.Forms.frmRestaurant = Nothing
+        LODGE.My.MyProject.Forms.Restaurant2 = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmRestaurant
+        f.Show()
+        If walkIn Then
+            f.cboGuestType.SelectedIndex = 1
+        Else
+            f.l.Items(0).Selected = True
+            OBDialogs.CallPrivate(f, "l_ClickEvent", f.l, EventArgs.Empty)
+        End If
+        Return f
+    End Function
+
+    ''' <summary>Double-clicks an item of the list with a quantity and answers "another charge?" with No.</summary>
+    Public Sub TakeItem(ByVal f As LODGE.frmRestaurant, ByVal item As Integer, ByVal quantity As String, ByVal settle As Func(Of Form, Boolean))
+        f.lv.Items(item).Selected = True
+        Using d As New OBDialogs(OBDialogs.Input(quantity), OBDialogs.Answer("No", "another charge"), settle)
+            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+    End Sub
+End Module
+
+<Collection("LODGE")>
+Public Class AreaBTests
+
+    ' B1: a booking writes its detail line, the header with the meal total (quantity x price) and the
+    ' deposit taken, and shows the confirmation letter.
+    <Fact>
+    Public Sub Booking_WritesDetailHeaderDeposit()
+        Start()
+        SeedBanquet()
+        NoPrinter()
+        Dim day = Today.AddDays(20)
+        Dim f = BookingForm(day)
+        Assert.Equal("850.00", f.lblAmount.Text)
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "30000")),
+            OBDialogs.Answer("Yes", "Deposit"))
+            f.cmdDeposit.PerformClick()
+            d.WaitAll()
+        End Using
+        Dim letter As Object = Nothing
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                                              letter = r.CrViewer1.ReportSource
+                                                                              r.Dispose()
+                                                                          End Sub))
+            f.BtnUpdate.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.IsType(Of LODGE.cryReserveBanquet)(letter)
+        Assert.Equal(850D, CDec(TestDb.Scalar("select amount from banquet_res_details where banquet_res_no = 1 and banquet_no = 1 and meal_no = 1")))
+        Assert.Equal(850D, CDec(TestDb.Scalar("select meal_total from banquet_reservation where banquet_res_no = 1")))
+        Assert.Equal("Not Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
+        Assert.Equal(day.Date, CDate(TestDb.Scalar("select date_reserved from banquet_reservation where banquet_res_no = 1")).Date)
+        Assert.Equal(300D, CDec(TestDb.Scalar("select deposit from deposit where banquet_res_no = 1")))
+    End Sub
+
+    ' A booking of the same hall, day and start time as an unpaid one is refused.
+    <Fact>
+    Public Sub Booking_TimeConflict_Refused()
+        Start()
+        SeedBanquet()
+        Dim day = Today.AddDays(20)
+        SeedBooking(day)
+        Dim f = BookingForm(day)
+        Using d As New OBDialogs(OBDialogs.Answer("OK", "Conflict Detected"))
+            f.BtnUpdate.PerformClick()
+            d.WaitAll()
+            Assert.Equal(0, d.Left)
+        End Using
+        Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from banquet_res_details")))
+        f.Dispose()
+    End Sub
+
+    ' A booking for a day already past is refused.
+    <Fact>
+    Public Sub Booking_PastDate_Refused()
+        Start()
+        SeedBanquet()
+        Dim f = BookingForm(Today.AddDays(-1))
+        Dim shown As String = Nothing
+        Using d As New OBDialogs(Function(w)
+                                     shown = OBDialogs.Text(w)
+                                     Return OBDialogs.Answer("OK")(w)
+                                 End Function)
+            f.BtnUpdate.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Contains("Reservation Date should not be less", shown)
+        Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from banquet_res_details")))
+        f.Dispose()
+    End Sub
+
+    ' B2: a booking opened to view shows its values and cannot be changed.
+    <Fact>
+    Public Sub Booking_ViewOnly()
+        Start()
+        SeedBanquet()
+        SeedBooking(Today.AddDays(20))
+        LODGE.My.MyProject.Forms.frmBanquetRes = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmBanquetRes
+        f.showOnly = True
+        f.ResId = 1
+        f.Show()
+        Assert.Equal("Beta Club", f.txtClient.Text)
+        Assert.Equal("Main Hall(100)", f.cboLoc.Text)
+        Assert.False(f.BtnUpdate.Enabled)
+        f.Dispose()
+    End Sub
+
+    ' B3: the day view shows a booking that starts at 11:30 in the 11 AM - 12 PM row of its hall on
+    ' the day of the event.
+    <Fact>
+    Public Sub Dashboard_DayView_ShowsBookingOnEventDay()
+        Start()
+        SeedBanquet()
+        Dim day = Today.AddDays(20)
+        SeedBooking(day)
+        Dim f As New LODGE.frmBanqDashBoard
+        f.Show()
+        f.cmbType.SelectedIndex = 1
+        f.dtStart.Value = day
+        f.btnShow.PerformClick()
+        Assert.Equal("11 AM - 12 PM", f.Grd1.Rows(10).Cells(0).Value)
+        Assert.Equal("1 - Beta Club", CStr(f.Grd1.Rows(10).Cells(1).Value))
+        f.Dispose()
+    End Sub
+
+    ' B6: a hall added through the hall list is saved and listed.
+    <Fact>
+    Public Sub Halls_AddListed()
+        Start()
+        LODGE.My.MyProject.Forms.frmFuncRoom = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmFuncRoom
+        f.Show()
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmFuncRoomData)(Sub(w)
+                                                                                w.data(1).Text = "Garden"
+                                                                                w.data(2).Text = "60"
+                                                                                w.cmdClose.PerformClick()
+                                                                            End Sub))
+            f.BtnAdd.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal("60", TestDb.Scalar("select pax from banquet where location = 'Garden'"))
+        Assert.Equal("Garden", f.lv.ListItems(1).SubItems(1))
+        f.Dispose()
+    End Sub
+
+    ' B7: a function added on the first tab is saved and listed.
+    <Fact>
+    Public Sub Functions_AddListed()
+        Start()
+        LODGE.My.MyProject.Forms.frmOthers = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmOthers
+        f.Show()
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.FunctionData)(Sub(w)
+                                                                             w.data(1).Text = "Conference"
+                                                                             w.BtnUpdate.PerformClick()
+                                                                         End Sub))
+            f.BtnAdd.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from [function] where description = 'Conference'")))
+        Assert.Equal("Conference", f.lvF.ListItems(1).SubItems(1))
+        f.Dispose()
+    End Sub
+
+    ' B8: a meal added through the meal list takes its meal type and the price typed in cents.
+    <Fact>
+    Public Sub Meals_AddListed()
+        Start()
+        SeedBanquet()
+        LODGE.My.MyProject.Forms.frmMeal = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmMeal
+        f.Show()
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmMealData)(Sub(w)
+                                                                            w.Combo1.SelectedItem = "Plate-In"
+                                                                            w.data(2).Text = "Fish"
+                                                                            w.data(3).Text = "9550"
+                                                                            w.cmdClose.PerformClick()
+                                                                        End Sub))
+            f.BtnAdd.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal(95.5D, CDec(TestDb.Scalar("select price from meal where description = 'Fish' and mealtype_no = 2")))
+        Assert.Equal(2, f.lv.ListItems.Count)
+        f.Dispose()
+    End Sub
+
+    ' B9: an extra-charge item added through the list is saved with its price.
+    <Fact>
+    Public Sub ExtraItems_AddListed()
+        Start()
+        LODGE.My.MyProject.Forms.frmOthers2 = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmOthers2
+        f.Show()
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.FoodData)(Sub(w)
+                                                                         w.data(1).Text = "Laundry"
+                                                                         w.data(2).Text = "3000"
+                                                                         w.BtnUpdate.PerformClick()
+                                                                     End Sub))
+            f.BtnAdd.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal(30D, CDec(TestDb.Scalar("select price from food where description = 'Laundry'")))
+        Assert.Equal("Laundry", f.lvF.ListItems(1).SubItems(1))
+        f.Dispose()
+    End Sub
+
+    ' B10: an extra charge to a room lands on the stay: a charge row and the stay's charge total.
+    <Fact>
+    Public Sub ExtraCharge_ToRoom_LandsOnStay()
+        Start()
+        SeedStay()
+        SeedBanquet()
+        Dim f = ChargesForm(False)
+        TakeItem(f, 0, "2", OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w) w.Command1.PerformClick()))
+        Assert.Equal(40D, CDec(TestDb.Scalar("select amount from charges where charge_no = 2 and room_trans_no = 1")))
+        Assert.Equal(190D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' Paid in cash, the order becomes a payment and the stay's charges stay as they were.
+    <Fact>
+    Public Sub ExtraCharge_Cash_IsPayment()
+        Start()
+        SeedStay()
+        SeedBanquet()
+        Dim f = ChargesForm(False)
+        TakeItem(f, 1, "1", OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w)
+                                                                      w.Option1.Checked = True
+                                                                      w.Command1.PerformClick()
+                                                                  End Sub))
+        Assert.Equal(45.5D, CDec(TestDb.Scalar("select total from payment where trans_code = 3")))
+        Assert.Equal(150D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' A walk-in has no stay: the order is charged for confirmation under a reference name.
+    <Fact>
+    Public Sub ExtraCharge_WalkIn_ChargedToReference()
+        Start()
+        SeedStay()
+        SeedBanquet()
+        Dim f = ChargesForm(True)
+        TakeItem(f, 0, "3", OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w)
+                                                                      Assert.True(w.Option3.Checked)
+                                                                      w.txtName.Text = "Mr Brown"
+                                                                      w.Command1.PerformClick()
+                                                                  End Sub))
+        Assert.Equal(60D, CDec(TestDb.Scalar("select amount from charges where reference_name = 'Mr Brown' and room_trans_no = 0")))
+    End Sub
+
+    ' A line voided before settling leaves the order and its total.
+    <Fact>
+    Public Sub ExtraCharge_VoidLine_LowersTotal()
+        Start()
+        SeedStay()
+        SeedBanquet()
+        Dim f = ChargesForm(False)
+        f.lv.Items(1).Selected = True
+        Using d As New OBDialogs(OBDialogs.Input("1"), OBDialogs.Answer("Yes", "another charge"))
+            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+            d.WaitAll()
+        End Using
+        f.lv.Items(0).Selected = True
+        Using d As New OBDialogs(
+            OBDialogs.Input("2"),
+            OBDialogs.Answer("No", "another charge"),
+            OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w)
+                                                      w.lvtran.Items.Cast(Of ListViewItem).First(Function(x) x.SubItems(1).Text = "2").Selected = True
+                                                      w.Command3.PerformClick()
+                                                      w.Command1.PerformClick()
+                                                  End Sub),
+            OBDialogs.Answer("Yes", "delete/void"))
+            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from restaurant_order_details where food_no = 2")))
+        Assert.Equal(40D, CDec(TestDb.Scalar("select total from restaurantorder where restaurant_trans_no = 2")))
+        Assert.Equal(190D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' B11: a bar order charged to the guest's room lands on the stay.
+    <Fact>
+    Public Sub BarOrder_ChargedToRoom()
+        Start()
+        SeedStay()
+        Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25, 12)")
+        LODGE.My.MyProject.Forms.frmBar = Nothing
+        LODGE.My.MyProject.Forms.Bar2 = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmBar
+        f.Show()
+        f.l.Items(0).Selected = True
+        OBDialogs.CallPrivate(f, "l_ClickEvent", f.l, EventArgs.Empty)
+        f.lv.Items(0).Selected = True
+        Using d As New OBDialogs(OBDialogs.Input("2"))
+            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+            d.WaitAll()
+        End Using
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.Bar2)(Sub(w)
+                                                                    w.Option2.Checked = True
+                                                                    w.Command1.PerformClick()
+                                                                End Sub))
+            f.Command1.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(50D, CDec(TestDb.Scalar("select amount from charges where trans_code = 4")))
+        Assert.Equal(200D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' B12: a pool order paid in cash is a payment.
+    <Fact>
+    Public Sub PoolOrder_PaidCash()
+        Start()
+        SeedStay()
+        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        LODGE.My.MyProject.Forms.frmPool = Nothing
+        LODGE.My.MyProject.Forms.Pool2 = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmPool
+        f.Show()
+        f.cboGuestType.SelectedIndex = 1
+        f.lv.Items(0).Selected = True
+        Using d As New OBDialogs(OBDialogs.Input("2"))
+            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+            d.WaitAll()
+        End Using
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.Pool2)(Sub(w) w.Command1.PerformClick()))
+            f.Command1.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(70D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
+    End Sub
+
+End Class

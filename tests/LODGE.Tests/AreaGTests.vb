@@ -1,0 +1,729 @@
+' Area G (configuration): each job through the forms' own handlers, as a user drives them (fields set,
+' buttons clicked), against the test database; then the rules the jobs rest on.
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LODGE
+
+''' <summary>
+''' Works the modal forms a step opens, as a user would: a form with a step for its type gets that
+''' step once (run after the timer tick, so a step may open the next modal form), any other modal
+''' form (message boxes, the report viewer) is answered with one result and its text kept.
+''' </summary>
+Friend Class GDriver
+    Implements IDisposable
+    Private WithEvents Tick As New Timer With {.Interval = 50}
+    Private ReadOnly Answer As DialogResult
+    Private ReadOnly Steps As New Dictionary(Of Type, Action(Of Form))
+    Private ReadOnly Done As New HashSet(Of Form)
+    Public ReadOnly Said As New List(Of String)
+    Private ReadOnly Failures As New List(Of Exception)
+
+    Public Sub New(ByVal answer As DialogResult)
+        Me.Answer = answer
+        Tick.Start()
+    End Sub
+
+    Public Sub [On](Of T As Form)(ByVal work As Action(Of T))
+        Steps(GetType(T)) = Sub(f) work(CType(f, T))
+    End Sub
+
+    Private Sub Work(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse Done.Contains(f) Then Continue For
+            If Steps.ContainsKey(f.GetType()) Then
+                Done.Add(f)
+                AddHandler f.VisibleChanged, Sub(o, a) If Not CType(o, Form).Visible Then Done.Remove(CType(o, Form))
+                Dim form = f
+                f.BeginInvoke(Sub()
+                                  Try
+                                      Steps(form.GetType())(form)
+                                      If Not form.IsDisposed AndAlso form.Visible Then Throw New InvalidOperationException(form.Text & " stayed open after its step")
+                                  Catch ex As Exception
+                                      Failures.Add(ex)
+                                      form.Dispose()
+                                  End Try
+                              End Sub)
+            Else
+                Dim text = f.Text
+                For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                    If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
+                Next
+                Said.Add(text)
+                f.DialogResult = Answer
+            End If
+        Next
+    End Sub
+
+    Public Function SaidAny(ByVal part As String) As Boolean
+        Return Said.Any(Function(s) s.Contains(part))
+    End Function
+
+    ''' <summary>
+    ''' Closes what the test left open (so the next test gets fresh default forms); a step that failed
+    ''' fails the test here (its form was closed so the test could go on).
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Tick.Stop()
+        Tick.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        If Failures.Count > 0 Then Throw New AggregateException(Failures)
+    End Sub
+End Class
+
+Friend Module GData
+    ''' <summary>A room type; returns its typeID.</summary>
+    Public Function RoomType(ByVal code As String, ByVal desc As String) As Integer
+        Cnn.Execute("insert into room_type (typeCode, typeDesc) values ('" & code & "', '" & desc & "')")
+        Return CInt(TestDb.Scalar("select max(typeID) from room_type"))
+    End Function
+
+    ''' <summary>An allocated account (credit, sale); returns its ID.</summary>
+    Public Function Account(ByVal desc As String, Optional ByVal fixCost As Decimal = 0) As Integer
+        Cnn.Execute("insert into allocated_acc (allocated_accDesc, allocated_accType, allocated_accSale, allocated_accFixCost) values ('" & desc & "', 1, 1, " & fixCost & ")")
+        Return CInt(TestDb.Scalar("select max(allocated_accID) from allocated_acc"))
+    End Function
+
+    ''' <summary>A double click on a list row.</summary>
+    Public Sub DoubleClickRow(ByVal list As ListView, ByVal text As String)
+        For Each row As ListViewItem In list.Items
+            row.Selected = (row.Text = text)
+        Next
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' A click on a button: its Click event, as a user's click raises it. (Mono leaves a form that a
+    ''' modal dialog disabled still disabled when that dialog ends by Dispose, so PerformClick, which
+    ''' skips disabled buttons, would do nothing there.)
+    ''' </summary>
+    Public Sub Click(ByVal b As Button)
+        If b.CanFocus Then b.Focus()
+        GetType(Button).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A key typed into a control.</summary>
+    Public Sub Press(ByVal c As Control, ByVal key As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
+    End Sub
+
+    ''' <summary>The builder dialog of one price cell: picks the account, gives its price, exits.</summary>
+    Public Sub BuildPrice(ByVal d As GDriver, ByVal account As String, ByVal price As String)
+        d.On(Of frmRoomRateAccAlloc)(Sub(f)
+                                         Click(f.BtnAdd)
+                                         Click(f.BtnClose)
+                                     End Sub)
+        d.On(Of frmAccAlloc)(Sub(f) DoubleClickRow(f.lv, account))
+        d.On(Of frmAccAllocDataSelect)(Sub(f)
+                                           f.txtFCost.Text = price
+                                           Click(f.cmdClose)
+                                       End Sub)
+    End Sub
+
+    ''' <summary>The program's default form instances (My.Forms).</summary>
+    Public ReadOnly Property Forms() As LODGE.My.MyProject.MyForms
+        Get
+            Return LODGE.My.MyProject.Forms
+        End Get
+    End Property
+End Module
+
+<Collection("Program")>
+Public Class AreaGTests
+
+    ' ---- G1 rooms ---------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Room_IsAddedWithItsTypeAndHousekeeping_AndEditedInPlace()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Using d As New GDriver(DialogResult.OK)
+            Forms.frmRoom.Show()
+            Forms.frmRoom.mowd = "add"
+            Dim f = Forms.frmRoomData
+            f.Show()
+            f.Text1.Text = "101"
+            f.Combo1.SelectedValue = typeID
+            f.txtMaxAdult.Text = "2"
+            f.cmbHKType.SelectedIndex = 1
+            Click(f.cmdClose)
+            Assert.Equal(typeID, Count("select typeID from room where room_no = '101'"))
+            Assert.Equal(2, Count("select maxAdult from room where room_no = '101'"))
+            Assert.Equal(1, Count("select HKType from room where room_no = '101'"))
+            Assert.Equal("101", Forms.frmRoom.LV.Items(0).Text)
+
+            Forms.frmRoom.mowd = "edit"
+            Dim g = Forms.frmRoomData
+            g.data(0).Text = "101"
+            g.fillType()
+            g.Show()
+            Assert.Equal("Double Room", g.Combo1.Text)
+            Assert.Equal("Per Night", g.cmbHKType.Text)
+            g.txtMaxAdult.Text = "3"
+            Click(g.cmdClose)
+            Assert.Equal(3, Count("select maxAdult from room where room_no = '101'"))
+            Assert.Equal(1, Count("select HKType from room where room_no = '101'"))
+            Forms.frmRoom.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Room_NumberInUseIsRefused()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Cnn.Execute("insert into room (room_no, typeID, maxAdult) values ('101', " & typeID & ", 2)")
+        Using d As New GDriver(DialogResult.OK)
+            Forms.frmRoom.Show()
+            Forms.frmRoom.mowd = "add"
+            Dim f = Forms.frmRoomData
+            f.Show()
+            f.Text1.Text = "101"
+            f.txtMaxAdult.Text = "4"
+            Click(f.cmdClose)
+            Assert.True(d.SaidAny("Already Exist"))
+            Assert.Equal(2, Count("select maxAdult from room where room_no = '101'"))
+            f.Dispose()
+            Forms.frmRoom.Dispose()
+        End Using
+    End Sub
+
+    ' ---- G2 room types ----------------------------------------------------------------------
+
+    <Fact>
+    Public Sub RoomType_IsAddedAndAnEditKeepsItsDisabledFlag()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New frmRoomCatData
+            f.blnAdd = True
+            f.Show()
+            f._data_1.Text = "DBL"
+            f._data_2.Text = "Double Room"
+            f.chkDisabled.Checked = True
+            Click(f.cmdClose)
+            Dim typeID = TestDb.Scalar("select typeID from room_type where typeCode = 'DBL'")
+            Assert.Equal("Double Room", TestDb.Scalar("select typeDesc from room_type where typeID = " & typeID))
+
+            Dim g As New frmRoomCatData
+            g.lngRoomCatID = typeID
+            g.Show()
+            Assert.True(g.chkDisabled.Checked)
+            g._data_2.Text = "Double"
+            Click(g.cmdClose)
+            Assert.Equal("Double", TestDb.Scalar("select typeDesc from room_type where typeID = " & typeID))
+            Assert.True(CBool(TestDb.Scalar("select type_disbaled from room_type where typeID = " & typeID)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoomType_WithoutACodeIsRefused()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New frmRoomCatData
+            f.blnAdd = True
+            f.Show()
+            f._data_2.Text = "Double Room"
+            Click(f.cmdClose)
+            Assert.True(d.SaidAny("Please enter the Type Code"))
+            Assert.Equal(0, Count("select count(*) from room_type"))
+        End Using
+    End Sub
+
+    ' ---- G3/G4 rates and their builder prices -----------------------------------------------
+
+    ''' <summary>The rate editor opened by "Add" on the rate list, with a description and a type.</summary>
+    Private Function NewRate(ByVal typeID As Integer, ByVal desc As String) As frmRoomRateData
+        Forms.frmRoomRate.Show()
+        Dim f = Forms.frmRoomRateData
+        f.blnAdd = True
+        f.Loading = True
+        f.Show()
+        f.TxtDesctiption.Text = desc
+        f.ComboRoomType.SelectedValue = typeID
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Rate_IsSavedWithItsBuilderPricesFlagsAndDays()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Account("Room Charge")
+        Using d As New GDriver(DialogResult.Yes)
+            Dim f = NewRate(typeID, "Standard")
+            Dim rateID = CInt(f._data_3.Text)
+            BuildPrice(d, "Room Charge", "100.00")
+            Click(f.cmdWD1Ad)
+            Assert.Equal("100.00", f.txtWD1Ad.Text)
+            Click(f.cmdApplyAll)
+            f.chkDefaultRate.Checked = True
+            f.ChkIsRoomWiseRate.Checked = True
+            f.txtChargTLevy.Text = "5.00"
+            f.chkSat.Checked = False
+            Click(f.cmdClose)
+
+            Assert.Equal(typeID, Count("select typeID from room_rate where rateID = " & rateID))
+            Assert.Equal("Standard", TestDb.Scalar("select rateDesc from room_rate where rateID = " & rateID))
+            Assert.True(CBool(TestDb.Scalar("select rateDefault from room_rate where rateID = " & rateID)))
+            Assert.True(CBool(TestDb.Scalar("select IsRoomWiseRate from room_rate where rateID = " & rateID)))
+            Assert.Equal(5D, CDec(TestDb.Scalar("select rate_ChargeTourLevy from room_rate where rateID = " & rateID)))
+            Assert.False(CBool(TestDb.Scalar("select rateAvailToUseSat from room_rate where rateID = " & rateID)))
+            Assert.True(CBool(TestDb.Scalar("select rateAvailToUseSun from room_rate where rateID = " & rateID)))
+            Assert.Equal(100D, CDec(TestDb.Scalar("select rateWEnd4Adult from room_rate where rateID = " & rateID)))
+            ' One row per price cell: weekday/weekend x 1-4 adults, extra adult, extra child.
+            Assert.Equal(12, Count("select count(*) from rate_builder where rateBuilderRateID = " & rateID & " and rateBuilderAllocatedAccPrice = 100"))
+            Assert.Equal("Standard", Forms.frmRoomRate.lv.ListItems(1).SubItems(1))
+
+            ' The next "Add" makes a new rate rather than editing this one.
+            Dim g = NewRate(typeID, "Weekly")
+            Assert.NotEqual(rateID, CInt(g._data_3.Text))
+            Assert.Equal(2, Count("select count(*) from room_rate"))
+            Click(g.cmdExit)
+            Assert.Equal(1, Count("select count(*) from room_rate"))
+            Forms.frmRoomRate.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rate_WithoutADescriptionIsRefused_AndUndoRemovesTheNewRate()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Using d As New GDriver(DialogResult.OK)
+            Dim f = NewRate(typeID, "")
+            Click(f.cmdClose)
+            Assert.True(d.SaidAny("Please enter the room rate description"))
+            Assert.Equal(1, Count("select count(*) from room_rate"))
+            Click(f.cmdExit)
+            Assert.Equal(0, Count("select count(*) from room_rate"))
+            Forms.frmRoomRate.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rate_OverlappingAnotherRateOfTheTypeIsRefused()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Cnn.Execute("insert into room_rate (typeID, rateDesc, rateFromDate, rateToDate, rateWDay1Adult) values (" & typeID & ", 'Season', '" & Today.AddDays(10) & "', '" & Today.AddDays(40) & "', 90)")
+        Using d As New GDriver(DialogResult.Yes)
+            Dim f = NewRate(typeID, "Standard")
+            Dim rateID = CInt(f._data_3.Text)
+            f.dtFrom.Value = Today
+            f.dtTo.Value = Today.AddDays(20)
+            Click(f.cmdClose)
+            Assert.True(d.SaidAny("Conflict Detected for Rate Period"))
+            Assert.Equal(0, Count("select typeID from room_rate where rateID = " & rateID))
+            Click(f.cmdExit)
+            Forms.frmRoomRate.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Builder_RefusesAnAccountTwiceInACell_AndKeepsAFixedCostPrice()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Account("Breakfast", 25)
+        Cnn.Execute("insert into room_rate (typeID, rateDesc) values (" & typeID & ", 'Standard')")
+        Dim rateID = Count("select max(rateID) from room_rate")
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmAccAlloc)(Sub(a) DoubleClickRow(a.lv, "Breakfast"))
+            d.On(Of frmAccAllocDataSelect)(Sub(s)
+                                               Assert.True(s.txtFCost.ReadOnly)
+                                               Click(s.cmdClose)
+                                           End Sub)
+            Dim f = Forms.frmRoomRateAccAlloc
+            f.fill(rateID, 1, 0, 2)
+            f.Show()
+            Click(f.BtnAdd)
+            Assert.Equal(25D, CDec(TestDb.Scalar("select rateBuilderAllocatedAccPrice from rate_builder where rateBuilderRateID = " & rateID & " and rateBuilderWType = 1 and rateBuilderAType = 0 and rateBuilderAdults = 2")))
+            Assert.Equal("25.00", f.lblTotal.Text)
+            d.On(Of frmAccAlloc)(Sub(a) DoubleClickRow(a.lv, "Breakfast"))
+            Click(f.BtnAdd)
+            Assert.True(d.SaidAny("This Account is already allocated!"))
+            Assert.Equal(1, Count("select count(*) from rate_builder"))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Builder_ACellLeftWithoutAccountsShowsZero()
+        TestDb.Reset()
+        Dim typeID = RoomType("DBL", "Double Room")
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmRoomRateAccAlloc)(Sub(a) Click(a.BtnClose))
+            Dim f = NewRate(typeID, "Standard")
+            Click(f.cmdWD2Ad)
+            Assert.Equal("0.00", f.txtWD2Ad.Text)
+        End Using
+    End Sub
+
+    ' ---- G5 allocated accounts --------------------------------------------------------------
+
+    <Fact>
+    Public Sub Account_IsAdded_AndADuplicateDescriptionIsRefused()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            Forms.frmAccAlloc.Show()
+            Forms.frmAccAlloc.mowd = "add"
+            Dim f = Forms.frmAccAllocData
+            f.Show()
+            f.Text1.Text = "Room Charge"
+            f.optCredit.Checked = True
+            f.chkSale.Checked = True
+            f.txtFCost.Text = "12.50"
+            Click(f.cmdClose)
+            Assert.Equal(1, Count("select allocated_accType from allocated_acc where allocated_accDesc = 'Room Charge'"))
+            Assert.True(CBool(TestDb.Scalar("select allocated_accSale from allocated_acc where allocated_accDesc = 'Room Charge'")))
+            Assert.Equal(12.5D, CDec(TestDb.Scalar("select allocated_accFixCost from allocated_acc where allocated_accDesc = 'Room Charge'")))
+            Assert.Equal("Room Charge", Forms.frmAccAlloc.lv.ListItems(1).Text)
+
+            Dim g = Forms.frmAccAllocData
+            g.Show()
+            g.Text1.Text = "Room Charge"
+            Click(g.cmdClose)
+            Assert.True(d.SaidAny("Already Exist"))
+            Assert.Equal(1, Count("select count(*) from allocated_acc"))
+            g.Dispose()
+            Forms.frmAccAlloc.Dispose()
+        End Using
+    End Sub
+
+    ' ---- G6/G7 users and permissions --------------------------------------------------------
+
+    ''' <summary>The user editor opened by "New" on the user list, filled in.</summary>
+    Private Function NewUser(ByVal name As String, ByVal password As String, ByVal confirm As String) As frmUserPasswordsAE
+        Forms.frmUserPasswords.Show()
+        Dim f = Forms.frmUserPasswordsAE
+        f.blnAdd = True
+        f.Show()
+        f.txtUserName.Text = name
+        f.txtFirstName.Text = "Mary"
+        f.txtLastName.Text = "Jones"
+        f.txtPassword.Text = password
+        f.txtconfirmPassword.Text = confirm
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub User_IsAddedBesideTheOneActiveUser_WithoutTouchingTheSessionRights()
+        TestDb.Reset()
+        LODGE.UserID = 2
+        blnuserSupervisor = True
+        blnUser_Night_Audit = True
+        Using d As New GDriver(DialogResult.OK)
+            Click(NewUser("mary", "secret", "secret").cmdSaveUser)
+            Assert.Equal("secret", TestDb.Scalar("select user_password from user_login where user_name = 'mary'"))
+            Assert.Equal(3, Count("select user_id from user_login where user_name = 'mary'"))
+            Assert.False(CBool(TestDb.Scalar("select Disabled from user_login where user_name = 'mary'")))
+            Assert.False(CBool(TestDb.Scalar("select Supervisor from user_login where user_name = 'mary'")))
+            Assert.True(blnuserSupervisor)
+            Assert.True(blnUser_Night_Audit)
+            Assert.Contains(Forms.frmUserPasswords.lvwUserPasswords.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = "mary")
+            Forms.frmUserPasswords.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub User_WithUnmatchedPasswordsIsRefused_AndTheLastActiveUserStaysEnabled()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            Dim f = NewUser("mary", "secret", "secrets")
+            Click(f.cmdSaveUser)
+            Assert.True(d.SaidAny("Your passwords do not match."))
+            Assert.Equal(0, Count("select count(*) from user_login where user_name = 'mary'"))
+            f.Dispose()
+
+            Dim g = Forms.frmUserPasswordsAE
+            g.blnAdd = False
+            g.UserID = 2
+            g.Show()
+            g.Check1.Checked = True
+            Click(g.cmdSaveUser)
+            Assert.False(CBool(TestDb.Scalar("select Disabled from user_login where user_id = 2")))
+            Forms.frmUserPasswords.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Permissions_TickedUnderCheckedInAreStoredAsTheCheckedInMask()
+        TestDb.Reset()
+        Cnn.Execute("update user_login set CheckedInReservationsSecuritBit = 0, UnconfirmedReservationsSecuritBit = 1 where user_id = 2")
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmPermissions)(Sub(p)
+                                        Assert.Equal(6, p.lstMenuItems.Items.Count)
+                                        Assert.Equal(0, p.lstMenuItems.CheckedItems.Count)
+                                        p.lstMenuItems.SetItemChecked(0, True)
+                                        p.lstMenuItems.SetItemChecked(1, True)
+                                        Click(p.cmdSave)
+                                    End Sub)
+            Forms.frmUserPasswords.Show()
+            Dim f = Forms.frmUserPasswordsAE
+            f.blnAdd = False
+            f.UserID = 2
+            f.Show()
+            Click(f.cmdCheckedIn)
+            ' The first two by name: "Check In Info" (32) and "Checkout" (4).
+            Assert.Equal(36, Count("select CheckedInReservationsSecuritBit from user_login where user_id = 2"))
+            Assert.Equal(1, Count("select UnconfirmedReservationsSecuritBit from user_login where user_id = 2"))
+            f.Dispose()
+            Forms.frmUserPasswords.Dispose()
+        End Using
+    End Sub
+
+    ' ---- G8/G9/G10 company ------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Company_DetailsAndCompulsoryFieldsAreSaved()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmCompul)(Sub(c)
+                                   For i = 0 To c.lstFilter.Items.Count - 1
+                                       c.lstFilter.SetItemChecked(i, CStr(c.lstFilter.Items(i)) <> "email")
+                                   Next
+                                   Click(c.BtnUpdate)
+                               End Sub)
+            Dim f As New frmCompany
+            f.Show()
+            Assert.Equal("My Lodge", f.txtName.Text)
+            Assert.True(f.txtName.ReadOnly)
+            f.txtTelephone.Text = "021 555 1234"
+            f.txtDepositPercent.Text = "30"
+            f.txtCOCutOff.Text = "1100"
+            f.chkTourLevy.Checked = True
+            Click(f.cmdCompul)
+            Click(f.cmdUpdate)
+            Assert.Equal("021 555 1234", TestDb.Scalar("select Company_Telephone from company"))
+            Assert.Equal(30D, CDec(TestDb.Scalar("select Company_DepositPercent from company")))
+            Assert.Equal("1100", TestDb.Scalar("select Company_CO_CutOff from company"))
+            Assert.True(CBool(TestDb.Scalar("select Company_ChargeTourLevy from company")))
+            Assert.Equal(",email,", TestDb.Scalar("select Company_Compul from company"))
+            Assert.Equal("My Lodge", TestDb.Scalar("select Company_Name from company"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Company_ATimeNotWrittenAsHHMMIsRefused()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New frmCompany
+            f.Show()
+            f.txtTelephone.Text = "021 555 1234"
+            f.txtNightAudit.Text = "25:00"
+            Click(f.cmdUpdate)
+            Assert.True(d.SaidAny("HHMM"))
+            Assert.Equal("", TestDb.Scalar("select Company_Telephone from company"))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompulsoryFields_AllTickedMakesEveryFieldCompulsoryAgain()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmCompul)(Sub(c)
+                                   Assert.False(c.lstFilter.GetItemChecked(c.lstFilter.Items.IndexOf("email")))
+                                   For i = 0 To c.lstFilter.Items.Count - 1
+                                       c.lstFilter.SetItemChecked(i, True)
+                                   Next
+                                   Click(c.BtnUpdate)
+                               End Sub)
+            Dim compul = ",email,tax_no,"
+            Forms.frmCompul.getCompul(1, compul)
+            Assert.Equal(",", compul)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameIsNotStoredWithoutTheLicenceService()
+        TestDb.Reset()
+        Dim key = "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\LODGE\"
+        Using k = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\LODGE")
+            k.DeleteValue("NewCompanyName4LODGE", False)
+        End Using
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of FrmChangeCompanyName)(Sub(f)
+                                              f.TxtCompanyName.Text = "Sea'view"
+                                              Click(f.cmdOK)
+                                              Assert.Equal("Seaview", f.TxtCompanyName.Text)
+                                              f.TxtCompanyName.Text = " "
+                                              Click(f.cmdOK)
+                                              f.TxtCompanyName.Text = "Seaview Lodge"
+                                              Click(f.cmdOK)
+                                              If Not f.IsDisposed Then Click(f.cmdCancel)
+                                          End Sub)
+            Dim c As New frmCompany
+            c.Show()
+            Click(c.cmdChangeCompanyName)
+            Assert.True(d.SaidAny("Apostrophe is not allowed."))
+            Assert.True(d.SaidAny("Please provide the company name!"))
+            Assert.Null(Microsoft.Win32.Registry.GetValue(key, "NewCompanyName4LODGE", Nothing))
+            Assert.Equal("My Lodge", TestDb.Scalar("select Company_Name from company"))
+            c.Dispose()
+        End Using
+    End Sub
+
+    ' ---- G14 employees ----------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Employee_IsAddedFromTheStaffList_AndANamelessOneIsRefused()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmEmpData)(Sub(e)
+                                    e.data(1).Text = "Peter Pan"
+                                    e.data(2).Text = "1 Main Road"
+                                    e.data(3).Text = "0215551234"
+                                    e.data(4).Text = "Porter"
+                                    e.data(5).Text = "peter"
+                                    e.data(6).Text = "pw"
+                                    Click(e.BtnUpdate)
+                                End Sub)
+            Dim f = Forms.FrmStaffData
+            f.Show()
+            Click(f.BtnAdd)
+            Assert.Equal("Peter Pan", TestDb.Scalar("select name from user_employee where user_name = 'peter'"))
+            Assert.Equal("Porter", TestDb.Scalar("select position from user_employee where user_name = 'peter'"))
+            Assert.Equal("Peter Pan", f.LV.Items(0).SubItems(1).Text)
+
+            d.On(Of frmEmpData)(Sub(e)
+                                    e.data(1).Text = ""
+                                    Click(e.BtnUpdate)
+                                    Click(e.BtnExit)
+                                End Sub)
+            Click(f.BtnAdd)
+            Assert.True(d.SaidAny("Please enter your name..."))
+            Assert.Equal(1, Count("select count(*) from user_employee"))
+            f.Dispose()
+        End Using
+    End Sub
+
+    ' ---- G15 configuration ------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Configuration_IsWrittenToTheServerKey()
+        TestDb.Reset()
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server").Close()
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New SetupDB
+            f.Show()
+            f.txtTillFont.Text = "Courier"
+            f.chkMultipleCheckinforaGuest.Checked = True
+            f.chkPrinter(2).Checked = True
+            Click(f.BtnUpdate)
+        End Using
+        Using k = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\4Lodge\server")
+            Assert.Equal("Courier", k.GetValue("printerPOSfontName"))
+            Assert.Equal("1", k.GetValue("MultipleCheckinforaGuest"))
+            Assert.Equal("4", k.GetValue("A4type"))
+        End Using
+    End Sub
+
+    ' ---- G17 initialise ---------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Initialise_WipesTheTransactionsAfterTheDaysCode_AndRefusesAWrongOne()
+        TestDb.Reset()
+        Cnn.Execute("insert into room_reservation (guest_id, room_no, status) values (1, '101', 'Not Confirmed')")
+        Cnn.Execute("insert into room_transaction (guest_id, room_no) values (1, '101')")
+        Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" & Today.AddDays(1) & "', 1)")
+        Cnn.Execute("update company set Company_DeclarationID = 9")
+        Using d As New GDriver(DialogResult.Yes)
+            Dim f As New frminitialize
+            f.Show()
+            f.txtPassword.Text = "00##00"
+            Press(f.txtPassword, ChrW(13))
+            Assert.True(d.SaidAny("Incorrect password"))
+            Assert.False(f.cmdBegin.Enabled)
+
+            f.txtPassword.Text = Today.ToString("dd") & "##" & Today.ToString("MM")
+            Press(f.txtPassword, ChrW(13))
+            Assert.True(f.cmdBegin.Enabled)
+            Click(f.cmdBegin)
+            Assert.Equal(0, Count("select count(*) from room_reservation"))
+            Assert.Equal(0, Count("select count(*) from room_transaction"))
+            Assert.Equal(1, Count("select count(*) from night_audit"))
+            Assert.Equal(Today, CDate(TestDb.Scalar("select night_audit_Date from night_audit")))
+            Assert.Equal(1, Count("select Company_DeclarationID from company"))
+            Assert.Equal("Complete...", f.lblDisplay.Text)
+            f.Dispose()
+        End Using
+    End Sub
+
+    ' ---- G18 checkout date of a reservation or stay -----------------------------------------
+
+    ''' <summary>A reservation of room 101 for guest 1, two adults, from arrival to departure.</summary>
+    Private Function Reservation(ByVal arrival As Date, ByVal departure As Date) As Integer
+        Cnn.Execute("insert into room_reservation (guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status, room_adults, room_childs, inv_guest_id) values (1, '101', '" & Today & "', '" & arrival & "', '" & departure & "', 'Not Confirmed', 2, 0, 1)")
+        Return Count("select max(room_res_no) from room_reservation")
+    End Function
+
+    <Fact>
+    Public Sub CheckoutDate_ExtendingAReservationPricesTheAddedNight()
+        Seed()
+        Dim fri = NextFriday()
+        Dim resNo = Reservation(fri, fri.AddDays(2))
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New frmViewArchive
+            f.Show()
+            f.SSTab1.SelectedIndex = 0
+            ClickRow(f.ll, CStr(resNo))
+            Assert.Equal(CStr(fri.AddDays(2)), f.datelbl.Text)
+            f.DTPicker2.Value = fri.AddDays(3)
+            Click(f.Command3)
+            Assert.True(d.SaidAny("Checkout Date in reservation Updated!"))
+            Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
+            ' The added night is the Sunday: the weekend price of two adults.
+            Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))
+            Assert.Equal(RateID, Count("select rateID from room_reservation_rate where room_res_no = " & resNo))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckoutDate_ShorteningAReservationDropsTheLaterNights_AndAClashIsRefused()
+        Seed()
+        Dim fri = NextFriday()
+        Dim resNo = Reservation(fri, fri.AddDays(3))
+        Reservation(fri.AddDays(4), fri.AddDays(6))
+        For i = 0 To 2
+            Cnn.Execute("insert into room_reservation_night_audit (room_res_no, room_no, rateID, room_night_audit_date, room_night_audit_total) values (" & resNo & ", '101', " & RateID & ", '" & fri.AddDays(i) & "', 100)")
+        Next
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New frmViewArchive
+            f.Show()
+            f.SSTab1.SelectedIndex = 0
+            ClickRow(f.ll, CStr(resNo))
+            f.DTPicker2.Value = fri.AddDays(5)
+            Click(f.Command3)
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
+
+            ClickRow(f.ll, CStr(resNo))
+            f.DTPicker2.Value = fri.AddDays(1)
+            Click(f.Command3)
+            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
+            Assert.Equal(1, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CheckoutDate_ExtendingAStayPricesTheAddedNight()
+        Seed()
+        Dim fri = NextFriday()
+        Dim resNo = Reservation(fri.AddDays(-3), fri)
+        Cnn.Execute("update room_reservation set status = 'CHECKED-IN' where room_res_no = " & resNo)
+        Cnn.Execute("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, room_adults, room_childs, room_res_no) values (" & resNo & ", '" & fri.AddDays(-3) & "', 1, '101', '" & fri & "', 2, 0, " & resNo & ")")
+        Cnn.Execute("insert into archive (room_trans_no, guest_id, room_no, checkout_date) values (" & resNo & ", 1, '101', '" & fri & "')")
+        Using d As New GDriver(DialogResult.OK)
+            Dim f As New frmViewArchive
+            f.Show()
+            ClickRow(f.l, CStr(resNo))
+            f.DTPicker1.Value = fri.AddDays(1)
+            Click(f.Command1)
+            Assert.True(d.SaidAny("Checkout Date in transaction Updated!"))
+            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & resNo)))
+            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select checkout_date from archive where room_trans_no = " & resNo)))
+            ' The added night is the Friday: the weekday price of two adults.
+            Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
+            f.Dispose()
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,606 @@
+' Area O: check-out, tendering, deposits, room transfer, payouts and bills (JOBS O1-O11), through the
+' program's own forms against the test database. The program's modal windows (message boxes, the
+' tender pads, the report viewer) are answered by OBDialogs, in the order the program opens them.
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>
+''' Answers the modal windows the program opens while a test drives a form: each step is offered the
+''' window on top and returns True when it has dealt with it (its action runs after the tick, from
+''' the message loop). A window no step takes is closed and named in Unexpected.
+''' </summary>
+Friend Class OBDialogs
+    Implements IDisposable
+
+    Private ReadOnly mSteps As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly mSeen As New HashSet(Of Form)
+    Private mTop As Form
+    Private mTopSince As Date
+    Private WithEvents mTimer As New Timer With {.Interval = 100}
+    Public ReadOnly Unexpected As New List(Of String)
+    Public ReadOnly Messages As New List(Of String)
+
+    Public Sub New(ByVal ParamArray steps() As Func(Of Form, Boolean))
+        For Each s In steps
+            mSteps.Enqueue(s)
+        Next
+        mTimer.Start()
+    End Sub
+
+    Public ReadOnly Property Left As Integer
+        Get
+            Return mSteps.Count
+        End Get
+    End Property
+
+    Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
+        Dim top As Form = Nothing
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If f.Visible AndAlso f.Modal Then top = f
+        Next
+        If top IsNot mTop Then
+            mTop = top
+            mTopSince = Now
+        End If
+        If top Is Nothing Then Exit Sub
+        If mSeen.Contains(top) Then
+            ' A window already dealt with that stays on top: the test has lost its way.
+            If (Now - mTopSince).TotalSeconds > 5 Then
+                Unexpected.Add(top.GetType().Name & " left open: " & If(Text(top), top.Text))
+                mTopSince = Now
+                top.BeginInvoke(New MethodInvoker(AddressOf top.Close))
+            End If
+            Exit Sub
+        End If
+        mSeen.Add(top)
+        AddHandler top.VisibleChanged, AddressOf Hidden
+        Dim msg As String = Text(top)
+        If msg IsNot Nothing Then Messages.Add(msg)
+        If mSteps.Count > 0 AndAlso mSteps.Peek()(top) Then
+            mSteps.Dequeue()
+        Else
+            Unexpected.Add(top.GetType().Name & ": " & If(msg, top.Text))
+            top.BeginInvoke(New MethodInvoker(AddressOf top.Close))
+        End If
+    End Sub
+
+    Private Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
+        Dim f = DirectCast(sender, Form)
+        If f.Visible Then Exit Sub
+        RemoveHandler f.VisibleChanged, AddressOf Hidden
+        mSeen.Remove(f)
+    End Sub
+
+    ''' <summary>The text of a message box, else Nothing.</summary>
+    Public Shared Function Text(ByVal f As Form) As String
+        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        If fi Is Nothing Then Return Nothing
+        Return CStr(fi.GetValue(f))
+    End Function
+
+    ''' <summary>A message box (or input box): clicks the button with that caption, when its text holds containing.</summary>
+    Public Shared Function Answer(ByVal caption As String, Optional ByVal containing As String = "") As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = caption)
+                   If b Is Nothing Then Return False
+                   If containing <> "" AndAlso Not (Text(f) & "").Contains(containing) Then Return False
+                   f.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>An input box: types the value and clicks OK.</summary>
+    Public Shared Function Input(ByVal value As String) As Func(Of Form, Boolean)
+        Return Function(f)
+                   Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
+                   Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK")
+                   If t Is Nothing OrElse b Is Nothing Then Return False
+                   f.BeginInvoke(New MethodInvoker(Sub()
+                                                       t.Text = value
+                                                       b.PerformClick()
+                                                   End Sub))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' A window of the program: runs the action on it. A step that is done with the report viewer
+    ''' disposes it, so the next report opens a new viewer (a closed one shown again is not told
+    ''' apart reliably).
+    ''' </summary>
+    Public Shared Function Window(Of T As Form)(ByVal action As Action(Of T)) As Func(Of Form, Boolean)
+        Return Function(f)
+                   If Not TypeOf f Is T Then Return False
+                   f.BeginInvoke(New MethodInvoker(Sub() action(DirectCast(f, T))))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>Calls a private member of a form (a handler the designer wires).</summary>
+    Public Shared Function CallPrivate(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
+    End Function
+
+    ''' <summary>
+    ''' On a tender pad (frmSplitTender, frmSplitTenderDep, frmSplitTenderBanq): types the amounts in
+    ''' cents into cash, then credit (Nothing skips one), and presses the finish button.
+    ''' </summary>
+    Public Shared Sub Tender(ByVal pad As Form, ByVal cashCents As String, Optional ByVal creditCents As String = Nothing)
+        Dim action = DirectCast(pad.Controls.Find("txtAction", True)(0), TextBox)
+        If cashCents IsNot Nothing Then action.Text = cashCents
+        If creditCents IsNot Nothing Then
+            CallPrivate(pad, "lblCredit_Click", pad, EventArgs.Empty)
+            action.Text = creditCents
+        End If
+        Dim finish = pad.Controls.Find("cmdCheckout", True)
+        If finish.Length = 0 Then finish = pad.Controls.Find("cmdDeposit", True)
+        DirectCast(finish(0), Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Runs the message loop until every step is used (or the time is up). A dialog that disposes
+    ''' itself in its own handler (Me.Dispose(), as the program's dialogs close) leaves the other
+    ''' windows disabled under Mono's Windows Forms; they are enabled again here, as on Windows.
+    ''' </summary>
+    Public Sub WaitAll(Optional ByVal seconds As Integer = 20)
+        Dim until = Now.AddSeconds(seconds)
+        Do While mSteps.Count > 0 AndAlso Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Modal Then f.Enabled = True
+        Next
+    End Sub
+
+    ''' <summary>Fails, naming them, if windows no step took were opened.</summary>
+    Public Sub AssertNone()
+        Assert.True(Unexpected.Count = 0, String.Join(" | ", Unexpected))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Stop()
+        mTimer.Dispose()
+    End Sub
+End Class
+
+''' <summary>
+''' Data the tests of areas O and B start from, written straight into the test database.
+''' </summary>
+Friend Module OBData
+    ''' <summary>
+    ''' A fresh test database and a user logged on, with the main window open as the program has it while its other
+    ''' windows are used (dialogs are owned by it; it loads once, what it pops up is closed).
+    ''' </summary>
+    Public Sub Start()
+        ' Windows an earlier test left open are closed, as a user would have closed them.
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not TypeOf f Is LODGE.frmMain Then f.Dispose()
+        Next
+        TestDb.Reset()
+        ' Who is logged on, as the login leaves it.
+        LODGE.userLogin = "admin"
+        Dim main = LODGE.My.MyProject.Forms.frmMain
+        If Not main.Visible Then
+            Using d As New OBDialogs()
+                main.Show()
+                For i = 1 To 20
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(25)
+                Next
+            End Using
+        End If
+    End Sub
+
+    Public Sub Exec(ByVal sql As String)
+        LODGE.Cnn.Execute(sql)
+    End Sub
+
+    Public Function D(ByVal day As Date) As String
+        Return "'" & day.ToString("yyyy-MM-dd") & "'"
+    End Function
+
+    ''' <summary>
+    ''' Stay 1: guest 1 (Jane Smith) in room 101 since two nights ago with two nights audited at
+    ''' 500.00 (rate "Standard"), a restaurant charge of 150.00 and a deposit of 200.00 (so 950.00
+    ''' is due); rooms 101 (occupied) and 102 (vacant); POS debtor 1 (Acme Ltd) in the Pricing DB.
+    ''' </summary>
+    Public Sub SeedStay()
+        Exec("insert into room_type (typeID, typeCode, typeDesc) values (1, 'STD', 'Standard')")
+        Exec("insert into room (room_no, typeID, status, rate) values ('101', 1, 'OCCUPIED', 500)")
+        Exec("insert into room (room_no, typeID, status, rate) values ('102', 1, 'VACANT', 500)")
+        Exec("insert into room (room_no, typeID, status, rate) values ('103', 1, 'OCCUPIED', 500)")
+        Exec("insert into guest (guest_id, last_name, first_name, mi, address, tel_no) values (1, 'Smith', 'Jane', 'A', '1 Main Road', '555 0101')")
+        Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, total_charges, status, snotes) values (1, " & D(Today.AddDays(-2)) & ", 1, '101', " & D(Today) & ", 150, 0, 'Quiet room')")
+        Exec("insert into room_transaction_rate (room_trans_no, room_no, rateID, typeID, rateDesc) values (1, '101', 1, 1, 'Standard')")
+        For n = 1 To 2
+            Exec("insert into room_transaction_night_audit (room_trans_no, room_trans_date, room_no, rateID, room_night_audit_date, room_night_audit_total, room_night_audit_done) values (1, " & D(Today.AddDays(-2)) & ", '101', 1, " & D(Today.AddDays(n - 3)) & ", 500, 1)")
+        Next
+        Exec("insert into archive (room_trans_no, guest_id, room_no, checkin_date) values (1, 1, '101', " & D(Today.AddDays(-2)) & ")")
+        Exec("insert into restaurantorder (restaurant_trans_no, room_trans_no, trans_date, total) values (1, 1, " & D(Today.AddDays(-1)) & ", 150)")
+        Exec("insert into restaurant_order_details values (1, 1, 1, 150)")
+        Exec("insert into charges (charge_no, room_trans_no, trans_code, trans_no, amount, charge_date) values (1, 1, 3, 1, 150, " & D(Today.AddDays(-1)) & ")")
+        Exec("insert into deposit (room_res_no, room_trans_no, guest_id, room_no, date_reserved, deposit, cash) values (0, 1, 1, '101', " & D(Today.AddDays(-2)) & ", 200, 200)")
+        Assert.True(LODGE.openConnection_Pricing())
+        LODGE.cnnDBPricing.Execute("insert into Customer (CustomerID, Customer_InvoiceName) values (1, 'Acme Ltd')")
+    End Sub
+
+    ''' <summary>The first value of a query on the POS product's database.</summary>
+    Public Function PricingScalar(ByVal sql As String) As Object
+        Assert.True(LODGE.openConnection_Pricing())
+        Dim rs = LODGE.getRS_Pricing(sql)
+        If rs.EOF Then Return Nothing
+        Return rs.Fields(0).Value
+    End Function
+
+    ''' <summary>A receipt printer named POS (a folder of the print folder), chosen in the program's settings.</summary>
+    Public Function SlipPrinter() As String
+        Dim dir = Path.Combine(TestDb.Machine, "printer")
+        Environment.SetEnvironmentVariable("LODGE_PRINT_DIR", dir)
+        If Directory.Exists(dir) Then Directory.Delete(dir, True)
+        Directory.CreateDirectory(Path.Combine(dir, "POS"))
+        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
+        key.SetValue("printerPOS", "POS")
+        key.SetValue("A4type", "15")
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\elveRio\server").SetValue("A4type", "15")
+        LODGE.My.MyProject.Forms.frmDLL.Close()
+        LODGE.My.MyProject.Forms.frmDLL = Nothing
+        Return Path.Combine(dir, "POS")
+    End Function
+
+    ''' <summary>No printer chosen: bills and slips go to the A4 report viewer.</summary>
+    Public Sub NoPrinter()
+        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
+        key.DeleteValue("printerPOS", False)
+        key.DeleteValue("A4type", False)
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\elveRio\server").DeleteValue("A4type", False)
+        LODGE.My.MyProject.Forms.frmDLL = Nothing
+    End Sub
+
+    ''' <summary>The text object of that name in the report the viewer was given.</summary>
+    Public Function ReportText(ByVal viewer As LODGE.frmReportShow, ByVal name As String) As String
+        Dim rpt = DirectCast(viewer.CrViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        For Each o As CrystalDecisions.CrystalReports.Engine.ReportObject In rpt.ReportDefinition.ReportObjects
+            If String.Equals(o.Name, name, StringComparison.OrdinalIgnoreCase) Then Return DirectCast(o, CrystalDecisions.CrystalReports.Engine.TextObject).Text
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The check-out form (its default instance, as the program uses it) on stay 1.</summary>
+    Public Function CheckoutForm() As LODGE.frmCheckout
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmCheckout
+        f.isMenuCall = True
+        f.RoomTransNo = 1
+        f.Show()
+        Return f
+    End Function
+End Module
+
+<Collection("LODGE")>
+Public Class AreaOTests
+
+    ' O1: check-out of a stay paid with a split tender (cash and card): the nights are closed, the
+    ' archive and a payment net of the deposit are written, the stay is done and the room vacant.
+    <Fact>
+    Public Sub CheckOut_SplitTender_ClosesStay()
+        Start()
+        SeedStay()
+        NoPrinter()
+        Dim f = CheckoutForm()
+        Assert.Equal("1150.00", f.TotalPayable.Text)
+        Using d As New OBDialogs(
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "60000", "40000")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
+            f.cmdSummUpdate.PerformClick()
+            d.WaitAll()
+            Assert.Equal(0, d.Left)
+        End Using
+        ' 1000.00 of nights and 150.00 of charges less the 200.00 deposit; change 50.00 from cash.
+        Assert.Equal(950D, CDec(TestDb.Scalar("select total from payment where trans_no = 1")))
+        Assert.Equal(550D, CDec(TestDb.Scalar("select cash from payment where trans_no = 1")))
+        Assert.Equal(400D, CDec(TestDb.Scalar("select card from payment where trans_no = 1")))
+        Assert.Equal(550D, CDec(TestDb.Scalar("select cash from archive where room_trans_no = 1")))
+        Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+        Assert.Equal("VACANT", TestDb.Scalar("select status from room where room_no = '101'"))
+        Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from room_transaction_night_audit where room_trans_no = 1 and room_night_audit_done = 0")))
+    End Sub
+
+    ' A tender short of the amount due is refused and nothing is posted.
+    <Fact>
+    Public Sub CheckOut_ShortTender_Refused()
+        Start()
+        SeedStay()
+        Dim f = CheckoutForm()
+        Using d As New OBDialogs(
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p)
+                                                          OBDialogs.Tender(p, "90000")
+                                                          p.cmdExit.PerformClick()
+                                                      End Sub),
+            OBDialogs.Answer("OK", "less than total dues"))
+            f.cmdSummUpdate.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from payment")))
+        Assert.Equal(0, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' Change comes out of cash only: a card amount above the due with too little cash is refused.
+    <Fact>
+    Public Sub Tender_CashBackFromCard_Refused()
+        Start()
+        SeedStay()
+        Dim f = CheckoutForm()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p)
+                                                          OBDialogs.Tender(p, "1000", "100000")
+                                                          p.cmdExit.PerformClick()
+                                                      End Sub),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Answer("OK", "cash-back"))
+            LODGE.My.MyProject.Forms.frmSplitTender.ShowDialog()
+            d.WaitAll()
+        End Using
+        Assert.Equal(0D, LODGE.g_SplitCredit)
+    End Sub
+
+    ' O2: "on account" puts the whole due on the chosen POS debtor: an account debit in the POS
+    ' product's database and the debtor's current balance.
+    <Fact>
+    Public Sub Tender_OnAccount_PostsDebtor()
+        Start()
+        SeedStay()
+        Dim f = CheckoutForm()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) p.cmdAccount.PerformClick()),
+            OBDialogs.Window(Of LODGE.frmCustomerList)(Sub(c)
+                                                           c.lvCustomer.Items(0).Selected = True
+                                                           c.cmdSelect.PerformClick()
+                                                       End Sub),
+            OBDialogs.Answer("Yes", "Account Sale"))
+            LODGE.My.MyProject.Forms.frmSplitTender.ShowDialog()
+            d.WaitAll()
+        End Using
+        Assert.Equal(950D, LODGE.g_SplitAccount)
+        Assert.Equal(950D, CDec(PricingScalar("select CustomerTransaction_Amount from CustomerTransaction where CustomerTransaction_CustomerID = 1 and CustomerTransaction_TransactionTypeID = 4")))
+        Assert.Equal(950D, CDec(PricingScalar("select Customer_Current from Customer where CustomerID = 1")))
+    End Sub
+
+    ' O3: split check-out: the accommodation (less the deposit) and the extras are tendered apart and
+    ' get an invoice each; the payment holds both tenders.
+    <Fact>
+    Public Sub SplitCheckOut_TwoTendersTwoInvoices()
+        Start()
+        SeedStay()
+        NoPrinter()
+        Dim f = CheckoutForm()
+        Dim invoices As New List(Of String)
+        Using d As New OBDialogs(
+            OBDialogs.Answer("OK", "apart"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "80000")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, Nothing, "15000")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                         invoices.Add(ReportText(r, "lblInv"))
+                                                         r.Dispose()
+                                                     End Sub),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                         invoices.Add(ReportText(r, "lblInv"))
+                                                         r.Dispose()
+                                                     End Sub))
+            f.cmdSplitCheckOut.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal({"TAX INVOICE - Accommodation", "TAX INVOICE - Extra Charges"}, invoices.ToArray())
+        Assert.Equal(800D, CDec(TestDb.Scalar("select cash from payment where trans_no = 1")))
+        Assert.Equal(150D, CDec(TestDb.Scalar("select card from payment where trans_no = 1")))
+        Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' O4: the preview is a pro-forma A4 bill that posts nothing; its tax is taken out of the balance
+    ' (950.00 at 15 % holds 123.91).
+    <Fact>
+    Public Sub Preview_ProForma_TaxOutOfBalance()
+        Start()
+        SeedStay()
+        NoPrinter()
+        Dim f = CheckoutForm()
+        Dim texts As New Dictionary(Of String, String)
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                         For Each n In {"lblInv", "lblTOT", "lblTax", "lblDepo"}
+                                                             texts(n) = ReportText(r, n)
+                                                         Next
+                                                         r.Dispose()
+                                                     End Sub))
+            f.Command1.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal("PRO-FORMA INVOICE", texts("lblInv"))
+        Assert.Equal(FormatCurrency(950, 2), texts("lblTOT"))
+        Assert.Equal(FormatCurrency(123.91, 2), texts("lblTax"))
+        Assert.Equal(FormatCurrency(200, 2), texts("lblDepo"))
+        Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from payment")))
+    End Sub
+
+    ' O5: the check-out slip on the receipt printer prints the tax held in the balance, not the tax
+    ' of the tax (950.00 at 15 % holds 123.91).
+    <Fact>
+    Public Sub Slip_TaxOfBalance()
+        Start()
+        SeedStay()
+        Dim dir = SlipPrinter()
+        Dim f = CheckoutForm()
+        LODGE.My.MyProject.Forms.frmDLL.GenerateBILL(1, False)
+        Dim slip = File.ReadAllText(Directory.GetFiles(dir).Single())
+        Assert.Contains("PRO-FORMA INVOICE", slip)
+        Assert.Contains(FormatCurrency(123.91, 2), slip)
+        NoPrinter()
+    End Sub
+
+    ' O6: a deposit on a stay is written with its tenders and its slip printed.
+    <Fact>
+    Public Sub Deposit_OnStay_WrittenAndPrinted()
+        Start()
+        SeedStay()
+        Dim dir = SlipPrinter()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "30000")),
+            OBDialogs.Answer("Yes", "Deposit"))
+            LODGE.My.MyProject.Forms.frmSplitTenderDep.depC("1", "1", "101")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(500D, CDec(TestDb.Scalar("select sum(deposit) from deposit where room_trans_no = 1")))
+        Assert.Single(Directory.GetFiles(dir))
+        NoPrinter()
+    End Sub
+
+    ' O7: updating a reservation's deposit saves the amount tendered (not a hundred times it) and
+    ' confirms the reservation.
+    <Fact>
+    Public Sub DepositUpdate_ConfirmsReservation()
+        Start()
+        SeedStay()
+        Exec("insert into room_reservation (room_res_no, guest_id, room_no, status) values (5, 1, '102', 'Not Confirmed')")
+        Dim f = LODGE.My.MyProject.Forms.frmDep
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "12500")),
+            OBDialogs.Answer("Yes", "Deposit"),
+            OBDialogs.Answer("Yes", "confirm"),
+            OBDialogs.Answer("OK", "confirmed"))
+            f.depA("5", "1", "102")
+            f.Show()
+            f.cmdClose.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal(125D, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = 5")))
+        Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
+    End Sub
+
+    ' O8: a transfer moves the stay, its rates and its nights still to be audited to the vacant room;
+    ' the charges stay on the stay; the rooms change status.
+    <Fact>
+    Public Sub Transfer_MovesStayAndCharges()
+        Start()
+        SeedStay()
+        Exec("insert into room_transaction_night_audit (room_trans_no, room_trans_date, room_no, rateID, room_night_audit_date, room_night_audit_total, room_night_audit_done) values (1, " & D(Today.AddDays(-2)) & ", '101', 1, " & D(Today) & ", 500, 0)")
+        LODGE.My.MyProject.Forms.frmRoomTransfer = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmRoomTransfer
+        f.Show()
+        f.cmbsearch.SelectedIndex = 2
+        f.Combo1.SelectedItem = f.Combo1.Items.Cast(Of Object).First(Function(x) CStr(x) = "1")
+        Assert.Equal("1", f.RTNo.Text)
+        f.lvroom.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "102").Selected = True
+        Using d As New OBDialogs(OBDialogs.Answer("Yes", "Transfer"), OBDialogs.Answer("OK", "102"))
+            OBDialogs.CallPrivate(f, "lvroom_DblClick", f.lvroom, EventArgs.Empty)
+            d.WaitAll()
+        End Using
+        Assert.Equal("102", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 1"))
+        Assert.Equal("VACANT", TestDb.Scalar("select status from room where room_no = '101'"))
+        Assert.Equal("OCCUPIED", TestDb.Scalar("select status from room where room_no = '102'"))
+        Assert.Equal(2, CInt(TestDb.Scalar("select count(*) from room_transaction_night_audit where room_no = '101'")))
+        Assert.Equal("102", TestDb.Scalar("select room_no from room_transaction_night_audit where room_night_audit_done = 0"))
+        Assert.Equal(150D, CDec(TestDb.Scalar("select sum(amount) from charges where room_trans_no = 1")))
+        Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from room_transfer where room_trans_no = 1")))
+        f.Dispose()
+    End Sub
+
+    ' A transfer into an occupied room is refused.
+    <Fact>
+    Public Sub Transfer_ToOccupiedRoom_Refused()
+        Start()
+        SeedStay()
+        LODGE.My.MyProject.Forms.frmRoomTransfer = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmRoomTransfer
+        f.Show()
+        f.cmbsearch.SelectedIndex = 2
+        f.Combo1.SelectedItem = f.Combo1.Items.Cast(Of Object).First(Function(x) CStr(x) = "1")
+        f.lvroom.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "103").Selected = True
+        Using d As New OBDialogs(OBDialogs.Answer("OK", "not vacant"))
+            OBDialogs.CallPrivate(f, "lvroom_DblClick", f.lvroom, EventArgs.Empty)
+            d.WaitAll()
+        End Using
+        Assert.Equal("101", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 1"))
+        f.Dispose()
+    End Sub
+
+    ' O9: a payout is recorded under the current declaration; the "-" key makes it a pay-in.
+    <Fact>
+    Public Sub Payout_RecordedInDeclaration_PayInNegative()
+        Start()
+        NoPrinter()
+        For Each sign In {"+", "-"}
+            Dim f = LODGE.My.MyProject.Forms.frmPayout
+            f.Show()
+            f.txtPerson.Text = "Front desk"
+            f.txtNarrative.Text = "Taxi " & sign
+            f.txtAmount.Text = "125.50"
+            f.lblSign.Text = sign
+            Using d As New OBDialogs(OBDialogs.Answer("Yes", "payout"), OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
+                f.cmdProceed.PerformClick()
+                d.WaitAll()
+            End Using
+        Next
+        Dim declaration = CInt(TestDb.Scalar("select Company_DeclarationID from company"))
+        Assert.Equal(125.5D, CDec(TestDb.Scalar("select Payout_Amount from payout where Payout_Narrative = 'Taxi +'")))
+        Assert.Equal(-125.5D, CDec(TestDb.Scalar("select Payout_Amount from payout where Payout_Narrative = 'Taxi -'")))
+        Assert.Equal(2, CInt(TestDb.Scalar("select count(*) from payout where Payout_DeclarationID = " & declaration)))
+    End Sub
+
+    ' O10: an overdue stay is listed and checked out from the list, which then empties.
+    <Fact>
+    Public Sub OverdueList_ChecksOutSelectedStay()
+        Start()
+        SeedStay()
+        NoPrinter()
+        Exec("update room_transaction set lenght_of_stay = " & D(Today.AddDays(-1)) & " where room_trans_no = 1")
+        LODGE.My.MyProject.Forms.frmCheckoutDetails = Nothing
+        Dim l = LODGE.My.MyProject.Forms.frmCheckoutDetails
+        l.Show()
+        Assert.Equal(1, l.GvSearchResult.Rows.Count)
+        l.GvSearchResult.CurrentCell = l.GvSearchResult.Rows(0).Cells(1)
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c) c.cmdSummUpdate.PerformClick()),
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "95000")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
+            l.cmdCheckout.PerformClick()
+            d.WaitAll()
+        End Using
+        Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+        Assert.True(l.IsDisposed)
+    End Sub
+
+    ' O11: expected departures between two dates are reported, one line a stay.
+    <Fact>
+    Public Sub ExpectedOut_Reported()
+        Start()
+        SeedStay()
+        LODGE.My.MyProject.Forms.frmINOUT = Nothing
+        Dim f = LODGE.My.MyProject.Forms.frmINOUT
+        f.Show()
+        f.cmbMonth.SelectedIndex = 1
+        Dim report As Object = Nothing
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                                              report = r.CrViewer1.ReportSource
+                                                                              r.Dispose()
+                                                                          End Sub))
+            f.BtnPrint.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.IsType(Of LODGE.RptOut)(report)
+        Assert.Equal(1, LODGE.rstemp.RecordCount)
+        Assert.Equal("Guest Checkout Today", DirectCast(DirectCast(report, CrystalDecisions.CrystalReports.Engine.ReportDocument).ReportDefinition.Sections("Section1").ReportObjects("txtTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)
+        f.Dispose()
+    End Sub
+
+End Class

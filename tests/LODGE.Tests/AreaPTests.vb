@@ -1,0 +1,503 @@
+' Area P: reports, the report viewer, night-audit reprint and cash-up, run through the program's own forms against
+' the test database. The modal forms the code opens are answered as they show; message boxes are closed and kept.
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports LODGE
+
+Public Class AreaPTests
+    Implements IDisposable
+
+    Private Shared Function Forms() As LODGE.My.MyProject.MyForms
+        Return LODGE.My.MyProject.Forms
+    End Function
+
+    ''' <summary>Runs respond on the next form of type T (and title, if given) that the code under test shows.</summary>
+    Private Sub WhenShown(Of T As Form)(ByVal respond As Action(Of T), Optional ByVal title As String = Nothing)
+        Dim poll As New Timer With {.Interval = 100}
+        Dim seen As Form = Nothing
+        Pollers.Add(poll)
+        ' The form is answered on the tick after it is first seen, when its Load (which may call DoEvents) is over.
+        AddHandler poll.Tick, Sub()
+                                  Dim f As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(x) x.Visible AndAlso (title Is Nothing OrElse x.Text = title))
+                                  If f Is Nothing Then Exit Sub
+                                  If f IsNot seen Then seen = f : Exit Sub
+                                  poll.Dispose()
+                                  respond(f)
+                              End Sub
+        poll.Enabled = True
+    End Sub
+
+    ''' <summary>Message boxes the code shows while a test runs: their texts, each closed as it opens.</summary>
+    Private ReadOnly Messages As New List(Of String)
+    Private ReadOnly Pollers As New List(Of Timer)
+    Private WithEvents MessageCloser As New Timer With {.Interval = 100, .Enabled = True}
+
+    Private Sub MessageCloser_Tick(sender As Object, e As EventArgs) Handles MessageCloser.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                ' Mono's message box keeps its text in a field of its own.
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Each test starts from fresh forms: the ones a test leaves open are disposed with its timers.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        MessageCloser.Dispose()
+        For Each poll In Pollers
+            poll.Dispose()
+        Next
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Dispose()
+        Next
+        Forms().frmReportShow.Dispose()
+        Forms().frmCashup.Dispose()
+        Forms().frmDeclare.Dispose()
+        Forms().frmNightAuditListNew.Dispose()
+        Forms().frmReports.Dispose()
+    End Sub
+
+    ''' <summary>Esc on the viewer (its KeyPress handler closes it).</summary>
+    Private Shared Sub PressEsc(ByVal viewer As frmReportShow)
+        GetType(frmReportShow).GetMethod("frmReportShow_KeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(viewer, New Object() {viewer, New KeyPressEventArgs(ChrW(27))})
+    End Sub
+
+    ''' <summary>A report with its two heading texts set, as the report code sets them.</summary>
+    Private Shared Function Report(ByVal title As String) As cryNoRecords
+        Dim r As New cryNoRecords
+        CType(r.ReportDefinition.Sections("Section1").ReportObjects("txtCompanyName"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "My Lodge"
+        CType(r.ReportDefinition.Sections("Section1").ReportObjects("txtTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = title
+        Return r
+    End Function
+
+    ''' <summary>The text the report viewer shows.</summary>
+    Private Shared Function ViewerText(ByVal viewer As frmReportShow) As String
+        Return viewer.CrViewer1.Controls(0).Text
+    End Function
+
+    ''' <summary>
+    ''' Two rooms and two audited nights (2 and 3 November) with a stay in room 101 (guest Smith): its nightly charges, a payment, a
+    ''' deposit and an extra charge on each night; then Load Reports for the days from..to, set in the main window's
+    ''' pickers as the user sets them.
+    ''' </summary>
+    Private Shared Sub LoadReports(ByVal fromDay As Date, ByVal toDay As Date)
+        TestDb.Reset()
+        UserID = 1 : userLogin = "4Lodge"
+        ' The login opens (and on first use restores) the report database and loads today's range.
+        openConnectionReport()
+        Forms().frmMain.cmdLoad_Click(Nothing, Nothing)
+        Cnn.Execute("UPDATE night_audit SET night_audit_Date = '2026/11/02' WHERE night_auditID = 1")
+        Cnn.Execute("INSERT INTO night_audit (night_auditID, night_audit_Date, MonthEndId) VALUES (2, '2026/11/03', 1), (3, '" & Today & "', 1)")
+        Cnn.Execute("INSERT INTO room_type (typeID, typeCode, typeDesc) VALUES (1, 'DBL', 'Double')")
+        Cnn.Execute("INSERT INTO room (room_no, typeID, status, maxAdult) VALUES ('101', 1, 'OCCUPIED', 2), ('102', 1, 'VACANT', 2)")
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna')")
+        Cnn.Execute("INSERT INTO room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, status, room_adults) VALUES (5, '2026/11/02', 1, '101', '2026/11/04', 1, 2)")
+        Cnn.Execute("INSERT INTO room_transaction_night_audit (room_trans_no, room_trans_date, room_no, rateID, room_night_audit_date, room_night_audit_total, room_night_audit_done, NightAuditID) VALUES (5, '2026/11/02', '101', 1, '2026/11/02', 450, 1, 1), (5, '2026/11/02', '101', 1, '2026/11/03', 450, 1, 2)")
+        ' Its rate (weekday, two adults): 200 a night for each adult, allocated to Accommodation.
+        Cnn.Execute("INSERT INTO allocated_acc (allocated_accID, allocated_accDesc) VALUES (1, 'Accommodation')")
+        Cnn.Execute("INSERT INTO room_rate (rateID, typeID, rateCode, rateDesc) VALUES (1, 1, 'STD', 'Standard')")
+        Cnn.Execute("INSERT INTO room_transaction_rate (room_trans_no, room_no, rateID, typeID, rateDesc) VALUES (5, '101', 1, 1, 'Standard')")
+        Cnn.Execute("INSERT INTO room_transaction_rate_builder (room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) VALUES (5, '101', 1, 1, 1, 200, 0, 0, 1), (5, '101', 2, 1, 1, 200, 0, 0, 2)")
+        Cnn.Execute("INSERT INTO payment (OR_no, trans_code, trans_no, date_paid, total, cash, card, cheque, cdebit, payment_DeclarationID, payment_PersonID, NightAuditID) VALUES (11, 1, 5, '2026/11/02', 120, 120, 0, 0, 0, 1, 1, 1), (12, 1, 5, '2026/11/03', 80, 80, 0, 0, 0, 1, 1, 2)")
+        Cnn.Execute("INSERT INTO deposit (room_trans_no, guest_id, room_no, date_reserved, deposit, cash, card, cheque, cdebit, deposit_DeclarationID, deposit_PersonID, NightAuditID) VALUES (5, 1, '101', '2026/11/02', 200, 200, 0, 0, 0, 1, 1, 1), (5, 1, '101', '2026/11/03', 70, 70, 0, 0, 0, 1, 1, 2)")
+        Cnn.Execute("INSERT INTO charges (charge_no, room_trans_no, trans_code, trans_no, reference_name, amount, charge_date, NightAuditID) VALUES (1, 5, 2, 5, 'Bar', 35, '2026/11/02', 1), (2, 5, 2, 5, 'Bar', 15, '2026/11/03', 2)")
+        ' The user picks the days in the main window and presses Load Reports.
+        With Forms().frmMain
+            ._DTPicker1_0.Value = fromDay
+            ._DTPicker1_1.Value = toDay
+            .setDayEndRange()
+            .cmdLoad_Click(Nothing, Nothing)
+        End With
+    End Sub
+
+    ''' <summary>Runs a report from its menu key and gives the text the report viewer shows.</summary>
+    Private Function RunReport(ByVal menuKey As String) As String
+        Dim text As String = Nothing
+        WhenShown(Of frmReportShow)(Sub(f)
+                                        text = ViewerText(f)
+                                        PressEsc(f)
+                                    End Sub)
+        Forms().frmMain.doMenuForms(menuKey)
+        Return text
+    End Function
+
+    <Fact>
+    Public Sub CashupSavesADeclarationTheNightAuditAccepts()
+        TestDb.Reset()
+        UserID = 1 : userLogin = "4Lodge"
+        Cnn.Execute("INSERT INTO payment (OR_no, total, cash, card, cheque, cdebit, payment_DeclarationID, payment_PersonID) VALUES (1, 150, 100, 0, 50, 0, 1, 1), (2, 30, 0, 0, 30, 0, 1, 1), (3, 40, 0, 0, 40, 0, 7, 1)")
+        Cnn.Execute("INSERT INTO deposit (deposit, cash, card, cheque, cdebit, deposit_DeclarationID) VALUES (200, 0, 200, 0, 0, 1), (60, 0, 0, 60, 0, 1)")
+        Cnn.Execute("INSERT INTO payout (Payout_DeclarationID, Payout_Amount) VALUES (1, 20)")
+
+        ' Day End > Cashup: the till is counted, then Declaration.
+        Dim netCash As String = Nothing
+        Dim printed As String = Nothing
+        WhenShown(Of frmCashup)(Sub(cashup)
+                                    ' Two R100 notes in the till and one pack of 10c coins (50 x 10c) in the drawer: 205.00 cash.
+                                    For i As Short = 0 To cashup.txtTillNote.UBound
+                                        If cashup.lblNoteName(i).Tag = 10000 Then cashup.txtTillNote(i).Text = "2"
+                                    Next
+                                    cashup.txtDrawCoin(0).Text = "1"
+                                    ' 200.00 in the cards grid (typed in cents).
+                                    cashup.gridEdit(0).Row = 1
+                                    cashup.txtEdit(0).Text = "20000"
+                                    GetType(frmCashup).GetMethod("CalculateGrid", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cashup, New Object() {CShort(0)})
+                                    netCash = cashup.lblNetCash.Text
+                                    WhenShown(Of frmDeclare)(Sub(f) f.cmdDeclare.PerformClick())
+                                    WhenShown(Of frmReportShow)(Sub(f)
+                                                                    printed = ViewerText(f)
+                                                                    PressEsc(f)
+                                                                End Sub)
+                                    cashup.frmCashupDeclation_Click()
+                                End Sub)
+        Forms().frmMain.doMenuForms("frmcashup")
+
+        Assert.Equal("205.00", netCash)
+        ' The cash-up print shows the completed declaration.
+        Assert.Contains("Complete", printed)
+        Assert.Contains("205.00", printed)
+
+        Assert.Equal(2, CInt(TestDb.Scalar("SELECT Company_DeclarationID FROM company")))
+        Dim rs = getRS("SELECT * FROM Declaration WHERE DeclarationID = 1")
+        Assert.Equal(205D, CDec(rs.Fields("Declaration_Cash").Value))
+        Assert.Equal(100D, CDec(rs.Fields("Declaration_CashServer").Value))
+        Assert.Equal(200D, CDec(rs.Fields("Declaration_Card").Value))
+        Assert.Equal(200D, CDec(rs.Fields("Declaration_CardServer").Value))
+        Assert.Equal(140D, CDec(rs.Fields("Declaration_ChequeServer").Value))
+        Assert.Equal(3, CInt(rs.Fields("Declaration_ChequeCount").Value))
+        Assert.Equal(20D, CDec(rs.Fields("Declaration_PayoutServer").Value))
+        ' The night audit's own check for today's cash-ups (frmMain.25.vb) finds it.
+        Dim strSql = "SELECT Declaration.DeclarationID, user_login.user_name, Sum(Declaration.Declaration_Cash) AS SumOfDeclaration_Cash FROM Declaration INNER JOIN user_login ON Declaration.Declaration_PersonID = user_login.user_id WHERE (((Declaration.Declaration_Date) Between '" & Today() & " 00:00:00' And '" & Today() & " 23:59:59')) GROUP BY user_login.user_name, Declaration.DeclarationID;"
+        Assert.Equal(1, getRS(strSql).RecordCount)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub NightAuditReprintShowsTheChosenAudit()
+        TestDb.Reset()
+        Cnn.Execute("INSERT INTO night_audit (night_auditID, night_audit_Date, MonthEndId) VALUES (2, '2026/11/02', 1), (3, '2026/11/03', 1)")
+        Cnn.Execute("INSERT INTO room_transaction_night_audit (room_trans_no, room_no, room_night_audit_date, room_night_audit_total, room_night_audit_done, NightAuditID) VALUES (1, '101', '2026/11/02', 450, 1, 2), (2, '102', '2026/11/02', 300, 1, 2), (3, '101', '2026/11/03', 99, 1, 3)")
+        Dim list = Forms().frmNightAuditListNew
+        Dim days As New List(Of String)
+        Dim printed As String = ""
+        WhenShown(Of frmNightAuditListNew)(Sub(f)
+                            For Each row As DataGridViewRow In list.DataList1.Rows
+                                days.Add(CStr(row.Cells(1).Value))
+                            Next
+                            ' Double-click the second row: the audit of 2 November.
+                            list.DataList1.CurrentCell = list.DataList1.Rows(1).Cells(1)
+                            GetType(frmNightAuditListNew).GetMethod("DataList1_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {list.DataList1, EventArgs.Empty})
+                            list.BeginInvoke(Sub() list.cmdExit.PerformClick())
+                        End Sub)
+        WhenShown(Of frmReportShow)(Sub(f)
+                                             printed = ViewerText(f)
+                                             PressEsc(f)
+                                         End Sub)
+        list.loadItem()
+
+        ' Newest first, the ID column hidden, the day as ddd dd MMM yyyy.
+        Assert.Equal(3, days.Count)
+        Assert.Equal("Tue 03 Nov 2026", days(0))
+        Assert.Equal("Mon 02 Nov 2026", days(1))
+        Assert.Contains("Night Audit Report for 2026/11/02", printed)
+        Assert.Contains("750.00", printed)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ReportViewerShowsAndPrintsTheReport()
+        TestDb.Reset()
+        Dim printDir = IO.Path.Combine(TestDb.Machine, "printer")
+        If IO.Directory.Exists(printDir) Then IO.Directory.Delete(printDir, True)
+        Dim shown As String = ""
+        Forms().frmReportShow.Text = "Transaction Report"
+        Forms().frmReportShow.CrViewer1.ReportSource = Report("Transaction Report")
+        WhenShown(Of frmReportShow)(Sub(f)
+                                        shown = ViewerText(f)
+                                        ' Print: the printer dialog is answered with OK.
+                                        WhenShown(Of Form)(Sub(d) d.AcceptButton.PerformClick(), "Print")
+                                        f.cmdPrint.PerformClick()
+                                        PressEsc(f)
+                                    End Sub)
+        Forms().frmReportShow.ShowDialog()
+
+        Assert.Contains("My Lodge", shown)
+        Assert.Contains("Transaction Report", shown)
+        Assert.Single(IO.Directory.GetFiles(printDir, "*.pdf"))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ReportViewerMailsTheReportToTheGuest()
+        TestDb.Reset()
+        IO.File.WriteAllText("C:\4LODGE\EmailTemplate\StatementEmailTemplate_LODGE.html", "<p>Your statement</p>")
+        Dim mailDir = IO.Path.Combine(TestDb.Machine, "mail")
+        If IO.Directory.Exists(mailDir) Then IO.Directory.Delete(mailDir, True)
+        ' The mail sink on the port the program's SmtpPort setting names.
+        Dim sink = Process.Start("python3", "'" & TestDb.Root & "/stubs/mailsink/mailsink.py' '" & mailDir & "' " & Configuration.ConfigurationManager.AppSettings("SmtpPort"))
+        Try
+            Threading.Thread.Sleep(1000)
+            Dim r = Report("Statement")
+            With Forms().frmReportShow
+                .Text = "CheckOut"
+                .mReport = r
+                .CrViewer1.ReportSource = r
+                ' The Email button as a caller that shows it sets it: recipient and file name.
+                .btnEmail.Tag = "Room12"
+                .btnEmail.AccessibleDescription = "guest@example.com"
+                .btnEmail.Visible = True
+            End With
+            WhenShown(Of frmReportShow)(Sub(f)
+                                            f.btnEmail.PerformClick()
+                                            PressEsc(f)
+                                        End Sub)
+            Forms().frmReportShow.ShowDialog()
+        Finally
+            If Not sink.HasExited Then sink.Kill()
+        End Try
+        Dim mail = IO.File.ReadAllText(Assert.Single(IO.Directory.GetFiles(mailDir, "*.eml")))
+        Assert.Contains("guest@example.com", mail)
+        Assert.Contains("Your Checkout details from My Lodge", mail)
+        Assert.Contains("Room12_", mail)
+        Assert.Contains("Email sent successfully to : guest@example.com", Assert.Single(Messages))
+    End Sub
+
+    <Fact>
+    Public Sub ReportViewerWhatsAppExportsThePdfItShares()
+        TestDb.Reset()
+        For Each old In IO.Directory.GetFiles(TestDb.Machine, "C:\4LODGE\Email\Cashup_*.pdf")
+            IO.File.Delete(old)
+        Next
+        ' The number the cash-up share goes to (CheckWhatsAppStatus loads it); no file server answers here.
+        WMobileNo = "821234567" : WCountryCode = "27" : WVoucherNo = ""
+        With Forms().frmReportShow
+            .CrViewer1.ReportSource = Report("Cashup")
+            .Tag = "Cashup"
+            .BtnWUP.Visible = True
+        End With
+        WhenShown(Of frmReportShow)(Sub(f)
+                                        f.BtnWUP.PerformClick()
+                                        PressEsc(f)
+                                    End Sub)
+        Forms().frmReportShow.ShowDialog()
+
+        Dim pdf = Assert.Single(IO.Directory.GetFiles(TestDb.Machine, "C:\4LODGE\Email\Cashup_*.pdf"))
+        Assert.StartsWith("%PDF", IO.File.ReadAllText(pdf))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LoadReportsCopiesTheChosenNightsIntoTheReportDatabase()
+        LoadReports(#11/2/2026#, #11/2/2026#)
+
+        Dim rs = getRSreport("SELECT Report_NAStartID, Report_NAEndID FROM Report")
+        Assert.Equal(1, CInt(rs.Fields("Report_NAStartID").Value))
+        Assert.Equal(1, CInt(rs.Fields("Report_NAEndID").Value))
+        Assert.Equal(120D, CDec(getRSreport("SELECT SUM(total) FROM apayment").Fields(0).Value))
+        Assert.Equal(200D, CDec(getRSreport("SELECT SUM(deposit) FROM adeposit").Fields(0).Value))
+        Assert.Equal(1, CInt(getRSreport("SELECT COUNT(*) FROM aroom_transaction_night_audit").Fields(0).Value))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub MonetaryMovementReportShowsTheLoadedNights()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("rptmonetarymovement")
+
+        ' Payments, deposits and extra charges of both nights.
+        Assert.Contains("Hotel Collection", shown)
+        Assert.Contains("120.00", shown)
+        Assert.Contains("70.00", shown)
+        Assert.Contains("15.00", shown)
+        Assert.Contains("(6 records)", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub TransactionsListShowsDepositsAndPaymentsOfThePeriod()
+        LoadReports(#11/2/2026#, #11/2/2026#)
+        Dim shown = RunReport("rpttransactionlist")
+
+        ' The deposit and the payment of 2 November only.
+        Assert.Contains("Transaction Report", shown)
+        Assert.Contains("200.00", shown)
+        Assert.Contains("120.00", shown)
+        Assert.Contains("(2 records)", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AccommodationChargesReportShowsTheNightlyCharges()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("accommodationchargesreport")
+
+        Assert.Contains("Accommodation Charges Report", shown)
+        Assert.Contains("Smith", shown)
+        Assert.Contains("450.00", shown)
+        Assert.Contains("(2 records)", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub VatReportSplitsTheLoadedChargesAtTheCompanyRate()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("rptvatreport")
+
+        Assert.Contains("117.39", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub NtbReportShowsTheLoadedCharges()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("rptnbtreport")
+
+        Assert.Contains("My Lodge", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub OutstandingDepositsListsReservationsNotCoveredByTheirDeposits()
+        TestDb.Reset()
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna'), (2, 'Jones', 'Ben')")
+        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (7, 1, '101', '2026/12/20', '2026/12/22', 'Reserved', 300), (8, 2, '102', '2026/12/20', '2026/12/21', 'Reserved', 250)")
+        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (7, '101', '2026/12/20', 300), (7, '101', '2026/12/21', 300), (8, '102', '2026/12/20', 250)")
+        Cnn.Execute("INSERT INTO deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) VALUES (7, 1, '101', '2026/12/14', 100, 100), (8, 2, '102', '2026/12/14', 250, 250)")
+        Dim shown = RunReport("rptcurrentoutstandingprofit")
+
+        Assert.Contains("Smith", shown)
+        Assert.DoesNotContain("Jones", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub SalesDashboardTotalsTheLoadedNights()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("rptsalesdashboard")
+
+        ' Room nights 900 and extra charges 50; payments 200 and deposits 270 received.
+        Assert.Contains("950.00", shown)
+        Assert.Contains("470.00", shown)
+        Assert.Contains("100.00%", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub AllocationSalesPerformanceReportSumsTheNightsPerAccount()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("rptallocsalesperformance")
+
+        Assert.Contains("Accommodation", shown)
+        Assert.Contains("800.00", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub RoomSheetShowsTheRooms()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = RunReport("rptroomsheets")
+
+        Assert.Contains("My Lodge", shown)
+        Assert.Contains("VACANT", shown)
+        Assert.Contains("(2 records)", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>Runs a button's Click handler of a form (buttons on frames the window hides can't be clicked).</summary>
+    Private Shared Sub Click(ByVal form As Form, ByVal handler As String)
+        form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The labels and rows a legacy report window shows.</summary>
+    Private Shared Function ReportWindowText(ByVal report As Form) As String
+        Dim lines As New List(Of String)
+        For Each c As Control In report.Controls
+            If TypeOf c Is DataGridView Then
+                For Each row As DataGridViewRow In CType(c, DataGridView).Rows
+                    lines.Add(String.Join(" ", row.Cells.Cast(Of DataGridViewCell).Select(Function(x) CStr(x.FormattedValue))))
+                Next
+            Else
+                lines.Add(String.Join(" ", c.Controls.Cast(Of Control).Select(Function(x) x.Text)))
+            End If
+        Next
+        Return report.Text & vbLf & String.Join(vbLf, lines)
+    End Function
+
+    <Fact>
+    Public Sub LegacyReportsWindowShowsTheDailyHotelCollection()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown As String = Nothing
+        WhenShown(Of frmReports)(Sub(f)
+                                     WhenShown(Of rptCollection)(Sub(r)
+                                                                     shown = ReportWindowText(r)
+                                                                     r.Close()
+                                                                 End Sub)
+                                     f.dtDaily.Value = #11/2/2026#
+                                     Click(f, "cmdDaily_Click")
+                                     f.BeginInvoke(Sub() f.cmdClose.PerformClick())
+                                 End Sub)
+        Forms().frmReports.ShowDialog()
+
+        ' The day's payment (120.00) and deposit (200.00): sub-total 320.
+        Assert.Contains("Daily Hotel Collection", shown)
+        Assert.Contains("My Lodge", shown)
+        Assert.Contains("320", shown)
+        Assert.Contains("120", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LegacyMonthlyOutletReportsAskForTheChosenMonthAndYear()
+        TestDb.Reset()
+        Cnn.Execute("INSERT INTO swimmingpool (swimmingpool_no, description, price) VALUES (1, 'Day pass', 60)")
+        Cnn.Execute("INSERT INTO pool (pool_trans_no, room_trans_no, trans_date, total) VALUES (1, 5, '2026/11/02', 120), (2, 5, '2026/10/30', 60)")
+        Cnn.Execute("INSERT INTO pool_details (pool_trans_no, swimmingpool_no, quantity, amount) VALUES (1, 1, 2, 120), (2, 1, 1, 60)")
+        Dim shown As String = Nothing
+        WhenShown(Of frmReports)(Sub(f)
+                                     WhenShown(Of rptCollection)(Sub(r)
+                                                                     shown = ReportWindowText(r)
+                                                                     r.Close()
+                                                                 End Sub)
+                                     f.Combo3.SelectedIndex = 10
+                                     f.Text5.Text = "2026"
+                                     Click(f, "Command6_Click")
+                                     f.BeginInvoke(Sub() f.cmdClose.PerformClick())
+                                 End Sub)
+        Forms().frmReports.ShowDialog()
+
+        ' November 2026's pool tab only (PoolMonthly takes the month first).
+        Assert.Contains("Pool Monthly Collection", shown)
+        Assert.Contains("November", shown)
+        Assert.Contains("Day pass", shown)
+        Assert.Contains("120", shown)
+        Assert.DoesNotContain("60.00", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LegacyOutstandingDepositsReportRunsOnTheServer()
+        TestDb.Reset()
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna'), (2, 'Jones', 'Ben')")
+        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (7, 1, '101', '2026/12/20', '2026/12/22', 'Reserved', 300), (8, 2, '102', '2026/12/20', '2026/12/21', 'Reserved', 250)")
+        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (7, '101', '2026/12/20', 300), (7, '101', '2026/12/21', 300), (8, '102', '2026/12/20', 250)")
+        Cnn.Execute("INSERT INTO deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) VALUES (7, 1, '101', '2026/12/14', 100, 100), (8, 2, '102', '2026/12/14', 250, 250)")
+        Dim shown As String = Nothing
+        WhenShown(Of frmReports)(Sub(f)
+                                     WhenShown(Of frmReportShow)(Sub(v)
+                                                                     shown = ViewerText(v)
+                                                                     PressEsc(v)
+                                                                 End Sub)
+                                     Click(f, "cmdOSD_Click")
+                                     f.BeginInvoke(Sub() f.cmdClose.PerformClick())
+                                 End Sub)
+        Forms().frmReports.ShowDialog()
+
+        ' Reservation 7: two nights of 300 against a deposit of 100.
+        Assert.Contains("Outstanding Deposits", shown)
+        Assert.Contains("Smith", shown)
+        Assert.Contains("600", shown)
+        Assert.DoesNotContain("Jones", shown)
+        Assert.Empty(Messages)
+    End Sub
+End Class
