@@ -34,14 +34,19 @@ Module modUtilities
     Private openKeys As New Dictionary(Of Integer, RegistryKey)
     Private nextHandle As Integer = 0
 
+    ' The colour of the box highlighted on entry, which it gets back on leaving.
+    Private boxColor As Color = SystemColors.Window
+
 #Region "Numeric text boxes"
 
     ''' <summary>
     ''' On entering a money box: drops the grouping and the decimal point so the amount can be
     ''' typed again in cents ("1,250.00" becomes "125000"), drops leading zeros in a right-aligned
-    ''' box, and selects the whole text.
+    ''' box, selects the whole text and highlights the box.
     ''' </summary>
     Public Sub GotFocusNumeric(ByVal lControl As TextBox)
+        If lControl.BackColor <> Color.Yellow Then boxColor = lControl.BackColor
+        lControl.BackColor = Color.Yellow
         lControl.Text = Replace(lControl.Text, ",", "")
         lControl.Text = Replace(lControl.Text, ".", "")
         If lControl.TextAlign = HorizontalAlignment.Right Then
@@ -54,9 +59,11 @@ Module modUtilities
     End Sub
 
     ''' <summary>
-    ''' On entering a box whose text stays as shown: selects the whole text.
+    ''' On entering a box whose text stays as shown: selects the whole text and highlights the box.
     ''' </summary>
     Public Sub MyGotFocus(ByVal lControl As TextBox)
+        If lControl.BackColor <> Color.Yellow Then boxColor = lControl.BackColor
+        lControl.BackColor = Color.Yellow
         lControl.SelectionStart = 0
         lControl.SelectionLength = Len(lControl.Text)
     End Sub
@@ -65,9 +72,10 @@ Module modUtilities
     ''' On leaving a money box: a number typed without a decimal point is in the smallest unit, so
     ''' it is divided by 10 ^ lDecimal ("1250" with 2 gives "12.50"); a number with a point is
     ''' kept. The result is shown with lDecimal decimals and no grouping. Text that is not a
-    ''' number is left as typed.
+    ''' number is left as typed. A box highlighted on entry gets its own colour back.
     ''' </summary>
     Public Sub MyLostFocus(ByVal lControl As TextBox, ByVal lDecimal As Integer)
+        If lControl.BackColor = Color.Yellow Then lControl.BackColor = boxColor
         Dim sText As String = Replace(lControl.Text, ",", "")
         If Not IsNumeric(sText) Then Exit Sub
         Dim value As Decimal = CDec(sText)
