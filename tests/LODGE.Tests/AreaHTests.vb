@@ -84,24 +84,30 @@ Public Class AreaHTests
     <Fact>
     Public Sub Configuration_ShowsTheSettingsKeptInTheRegistry()
         TestDb.Reset()
-        Using k = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
-            k.SetValue("printerPOSfontName", "Courier")
-            k.SetValue("printerPOSfontSize", "10")
-            k.SetValue("A4type", "5")
-            k.SetValue("MultipleCheckinforaGuest", "1")
-        End Using
-        Using d As New Dialogs(DialogResult.OK)
-            Dim f As New LODGE.SetupDB
-            Try
-                f.Show()
-                Assert.Equal("Courier", f.txtTillFont.Text)
-                Assert.Equal("10", f.txtTillSize.Text)
-                Assert.Equal({True, False, True, False}, {f.chkPrinter(0).Checked, f.chkPrinter(1).Checked, f.chkPrinter(2).Checked, f.chkPrinter(3).Checked})
-                Assert.True(f.chkMultipleCheckinforaGuest.Checked)
-            Finally
-                f.Dispose()
-            End Try
-        End Using
+        Dim settings = {"printerPOSfontName", "Courier", "printerPOSfontSize", "10", "A4type", "5", "MultipleCheckinforaGuest", "1"}
+        Dim k = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
+        Try
+            For i = 0 To settings.Length - 1 Step 2
+                k.SetValue(settings(i), settings(i + 1))
+            Next
+            Using d As New Dialogs(DialogResult.OK)
+                Dim f As New LODGE.SetupDB
+                Try
+                    f.Show()
+                    Assert.Equal("Courier", f.txtTillFont.Text)
+                    Assert.Equal("10", f.txtTillSize.Text)
+                    Assert.Equal({True, False, True, False}, {f.chkPrinter(0).Checked, f.chkPrinter(1).Checked, f.chkPrinter(2).Checked, f.chkPrinter(3).Checked})
+                    Assert.True(f.chkMultipleCheckinforaGuest.Checked)
+                Finally
+                    f.Dispose()
+                End Try
+            End Using
+        Finally
+            For i = 0 To settings.Length - 1 Step 2
+                k.DeleteValue(settings(i), False)
+            Next
+            k.Close()
+        End Try
     End Sub
 
 End Class
