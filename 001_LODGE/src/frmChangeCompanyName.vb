@@ -29,7 +29,7 @@ Public Class FrmChangeCompanyName
             If Rs.RecordCount > 0 Then
                 strCompanyName = Rs.Fields("Company_Name").Value      'NOTE: this is current company name before procceding.....
                 strNewCompanyName = GetCleanData(TxtCompanyName.Text)
-                strCompanyVoucher = Rs.Fields("Company_VNO").Value
+                strCompanyVoucher = Rs.Fields("Company_VNO").Value & ""
                 strCompanyEmail = Rs.Fields("Company_Email").Value
 
                 ' The comparison ignores case and surrounding spaces, so "Acme " and "acme" count

@@ -217,6 +217,10 @@ Partial Friend Class frmMain
                 frmSearch.ShowDialog(Me)
             Case "nightauditreport"
                 frmNightAuditListNew.loadItem()
+            Case "frmstaffdata"
+                mnuEmployee_Click()
+            Case "frmviewarchive"
+                mnuRT_Click(Nothing, Nothing)
         End Select
     End Sub
     ''' <summary>
@@ -337,8 +341,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub mnuEmployee_Click()
-        Dim FrmStaffData As Object
-        FrmStaffData.Show(1)
+        FrmStaffData.ShowDialog(Me)
     End Sub
 
     Public Sub mnuOut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

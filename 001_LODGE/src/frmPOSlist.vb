@@ -45,6 +45,8 @@ Friend Class frmPOSlist
         Dim cmd As ADODB.Command
         Try
             grdTerminals.EndEdit()
+            ' The row being edited is kept as a proposed version until its edit ends; only then is it Modified.
+            Me.BindingContext(dt).EndCurrentEdit()
             For Each dr In dt.Rows
                 If dr.RowState = DataRowState.Added Or dr.RowState = DataRowState.Modified Then
                     cmd = New ADODB.Command

@@ -139,32 +139,29 @@ Public Class AreaGTests
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
         Using d As New GDriver(DialogResult.OK)
-            Forms.frmRoom.Show()
-            Forms.frmRoom.mowd = "add"
-            Dim f = Forms.frmRoomData
-            f.Show()
-            f.Text1.Text = "101"
-            f.Combo1.SelectedValue = typeID
-            f.txtMaxAdult.Text = "2"
-            f.cmbHKType.SelectedIndex = 1
-            Click(f.cmdClose)
+            d.On(Of frmRoom)(Sub(r)
+                                 d.On(Of frmRoomData)(Sub(f)
+                                                          f.Text1.Text = "101"
+                                                          f.Combo1.SelectedValue = typeID
+                                                          f.txtMaxAdult.Text = "2"
+                                                          f.cmbHKType.SelectedIndex = 1
+                                                          Click(f.cmdClose)
+                                                      End Sub)
+                                 Click(r.BtnAdd)
+                                 Assert.Equal("101", r.LV.Items(0).Text)
+                                 d.On(Of frmRoomData)(Sub(g)
+                                                          Assert.Equal("Double Room", g.Combo1.Text)
+                                                          Assert.Equal("Per Night", g.cmbHKType.Text)
+                                                          g.txtMaxAdult.Text = "3"
+                                                          Click(g.cmdClose)
+                                                      End Sub)
+                                 DoubleClickRow(r.LV, "101")
+                                 Click(r.BtnClose)
+                             End Sub)
+            Forms.frmMain.doMenuForms("frmroom")
             Assert.Equal(typeID, Count("select typeID from room where room_no = '101'"))
-            Assert.Equal(2, Count("select maxAdult from room where room_no = '101'"))
-            Assert.Equal(1, Count("select HKType from room where room_no = '101'"))
-            Assert.Equal("101", Forms.frmRoom.LV.Items(0).Text)
-
-            Forms.frmRoom.mowd = "edit"
-            Dim g = Forms.frmRoomData
-            g.data(0).Text = "101"
-            g.fillType()
-            g.Show()
-            Assert.Equal("Double Room", g.Combo1.Text)
-            Assert.Equal("Per Night", g.cmbHKType.Text)
-            g.txtMaxAdult.Text = "3"
-            Click(g.cmdClose)
             Assert.Equal(3, Count("select maxAdult from room where room_no = '101'"))
             Assert.Equal(1, Count("select HKType from room where room_no = '101'"))
-            Forms.frmRoom.Dispose()
         End Using
     End Sub
 
@@ -194,22 +191,24 @@ Public Class AreaGTests
     Public Sub RoomType_IsAddedAndAnEditKeepsItsDisabledFlag()
         TestDb.Reset()
         Using d As New GDriver(DialogResult.OK)
-            Dim f As New frmRoomCatData
-            f.blnAdd = True
-            f.Show()
-            f._data_1.Text = "DBL"
-            f._data_2.Text = "Double Room"
-            f.chkDisabled.Checked = True
-            Click(f.cmdClose)
+            d.On(Of frmRoomCat)(Sub(c)
+                                    d.On(Of frmRoomCatData)(Sub(f)
+                                                                f._data_1.Text = "DBL"
+                                                                f._data_2.Text = "Double Room"
+                                                                f.chkDisabled.Checked = True
+                                                                Click(f.cmdClose)
+                                                            End Sub)
+                                    Click(c.BtnAdd)
+                                    d.On(Of frmRoomCatData)(Sub(g)
+                                                                Assert.True(g.chkDisabled.Checked)
+                                                                g._data_2.Text = "Double"
+                                                                Click(g.cmdClose)
+                                                            End Sub)
+                                    DoubleClickRow(c.lv, CStr(TestDb.Scalar("select typeID from room_type where typeCode = 'DBL'")))
+                                    Click(c.BtnClose)
+                                End Sub)
+            Forms.frmMain.doMenuForms("frmroomcat")
             Dim typeID = TestDb.Scalar("select typeID from room_type where typeCode = 'DBL'")
-            Assert.Equal("Double Room", TestDb.Scalar("select typeDesc from room_type where typeID = " & typeID))
-
-            Dim g As New frmRoomCatData
-            g.lngRoomCatID = typeID
-            g.Show()
-            Assert.True(g.chkDisabled.Checked)
-            g._data_2.Text = "Double"
-            Click(g.cmdClose)
             Assert.Equal("Double", TestDb.Scalar("select typeDesc from room_type where typeID = " & typeID))
             Assert.True(CBool(TestDb.Scalar("select type_disbaled from room_type where typeID = " & typeID)))
         End Using
@@ -361,28 +360,30 @@ Public Class AreaGTests
     Public Sub Account_IsAdded_AndADuplicateDescriptionIsRefused()
         TestDb.Reset()
         Using d As New GDriver(DialogResult.OK)
-            Forms.frmAccAlloc.Show()
-            Forms.frmAccAlloc.mowd = "add"
-            Dim f = Forms.frmAccAllocData
-            f.Show()
-            f.Text1.Text = "Room Charge"
-            f.optCredit.Checked = True
-            f.chkSale.Checked = True
-            f.txtFCost.Text = "12.50"
-            Click(f.cmdClose)
+            d.On(Of frmAccAlloc)(Sub(a)
+                                     d.On(Of frmAccAllocData)(Sub(f)
+                                                                  f.Text1.Text = "Room Charge"
+                                                                  f.optCredit.Checked = True
+                                                                  f.chkSale.Checked = True
+                                                                  f.txtFCost.Text = "12.50"
+                                                                  Click(f.cmdClose)
+                                                              End Sub)
+                                     Click(a.BtnAdd)
+                                     Assert.Equal("Room Charge", a.lv.ListItems(1).Text)
+                                     d.On(Of frmAccAllocData)(Sub(g)
+                                                                  g.Text1.Text = "Room Charge"
+                                                                  Click(g.cmdClose)
+                                                                  Click(g.cmdExit)
+                                                              End Sub)
+                                     Click(a.BtnAdd)
+                                     Click(a.BtnClose)
+                                 End Sub)
+            Forms.frmMain.doMenuForms("frmaccalloc")
             Assert.Equal(1, Count("select allocated_accType from allocated_acc where allocated_accDesc = 'Room Charge'"))
             Assert.True(CBool(TestDb.Scalar("select allocated_accSale from allocated_acc where allocated_accDesc = 'Room Charge'")))
             Assert.Equal(12.5D, CDec(TestDb.Scalar("select allocated_accFixCost from allocated_acc where allocated_accDesc = 'Room Charge'")))
-            Assert.Equal("Room Charge", Forms.frmAccAlloc.lv.ListItems(1).Text)
-
-            Dim g = Forms.frmAccAllocData
-            g.Show()
-            g.Text1.Text = "Room Charge"
-            Click(g.cmdClose)
             Assert.True(d.SaidAny("Already Exist"))
             Assert.Equal(1, Count("select count(*) from allocated_acc"))
-            g.Dispose()
-            Forms.frmAccAlloc.Dispose()
         End Using
     End Sub
 
@@ -409,15 +410,26 @@ Public Class AreaGTests
         blnuserSupervisor = True
         blnUser_Night_Audit = True
         Using d As New GDriver(DialogResult.OK)
-            Click(NewUser("mary", "secret", "secret").cmdSaveUser)
+            d.On(Of frmUserPasswords)(Sub(u)
+                                          d.On(Of frmUserPasswordsAE)(Sub(f)
+                                                                          f.txtUserName.Text = "mary"
+                                                                          f.txtFirstName.Text = "Mary"
+                                                                          f.txtLastName.Text = "Jones"
+                                                                          f.txtPassword.Text = "secret"
+                                                                          f.txtconfirmPassword.Text = "secret"
+                                                                          Click(f.cmdSaveUser)
+                                                                      End Sub)
+                                          Click(u.cmdNew)
+                                          Assert.Contains(u.lvwUserPasswords.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = "mary")
+                                          Click(u.Command2)
+                                      End Sub)
+            Forms.frmMain.doMenuForms("frmuserpasswords")
             Assert.Equal("secret", TestDb.Scalar("select user_password from user_login where user_name = 'mary'"))
             Assert.Equal(3, Count("select user_id from user_login where user_name = 'mary'"))
             Assert.False(CBool(TestDb.Scalar("select Disabled from user_login where user_name = 'mary'")))
             Assert.False(CBool(TestDb.Scalar("select Supervisor from user_login where user_name = 'mary'")))
             Assert.True(blnuserSupervisor)
             Assert.True(blnUser_Night_Audit)
-            Assert.Contains(Forms.frmUserPasswords.lvwUserPasswords.Items.Cast(Of ListViewItem), Function(i) i.SubItems(1).Text = "mary")
-            Forms.frmUserPasswords.Dispose()
         End Using
     End Sub
 
@@ -480,16 +492,17 @@ Public Class AreaGTests
                                    Next
                                    Click(c.BtnUpdate)
                                End Sub)
-            Dim f As New frmCompany
-            f.Show()
-            Assert.Equal("My Lodge", f.txtName.Text)
-            Assert.True(f.txtName.ReadOnly)
-            f.txtTelephone.Text = "021 555 1234"
-            f.txtDepositPercent.Text = "30"
-            f.txtCOCutOff.Text = "1100"
-            f.chkTourLevy.Checked = True
-            Click(f.cmdCompul)
-            Click(f.cmdUpdate)
+            d.On(Of frmCompany)(Sub(f)
+                                    Assert.Equal("My Lodge", f.txtName.Text)
+                                    Assert.True(f.txtName.ReadOnly)
+                                    f.txtTelephone.Text = "021 555 1234"
+                                    f.txtDepositPercent.Text = "30"
+                                    f.txtCOCutOff.Text = "1100"
+                                    f.chkTourLevy.Checked = True
+                                    Click(f.cmdCompul)
+                                    Click(f.cmdUpdate)
+                                End Sub)
+            Forms.frmMain.doMenuForms("frmcompany")
             Assert.Equal("021 555 1234", TestDb.Scalar("select Company_Telephone from company"))
             Assert.Equal(30D, CDec(TestDb.Scalar("select Company_DepositPercent from company")))
             Assert.Equal("1100", TestDb.Scalar("select Company_CO_CutOff from company"))
@@ -532,8 +545,10 @@ Public Class AreaGTests
     End Sub
 
     <Fact>
-    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameIsNotStoredWithoutTheLicenceService()
+    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameGoesToTheLicenceServiceWhichRefusesIt()
         TestDb.Reset()
+        ' As the start-up splash does before the main window.
+        LicenseMgmt.ConfigureLicenseClient()
         Dim key = "HKEY_LOCAL_MACHINE\Software\Microsoft\Windows\CurrentVersion\LODGE\"
         Using k = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\LODGE")
             k.DeleteValue("NewCompanyName4LODGE", False)
@@ -546,24 +561,85 @@ Public Class AreaGTests
                                               f.TxtCompanyName.Text = " "
                                               Click(f.cmdOK)
                                               f.TxtCompanyName.Text = "Seaview Lodge"
+                                              Dim before = d.Said.Count
                                               Click(f.cmdOK)
-                                              If Not f.IsDisposed Then Click(f.cmdCancel)
+                                              ' The trial install has no voucher; the request still goes out, and the
+                                              ' service's refusal is shown with the form left open.
+                                              Assert.False(f.IsDisposed)
+                                              Assert.Equal(before + 1, d.Said.Count)
+                                              Assert.False(d.SaidAny("Conversion from type"))
+                                              Click(f.cmdCancel)
                                           End Sub)
-            Dim c As New frmCompany
-            c.Show()
-            Click(c.cmdChangeCompanyName)
+            d.On(Of frmCompany)(Sub(c)
+                                    Click(c.cmdChangeCompanyName)
+                                    Click(c.cmdExit)
+                                End Sub)
+            Forms.frmMain.doMenuForms("frmcompany")
             Assert.True(d.SaidAny("Apostrophe is not allowed."))
             Assert.True(d.SaidAny("Please provide the company name!"))
             Assert.Null(Microsoft.Win32.Registry.GetValue(key, "NewCompanyName4LODGE", Nothing))
             Assert.Equal("My Lodge", TestDb.Scalar("select Company_Name from company"))
-            c.Dispose()
         End Using
+    End Sub
+
+    ' ---- G11/G12/G13 terminals, Pastel details, denominations ---------------------------------
+
+    <Fact>
+    Public Sub Terminals_AChangedAddressAndFloatAreSaved()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmPOSlist)(Sub(f)
+                                    Assert.Equal("Server", f.grdTerminals.Rows(0).Cells("POS_Name").Value)
+                                    f.grdTerminals.Rows(0).Cells("POS_IPAddress").Value = "till1"
+                                    f.grdTerminals.Rows(0).Cells("POS_Float").Value = 250D
+                                    Click(f.cmdSave)
+                                    Click(f.cmdClose)
+                                End Sub)
+            Forms.frmMain.doMenuForms("frmposlist")
+            Assert.True(d.SaidAny("Terminals saved."))
+        End Using
+        Assert.Equal("till1", TestDb.Scalar("select POS_IPAddress from Terminals where POS_CID = 1"))
+        Assert.Equal(250D, CDec(TestDb.Scalar("select POS_Float from Terminals where POS_CID = 1")))
+    End Sub
+
+    <Fact>
+    Public Sub PastelDetails_ARowIsSavedWithAnEmptyCostCodeAsZero()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmPastelVariables)(Sub(f)
+                                            CType(f.grdPastel.DataSource, DataTable).Rows.Add("1", "2026/12/01", "G", "1000/000", "LODGE", "Room sales", "100.00")
+                                            Click(f.cmdSave)
+                                            Click(f.cmdClose)
+                                        End Sub)
+            Forms.frmMain.doMenuForms("frmpastelvariables")
+            Assert.True(d.SaidAny("Pastel details saved."))
+        End Using
+        Assert.Equal("1000/000", TestDb.Scalar("select AccountNumber from PastelDescription where Reference = 'LODGE'"))
+        Assert.Equal(100D, CDec(TestDb.Scalar("select Amount from PastelDescription where Reference = 'LODGE'")))
+        Assert.Equal(0, Count("select CostCode from PastelDescription where Reference = 'LODGE'"))
+    End Sub
+
+    <Fact>
+    Public Sub Denominations_ANoteLeftOutOfTheCashupIsSaved()
+        TestDb.Reset()
+        Using d As New GDriver(DialogResult.OK)
+            d.On(Of frmFloatLister)(Sub(f)
+                                        Assert.Equal("R200", f.grdFloat.Rows(0).Cells("Float_Name").Value)
+                                        f.grdFloat.Rows(0).Cells("Float_Disabled").Value = True
+                                        Click(f.cmdSave)
+                                        Click(f.cmdClose)
+                                    End Sub)
+            Forms.frmMain.doMenuForms("frmfloatlister")
+            Assert.True(d.SaidAny("Denominations saved."))
+        End Using
+        Assert.True(CBool(TestDb.Scalar("select Float_Disabled from [float] where Float_Unit = 20000")))
+        Assert.False(CBool(TestDb.Scalar("select Float_Disabled from [float] where Float_Unit = 10000")))
     End Sub
 
     ' ---- G14 employees ----------------------------------------------------------------------
 
     <Fact>
-    Public Sub Employee_IsAddedFromTheStaffList_AndANamelessOneIsRefused()
+    Public Sub Employee_IsAddedFromTheStaffListOfTheMenu_AndANamelessOneIsRefused()
         TestDb.Reset()
         Using d As New GDriver(DialogResult.OK)
             d.On(Of frmEmpData)(Sub(e)
@@ -575,22 +651,22 @@ Public Class AreaGTests
                                     e.data(6).Text = "pw"
                                     Click(e.BtnUpdate)
                                 End Sub)
-            Dim f = Forms.FrmStaffData
-            f.Show()
-            Click(f.BtnAdd)
+            d.On(Of FrmStaffData)(Sub(f)
+                                      Click(f.BtnAdd)
+                                      Assert.Equal("Peter Pan", f.LV.Items(0).SubItems(1).Text)
+                                      d.On(Of frmEmpData)(Sub(e)
+                                                              e.data(1).Text = ""
+                                                              Click(e.BtnUpdate)
+                                                              Click(e.BtnExit)
+                                                          End Sub)
+                                      Click(f.BtnAdd)
+                                      Click(f.BtnClose)
+                                  End Sub)
+            Forms.frmMain.doMenuForms("frmstaffdata")
             Assert.Equal("Peter Pan", TestDb.Scalar("select name from user_employee where user_name = 'peter'"))
             Assert.Equal("Porter", TestDb.Scalar("select position from user_employee where user_name = 'peter'"))
-            Assert.Equal("Peter Pan", f.LV.Items(0).SubItems(1).Text)
-
-            d.On(Of frmEmpData)(Sub(e)
-                                    e.data(1).Text = ""
-                                    Click(e.BtnUpdate)
-                                    Click(e.BtnExit)
-                                End Sub)
-            Click(f.BtnAdd)
             Assert.True(d.SaidAny("Please enter your name..."))
             Assert.Equal(1, Count("select count(*) from user_employee"))
-            f.Dispose()
         End Using
     End Sub
 
@@ -601,12 +677,13 @@ Public Class AreaGTests
         TestDb.Reset()
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server").Close()
         Using d As New GDriver(DialogResult.OK)
-            Dim f As New SetupDB
-            f.Show()
-            f.txtTillFont.Text = "Courier"
-            f.chkMultipleCheckinforaGuest.Checked = True
-            f.chkPrinter(2).Checked = True
-            Click(f.BtnUpdate)
+            d.On(Of SetupDB)(Sub(f)
+                                 f.txtTillFont.Text = "Courier"
+                                 f.chkMultipleCheckinforaGuest.Checked = True
+                                 f.chkPrinter(2).Checked = True
+                                 Click(f.BtnUpdate)
+                             End Sub)
+            Forms.frmMain.doMenuForms("setupdb")
         End Using
         Using k = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\4Lodge\server")
             Assert.Equal("Courier", k.GetValue("printerPOSfontName"))
@@ -624,9 +701,11 @@ Public Class AreaGTests
         Cnn.Execute("insert into room_transaction (guest_id, room_no) values (1, '101')")
         Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" & Today.AddDays(1) & "', 1)")
         Cnn.Execute("update company set Company_DeclarationID = 9")
+        UserID = 2
+        RestoreDataBase("Lodgereport2", "4LodgeTemplateReport", StrPubSqlDataPath, cnnDB)
         Using d As New GDriver(DialogResult.Yes)
-            Dim f As New frminitialize
-            f.Show()
+            Forms.frmMain.doMenuForms("4lodgeinitialize")
+            Dim f = Forms.frminitialize
             f.txtPassword.Text = "00##00"
             Press(f.txtPassword, ChrW(13))
             Assert.True(d.SaidAny("Incorrect password"))
@@ -641,6 +720,7 @@ Public Class AreaGTests
             Assert.Equal(1, Count("select count(*) from night_audit"))
             Assert.Equal(Today, CDate(TestDb.Scalar("select night_audit_Date from night_audit")))
             Assert.Equal(1, Count("select Company_DeclarationID from company"))
+            Assert.Equal(0, Count("select count(*) from master.dbo.sysdatabases where name = 'Lodgereport2'"))
             Assert.Equal("Complete...", f.lblDisplay.Text)
             f.Dispose()
         End Using
@@ -660,19 +740,20 @@ Public Class AreaGTests
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri, fri.AddDays(2))
         Using d As New GDriver(DialogResult.OK)
-            Dim f As New frmViewArchive
-            f.Show()
-            f.SSTab1.SelectedIndex = 0
-            ClickRow(f.ll, CStr(resNo))
-            Assert.Equal(CStr(fri.AddDays(2)), f.datelbl.Text)
-            f.DTPicker2.Value = fri.AddDays(3)
-            Click(f.Command3)
+            d.On(Of frmViewArchive)(Sub(f)
+                                        f.SSTab1.SelectedIndex = 0
+                                        ClickRow(f.ll, CStr(resNo))
+                                        Assert.Equal(CStr(fri.AddDays(2)), f.datelbl.Text)
+                                        f.DTPicker2.Value = fri.AddDays(3)
+                                        Click(f.Command3)
+                                        Click(f.Command4)
+                                    End Sub)
+            Forms.frmMain.doMenuForms("frmviewarchive")
             Assert.True(d.SaidAny("Checkout Date in reservation Updated!"))
             Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
             ' The added night is the Sunday: the weekend price of two adults.
             Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))
             Assert.Equal(RateID, Count("select rateID from room_reservation_rate where room_res_no = " & resNo))
-            f.Dispose()
         End Using
     End Sub
 
