@@ -22,6 +22,7 @@ Partial Class frmPOSlist
         Me.grdTerminals = New System.Windows.Forms.DataGridView()
         Me.cmdSave = New System.Windows.Forms.Button()
         Me.cmdClose = New System.Windows.Forms.Button()
+        Me.cmdRegister = New System.Windows.Forms.Button()
         CType(Me.grdTerminals, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -50,11 +51,20 @@ Partial Class frmPOSlist
         Me.cmdClose.TabIndex = 2
         Me.cmdClose.Text = "E&xit"
         '
+        'cmdRegister
+        '
+        Me.cmdRegister.Location = New System.Drawing.Point(12, 338)
+        Me.cmdRegister.Name = "cmdRegister"
+        Me.cmdRegister.Size = New System.Drawing.Size(85, 28)
+        Me.cmdRegister.TabIndex = 3
+        Me.cmdRegister.Text = "&Register..."
+        '
         'frmPOSlist
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(640, 380)
+        Me.Controls.Add(Me.cmdRegister)
         Me.Controls.Add(Me.cmdClose)
         Me.Controls.Add(Me.cmdSave)
         Me.Controls.Add(Me.grdTerminals)
@@ -72,4 +82,5 @@ Partial Class frmPOSlist
     Friend WithEvents grdTerminals As System.Windows.Forms.DataGridView
     Friend WithEvents cmdSave As System.Windows.Forms.Button
     Friend WithEvents cmdClose As System.Windows.Forms.Button
+    Friend WithEvents cmdRegister As System.Windows.Forms.Button
 End Class

@@ -74,6 +74,16 @@ Friend Class frmPOSlist
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Opens the terminal form for the selected terminal, where its voucher is registered with the
+    ''' licence cloud.
+    ''' </summary>
+    Private Sub cmdRegister_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRegister.Click
+        If grdTerminals.CurrentRow Is Nothing OrElse grdTerminals.CurrentRow.IsNewRow Then Exit Sub
+        frmPOS.txtPOSName.Text = grdTerminals.CurrentRow.Cells("POS_Name").Value & ""
+        frmPOS.ShowDialog(Me)
+    End Sub
+
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub

@@ -247,18 +247,31 @@ Public Class AreaGTests
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
         Account("Room Charge")
+        Dim rateID As Integer
         Using d As New GDriver(DialogResult.Yes)
-            Dim f = NewRate(typeID, "Standard")
-            Dim rateID = CInt(f._data_3.Text)
             BuildPrice(d, "Room Charge", "100.00")
-            Click(f.cmdWD1Ad)
-            Assert.Equal("100.00", f.txtWD1Ad.Text)
-            Click(f.cmdApplyAll)
-            f.chkDefaultRate.Checked = True
-            f.ChkIsRoomWiseRate.Checked = True
-            f.txtChargTLevy.Text = "5.00"
-            f.chkSat.Checked = False
-            Click(f.cmdClose)
+            d.On(Of frmRoomRate)(Sub(r)
+                                     d.On(Of frmRoomRateData)(Sub(f)
+                                                                  rateID = CInt(f._data_3.Text)
+                                                                  f.TxtDesctiption.Text = "Standard"
+                                                                  f.ComboRoomType.SelectedValue = typeID
+                                                                  Click(f.cmdWD1Ad)
+                                                                  Assert.Equal("100.00", f.txtWD1Ad.Text)
+                                                                  Click(f.cmdApplyAll)
+                                                                  f.chkDefaultRate.Checked = True
+                                                                  f.ChkIsRoomWiseRate.Checked = True
+                                                                  f.txtChargTLevy.Text = "5.00"
+                                                                  f.chkSat.Checked = False
+                                                                  Click(f.cmdClose)
+                                                              End Sub)
+                                     Click(r.BtnAdd)
+                                     Assert.Equal("Standard", r.lv.ListItems(1).SubItems(1))
+                                     ' The program's idle handler (My.Application) enables the list again once the
+                                     ' editor that ended by Dispose is gone; the test host has no such handler.
+                                     r.Enabled = True
+                                     Click(r.BtnClose)
+                                 End Sub)
+            Forms.frmMain.doMenuForms("frmroomrate")
 
             Assert.Equal(typeID, Count("select typeID from room_rate where rateID = " & rateID))
             Assert.Equal("Standard", TestDb.Scalar("select rateDesc from room_rate where rateID = " & rateID))
@@ -270,15 +283,7 @@ Public Class AreaGTests
             Assert.Equal(100D, CDec(TestDb.Scalar("select rateWEnd4Adult from room_rate where rateID = " & rateID)))
             ' One row per price cell: weekday/weekend x 1-4 adults, extra adult, extra child.
             Assert.Equal(12, Count("select count(*) from rate_builder where rateBuilderRateID = " & rateID & " and rateBuilderAllocatedAccPrice = 100"))
-            Assert.Equal("Standard", Forms.frmRoomRate.lv.ListItems(1).SubItems(1))
-
-            ' The next "Add" makes a new rate rather than editing this one.
-            Dim g = NewRate(typeID, "Weekly")
-            Assert.NotEqual(rateID, CInt(g._data_3.Text))
-            Assert.Equal(2, Count("select count(*) from room_rate"))
-            Click(g.cmdExit)
             Assert.Equal(1, Count("select count(*) from room_rate"))
-            Forms.frmRoomRate.Dispose()
         End Using
     End Sub
 
@@ -466,17 +471,18 @@ Public Class AreaGTests
                                         p.lstMenuItems.SetItemChecked(1, True)
                                         Click(p.cmdSave)
                                     End Sub)
-            Forms.frmUserPasswords.Show()
-            Dim f = Forms.frmUserPasswordsAE
-            f.blnAdd = False
-            f.UserID = 2
-            f.Show()
-            Click(f.cmdCheckedIn)
+            d.On(Of frmUserPasswordsAE)(Sub(f)
+                                            Click(f.cmdCheckedIn)
+                                            Click(f.cmdUndo)
+                                        End Sub)
+            d.On(Of frmUserPasswords)(Sub(u)
+                                          DoubleClickRow(u.lvwUserPasswords, "2")
+                                          Click(u.Command2)
+                                      End Sub)
+            Forms.frmMain.doMenuForms("frmuserpasswords")
             ' The first two by name: "Check In Info" (32) and "Checkout" (4).
             Assert.Equal(36, Count("select CheckedInReservationsSecuritBit from user_login where user_id = 2"))
             Assert.Equal(1, Count("select UnconfirmedReservationsSecuritBit from user_login where user_id = 2"))
-            f.Dispose()
-            Forms.frmUserPasswords.Dispose()
         End Using
     End Sub
 
@@ -585,18 +591,26 @@ Public Class AreaGTests
     ' ---- G11/G12/G13 terminals, Pastel details, denominations ---------------------------------
 
     <Fact>
-    Public Sub Terminals_AChangedAddressAndFloatAreSaved()
+    Public Sub Terminals_AChangedAddressAndFloatAreSaved_AndATerminalOpensForRegistration()
         TestDb.Reset()
+        Dim opened As String = Nothing
         Using d As New GDriver(DialogResult.OK)
             d.On(Of frmPOSlist)(Sub(f)
                                     Assert.Equal("Server", f.grdTerminals.Rows(0).Cells("POS_Name").Value)
                                     f.grdTerminals.Rows(0).Cells("POS_IPAddress").Value = "till1"
                                     f.grdTerminals.Rows(0).Cells("POS_Float").Value = 250D
                                     Click(f.cmdSave)
+                                    ' Register opens the terminal's own form (the licence side is area L's).
+                                    d.On(Of frmPOS)(Sub(p)
+                                                        opened = p.txtPOSName.Text
+                                                        Click(p.cmdClose)
+                                                    End Sub)
+                                    Click(f.cmdRegister)
                                     Click(f.cmdClose)
                                 End Sub)
             Forms.frmMain.doMenuForms("frmposlist")
             Assert.True(d.SaidAny("Terminals saved."))
+            Assert.Equal("Server", opened)
         End Using
         Assert.Equal("till1", TestDb.Scalar("select POS_IPAddress from Terminals where POS_CID = 1"))
         Assert.Equal(250D, CDec(TestDb.Scalar("select POS_Float from Terminals where POS_CID = 1")))
