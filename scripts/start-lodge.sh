@@ -16,17 +16,22 @@ mkdir -p "$RUN"
 cp -r 001_LODGE/src/bin/Release/net48/. "$RUN/"
 if [ -f stubs/native/build.sh ]; then bash stubs/native/build.sh "$RUN"; fi
 # The backup utility under the two literal names the program checks with File.Exists (a file of that name in the
-# working folder), and started by Shell, which Mono resolves with "\" as "/" (a launcher under c:/4Lodge/ that
-# runs scripts/start-backup.sh).
+# working folder), and started by Shell: Mono's Process.Start takes such a name when that file is executable and
+# runs it with "\" read as "/" (a launcher under c:/4Lodge/ that runs scripts/start-backup.sh).
 dotnet build 002_quadaVia/src/quadaVia.vbproj -v q -nologo -c Release
 Q="$ROOT/002_quadaVia/src/bin/Release/net48"
 for name in 'C:\4LODGE\quadaVia.exe' 'c:\4Lodge\quadavia.exe'; do
   cp "$Q/quadaVia.exe" "$RUN/$name"
+  chmod +x "$RUN/$name"
   nested="$RUN/${name//\\//}"
   mkdir -p "$(dirname "$nested")"
   printf '#!/bin/sh\nexec "%s/scripts/start-backup.sh" "$@"\n' "$ROOT" > "$nested"
   chmod +x "$nested"
 done
+# The restore's unrar: the file it checks ("C:\4Lodge\unrar.exe") and the stand-in that the cmd.exe stand-in runs
+# for "c:\4Lodge\unrar" (c:/4Lodge/unrar.exe; it extracts the zip the backup utility writes under the .rar name).
+cp stubs/launchers/unrar.exe "$RUN/C:\4Lodge\unrar.exe"
+cp stubs/launchers/unrar.exe "$RUN/c:/4Lodge/unrar.exe"
 for f in stubs/launchers/*; do [ -f "$f" ] && cp "$f" "$RUN/$(basename "$f")" && chmod +x "$RUN/$(basename "$f")"; done
 # The installer's DB.Ini: the server and the login of the SQL Server stand-in, the password encrypted with the
 # program's own Encryption64 (read back by frmAddGuest, which then writes the DSN itself).

@@ -10,7 +10,8 @@ Partial Module UtilityBackup
     ''' current file; any error goes to the caller, which reports it.
     ''' </summary>
     Public Sub DoBackUp(ByVal path As String)
-        Dim BackupFolder As String = System.IO.Path.Combine(path, "Backup")
+        ' path ends in "\" (the exe folder in "/" here), so this is the Backup folder CheckBackUpDirectory made.
+        Dim BackupFolder As String = path & "Backup"
         Dim oCon As ADODB.Connection
         Dim oRs As ADODB.Recordset
         Dim oCmd As ADODB.Command
