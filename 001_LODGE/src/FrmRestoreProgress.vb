@@ -189,7 +189,7 @@ Public Class FrmRestoreProgress
         Dim Password As String
         Dim ConStr As String
 
-        SQLServer = ".\SQLEXPRESS2012"
+        SQLServer = System.Configuration.ConfigurationManager.AppSettings("LocalSqlServer")
         uId = "sa"
         Password = "<sql-password>"
         ConStr = ""

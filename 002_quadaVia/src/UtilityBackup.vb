@@ -94,7 +94,7 @@ Partial Module UtilityBackup
         Dim mcommand As SqlCommand = New SqlCommand()
         Dim mDa As SqlDataAdapter = New SqlDataAdapter()
         Dim mDt As DataTable = New DataTable()
-        Dim mSqlConnStr As String = "Data Source =.\SQLEXPRESS2012; Integrated Security = True;Initial Catalog =Master"
+        Dim mSqlConnStr As String = "Data Source =" & System.Configuration.ConfigurationManager.AppSettings("LocalSqlServer") & "; Integrated Security = True;Initial Catalog =Master"
         Dim strSql As String = ""
         Dim dataPath As String
         Dim backupName As String

@@ -24,7 +24,11 @@ Public Class AreaQTests
         key.SetValue("Server", "(local)")
         key.SetValue("UserName", "sa")
         key.SetValue("Password", "Lodge2026")
-        If Directory.Exists(ExeBackup) Then Directory.Delete(ExeBackup, True)
+        ' The exe folder run on its own ends in "/"; the tests' host gives it without, so the utility's code run
+        ' here names its Backup folder "<folder>Backup".
+        For Each old In {ExeBackup, AppDomain.CurrentDomain.BaseDirectory & "Backup"}
+            If Directory.Exists(old) Then Directory.Delete(old, True)
+        Next
         If dir <> TestDb.Machine Then
             If Directory.Exists(dir) Then Directory.Delete(dir, True)
             Directory.CreateDirectory(dir)
@@ -78,6 +82,24 @@ Public Class AreaQTests
             Assert.True(ended, "the utility did not end by itself")
         End Using
         AssertHoldsLodgeDatabase(Path.Combine(ExeBackup, Archive))
+    End Sub
+
+    ' ---- Q2 ------------------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Repair_OnTheSqlHost_ReachesNoLocalServerPromptly_AndTheBackupFollows()
+        Machine(Folder("repair"))
+        Directory.CreateDirectory("C:\ELVERIOServer\SQLData")
+        File.WriteAllText("C:\ELVERIOServer\SQLData\ELVERIO.bak", "earlier backup")
+        Dim took = Stopwatch.StartNew()
+        Using d As New Dialogs(DialogResult.OK)
+            _quadaVia.UtilityBackup.TakeBackupAndCompress()
+            Assert.Empty(d.Said)
+        End Using
+        ' The instance's pipe (setting LocalSqlServer) is refused at once: nothing is dropped or restored.
+        Assert.InRange(took.Elapsed.TotalSeconds, 0, 10)
+        Assert.Equal("earlier backup", File.ReadAllText("C:\ELVERIOServer\SQLData\ELVERIO.bak"))
+        AssertHoldsLodgeDatabase(Path.Combine(_quadaVia.UtilityBackup.BackUpPath & "Backup", Archive))
     End Sub
 
     ' ---- Q3 ------------------------------------------------------------------------------------------------
@@ -140,6 +162,31 @@ Public Class AreaQTests
         ' No terminal's share answers here: the copy to the support folder stands.
         _quadaVia.UtilityBackup.CopyBackUpToterminal(Path.GetFullPath("BackUp_test.rar"))
         Assert.Equal("the backup", File.ReadAllText("C:\cyreTiaSupport\Backup\BackUp_test.rar"))
+    End Sub
+
+    ' ---- Q4 ------------------------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Restore_ReachesNoLocalServerPromptly_AbortsAndRemovesTheCopiedArchive()
+        Machine(TestDb.Machine)
+        Const Folder As String = "C:\4LODGEServer\SqlData\RestoreBackup\"
+        Directory.CreateDirectory("C:\4LODGEServer\SqlData\RestoreBackup")
+        File.WriteAllText(Folder & "BackUp_test.rar", "")
+        File.WriteAllText(Folder & "4Lodge.bak", "")
+        Dim took = Stopwatch.StartNew()
+        Using d As New Dialogs(DialogResult.OK)
+            Dim f As New LODGE.FrmRestoreProgress
+            f.RestoreBackup("/elsewhere/BackUp_test.rar")
+            Assert.True(f.IsDisposed)
+            Assert.Empty(d.Said)
+        End Using
+        Assert.InRange(took.Elapsed.TotalSeconds, 0, 10)
+        Assert.False(File.Exists(Folder & "BackUp_test.rar"))
+        ' Nothing was restored: the extracted backup stays where it was.
+        Assert.True(File.Exists(Folder & "4Lodge.bak"))
+        Dim log = File.ReadAllText(Directory.GetFiles(".", Folder & "RestoreProgress_*.log").OrderBy(Function(n) n).Last())
+        Assert.Contains("Some issue occured in ADODB connection.", log)
+        Assert.Contains("Restore process aborted...", log)
     End Sub
 
 End Class
