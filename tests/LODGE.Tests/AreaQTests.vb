@@ -24,6 +24,7 @@ Public Class AreaQTests
         key.SetValue("Server", "(local)")
         key.SetValue("UserName", "sa")
         key.SetValue("Password", "Lodge2026")
+        key.Close() ' Mono writes the key out on close, for the utility run as a process to read.
         ' The exe folder run on its own ends in "/"; the tests' host gives it without, so the utility's code run
         ' here names its Backup folder "<folder>Backup".
         For Each old In {ExeBackup, AppDomain.CurrentDomain.BaseDirectory & "Backup"}
