@@ -638,7 +638,7 @@ Partial Class frmCheckout
         Me.Frame2.Controls.Add(Me.Label2)
         Me.Frame2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Frame2.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Frame2.Location = New System.Drawing.Point(16, 544)
+        Me.Frame2.Location = New System.Drawing.Point(16, 424)
         Me.Frame2.Name = "Frame2"
         Me.Frame2.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Frame2.Size = New System.Drawing.Size(313, 89)
@@ -702,7 +702,7 @@ Partial Class frmCheckout
         Me.Frame1.Controls.Add(Me.lvtran)
         Me.Frame1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Frame1.Location = New System.Drawing.Point(16, 456)
+        Me.Frame1.Location = New System.Drawing.Point(16, 516)
         Me.Frame1.Name = "Frame1"
         Me.Frame1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Frame1.Size = New System.Drawing.Size(641, 97)
@@ -890,7 +890,7 @@ Partial Class frmCheckout
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 14)
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.ClientSize = New System.Drawing.Size(727, 426)
+        Me.ClientSize = New System.Drawing.Size(727, 616)
         Me.ControlBox = False
         Me.Controls.Add(Me.lblNotes)
         Me.Controls.Add(Me.frmSumm)

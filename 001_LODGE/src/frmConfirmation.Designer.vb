@@ -34,6 +34,9 @@ Partial Class frmConfirmation
     Public WithEvents Command11 As System.Windows.Forms.Button
     Public WithEvents Text1 As System.Windows.Forms.TextBox
     Public WithEvents lv As AxMSComctlLib.AxListView
+    Public WithEvents ll As AxMSComctlLib.AxListView
+    Public WithEvents Command12 As System.Windows.Forms.Button
+    Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
     Public WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
     Public WithEvents SSTab1 As System.Windows.Forms.TabControl
     Public WithEvents RTNo As System.Windows.Forms.Label
@@ -79,6 +82,9 @@ Partial Class frmConfirmation
         Me.Command11 = New System.Windows.Forms.Button()
         Me.Text1 = New System.Windows.Forms.TextBox()
         Me.lv = New AxMSComctlLib.AxListView()
+        Me.ll = New AxMSComctlLib.AxListView()
+        Me.Command12 = New System.Windows.Forms.Button()
+        Me._SSTab1_TabPage1 = New System.Windows.Forms.TabPage()
         Me.RTNo = New System.Windows.Forms.Label()
         Me.GuestNo = New System.Windows.Forms.Label()
         Me.RoomNo = New System.Windows.Forms.Label()
@@ -99,6 +105,7 @@ Partial Class frmConfirmation
         Me.Frame3.SuspendLayout()
         Me.Frame1.SuspendLayout()
         CType(Me.lv, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.ll, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'txtDep
@@ -136,6 +143,7 @@ Partial Class frmConfirmation
         '
         Me.SSTab1.Appearance = System.Windows.Forms.TabAppearance.FlatButtons
         Me.SSTab1.Controls.Add(Me._SSTab1_TabPage0)
+        Me.SSTab1.Controls.Add(Me._SSTab1_TabPage1)
         Me.SSTab1.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SSTab1.ItemSize = New System.Drawing.Size(42, 18)
         Me.SSTab1.Location = New System.Drawing.Point(8, 32)
@@ -392,6 +400,32 @@ Partial Class frmConfirmation
         Me.lv.Size = New System.Drawing.Size(1069, 227)
         Me.lv.TabIndex = 12
         '
+        '_SSTab1_TabPage1
+        '
+        Me._SSTab1_TabPage1.Controls.Add(Me.ll)
+        Me._SSTab1_TabPage1.Controls.Add(Me.Command12)
+        Me._SSTab1_TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me._SSTab1_TabPage1.Name = "_SSTab1_TabPage1"
+        Me._SSTab1_TabPage1.Size = New System.Drawing.Size(1083, 430)
+        Me._SSTab1_TabPage1.TabIndex = 1
+        Me._SSTab1_TabPage1.Text = "Room"
+        '
+        'll
+        '
+        Me.ll.Location = New System.Drawing.Point(8, 5)
+        Me.ll.Name = "ll"
+        Me.ll.OcxState = CType(resources.GetObject("ll.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.ll.Size = New System.Drawing.Size(1069, 227)
+        Me.ll.TabIndex = 0
+        '
+        'Command12
+        '
+        Me.Command12.Location = New System.Drawing.Point(8, 240)
+        Me.Command12.Name = "Command12"
+        Me.Command12.Size = New System.Drawing.Size(89, 21)
+        Me.Command12.TabIndex = 1
+        Me.Command12.Text = "&Deposit"
+        '
         'RTNo
         '
         Me.RTNo.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
@@ -632,6 +666,7 @@ Partial Class frmConfirmation
         Me.Frame3.ResumeLayout(False)
         Me.Frame1.ResumeLayout(False)
         CType(Me.lv, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.ll, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -281,12 +281,11 @@ Friend Class frmConfirmation
 l0:
 
     End Sub
-    Private Sub Command12_Click()
-        Dim ll As Object
+    Private Sub Command12_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command12.Click
 
         On Error GoTo l0
 
-        If ll.SelectedItem.Text = "" Then
+        If ll.SelectedItem Is Nothing OrElse ll.SelectedItem.Text = "" Then
             MsgBox("Please select Reservation to enter Deposit...", MsgBoxStyle.Information)
             Exit Sub
         Else
@@ -511,6 +510,8 @@ l0:
             rs.Open("select * from banquet_reservation order by banquet_res_no asc", Cnn)
 
             fillBanquetSHOWALL()
+            ' The Room tab lists the room reservations, whose deposit Command12 takes.
+            fillShowAll()
 
             ' The bottom summary labels start at y 492, below the 490-pixel client area. At height
             ' 496 they stay hidden; the checkout branch grows the form to 575 to show them.
@@ -535,6 +536,7 @@ l0:
 
             ' Checkout mode fills the list from fillBanquetResCON_OUT instead of the full list.
             fillBanquetResCON_OUT()
+            SSTab1.TabPages.Remove(_SSTab1_TabPage1)
 
             Me.Height = 575
             Frame3.Visible = False
@@ -630,7 +632,6 @@ l0:
     End Sub
     Private Sub fillShowAll()
         Dim iconx As Short
-        Dim ll As Object
         Call check_RS()
         rs.Open("select * from room_reservation order by room_res_no asc", Cnn)
         ll.ListItems.Clear()
@@ -642,12 +643,12 @@ l0:
             ll.Refresh()
             ll.ListItems.Add()
             ll.ListItems(iconx).Text = rs.Fields(0).Value
-            ll.ListItems(iconx).SubItems(1) = rs.Fields(1).Value
-            ll.ListItems(iconx).SubItems(2) = rs.Fields(2).Value
-            ll.ListItems(iconx).SubItems(3) = rs.Fields(3).Value
-            ll.ListItems(iconx).SubItems(4) = rs.Fields(4).Value
-            ll.ListItems(iconx).SubItems(5) = rs.Fields(5).Value
-            ll.ListItems(iconx).SubItems(6) = rs.Fields(6).Value
+            ll.ListItems(iconx).SubItems(1) = rs.Fields(1).Value & ""
+            ll.ListItems(iconx).SubItems(2) = rs.Fields(2).Value & ""
+            ll.ListItems(iconx).SubItems(3) = rs.Fields(3).Value & ""
+            ll.ListItems(iconx).SubItems(4) = rs.Fields(4).Value & ""
+            ll.ListItems(iconx).SubItems(5) = rs.Fields(5).Value & ""
+            ll.ListItems(iconx).SubItems(6) = rs.Fields(6).Value & ""
             iconx = iconx + 1
             rs.MoveNext()
         Loop

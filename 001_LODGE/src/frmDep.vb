@@ -149,8 +149,8 @@ ErrorHandler:
 		Else
 			frmSplitTenderDep.lblDue.Text = "0.00"
 			frmSplitTenderDep.ShowDialog()
-			' Same as above, assigned without FormatNumber.
-			data(1).Text = (g_SplitCash + g_SplitDebit + g_SplitCheque + g_SplitCredit)
+			' Same as above: two decimals, so entering and leaving the box keeps the amount.
+			data(1).Text = FormatNumber((g_SplitCash + g_SplitDebit + g_SplitCheque + g_SplitCredit), 2, , , TriState.False)
 		End If
 		pyEmptyDeposit = False
 	End Sub

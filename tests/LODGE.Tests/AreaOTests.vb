@@ -226,6 +226,14 @@ Friend Module OBData
         LODGE.cnnDBPricing.Execute("insert into Customer (CustomerID, Customer_InvoiceName) values (1, 'Acme Ltd')")
     End Sub
 
+    ''' <summary>The main calendar's selected cell holds that value (a stay or reservation number, or nothing).</summary>
+    Public Sub Cell(ByVal value As String)
+        ReDim LODGE.arrData(0, 0)
+        LODGE.arrData(0, 0) = value
+        LODGE.nRow = 0
+        LODGE.nCol = 0
+    End Sub
+
     ''' <summary>The first value of a query on the POS product's database.</summary>
     Public Function PricingScalar(ByVal sql As String) As Object
         Assert.True(LODGE.openConnection_Pricing())
@@ -281,24 +289,31 @@ End Module
 <Collection("LODGE")>
 Public Class AreaOTests
 
-    ' O1: check-out of a stay paid with a split tender (cash and card): the nights are closed, the
-    ' archive and a payment net of the deposit are written, the stay is done and the room vacant.
+    ' O1: "Checkout" on the stay's cell, paid with a split tender (cash and card): the nights are
+    ' closed, the archive and a payment net of the deposit are written, the stay is done and the
+    ' room vacant.
     <Fact>
     Public Sub CheckOut_SplitTender_ClosesStay()
         Start()
         SeedStay()
         NoPrinter()
-        Dim f = CheckoutForm()
-        Assert.Equal("1150.00", f.TotalPayable.Text)
+        Cell("1")
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim total As String = Nothing
         Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                       total = c.TotalPayable.Text
+                                                       c.cmdSummUpdate.PerformClick()
+                                                   End Sub),
             OBDialogs.Answer("OK", "Checkout"),
             OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "60000", "40000")),
             OBDialogs.Answer("Yes", "continue"),
             OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
-            f.cmdSummUpdate.PerformClick()
+            LODGE.My.MyProject.Forms.frmMain.mnuoutC_Click(Nothing, EventArgs.Empty)
             d.WaitAll()
-            Assert.Equal(0, d.Left)
+            d.AssertNone()
         End Using
+        Assert.Equal("1150.00", total)
         ' 1000.00 of nights and 150.00 of charges less the 200.00 deposit; change 50.00 from cash.
         Assert.Equal(950D, CDec(TestDb.Scalar("select total from payment where trans_no = 1")))
         Assert.Equal(550D, CDec(TestDb.Scalar("select cash from payment where trans_no = 1")))
@@ -307,6 +322,31 @@ Public Class AreaOTests
         Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
         Assert.Equal("VACANT", TestDb.Scalar("select status from room where room_no = '101'"))
         Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from room_transaction_night_audit where room_trans_no = 1 and room_night_audit_done = 0")))
+    End Sub
+
+    ' O1 from an empty cell: the check-out opens without a stay; the search under the summary (now
+    ' within the form) loads the open stay of the room picked.
+    <Fact>
+    Public Sub CheckOut_SearchByRoom_LoadsStay()
+        Start()
+        SeedStay()
+        Cell("")
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim total As String = Nothing, inView As Boolean
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                       inView = c.ClientRectangle.Contains(c.Frame2.Bounds)
+                                                       c.cmbsearch.SelectedIndex = 1
+                                                       c.Combo1.SelectedIndex = c.Combo1.FindStringExact("101")
+                                                       total = c.TotalPayable.Text
+                                                       c.cmdSummCancel.PerformClick()
+                                                   End Sub))
+            LODGE.My.MyProject.Forms.frmMain.mnuoutC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.True(inView)
+        Assert.Equal("1150.00", total)
     End Sub
 
     ' A tender short of the amount due is refused and nothing is posted.
@@ -462,24 +502,38 @@ Public Class AreaOTests
         NoPrinter()
     End Sub
 
-    ' O7: updating a reservation's deposit saves the amount tendered (not a hundred times it) and
-    ' confirms the reservation.
+    ' O7: "Deposit" on a reservation of the confirmation form's Room tab takes the deposit tendered
+    ' (the amount box, entered and left, keeps the amount) and confirms the reservation.
     <Fact>
     Public Sub DepositUpdate_ConfirmsReservation()
         Start()
         SeedStay()
-        Exec("insert into room_reservation (room_res_no, guest_id, room_no, status) values (5, 1, '102', 'Not Confirmed')")
-        Dim f = LODGE.My.MyProject.Forms.frmDep
+        Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (5, 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
+        Dim amount As String = Nothing
         Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(c)
+                                                           c.SSTab1.SelectedIndex = 1
+                                                           c.ll.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "5").Selected = True
+                                                           c.Command12.PerformClick()
+                                                           ' As the program's Idle handler does once the tender pad (ended by Dispose) is gone.
+                                                           c.Enabled = True
+                                                           c.Close()
+                                                       End Sub),
             OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "12500")),
             OBDialogs.Answer("Yes", "Deposit"),
+            OBDialogs.Window(Of LODGE.frmDep)(Sub(p)
+                                                  p.ActiveControl = p.data(1)
+                                                  p.ActiveControl = p.cmdClose
+                                                  amount = p.data(1).Text
+                                                  p.cmdClose.PerformClick()
+                                              End Sub),
             OBDialogs.Answer("Yes", "confirm"),
             OBDialogs.Answer("OK", "confirmed"))
-            f.depA("5", "1", "102")
-            f.Show()
-            f.cmdClose.PerformClick()
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmconfirmation")
             d.WaitAll()
+            d.AssertNone()
         End Using
+        Assert.Equal("125.00", amount)
         Assert.Equal(125D, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = 5")))
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
     End Sub
