@@ -484,7 +484,7 @@ Public Class AreaOTests
         NoPrinter()
     End Sub
 
-    ' O6: a deposit on a stay is written with its tenders and its slip printed.
+    ' O6: "Deposit" on the stay's cell: the deposit is written with its tenders and its slip printed.
     <Fact>
     Public Sub Deposit_OnStay_WrittenAndPrinted()
         Start()
@@ -493,7 +493,8 @@ Public Class AreaOTests
         Using d As New OBDialogs(
             OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "30000")),
             OBDialogs.Answer("Yes", "Deposit"))
-            LODGE.My.MyProject.Forms.frmSplitTenderDep.depC("1", "1", "101")
+            Cell("1")
+            LODGE.My.MyProject.Forms.frmMain.mnuDepositC_Click(Nothing, EventArgs.Empty)
             d.WaitAll()
             d.AssertNone()
         End Using
@@ -538,24 +539,15 @@ Public Class AreaOTests
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
     End Sub
 
-    ' O8: a transfer moves the stay, its rates and its nights still to be audited to the vacant room;
-    ' the charges stay on the stay; the rooms change status.
+    ' O8: "Transfer" on the stay's cell, the stay found by its number and the vacant room double-
+    ' clicked: the stay, its rates and its nights still to be audited move to that room; the
+    ' charges stay on the stay; the rooms change status.
     <Fact>
     Public Sub Transfer_MovesStayAndCharges()
         Start()
         SeedStay()
         Exec("insert into room_transaction_night_audit (room_trans_no, room_trans_date, room_no, rateID, room_night_audit_date, room_night_audit_total, room_night_audit_done) values (1, " & D(Today.AddDays(-2)) & ", '101', 1, " & D(Today) & ", 500, 0)")
-        LODGE.My.MyProject.Forms.frmRoomTransfer = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmRoomTransfer
-        f.Show()
-        f.cmbsearch.SelectedIndex = 2
-        f.Combo1.SelectedItem = f.Combo1.Items.Cast(Of Object).First(Function(x) CStr(x) = "1")
-        Assert.Equal("1", f.RTNo.Text)
-        f.lvroom.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "102").Selected = True
-        Using d As New OBDialogs(OBDialogs.Answer("Yes", "Transfer"), OBDialogs.Answer("OK", "102"))
-            OBDialogs.CallPrivate(f, "lvroom_DblClick", f.lvroom, EventArgs.Empty)
-            d.WaitAll()
-        End Using
+        Transfer("102", OBDialogs.Answer("Yes", "Transfer"), OBDialogs.Answer("OK", "102"))
         Assert.Equal("102", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 1"))
         Assert.Equal("VACANT", TestDb.Scalar("select status from room where room_no = '101'"))
         Assert.Equal("OCCUPIED", TestDb.Scalar("select status from room where room_no = '102'"))
@@ -563,7 +555,6 @@ Public Class AreaOTests
         Assert.Equal("102", TestDb.Scalar("select room_no from room_transaction_night_audit where room_night_audit_done = 0"))
         Assert.Equal(150D, CDec(TestDb.Scalar("select sum(amount) from charges where room_trans_no = 1")))
         Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from room_transfer where room_trans_no = 1")))
-        f.Dispose()
     End Sub
 
     ' A transfer into an occupied room is refused.
@@ -571,35 +562,51 @@ Public Class AreaOTests
     Public Sub Transfer_ToOccupiedRoom_Refused()
         Start()
         SeedStay()
-        LODGE.My.MyProject.Forms.frmRoomTransfer = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmRoomTransfer
-        f.Show()
-        f.cmbsearch.SelectedIndex = 2
-        f.Combo1.SelectedItem = f.Combo1.Items.Cast(Of Object).First(Function(x) CStr(x) = "1")
-        f.lvroom.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "103").Selected = True
-        Using d As New OBDialogs(OBDialogs.Answer("OK", "not vacant"))
-            OBDialogs.CallPrivate(f, "lvroom_DblClick", f.lvroom, EventArgs.Empty)
-            d.WaitAll()
-        End Using
+        Transfer("103", OBDialogs.Answer("OK", "not vacant"))
         Assert.Equal("101", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 1"))
-        f.Dispose()
     End Sub
 
-    ' O9: a payout is recorded under the current declaration; the "-" key makes it a pay-in.
+    ' "Transfer" on a cell: stay 1 is found by its number, the room is double-clicked (the steps
+    ' answer what that asks) and the form is left with "Exit".
+    Private Sub Transfer(ByVal room As String, ByVal ParamArray steps() As Func(Of Form, Boolean))
+        Cell("")
+        LODGE.My.MyProject.Forms.frmRoomTransfer = Nothing
+        Dim found As String = Nothing
+        Using d As New OBDialogs({OBDialogs.Window(Of LODGE.frmRoomTransfer)(Sub(f)
+                                                                              f.cmbsearch.SelectedIndex = 2
+                                                                              f.Combo1.SelectedItem = f.Combo1.Items.Cast(Of Object).First(Function(x) CStr(x) = "1")
+                                                                              found = f.RTNo.Text
+                                                                              f.lvroom.Items.Cast(Of ListViewItem).First(Function(x) x.Text = room).Selected = True
+                                                                              OBDialogs.CallPrivate(f.lvroom, "OnDoubleClick", EventArgs.Empty)
+                                                                              f.Command2.PerformClick()
+                                                                          End Sub)}.Concat(steps).ToArray())
+            LODGE.My.MyProject.Forms.frmMain.mnutransferC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal("1", found)
+    End Sub
+
+    ' O9: the "payout" menu action: a payout is recorded under the current declaration; the "-" key
+    ' makes it a pay-in.
     <Fact>
     Public Sub Payout_RecordedInDeclaration_PayInNegative()
         Start()
         NoPrinter()
         For Each sign In {"+", "-"}
-            Dim f = LODGE.My.MyProject.Forms.frmPayout
-            f.Show()
-            f.txtPerson.Text = "Front desk"
-            f.txtNarrative.Text = "Taxi " & sign
-            f.txtAmount.Text = "125.50"
-            f.lblSign.Text = sign
-            Using d As New OBDialogs(OBDialogs.Answer("Yes", "payout"), OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
-                f.cmdProceed.PerformClick()
+            Using d As New OBDialogs(
+                OBDialogs.Window(Of LODGE.frmPayout)(Sub(f)
+                                                         f.txtPerson.Text = "Front desk"
+                                                         f.txtNarrative.Text = "Taxi " & sign
+                                                         f.txtAmount.Text = "125.50"
+                                                         f.lblSign.Text = sign
+                                                         f.cmdProceed.PerformClick()
+                                                     End Sub),
+                OBDialogs.Answer("Yes", "payout"),
+                OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
+                LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmpayout")
                 d.WaitAll()
+                d.AssertNone()
             End Using
         Next
         Dim declaration = CInt(TestDb.Scalar("select Company_DeclarationID from company"))
@@ -633,28 +640,31 @@ Public Class AreaOTests
         Assert.True(l.IsDisposed)
     End Sub
 
-    ' O11: expected departures between two dates are reported, one line a stay.
+    ' O11: the "expected in/out guests" menu action: expected departures between two dates are
+    ' reported, one line a stay.
     <Fact>
     Public Sub ExpectedOut_Reported()
         Start()
         SeedStay()
         LODGE.My.MyProject.Forms.frmINOUT = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmINOUT
-        f.Show()
-        f.cmbMonth.SelectedIndex = 1
         Dim report As Object = Nothing
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
-                                                                              report = r.CrViewer1.ReportSource
-                                                                              r.Dispose()
-                                                                          End Sub))
-            f.BtnPrint.PerformClick()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmINOUT)(Sub(f)
+                                                    f.cmbMonth.SelectedIndex = 1
+                                                    f.BtnPrint.PerformClick()
+                                                    f.Button1.PerformClick()
+                                                End Sub),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                         report = r.CrViewer1.ReportSource
+                                                         r.Dispose()
+                                                     End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("rptexpectedinoutguest")
             d.WaitAll()
             d.AssertNone()
         End Using
         Assert.IsType(Of LODGE.RptOut)(report)
         Assert.Equal(1, LODGE.rstemp.RecordCount)
         Assert.Equal("Guest Checkout Today", DirectCast(DirectCast(report, CrystalDecisions.CrystalReports.Engine.ReportDocument).ReportDefinition.Sections("Section1").ReportObjects("txtTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)
-        f.Dispose()
     End Sub
 
 End Class
