@@ -117,10 +117,10 @@ err1:
 
     End Sub
 
-    Private Sub frmRoomRateSelect_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+    Private Sub frmRoomRateSelect_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         On Error Resume Next
-        ' With no selected item the read fails silently and iRateID keeps its earlier value, which
-        ' is 0 on a fresh instance.
+        ' Not hooked to Closed: a row only selected when the window is closed was never copied into
+        ' the booking's rate rows, so only the double-click (lv_DblClick) sets the rate returned.
         iRateID = Val(lv.SelectedItem.SubItems(6))
     End Sub
 
@@ -130,7 +130,7 @@ err1:
         ' iRateID must be set before SelectAndUpdateRate, which builds every statement from it.
         iRateID = Val(lv.SelectedItem.SubItems(6))
         SelectAndUpdateRate()
-        ' Close raises the Closed handler, which reads the same selected item again.
+        ' Close ends the dialog; fillType returns the iRateID set above.
         Me.Close()
         Exit Sub
 Err1:

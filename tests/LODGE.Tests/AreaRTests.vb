@@ -391,4 +391,134 @@ Public Class AreaRTests
         f.cmdClose.PerformClick()
         Assert.Equal(1, Count("select count(*) from country where cName = 'Ghana'"))
     End Sub
+    ''' <summary>
+    ''' Two more rates of the room type: "Special" over the coming year (weekday 60 + 40, weekend
+    ''' 90 + 60 for two adults) and "Short", which ends before the stay does. The Special's ID.
+    ''' </summary>
+    Private Function AddRates(ByVal fri As Date) As Integer
+        Dim typeID = TestDb.Scalar("select typeID from room where room_no = '101'")
+        Cnn.Execute("insert into room_rate (typeID, rateCode, rateFromDate, rateToDate, rateDesc, rateChildNotChargable, rateWDay1Adult, rateWEnd1Adult, rate_ChargeTourLevy, rateDefault) values (" & typeID & ", 'SHT', '" & Today.AddDays(-1) & "', '" & fri & "', 'Short', 1, 10, 10, 0, 0)")
+        Cnn.Execute("insert into room_rate (typeID, rateCode, rateFromDate, rateToDate, rateDesc, rateChildNotChargable, rateWDay1Adult, rateWEnd1Adult, rate_ChargeTourLevy, rateDefault) values (" & typeID & ", 'SPC', '" & Today.AddDays(-1) & "', '" & Today.AddDays(365) & "', 'Special', 1, 60, 90, 0, 0)")
+        Dim id = CInt(TestDb.Scalar("select max(rateID) from room_rate"))
+        For Each b In {({0, 1, 60}), ({0, 2, 40}), ({1, 1, 90}), ({1, 2, 60})}
+            Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) values (" & id & ", 1, " & b(2) & ", " & b(0) & ", 0, " & b(1) & ")")
+        Next
+        Return id
+    End Function
+
+    ''' <summary>In the rate picker: the row of the rate selected, then clicked or double-clicked.</summary>
+    Private Shared Sub PickRate(ByVal f As frmRoomRateSelect, ByVal rateDesc As String, ByVal twice As Boolean)
+        For Each row As ListViewItem In f.lv.Items
+            row.Selected = (row.SubItems(1).Text = rateDesc)
+        Next
+        GetType(Control).GetMethod(If(twice, "OnDoubleClick", "OnClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lv, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub RatePicker_ListsTheRatesCoveringTheStay_AndTheOneDoubleClickedPricesEachNight()
+        Seed()
+        Dim fri = NextFriday()
+        Dim special = AddRates(fri)
+        Dim listed As String() = Nothing
+        SelectCell("101")
+        ' The picker writes to the rows of the form the program opens, the default instance.
+        Dim f = LODGE.My.MyProject.Forms.Reservation_NEW
+        Try
+            Using d As New OnModal(Of frmRoomRateSelect)(Sub(p)
+                                                             listed = p.lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+                                                             PickRate(p, "Special", True)
+                                                         End Sub)
+                f.Show()
+                f.lblGuestCode.Text = "1"
+                f.datelbl.Text = fri
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.lblNights.Text = 2
+                f.txtAdults.Value = 2
+                f.cmdRateSelect.PerformClick()
+                Assert.Empty(d.Said)
+                Assert.Equal({"Special", "Standard"}, listed)
+                Assert.Equal(special, CInt(f.lblRoomRate.Tag))
+                Assert.Equal(special, CInt(TestDb.Scalar("select rateID from room_reservation_rate_tran where room_res_no = " & f.lblTransCode.Text)))
+                f.cmdClose.PerformClick()
+                Dim resNo = f.lblTransCode.Text
+                Assert.Equal(100D, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
+                Assert.Equal(150D, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+                Assert.Empty(d.Said)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub RatePicker_LeftWithoutChoosing_KeepsTheRateTheBookingHad(ByVal withExit As Boolean)
+        Seed()
+        Dim fri = NextFriday()
+        AddRates(fri)
+        SelectCell("101")
+        Dim f = LODGE.My.MyProject.Forms.Reservation_NEW
+        Try
+            Using d As New OnModal(Of frmRoomRateSelect)(Sub(p)
+                                                             PickRate(p, "Special", False)
+                                                             If withExit Then p.cmdExit.PerformClick() Else p.Close()
+                                                         End Sub)
+                f.Show()
+                f.datelbl.Text = fri
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.cmdRateSelect.PerformClick()
+                Assert.Equal(RateID, CInt(f.lblRoomRate.Tag))
+                Assert.Equal(RateID, CInt(TestDb.Scalar("select rateID from room_reservation_rate_tran where room_res_no = " & f.lblTransCode.Text)))
+                Assert.Empty(d.Said)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
+
+''' <summary>
+''' Does what a user does in a modal form of type T once it shows (act, once), and answers every
+''' other modal box with OK, keeping what it said. A dialog that ends itself with Dispose leaves
+''' the windows beneath disabled under Mono; they are enabled again at the end, as the program's
+''' idle handler does.
+''' </summary>
+Friend Class OnModal(Of T As Form)
+    Implements IDisposable
+    Private WithEvents Tick As New Timer With {.Interval = 50}
+    Private Act As Action(Of T)
+    Public ReadOnly Said As New List(Of String)
+
+    Public Sub New(ByVal act As Action(Of T))
+        Me.Act = act
+        Tick.Start()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            If TypeOf f Is T Then
+                If Act Is Nothing Then Continue For
+                Dim a = Act
+                Act = Nothing
+                a(CType(f, T))
+                Continue For
+            End If
+            Dim text = f.Text
+            For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
+            Next
+            Said.Add(text)
+            f.DialogResult = DialogResult.OK
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Tick.Stop()
+        Tick.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Modal Then f.Enabled = True
+        Next
+    End Sub
 End Class
