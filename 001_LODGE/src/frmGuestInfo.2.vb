@@ -39,7 +39,7 @@ Partial Friend Class frmGuestInfo
 	End Sub
     Private Sub cmdDoneEditingGuest_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDoneEditingGuest.Click
         ' This copies the edit boxes back into the display labels, the reverse of
-        ' cmdEditGuest_Click. Only the form changes here; no database call is made.
+        ' cmdEditGuest_Click, and saves the guest picked (SaveGuestChange).
         framGuestInfor.Visible = False
         lblGuestID.Text = lblGuestCode.Text
         lblFName.Text = lblGuestFirstName.Text
@@ -50,6 +50,7 @@ Partial Friend Class frmGuestInfo
         lblEmail.Text = lblGuestEmail.Text
         lblAdd.Text = lblGuestAddress.Text
         cmdEditGuest.Visible = True
+        SaveGuestChange()
     End Sub
     Private Sub cmdDoneEditingReservation_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDoneEditingReservation.Click
         framReservation.Visible = False

@@ -476,6 +476,42 @@ Public Class AreaRTests
             f.Close()
         End Try
     End Sub
+    ''' <summary>A double click on the row of a list whose first column is text.</summary>
+    Private Shared Sub DoubleClickRow(ByVal list As AxMSComctlLib.AxListView, ByVal text As String)
+        For Each row As ListViewItem In list.Items
+            row.Selected = (row.Text = text)
+        Next
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ReservationInfo_ShowsTheBooking_AndSavesTheGuestPickedInstead()
+        Seed()
+        Dim fri = NextFriday()
+        Cnn.Execute("insert into guest (guest_id, last_name, first_name, mi, address, age, sex, nationality, tel_no, company, cell_no, fax_no, email, tax_no) values (2, 'Jones', 'Mary', 'B', '2 Hill Road', '30', 'Female', 'Kenya', '456', 'Acme', '0', '0', 'mary@example.com', 'Nill')")
+        Dim f As New frmGuestInfo
+        Try
+            Using d As New Dialogs(DialogResult.No)
+                Dim resNo = Booked(fri)
+                Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 75)")
+                f.depA(resNo, "R")
+                f.Show()
+                Assert.Equal("Smith", f.lblLName.Text)
+                Assert.Equal("101", f.lblRoom.Text)
+                Assert.Equal("2", f.lblLOS.Text)
+                Assert.Equal("75.00", f.lblDep.Text)
+                Assert.Equal(FormatNumber(Day1, 2), f.lblRoomRate.Text)
+                f.cmdEditGuest.PerformClick()
+                f.cmdGuestCode.PerformClick()
+                DoubleClickRow(f.l, "2")
+                f.cmdDoneEditingGuest.PerformClick()
+                Assert.Equal(2, CInt(TestDb.Scalar("select guest_id from room_reservation where room_res_no = " & resNo)))
+                Assert.Equal("Jones", f.lblLName.Text)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
