@@ -44,6 +44,7 @@ Partial Friend Class frmCheckin_NEW
             '''''''AUDIT TRAIL INFORMATION'''''''''
             AuditTrack(userLogin & " has  made a Check In for room " & lblRoomNo.Text & " from " & datelbl.Text & " to " & txtEndDate.Text & " for Guest " & lblGuestCode.Text & ": " & _
                        lblGuestName.Text)
+            SavedExec = True
             s = ""
             ' When the MultipleCheckinforaGuest value is absent or empty, it counts as "0". Only
             ' "1" offers another booking.

@@ -222,6 +222,7 @@ Partial Friend Class frmCheckin_NEW
     End Sub
 
     Private Sub frmCheckin_NEW_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+        If Not SavedExec Then RollBack()
         ' OldCode is cleared on close so the next opening starts from zero.
         OldCode = 0
     End Sub

@@ -110,6 +110,27 @@ Partial Friend Class frmCheckin_NEW
         Return cmd
     End Function
 
+    ''' <summary>Set once "Check In" has saved the stay; until then a closed window rolls it back.</summary>
+    Private SavedExec As Boolean
+
+    ''' <summary>
+    ''' The window closed before the guest was checked in: the stay row, its rate copies and any
+    ''' prices "Next" wrote go (also those of the stay "Back" left in OldCode), as Back and Undo
+    ''' remove them, so no half-made stay shows on the chart.
+    ''' </summary>
+    Private Sub RollBack()
+        Try
+            For Each no As String In New String() {lblTransCode.Text, CStr(OldCode)}
+                If Val(no) = 0 Then Continue For
+                For Each table As String In New String() {"room_transaction_rate_tran", "room_transaction_rate_builder_tran", "room_transaction_rate", "room_transaction_rate_builder", "room_transaction_night_audit", "room_transaction"}
+                    RoomCommand("delete from " & table & " where room_trans_no = ?", no).Execute()
+                Next
+            Next
+        Catch ex As Exception
+            WriteLog("There occured an error in frmCheckin_NEW->RollBack() !.. " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
     ''' <summary>Prints the summary as the form shows it.</summary>
     Private Sub cmdPSumm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPSumm.Click
         Dim PrintForm1 As New Microsoft.VisualBasic.PowerPacks.Printing.PrintForm

@@ -6,6 +6,15 @@ Imports LODGE
 
 <Collection("Program")>
 Public Class AreaCTests
+    Implements IDisposable
+    Private ReadOnly Before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
+
+    ''' <summary>Closes the windows a test left open (a reservation or check-in rolls back what it had not saved).</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).ToArray()
+            f.Close()
+        Next
+    End Sub
 
     ''' <summary>A walk-in of guest 1 into the room of the selected cell, made up to the summary ("Next").</summary>
     Private Function CheckIn(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As frmCheckin_NEW
@@ -152,6 +161,22 @@ Public Class AreaCTests
             Assert.Equal("Standard", r.lblRate.Text)
             Assert.Equal("2", r.lblLOS.Text)
             Assert.Equal(FormatCurrency(50, 2), r.lbldep.Text)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub WalkIn_ClosedAfterNext_LeavesNoHalfMadeStay_ButAStayCheckedInStays()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.No)
+            Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
+            Assert.Equal(2, Count("select count(*) from room_transaction_night_audit"))
+            f.Close()
+            Assert.Equal(0, Count("select count(*) from room_transaction"))
+            Assert.Equal(0, Count("select count(*) from room_transaction_night_audit"))
+            Assert.Equal(0, Count("select count(*) from room_transaction_rate_tran"))
+            Dim transNo = Stay(fri)
+            Assert.Equal(1, Count("select count(*) from room_transaction where room_trans_no = " & transNo))
+            Assert.Equal(2, Count("select count(*) from room_transaction_night_audit where room_trans_no = " & transNo))
         End Using
     End Sub
 End Class

@@ -117,6 +117,15 @@ End Class
 
 <Collection("Program")>
 Public Class AreaRTests
+    Implements IDisposable
+    Private ReadOnly Before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
+
+    ''' <summary>Closes the windows a test left open (a reservation or check-in rolls back what it had not saved).</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).ToArray()
+            f.Close()
+        Next
+    End Sub
 
     ''' <summary>A new reservation of room 101 for guest 1, made up to the summary ("Next").</summary>
     Private Function Reserve(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As Reservation_NEW
