@@ -521,6 +521,74 @@ Public Class AreaRTests
             f.Close()
         End Try
     End Sub
+    ''' <summary>A main window (not shown) whose chart cell holds reservation resNo of room 101.</summary>
+    Private Function MainOn(ByVal resNo As Integer) As frmMain
+        Dim m As New frmMain
+        m.Timer1.Enabled = False
+        SelectCell("101", CStr(resNo))
+        Return m
+    End Function
+
+    <Fact>
+    Public Sub Confirm_MarksTheReservationConfirmedAndWritesTheAuditTrail()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.Yes)
+            Dim resNo = Booked(fri)
+            MainOn(resNo).mnuConfirmationRes_Click(Nothing, EventArgs.Empty)
+            Assert.True(d.SaidAny("Room Reservation No " & resNo & " has been confirmed"))
+            Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
+            Assert.Contains("has  made a confirmation for reservation  No " & resNo, AuditText())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_DeletesTheReservationWithItsRatesAndNights()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.Yes)
+            Dim resNo = Booked(fri)
+            MainOn(resNo).mnuConfirmationCancel_Click(Nothing, EventArgs.Empty)
+            For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_rate_builder", "room_reservation_night_audit"}
+                Assert.Equal(0, Count("select count(*) from " & table & " where room_res_no = " & resNo))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_IsRefusedWhileTheReservationHoldsADeposit()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.Yes)
+            Dim resNo = Booked(fri)
+            Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 100)")
+            MainOn(resNo).mnuConfirmationCancel_Click(Nothing, EventArgs.Empty)
+            Assert.True(d.SaidAny("Reservation cancellation is not allowed. Since there is a deposit of : " & FormatCurrency(100, 2)))
+            Assert.Equal(1, Count("select count(*) from room_reservation where room_res_no = " & resNo))
+            Assert.Equal(2, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GuestExport_WritesEveryGuestToTheCsvFile()
+        Seed()
+        Dim file = Application.StartupPath & "\4LODGE_Customer.csv"
+        Dim f As New frmGuestData
+        Try
+            Using d As New Dialogs(DialogResult.OK)
+                f.Show()
+                f.BtnExport.PerformClick()
+                Assert.True(d.SaidAny("Guest File Exported and Saved as " & file))
+                Dim lines = IO.File.ReadAllLines(file)
+                Assert.Equal(2, lines.Length)
+                Assert.StartsWith("""guest_id"",""last_name"",""first_name""", lines(0))
+                Assert.StartsWith("1,""Smith"",""John"",""A"",""1 Main Road""", lines(1))
+            End Using
+        Finally
+            f.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
