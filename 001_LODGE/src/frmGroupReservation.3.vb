@@ -141,6 +141,73 @@ Partial Friend Class frmGroupReservation
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Lists the guests whose field chosen in cmbsearch holds the text typed (equals it with
+    ''' "Exact Match"), with the columns fillg shows.
+    ''' </summary>
+    Private Sub cmdSearch_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSearch.Click
+        Dim fields() As String = {"guest_id", "last_name", "first_name", "mi", "address", "age", "sex", "nationality", "tel_no", "company"}
+        Dim x As Short
+        Try
+            If Trim(txtsearch.Text) = "" Then
+                MsgBox("Please type something to search!..")
+                Exit Sub
+            End If
+            If cmbsearch.SelectedIndex = -1 Then cmbsearch.SelectedIndex = 0
+            check_RS()
+            If chkE.CheckState = CheckState.Checked Then
+                rs.Open(GroupCommand("select * from guest where " & fields(cmbsearch.SelectedIndex) & " = ? order by " & fields(cmbsearch.SelectedIndex), Trim(txtsearch.Text)))
+            Else
+                rs.Open(GroupCommand("select * from guest where " & fields(cmbsearch.SelectedIndex) & " like ? order by " & fields(cmbsearch.SelectedIndex), "%" & Trim(txtsearch.Text) & "%"))
+            End If
+            l.ListItems.Clear()
+            Do While Not rs.EOF
+                lst = l.ListItems.Add(, , rs.Fields(0))
+                For x = 1 To 9
+                    lst.SubItems(x) = rs.Fields(x).Value
+                Next
+                rs.MoveNext()
+            Loop
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmGroupReservation->cmdSearch_Click() !.. " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' "..." of the room allocation: the rate picker lists the rates of the picked room's type that
+    ''' cover the group's dates; the one double-clicked becomes the rate Command1 reserves with.
+    ''' </summary>
+    Private Sub cmdRateSelect_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRateSelect.Click
+        Dim ID As Integer
+        Try
+            If lblRoomNo.Text = "" Then
+                MsgBox("Please select a Room from the Rooms List.")
+                Exit Sub
+            End If
+            If Not IsDate(lblGrpCheckInDate.Text) Or Not IsDate(txtGroupCheckOutDate.Text) Then
+                MsgBox("Please select the Check In and Checkout Date.")
+                Exit Sub
+            End If
+            check_RStemp()
+            rstemp.Open(GroupCommand("select typeID from room where room_no = ?", lblRoomNo.Text))
+            If rstemp.RecordCount = 0 Then Exit Sub
+            frmRoomRateSelect.Dispose()
+            frmRoomRateSelect.CallInt = 4
+            ID = frmRoomRateSelect.fillType(rstemp.Fields("typeID").Value, lblGrpCheckInDate.Text, txtGroupCheckOutDate.Text)
+            If ID = 0 Then Exit Sub
+            check_RStemp()
+            rstemp.Open(GroupCommand("select rateID, rateDesc, rateWDay1Adult from room_rate where rateID = ?", CStr(ID)))
+            If rstemp.RecordCount <> 0 Then
+                lblRoomRate.Text = rstemp.Fields("rateDesc").Value & "  @  " & FormatCurrency(rstemp.Fields("rateWDay1Adult").Value, 2)
+                lblRoomRate.Tag = rstemp.Fields("rateID").Value
+            End If
+        Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmGroupReservation->cmdRateSelect_Click() !.. " & vbNewLine & ex.Message)
+        End Try
+    End Sub
+
     ''' <summary>A text command on the shared connection; the ? marks take the values in order, as text.</summary>
     Private Function GroupCommand(ByVal sql As String, ByVal ParamArray values() As String) As ADODB.Command
         Dim cmd As New ADODB.Command

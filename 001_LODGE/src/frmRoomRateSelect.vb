@@ -229,8 +229,8 @@ Err1:
                 lrateDescription = IIf(IsDBNull(rs.Fields("rateDesc").Value), "", rs.Fields("rateDesc").Value)
 
                 ' CallInt picks the target tables: 0 is the reservation, 2 the check-in
-                ' transaction, 3 the check-in's temp copy, and any other value (1 included) the
-                ' reservation's temp copy.
+                ' transaction, 3 the check-in's temp copy, 4 none (the group reservation), and any
+                ' other value (1 included) the reservation's temp copy.
                 If CallInt = 0 Then
                     ' Old builder lines go first, so picking a rate twice replaces its lines
                     ' instead of adding a second set.
@@ -267,6 +267,9 @@ Err1:
                     strSQL = "update room_transaction_rate_tran set rateID = " & iRateID & ", typeID = " & ltypeID & ", rateFromDate = '" & ldateFrom & "', rateToDate = '" & ldateTo & "', rateDesc = '" & Replace(lrateDescription, "'", "''") & "', rateAvailToUseSun = " & lrateAvailToUseSun & ", rateAvailToUseMon = " & lrateAvailToUseMon & ", rateAvailToUseTue = " & lrateAvailToUseTue & ", rateAvailToUseWed = " & lrateAvailToUseWed & ", rateAvailToUseThu = " & lrateAvailToUseThu & ", rateAvailToUseFri = " & lrateAvailToUseFri & ", rateAvailToUseSat = " & lrateAvailToUseSat & ", rateChargeType = " & lrateChargeType & ", rateTaxable = " & lrateTaxable & ", rateShowOnRegCard = " & lrateShowOnRegCard & ", rateChildNotChargable = " & CShort(IIf(lrateChildNotChargable = 0, 0, lrateChildNotChargable)) & ", rateWDay1Adult = " & CDec(lrateWDay1Adult) & ", rateWDay2Adult = " & CDec(lrateWDay2Adult) & ", rateWDay3Adult = " & CDec(lrateWDay3Adult) & ", rateWDay4Adult = " & CDec(lrateWDay4Adult) & ", rateWDayExtraAdult = " & CDec(lrateWDayExtraAdult) & ", rateWDayExtraChild = " & CDec(lrateWDayExtraChild) & ", rateWEnd1Adult = " & CDec(lrateWEnd1Adult) & ", rateWEnd2Adult = " & CDec(lrateWEnd2Adult) & ", rateWEnd3Adult = " & CDec(lrateWEnd3Adult) & ", rateWEnd4Adult = " & CDec(lrateWEnd4Adult) & ", rateWEndExtraAdult = " & CDec(lrateWEndExtraAdult) & ", rateWEndExtraChild = " & CDec(lrateWEndExtraChild) & ", rate_disabled = " & ldis & ", rate_ChargeTourLevy = " & CDec(lrate_ChargeTourLevy) & " where   room_trans_no = " & ReservationNo
                     Cnn.Execute(strSQL)
 
+
+                ElseIf CallInt = 4 Then
+                    ' The group reservation copies the rate itself when it reserves the room.
 
                 ElseIf CallInt = 3 Then
 

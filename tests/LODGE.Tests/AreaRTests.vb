@@ -589,6 +589,42 @@ Public Class AreaRTests
             IO.File.Delete(file)
         End Try
     End Sub
+    <Fact>
+    Public Sub GroupReservation_FindsTheGuestBySearch_AndReservesAtTheRateChosen()
+        Seed()
+        Dim fri = NextFriday()
+        Dim special = AddRates(fri)
+        Cnn.Execute("insert into guest (guest_id, last_name, first_name, mi, address, age, sex, nationality, tel_no, company, cell_no, fax_no, email, tax_no) values (2, 'Jones', 'Mary', 'B', '2 Hill Road', '30', 'Female', 'Kenya', '456', 'Acme', '0', '0', 'mary@example.com', 'Nill')")
+        SelectCell("101")
+        Dim f As New frmGroupReservation
+        Try
+            Using d As New OnModal(Of frmRoomRateSelect)(Sub(p) PickRate(p, "Special", True))
+                f.Show()
+                f.cmdSelectGuest.PerformClick()
+                f.Option2.Checked = True
+                f.cmbsearch.SelectedIndex = 1
+                f.txtsearch.Text = "Jon"
+                f.cmdSearch.PerformClick()
+                Assert.Equal({"2"}, f.l.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+                DoubleClickRow(f.l, "2")
+                Assert.Equal("2", f.txtGuestID.Text)
+                f.datelbl.Text = fri
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.cmd_Next.PerformClick()
+                ClickRow(f.lvroom, "102")
+                f.cmdRateSelect.PerformClick()
+                Assert.Equal(special, CInt(f.lblRoomRate.Tag))
+                f.Command1.PerformClick()
+                Assert.Empty(d.Said)
+                Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
+                Assert.Equal(2, CInt(TestDb.Scalar("select guest_id from room_reservation where room_res_no = " & resNo)))
+                Assert.Equal(special, CInt(TestDb.Scalar("select rateID from room_reservation_rate where room_res_no = " & resNo)))
+                Assert.Equal(60D + 90D, CDec(TestDb.Scalar("select sum(room_night_audit_total) from room_reservation_night_audit where room_res_no = " & resNo)))
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
