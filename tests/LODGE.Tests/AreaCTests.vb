@@ -9,9 +9,12 @@ Public Class AreaCTests
     Implements IDisposable
     Private ReadOnly Before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
 
-    ''' <summary>Closes the windows a test left open (a reservation or check-in rolls back what it had not saved).</summary>
+    ''' <summary>
+    ''' Closes the windows a test left open (a reservation or check-in rolls back what it had not
+    ''' saved); the main window, which the forms draw on and the other areas use, stays.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).ToArray()
+        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).Where(Function(x) Not TypeOf x Is frmMain).ToArray()
             f.Close()
         Next
     End Sub

@@ -120,9 +120,12 @@ Public Class AreaRTests
     Implements IDisposable
     Private ReadOnly Before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
 
-    ''' <summary>Closes the windows a test left open (a reservation or check-in rolls back what it had not saved).</summary>
+    ''' <summary>
+    ''' Closes the windows a test left open (a reservation or check-in rolls back what it had not
+    ''' saved); the main window, which the forms draw on and the other areas use, stays.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).ToArray()
+        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).Where(Function(x) Not TypeOf x Is frmMain).ToArray()
             f.Close()
         Next
     End Sub
@@ -521,10 +524,14 @@ Public Class AreaRTests
             f.Close()
         End Try
     End Sub
+    ''' <summary>The main windows the tests made, kept (as the program keeps its own) and their chart redraw stopped.</summary>
+    Private Shared ReadOnly Mains As New List(Of frmMain)
+
     ''' <summary>A main window (not shown) whose chart cell holds reservation resNo of room 101.</summary>
     Private Function MainOn(ByVal resNo As Integer) As frmMain
         Dim m As New frmMain
         m.Timer1.Enabled = False
+        Mains.Add(m)
         SelectCell("101", CStr(resNo))
         Return m
     End Function
