@@ -117,6 +117,18 @@ End Class
 
 <Collection("Program")>
 Public Class AreaRTests
+    Implements IDisposable
+    Private ReadOnly Before As Form() = Application.OpenForms.Cast(Of Form).ToArray()
+
+    ''' <summary>
+    ''' Closes the windows a test left open (a reservation or check-in rolls back what it had not
+    ''' saved); the main window, which the forms draw on and the other areas use, stays.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).Except(Before).Where(Function(x) Not TypeOf x Is frmMain).ToArray()
+            f.Close()
+        Next
+    End Sub
 
     ''' <summary>A new reservation of room 101 for guest 1, made up to the summary ("Next").</summary>
     Private Function Reserve(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As Reservation_NEW
@@ -390,5 +402,279 @@ Public Class AreaRTests
         f.data(1).Text = "Ghana"
         f.cmdClose.PerformClick()
         Assert.Equal(1, Count("select count(*) from country where cName = 'Ghana'"))
+    End Sub
+    ''' <summary>
+    ''' Two more rates of the room type: "Special" over the coming year (weekday 60 + 40, weekend
+    ''' 90 + 60 for two adults) and "Short", which ends before the stay does. The Special's ID.
+    ''' </summary>
+    Private Function AddRates(ByVal fri As Date) As Integer
+        Dim typeID = TestDb.Scalar("select typeID from room where room_no = '101'")
+        Cnn.Execute("insert into room_rate (typeID, rateCode, rateFromDate, rateToDate, rateDesc, rateChildNotChargable, rateWDay1Adult, rateWEnd1Adult, rate_ChargeTourLevy, rateDefault) values (" & typeID & ", 'SHT', '" & Today.AddDays(-1) & "', '" & fri & "', 'Short', 1, 10, 10, 0, 0)")
+        Cnn.Execute("insert into room_rate (typeID, rateCode, rateFromDate, rateToDate, rateDesc, rateChildNotChargable, rateWDay1Adult, rateWEnd1Adult, rate_ChargeTourLevy, rateDefault) values (" & typeID & ", 'SPC', '" & Today.AddDays(-1) & "', '" & Today.AddDays(365) & "', 'Special', 1, 60, 90, 0, 0)")
+        Dim id = CInt(TestDb.Scalar("select max(rateID) from room_rate"))
+        For Each b In {({0, 1, 60}), ({0, 2, 40}), ({1, 1, 90}), ({1, 2, 60})}
+            Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) values (" & id & ", 1, " & b(2) & ", " & b(0) & ", 0, " & b(1) & ")")
+        Next
+        Return id
+    End Function
+
+    ''' <summary>In the rate picker: the row of the rate selected, then clicked or double-clicked.</summary>
+    Private Shared Sub PickRate(ByVal f As frmRoomRateSelect, ByVal rateDesc As String, ByVal twice As Boolean)
+        For Each row As ListViewItem In f.lv.Items
+            row.Selected = (row.SubItems(1).Text = rateDesc)
+        Next
+        GetType(Control).GetMethod(If(twice, "OnDoubleClick", "OnClick"), BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.lv, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub RatePicker_ListsTheRatesCoveringTheStay_AndTheOneDoubleClickedPricesEachNight()
+        Seed()
+        Dim fri = NextFriday()
+        Dim special = AddRates(fri)
+        Dim listed As String() = Nothing
+        SelectCell("101")
+        ' The picker writes to the rows of the form the program opens, the default instance.
+        Dim f = LODGE.My.MyProject.Forms.Reservation_NEW
+        Try
+            Using d As New OnModal(Of frmRoomRateSelect)(Sub(p)
+                                                             listed = p.lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+                                                             PickRate(p, "Special", True)
+                                                         End Sub)
+                f.Show()
+                f.lblGuestCode.Text = "1"
+                f.datelbl.Text = fri
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.lblNights.Text = 2
+                f.txtAdults.Value = 2
+                f.cmdRateSelect.PerformClick()
+                Assert.Empty(d.Said)
+                Assert.Equal({"Special", "Standard"}, listed)
+                Assert.Equal(special, CInt(f.lblRoomRate.Tag))
+                Assert.Equal(special, CInt(TestDb.Scalar("select rateID from room_reservation_rate_tran where room_res_no = " & f.lblTransCode.Text)))
+                f.cmdClose.PerformClick()
+                Dim resNo = f.lblTransCode.Text
+                Assert.Equal(100D, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
+                Assert.Equal(150D, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+                Assert.Empty(d.Said)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub RatePicker_LeftWithoutChoosing_KeepsTheRateTheBookingHad(ByVal withExit As Boolean)
+        Seed()
+        Dim fri = NextFriday()
+        AddRates(fri)
+        SelectCell("101")
+        Dim f = LODGE.My.MyProject.Forms.Reservation_NEW
+        Try
+            Using d As New OnModal(Of frmRoomRateSelect)(Sub(p)
+                                                             PickRate(p, "Special", False)
+                                                             If withExit Then p.cmdExit.PerformClick() Else p.Close()
+                                                         End Sub)
+                f.Show()
+                f.datelbl.Text = fri
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.cmdRateSelect.PerformClick()
+                Assert.Equal(RateID, CInt(f.lblRoomRate.Tag))
+                Assert.Equal(RateID, CInt(TestDb.Scalar("select rateID from room_reservation_rate_tran where room_res_no = " & f.lblTransCode.Text)))
+                Assert.Empty(d.Said)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    ''' <summary>A double click on the row of a list whose first column is text.</summary>
+    Private Shared Sub DoubleClickRow(ByVal list As AxMSComctlLib.AxListView, ByVal text As String)
+        For Each row As ListViewItem In list.Items
+            row.Selected = (row.Text = text)
+        Next
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ReservationInfo_ShowsTheBooking_AndSavesTheGuestPickedInstead()
+        Seed()
+        Dim fri = NextFriday()
+        Cnn.Execute("insert into guest (guest_id, last_name, first_name, mi, address, age, sex, nationality, tel_no, company, cell_no, fax_no, email, tax_no) values (2, 'Jones', 'Mary', 'B', '2 Hill Road', '30', 'Female', 'Kenya', '456', 'Acme', '0', '0', 'mary@example.com', 'Nill')")
+        Dim f As New frmGuestInfo
+        Try
+            Using d As New Dialogs(DialogResult.No)
+                Dim resNo = Booked(fri)
+                Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 75)")
+                f.depA(resNo, "R")
+                f.Show()
+                Assert.Equal("Smith", f.lblLName.Text)
+                Assert.Equal("101", f.lblRoom.Text)
+                Assert.Equal("2", f.lblLOS.Text)
+                Assert.Equal("75.00", f.lblDep.Text)
+                Assert.Equal(FormatNumber(Day1, 2), f.lblRoomRate.Text)
+                f.cmdEditGuest.PerformClick()
+                f.cmdGuestCode.PerformClick()
+                DoubleClickRow(f.l, "2")
+                f.cmdDoneEditingGuest.PerformClick()
+                Assert.Equal(2, CInt(TestDb.Scalar("select guest_id from room_reservation where room_res_no = " & resNo)))
+                Assert.Equal("Jones", f.lblLName.Text)
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+    ''' <summary>The main windows the tests made, kept (as the program keeps its own) and their chart redraw stopped.</summary>
+    Private Shared ReadOnly Mains As New List(Of frmMain)
+
+    ''' <summary>A main window (not shown) whose chart cell holds reservation resNo of room 101.</summary>
+    Private Function MainOn(ByVal resNo As Integer) As frmMain
+        Dim m As New frmMain
+        m.Timer1.Enabled = False
+        Mains.Add(m)
+        SelectCell("101", CStr(resNo))
+        Return m
+    End Function
+
+    <Fact>
+    Public Sub Confirm_MarksTheReservationConfirmedAndWritesTheAuditTrail()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.Yes)
+            Dim resNo = Booked(fri)
+            MainOn(resNo).mnuConfirmationRes_Click(Nothing, EventArgs.Empty)
+            Assert.True(d.SaidAny("Room Reservation No " & resNo & " has been confirmed"))
+            Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
+            Assert.Contains("has  made a confirmation for reservation  No " & resNo, AuditText())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_DeletesTheReservationWithItsRatesAndNights()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.Yes)
+            Dim resNo = Booked(fri)
+            MainOn(resNo).mnuConfirmationCancel_Click(Nothing, EventArgs.Empty)
+            For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_rate_builder", "room_reservation_night_audit"}
+                Assert.Equal(0, Count("select count(*) from " & table & " where room_res_no = " & resNo))
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cancel_IsRefusedWhileTheReservationHoldsADeposit()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New Dialogs(DialogResult.Yes)
+            Dim resNo = Booked(fri)
+            Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 100)")
+            MainOn(resNo).mnuConfirmationCancel_Click(Nothing, EventArgs.Empty)
+            Assert.True(d.SaidAny("Reservation cancellation is not allowed. Since there is a deposit of : " & FormatCurrency(100, 2)))
+            Assert.Equal(1, Count("select count(*) from room_reservation where room_res_no = " & resNo))
+            Assert.Equal(2, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GuestExport_WritesEveryGuestToTheCsvFile()
+        Seed()
+        Dim file = Application.StartupPath & "\4LODGE_Customer.csv"
+        Dim f As New frmGuestData
+        Try
+            Using d As New Dialogs(DialogResult.OK)
+                f.Show()
+                f.BtnExport.PerformClick()
+                Assert.True(d.SaidAny("Guest File Exported and Saved as " & file))
+                Dim lines = IO.File.ReadAllLines(file)
+                Assert.Equal(2, lines.Length)
+                Assert.StartsWith("""guest_id"",""last_name"",""first_name""", lines(0))
+                Assert.StartsWith("1,""Smith"",""John"",""A"",""1 Main Road""", lines(1))
+            End Using
+        Finally
+            f.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+    <Fact>
+    Public Sub GroupReservation_FindsTheGuestBySearch_AndReservesAtTheRateChosen()
+        Seed()
+        Dim fri = NextFriday()
+        Dim special = AddRates(fri)
+        Cnn.Execute("insert into guest (guest_id, last_name, first_name, mi, address, age, sex, nationality, tel_no, company, cell_no, fax_no, email, tax_no) values (2, 'Jones', 'Mary', 'B', '2 Hill Road', '30', 'Female', 'Kenya', '456', 'Acme', '0', '0', 'mary@example.com', 'Nill')")
+        SelectCell("101")
+        Dim f As New frmGroupReservation
+        Try
+            Using d As New OnModal(Of frmRoomRateSelect)(Sub(p) PickRate(p, "Special", True))
+                f.Show()
+                f.cmdSelectGuest.PerformClick()
+                f.Option2.Checked = True
+                f.cmbsearch.SelectedIndex = 1
+                f.txtsearch.Text = "Jon"
+                f.cmdSearch.PerformClick()
+                Assert.Equal({"2"}, f.l.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+                DoubleClickRow(f.l, "2")
+                Assert.Equal("2", f.txtGuestID.Text)
+                f.datelbl.Text = fri
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.cmd_Next.PerformClick()
+                ClickRow(f.lvroom, "102")
+                f.cmdRateSelect.PerformClick()
+                Assert.Equal(special, CInt(f.lblRoomRate.Tag))
+                f.Command1.PerformClick()
+                Assert.Empty(d.Said)
+                Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
+                Assert.Equal(2, CInt(TestDb.Scalar("select guest_id from room_reservation where room_res_no = " & resNo)))
+                Assert.Equal(special, CInt(TestDb.Scalar("select rateID from room_reservation_rate where room_res_no = " & resNo)))
+                Assert.Equal(60D + 90D, CDec(TestDb.Scalar("select sum(room_night_audit_total) from room_reservation_night_audit where room_res_no = " & resNo)))
+            End Using
+        Finally
+            f.Close()
+        End Try
+    End Sub
+End Class
+
+''' <summary>
+''' Does what a user does in a modal form of type T once it shows (act, once), and answers every
+''' other modal box with OK, keeping what it said. A dialog that ends itself with Dispose leaves
+''' the windows beneath disabled under Mono; they are enabled again at the end, as the program's
+''' idle handler does.
+''' </summary>
+Friend Class OnModal(Of T As Form)
+    Implements IDisposable
+    Private WithEvents Tick As New Timer With {.Interval = 50}
+    Private Act As Action(Of T)
+    Public ReadOnly Said As New List(Of String)
+
+    Public Sub New(ByVal act As Action(Of T))
+        Me.Act = act
+        Tick.Start()
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs) Handles Tick.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Modal OrElse Not f.Visible Then Continue For
+            If TypeOf f Is T Then
+                If Act Is Nothing Then Continue For
+                Dim a = Act
+                Act = Nothing
+                a(CType(f, T))
+                Continue For
+            End If
+            Dim text = f.Text
+            For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+                If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
+            Next
+            Said.Add(text)
+            f.DialogResult = DialogResult.OK
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Tick.Stop()
+        Tick.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Modal Then f.Enabled = True
+        Next
     End Sub
 End Class
