@@ -11,7 +11,9 @@ Friend Class frmUpdateDayEnd
     Private Sub frmUpdateDayEnd_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Me.Refresh()
         UpdateDayEnd()
-        Me.Close()
+        ' Closed from the message queue: under Mono a modal dialog closed while it is being shown
+        ' can wait for a message that never comes, and ShowDialog does not return.
+        Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
     End Sub
 
     ''' <summary>

@@ -1,6 +1,6 @@
 ' Area B: banquet bookings, halls and lookup lists, meals, extra charges and outlets (JOBS B1-B12),
 ' through the program's own forms against the test database; modal windows are answered by OBDialogs
-' (AreaOTests.vb).
+' (Dialogs.vb).
 Imports System.Windows.Forms
 
 Friend Module BData
@@ -82,6 +82,11 @@ End Module
 
 <Collection("LODGE")>
 Public Class AreaBTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ' B1: a booking writes its detail line, the header with the meal total (quantity x price) and the
     ' deposit taken, and shows the confirmation letter.

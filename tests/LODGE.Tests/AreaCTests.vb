@@ -3,9 +3,15 @@
 ' rules the jobs rest on.
 Imports System.Windows.Forms
 Imports LODGE
+Imports Dialogs = LODGE.Tests.OBDialogs
 
 <Collection("Program")>
 Public Class AreaCTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ''' <summary>A walk-in of guest 1 into the room of the selected cell, made up to the summary ("Next").</summary>
     Private Function CheckIn(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As frmCheckin_NEW

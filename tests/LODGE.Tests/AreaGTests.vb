@@ -3,74 +3,7 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
-
-''' <summary>
-''' Works the modal forms a step opens, as a user would: a form with a step for its type gets that
-''' step once (run after the timer tick, so a step may open the next modal form), any other modal
-''' form (message boxes, the report viewer) is answered with one result and its text kept.
-''' </summary>
-Friend Class GDriver
-    Implements IDisposable
-    Private WithEvents Tick As New Timer With {.Interval = 50}
-    Private ReadOnly Answer As DialogResult
-    Private ReadOnly Steps As New Dictionary(Of Type, Action(Of Form))
-    Private ReadOnly Done As New HashSet(Of Form)
-    Public ReadOnly Said As New List(Of String)
-    Private ReadOnly Failures As New List(Of Exception)
-
-    Public Sub New(ByVal answer As DialogResult)
-        Me.Answer = answer
-        Tick.Start()
-    End Sub
-
-    Public Sub [On](Of T As Form)(ByVal work As Action(Of T))
-        Steps(GetType(T)) = Sub(f) work(CType(f, T))
-    End Sub
-
-    Private Sub Work(sender As Object, e As EventArgs) Handles Tick.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Done.Contains(f) Then Continue For
-            If Steps.ContainsKey(f.GetType()) Then
-                Done.Add(f)
-                AddHandler f.VisibleChanged, Sub(o, a) If Not CType(o, Form).Visible Then Done.Remove(CType(o, Form))
-                Dim form = f
-                f.BeginInvoke(Sub()
-                                  Try
-                                      Steps(form.GetType())(form)
-                                      If Not form.IsDisposed AndAlso form.Visible Then Throw New InvalidOperationException(form.Text & " stayed open after its step")
-                                  Catch ex As Exception
-                                      Failures.Add(ex)
-                                      form.Dispose()
-                                  End Try
-                              End Sub)
-            Else
-                Dim text = f.Text
-                For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                    If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
-                Next
-                Said.Add(text)
-                f.DialogResult = Answer
-            End If
-        Next
-    End Sub
-
-    Public Function SaidAny(ByVal part As String) As Boolean
-        Return Said.Any(Function(s) s.Contains(part))
-    End Function
-
-    ''' <summary>
-    ''' Closes what the test left open (so the next test gets fresh default forms); a step that failed
-    ''' fails the test here (its form was closed so the test could go on).
-    ''' </summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Tick.Stop()
-        Tick.Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
-        If Failures.Count > 0 Then Throw New AggregateException(Failures)
-    End Sub
-End Class
+Imports GDriver = LODGE.Tests.OBDialogs
 
 Friend Module GData
     ''' <summary>A room type; returns its typeID.</summary>
@@ -131,6 +64,11 @@ End Module
 
 <Collection("Program")>
 Public Class AreaGTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ' ---- G1 rooms ---------------------------------------------------------------------------
 

@@ -7,56 +7,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
-
-''' <summary>
-''' Answers the modal boxes opened while it lives, as Dialogs does, and hands the first modal form of a given
-''' type to a step (fill it, click it) instead of closing it.
-''' </summary>
-Friend Class LicenceBoxes
-    Implements IDisposable
-    Private WithEvents Tick As New Timer With {.Interval = 50}
-    Private ReadOnly Answer As DialogResult
-    Private ReadOnly DriveType As Type
-    Private ReadOnly Drive As Action(Of Form)
-    Private Driven As Form
-    Public ReadOnly Said As New List(Of String)
-
-    Public Sub New(ByVal answer As DialogResult, Optional ByVal driveType As Type = Nothing, Optional ByVal drive As Action(Of Form) = Nothing)
-        Me.Answer = answer
-        Me.DriveType = driveType
-        Me.Drive = drive
-        Tick.Start()
-    End Sub
-
-    Private Sub Close(sender As Object, e As EventArgs) Handles Tick.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible Then Continue For
-            If DriveType IsNot Nothing AndAlso DriveType.IsInstanceOfType(f) Then
-                If f IsNot Driven Then
-                    ' Run outside this tick, so that the boxes the step opens are answered.
-                    Driven = f
-                    f.BeginInvoke(Drive, f)
-                End If
-                Continue For
-            End If
-            Dim text = f.Text
-            For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
-            Next
-            Said.Add(text)
-            f.DialogResult = Answer
-        Next
-    End Sub
-
-    Public Function SaidAny(ByVal part As String) As Boolean
-        Return Said.Any(Function(s) s.Contains(part))
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Tick.Stop()
-        Tick.Dispose()
-    End Sub
-End Class
+Imports LicenceBoxes = LODGE.Tests.OBDialogs
 
 <Collection("Program")>
 Public Class AreaLTests
@@ -69,6 +20,7 @@ Public Class AreaLTests
 
     ''' <summary>The licence state goes back to how the program starts, for the tests that follow.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
         LicenseMgmt.IsTrial = False
         LicenseMgmt.TrialExpired = False
         SecurityCheck = False

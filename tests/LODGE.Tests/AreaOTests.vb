@@ -6,166 +6,6 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Answers the modal windows the program opens while a test drives a form: each step is offered the
-''' window on top and returns True when it has dealt with it (its action runs after the tick, from
-''' the message loop). A window no step takes is closed and named in Unexpected.
-''' </summary>
-Friend Class OBDialogs
-    Implements IDisposable
-
-    Private ReadOnly mSteps As New Queue(Of Func(Of Form, Boolean))
-    Private ReadOnly mSeen As New HashSet(Of Form)
-    Private mTop As Form
-    Private mTopSince As Date
-    Private WithEvents mTimer As New Timer With {.Interval = 100}
-    Public ReadOnly Unexpected As New List(Of String)
-    Public ReadOnly Messages As New List(Of String)
-
-    Public Sub New(ByVal ParamArray steps() As Func(Of Form, Boolean))
-        For Each s In steps
-            mSteps.Enqueue(s)
-        Next
-        mTimer.Start()
-    End Sub
-
-    Public ReadOnly Property Left As Integer
-        Get
-            Return mSteps.Count
-        End Get
-    End Property
-
-    Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mTimer.Tick
-        Dim top As Form = Nothing
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If f.Visible AndAlso f.Modal Then top = f
-        Next
-        If top IsNot mTop Then
-            mTop = top
-            mTopSince = Now
-        End If
-        If top Is Nothing Then Exit Sub
-        If mSeen.Contains(top) Then
-            ' A window already dealt with that stays on top: the test has lost its way.
-            If (Now - mTopSince).TotalSeconds > 5 Then
-                Unexpected.Add(top.GetType().Name & " left open: " & If(Text(top), top.Text))
-                mTopSince = Now
-                top.BeginInvoke(New MethodInvoker(AddressOf top.Close))
-            End If
-            Exit Sub
-        End If
-        mSeen.Add(top)
-        AddHandler top.VisibleChanged, AddressOf Hidden
-        Dim msg As String = Text(top)
-        If msg IsNot Nothing Then Messages.Add(msg)
-        If mSteps.Count > 0 AndAlso mSteps.Peek()(top) Then
-            mSteps.Dequeue()
-        Else
-            Unexpected.Add(top.GetType().Name & ": " & If(msg, top.Text))
-            top.BeginInvoke(New MethodInvoker(AddressOf top.Close))
-        End If
-    End Sub
-
-    Private Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
-        Dim f = DirectCast(sender, Form)
-        If f.Visible Then Exit Sub
-        RemoveHandler f.VisibleChanged, AddressOf Hidden
-        mSeen.Remove(f)
-    End Sub
-
-    ''' <summary>The text of a message box, else Nothing.</summary>
-    Public Shared Function Text(ByVal f As Form) As String
-        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-        If fi Is Nothing Then Return Nothing
-        Return CStr(fi.GetValue(f))
-    End Function
-
-    ''' <summary>A message box (or input box): clicks the button with that caption, when its text holds containing.</summary>
-    Public Shared Function Answer(ByVal caption As String, Optional ByVal containing As String = "") As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = caption)
-                   If b Is Nothing Then Return False
-                   If containing <> "" AndAlso Not (Text(f) & "").Contains(containing) Then Return False
-                   f.BeginInvoke(New MethodInvoker(AddressOf b.PerformClick))
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>An input box: types the value and clicks OK.</summary>
-    Public Shared Function Input(ByVal value As String) As Func(Of Form, Boolean)
-        Return Function(f)
-                   Dim t = f.Controls.OfType(Of TextBox)().FirstOrDefault()
-                   Dim b = f.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text.Replace("&", "") = "OK")
-                   If t Is Nothing OrElse b Is Nothing Then Return False
-                   f.BeginInvoke(New MethodInvoker(Sub()
-                                                       t.Text = value
-                                                       b.PerformClick()
-                                                   End Sub))
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>
-    ''' A window of the program: runs the action on it. A step that is done with the report viewer
-    ''' disposes it, so the next report opens a new viewer (a closed one shown again is not told
-    ''' apart reliably).
-    ''' </summary>
-    Public Shared Function Window(Of T As Form)(ByVal action As Action(Of T)) As Func(Of Form, Boolean)
-        Return Function(f)
-                   If Not TypeOf f Is T Then Return False
-                   f.BeginInvoke(New MethodInvoker(Sub() action(DirectCast(f, T))))
-                   Return True
-               End Function
-    End Function
-
-    ''' <summary>Calls a private member of a form (a handler the designer wires).</summary>
-    Public Shared Function CallPrivate(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
-        Return o.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, args)
-    End Function
-
-    ''' <summary>
-    ''' On a tender pad (frmSplitTender, frmSplitTenderDep, frmSplitTenderBanq): types the amounts in
-    ''' cents into cash, then credit (Nothing skips one), and presses the finish button.
-    ''' </summary>
-    Public Shared Sub Tender(ByVal pad As Form, ByVal cashCents As String, Optional ByVal creditCents As String = Nothing)
-        Dim action = DirectCast(pad.Controls.Find("txtAction", True)(0), TextBox)
-        If cashCents IsNot Nothing Then action.Text = cashCents
-        If creditCents IsNot Nothing Then
-            CallPrivate(pad, "lblCredit_Click", pad, EventArgs.Empty)
-            action.Text = creditCents
-        End If
-        Dim finish = pad.Controls.Find("cmdCheckout", True)
-        If finish.Length = 0 Then finish = pad.Controls.Find("cmdDeposit", True)
-        DirectCast(finish(0), Button).PerformClick()
-    End Sub
-
-    ''' <summary>
-    ''' Runs the message loop until every step is used (or the time is up). A dialog that disposes
-    ''' itself in its own handler (Me.Dispose(), as the program's dialogs close) leaves the other
-    ''' windows disabled under Mono's Windows Forms; they are enabled again here, as on Windows.
-    ''' </summary>
-    Public Sub WaitAll(Optional ByVal seconds As Integer = 20)
-        Dim until = Now.AddSeconds(seconds)
-        Do While mSteps.Count > 0 AndAlso Now < until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not f.Modal Then f.Enabled = True
-        Next
-    End Sub
-
-    ''' <summary>Fails, naming them, if windows no step took were opened.</summary>
-    Public Sub AssertNone()
-        Assert.True(Unexpected.Count = 0, String.Join(" | ", Unexpected))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        mTimer.Stop()
-        mTimer.Dispose()
-    End Sub
-End Class
-
-''' <summary>
 ''' Data the tests of areas O and B start from, written straight into the test database.
 ''' </summary>
 Friend Module OBData
@@ -280,6 +120,11 @@ End Module
 
 <Collection("LODGE")>
 Public Class AreaOTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ' O1: check-out of a stay paid with a split tender (cash and card): the nights are closed, the
     ' archive and a payment net of the deposit are written, the stay is done and the room vacant.

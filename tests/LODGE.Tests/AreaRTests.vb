@@ -4,6 +4,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
+Imports Dialogs = LODGE.Tests.OBDialogs
 
 ''' <summary>
 ''' What the reservation and check-in tests share: a room type with rooms 101 and 102 (two adults
@@ -76,47 +77,13 @@ Friend Module RoomFixture
     End Function
 End Module
 
-''' <summary>
-''' Answers every modal box (message boxes, the report viewer) opened while it lives with one
-''' result, and keeps what they said and the reports the viewer was given.
-''' </summary>
-Friend Class Dialogs
-    Implements IDisposable
-    Private WithEvents Tick As New Timer With {.Interval = 50}
-    Private ReadOnly Answer As DialogResult
-    Public ReadOnly Said As New List(Of String)
-    Public ReadOnly Reports As New List(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)
-
-    Public Sub New(ByVal answer As DialogResult)
-        Me.Answer = answer
-        Tick.Start()
-    End Sub
-
-    Private Sub Close(sender As Object, e As EventArgs) Handles Tick.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible Then Continue For
-            Dim text = f.Text
-            For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
-            Next
-            Said.Add(text)
-            If TypeOf f Is frmReportShow Then Reports.Add(CType(f, frmReportShow).mReport)
-            f.DialogResult = Answer
-        Next
-    End Sub
-
-    Public Function SaidAny(ByVal part As String) As Boolean
-        Return Said.Any(Function(s) s.Contains(part))
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Tick.Stop()
-        Tick.Dispose()
-    End Sub
-End Class
-
 <Collection("Program")>
 Public Class AreaRTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ''' <summary>A new reservation of room 101 for guest 1, made up to the summary ("Next").</summary>
     Private Function Reserve(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As Reservation_NEW

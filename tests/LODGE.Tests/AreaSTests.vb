@@ -1,70 +1,10 @@
 ' Area S: start-up, login and the main window (JOBS S1-S12), through the program's own code against the
 ' test database, beginning behind the licence and version-expiry checks. The program's modal windows
-' are answered by SDialogs.
+' are answered by OBDialogs (Dialogs.vb).
 Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
-
-''' <summary>
-''' Answers the modal windows opened while it lives: a window whose text (caption and message) holds a
-''' rule's key gets the rule's answer: a DialogResult name ("Yes", "No", "OK", "Cancel"), or "&gt;text",
-''' which types text into the window's first text box and answers OK. Other windows are closed (Cancel).
-''' The report-range copy window closes itself and is left alone.
-''' </summary>
-Friend Class SDialogs
-    Implements IDisposable
-    Private WithEvents Tick As New Timer With {.Interval = 50}
-    Private ReadOnly Rules As New List(Of KeyValuePair(Of String, String))
-    Private ReadOnly Seen As New HashSet(Of Form)
-    Public ReadOnly Said As New List(Of String)
-    Public ReadOnly Windows As New List(Of String)
-
-    Public Sub New(ByVal ParamArray rules() As String)
-        For Each r In rules
-            Dim i = r.LastIndexOf("=")
-            Me.Rules.Add(New KeyValuePair(Of String, String)(r.Substring(0, i), r.Substring(i + 1)))
-        Next
-        Tick.Start()
-    End Sub
-
-    Private Sub Answer(sender As Object, e As EventArgs) Handles Tick.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Seen.Contains(f) OrElse TypeOf f Is frmUpdateDayEnd Then Continue For
-            Seen.Add(f)
-            Dim text = f.Text
-            For Each fld In f.GetType().GetFields(BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
-                If fld.FieldType Is GetType(String) Then text &= " " & CStr(fld.GetValue(f))
-            Next
-            Said.Add(text)
-            Windows.Add(f.GetType().Name)
-            Dim reply = Rules.Where(Function(r) text.Contains(r.Key)).Select(Function(r) r.Value).DefaultIfEmpty("Cancel").First()
-            If reply.StartsWith(">") Then
-                TextBoxes(f).First().Text = reply.Substring(1)
-                reply = "OK"
-            End If
-            f.DialogResult = CType([Enum].Parse(GetType(DialogResult), reply), DialogResult)
-        Next
-    End Sub
-
-    Private Shared Iterator Function TextBoxes(ByVal c As Control) As IEnumerable(Of TextBox)
-        For Each k As Control In c.Controls
-            If TypeOf k Is TextBox Then Yield CType(k, TextBox)
-            For Each t In TextBoxes(k)
-                Yield t
-            Next
-        Next
-    End Function
-
-    Public Function SaidAny(ByVal part As String) As Boolean
-        Return Said.Any(Function(s) s.Contains(part))
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Tick.Stop()
-        Tick.Dispose()
-    End Sub
-End Class
 
 <Collection("Program")>
 Public Class AreaSTests
@@ -83,6 +23,7 @@ Public Class AreaSTests
         For Each f In Mains
             f.Timer1.Enabled = False
         Next
+        OBDialogs.CloseForms()
     End Sub
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
@@ -195,7 +136,7 @@ Public Class AreaSTests
 
     ' ---- S2 login --------------------------------------------------------------------------------
 
-    <Fact(Skip:="Passes alone; after the other classes in one run the main window they leave open keeps the login from showing it (to be isolated)")>
+    <Fact>
     Public Sub S2_Login_RestoresTheUsersReportDatabaseAndOpensTheMainWindow()
         TestDb.Reset()
         cnnDB.Execute("DROP DATABASE IF EXISTS Lodgereport2")
@@ -204,7 +145,7 @@ Public Class AreaSTests
         Dim login = LODGE.My.MyProject.Forms.frmAddGuest
         login.Text1.Text = "Default"
         login.Text2.Text = "password"
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             Run(login, "Command1_Click", Nothing, EventArgs.Empty)
             Assert.True(d.SaidAny("4LODGE - Lodge Management System"))
         End Using
@@ -223,7 +164,7 @@ Public Class AreaSTests
         Dim login As New frmAddGuest
         login.Text1.Text = "Default"
         login.Text2.Text = "wrong"
-        Using d As New SDialogs("Invalid User/Password=OK")
+        Using d As New OBDialogs("Invalid User/Password=OK")
             Run(login, "Command1_Click", Nothing, EventArgs.Empty)
             Assert.True(d.SaidAny("Invalid User/Password"))
             Assert.False(d.SaidAny("4LODGE - Lodge Management System"))
@@ -244,7 +185,7 @@ Public Class AreaSTests
         Try
             Threading.Thread.Sleep(1000)
             Assert.False(sink.HasExited, "the mail sink could not start (is the SMTP port in use?)")
-            Using d As New SDialogs("A mail has been sent=OK")
+            Using d As New OBDialogs("A mail has been sent=OK")
                 Run(New frmAddGuest, "LinkLabel1_LinkClicked", Nothing, Nothing)
                 Assert.True(d.SaidAny("A mail has been sent to your registered Email Id - owner@example.com"))
             End Using
@@ -261,7 +202,7 @@ Public Class AreaSTests
     Public Sub S3_ForgotPassword_WithoutACompanyAddress_SaysSoAndSendsNothing()
         TestDb.Reset()
         Cnn.Execute("update company set Company_Email = NULL")
-        Using d As New SDialogs("Registered Email Id not found=OK")
+        Using d As New OBDialogs("Registered Email Id not found=OK")
             Run(New frmAddGuest, "LinkLabel1_LinkClicked", Nothing, Nothing)
             Assert.True(d.SaidAny("Registered Email Id not found."))
         End Using
@@ -272,7 +213,7 @@ Public Class AreaSTests
     <Fact>
     Public Sub S4_ResetDefaultPassword_WithTodaysCode_SetsTheKnownPassword()
         TestDb.Reset()
-        Using d As New SDialogs("Re-Set Default Password Authorization=>" & Today.ToString("dd") & "##" & Today.ToString("MM"), "recheck all passwords=Yes")
+        Using d As New OBDialogs("Re-Set Default Password Authorization=>" & Today.ToString("dd") & "##" & Today.ToString("MM"), "recheck all passwords=Yes")
             Run(New frmAddGuest, "LinkLabel2_LinkClicked", Nothing, Nothing)
         End Using
         Assert.Equal("1234567890", TestDb.Scalar("select user_password from user_login where user_name = 'Default'"))
@@ -281,7 +222,7 @@ Public Class AreaSTests
     <Fact>
     Public Sub S4_ResetDefaultPassword_WithAnotherCode_ChangesNothing()
         TestDb.Reset()
-        Using d As New SDialogs("Re-Set Default Password Authorization=>" & Today.ToString("MM") & "##" & Today.AddDays(1).ToString("dd"), "incorrect=OK")
+        Using d As New OBDialogs("Re-Set Default Password Authorization=>" & Today.ToString("MM") & "##" & Today.AddDays(1).ToString("dd"), "incorrect=OK")
             Run(New frmAddGuest, "LinkLabel2_LinkClicked", Nothing, Nothing)
             Assert.True(d.SaidAny("The password you provided is incorrect!"))
         End Using
@@ -295,7 +236,7 @@ Public Class AreaSTests
         LoggedOn()
         Cnn.Execute("update Menu set Menu_Hide = 1 where Menu_Action = 'frmmonthend'")
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.ShowDialog()
         End Using
         Dim tops = f.MainMenu1.Items.Cast(Of ToolStripItem).Select(Function(i) i.Text).ToList()
@@ -313,7 +254,7 @@ Public Class AreaSTests
     Public Sub S5_MainWindow_AMenuItemRunsItsAction()
         LoggedOn()
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.ShowDialog()
             Dim reservations = CType(f.MainMenu1.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Reservation"), ToolStripMenuItem)
             Run(f, "MainMenu1_ItemClicked", reservations.DropDownItems.Cast(Of ToolStripItem).First(Function(i) CStr(i.Tag) = "frmcancelreservation"), EventArgs.Empty)
@@ -370,7 +311,7 @@ Public Class AreaSTests
         Rooms()
         Reservation("101", Today, Today.AddDays(2), "Not Confirmed")
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.Show()
             Settle(f)
         End Using
@@ -388,7 +329,7 @@ Public Class AreaSTests
         LoggedOn()
         Rooms()
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.Show()
             Settle(f)
         End Using
@@ -416,7 +357,7 @@ Public Class AreaSTests
         Assert.Equal("R", s.grdResults.Rows(0).Tag)
         ' The main window the search is opened from, with its chart drawn.
         Settle(LODGE.My.MyProject.Forms.frmMain)
-        Using d As New SDialogs("Are you sure you wish to confirm=Yes", "has been confirmed=OK")
+        Using d As New OBDialogs("Are you sure you wish to confirm=Yes", "has been confirmed=OK")
             s.cmdConfirm.PerformClick()
         End Using
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_no = '101'"))
@@ -456,10 +397,12 @@ Public Class AreaSTests
         Cnn.Execute("insert into Declaration (Declaration_Date, Declaration_PersonID, Declaration_Cash) values ('" & Now & "', 2, 100)")
         Posting(Today.AddDays(-1))
         Posting(Today)
-        Using d As New SDialogs("completed=OK")
-            Run(NewMain(), "NightAuditRun", True)
+        Using d As New OBDialogs("completed=OK")
+            NewMain().doMenuForms("frmnightaudit")
             Assert.True(d.SaidAny("Night Audit process has been completed."))
             Assert.Contains("frmReportShow", d.Windows)
+            ' Then month end is offered, on the month's last day only.
+            Assert.Equal(Today.AddDays(1).Day = 1, d.SaidAny("This is the last day of the month!"))
         End Using
         Assert.Equal(2, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and NightAuditID = 1"))
         Assert.Equal(1, Count("select count(*) from night_audit where night_audit_Date = '" & Today.AddDays(1) & "' and MonthEndId = 1"))
@@ -473,7 +416,7 @@ Public Class AreaSTests
         Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" & Today & "', 1)")
         Dim openID = Count("select max(night_auditID) from night_audit")
         Posting(Today)
-        Using d As New SDialogs("completed=OK")
+        Using d As New OBDialogs("completed=OK")
             Run(NewMain(), "NightAuditRun", True)
         End Using
         Assert.Equal(openID, Count("select NightAuditID from room_transaction_night_audit"))
@@ -486,7 +429,7 @@ Public Class AreaSTests
         Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-3) & "'")
         Cnn.Execute("insert into Declaration (Declaration_Date, Declaration_PersonID, Declaration_Cash) values ('" & Now & "', 2, 100)")
         Posting(Today.AddDays(-2))
-        Using d As New SDialogs("for all missed days=Yes", "completed=OK", "Night Audit date is different=OK")
+        Using d As New OBDialogs("for all missed days=Yes", "completed=OK", "Night Audit date is different=OK")
             Run(NewMain(), "NightAuditRun", True)
             Assert.True(d.SaidAny("A Night Audit has not been done for the last 3 day(s)."))
         End Using
@@ -501,7 +444,7 @@ Public Class AreaSTests
         LoggedOn()
         If TimeOfDay >= #11:58:00 PM# Then Return
         Cnn.Execute("update company set Company_NightAudit = '2359'")
-        Using d As New SDialogs("not allowed=OK")
+        Using d As New OBDialogs("not allowed=OK")
             Run(NewMain(), "NightAuditRun", True)
             Assert.True(d.SaidAny("Night Audit is not allowed before 23:59:00 !"))
         End Using
@@ -513,7 +456,7 @@ Public Class AreaSTests
         LoggedOn()
         Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-1) & "'")
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.ShowDialog()
             Assert.False(d.SaidAny("Night Audit"))
         End Using
@@ -526,8 +469,8 @@ Public Class AreaSTests
     Public Sub S10_MonthEnd_ClosesTheOpenPeriodAndOpensTheNext()
         LoggedOn()
         Dim f = NewMain()
-        Using d As New SDialogs("Are you sure to run Month End=Yes", "Month End process completed=OK")
-            f.DoMonthEnd()
+        Using d As New OBDialogs("Are you sure to run Month End=Yes", "Month End process completed=OK")
+            f.doMenuForms("frmmonthend")
             Assert.True(d.SaidAny("Month End process completed."))
         End Using
         Assert.Equal(2, Count("select count(*) from MonthEnd"))
@@ -541,7 +484,7 @@ Public Class AreaSTests
         LoggedOn()
         IsTrial = True
         Try
-            Using d As New SDialogs("not registered=OK")
+            Using d As New OBDialogs("not registered=OK")
                 NewMain().DoMonthEnd()
                 Assert.True(d.SaidAny("This PC is not registered."))
             End Using
@@ -574,15 +517,10 @@ Public Class AreaSTests
         LoggedOn()
         Cnn.Execute("insert into PastelDescription (Period, GDC, AccountNumber, Reference, Decription1, Amount, CostCode) values (1, 'G', '1000', 'R1', 'Rooms', 250, 0), (1, 'G', '2000', 'R2', 'Bar', 40, 7)")
         Dim file = serverPath & "4LODGEPAS" & Today.ToString("yyyyMMdd") & ".csv"
-        blpastel = True
-        Try
-            Using d As New SDialogs("succesfully exported=OK")
-                ExportToCSVFile()
-                Assert.True(d.SaidAny("Pastel CSV File, was succesfully exported to"))
-            End Using
-        Finally
-            blpastel = False
-        End Try
+        Using d As New OBDialogs("succesfully exported=OK")
+            NewMain().doMenuForms("rptexporttocsvfile")
+            Assert.True(d.SaidAny("Pastel CSV File, was succesfully exported to"))
+        End Using
         Dim lines = IO.File.ReadAllLines(file)
         Assert.Equal(3, lines.Length)
         Assert.StartsWith("""Period"",""PastelDate"",""GDC""", lines(0))
@@ -598,7 +536,7 @@ Public Class AreaSTests
         LoggedOn()
         Cnn.Execute("insert into Terminals (POS_Name, POS_IPAddress, POS_RefID) values ('Till', '" & GetComputerNameAPI() & "', 1)")
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.Show()
             Settle(f)
         End Using
@@ -612,7 +550,7 @@ Public Class AreaSTests
         LoggedOn()
         Cnn.Execute("insert into Terminals (POS_Name, POS_IPAddress, POS_RefID) values ('Till', '" & GetComputerNameAPI() & "', 1)")
         Dim f = NewMain()
-        Using d As New SDialogs()
+        Using d As New OBDialogs()
             f.Show()
             Settle(f)
         End Using
