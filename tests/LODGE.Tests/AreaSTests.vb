@@ -349,20 +349,29 @@ Public Class AreaSTests
         Rooms()
         Reservation("101", Today.AddDays(1), Today.AddDays(3), "Not Confirmed")
         Reservation("102", Today.AddDays(1), Today.AddDays(3), "Not Confirmed", 2)
-        Dim s As New frmSearch
-        s.Show()
-        s.txtSearch.Text = "Smith"
-        s.cmdFind.PerformClick()
-        Assert.Equal(1, s.grdResults.Rows.Count)
-        Assert.Equal("R", s.grdResults.Rows(0).Tag)
-        ' The main window the search is opened from, with its chart drawn.
-        Settle(LODGE.My.MyProject.Forms.frmMain)
-        Using d As New OBDialogs("Are you sure you wish to confirm=Yes", "has been confirmed=OK")
-            s.cmdConfirm.PerformClick()
+        ' The main window (the one the search works on), with its chart drawn; its Search button.
+        Dim f = LODGE.My.MyProject.Forms.frmMain
+        Using d As New OBDialogs()
+            f.Show()
+            Settle(f)
         End Using
+        Dim found As Integer, state As String = Nothing
+        Using d As New OBDialogs("Are you sure you wish to confirm=Yes", "has been confirmed=OK")
+            d.On(Of frmSearch)(Sub(s)
+                                   s.txtSearch.Text = "Smith"
+                                   s.cmdFind.PerformClick()
+                                   found = s.grdResults.Rows.Count
+                                   state = CStr(s.grdResults.Rows(0).Tag)
+                                   s.cmdConfirm.PerformClick()
+                                   If s.Visible Then s.Close()
+                               End Sub)
+            Run(f, "cmdSearch_Click", f.cmdSearch, EventArgs.Empty)
+            Assert.True(d.SaidAny("has been confirmed"))
+        End Using
+        Assert.Equal(1, found)
+        Assert.Equal("R", state)
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_no = '101'"))
         Assert.Equal("Not Confirmed", TestDb.Scalar("select status from room_reservation where room_no = '102'"))
-        s.Close()
     End Sub
 
     <Fact>
