@@ -45,6 +45,8 @@ Friend Class frmPOSlist
         Dim cmd As ADODB.Command
         Try
             grdTerminals.EndEdit()
+            ' The row being edited is kept as a proposed version until its edit ends; only then is it Modified.
+            Me.BindingContext(dt).EndCurrentEdit()
             For Each dr In dt.Rows
                 If dr.RowState = DataRowState.Added Or dr.RowState = DataRowState.Modified Then
                     cmd = New ADODB.Command
@@ -70,6 +72,16 @@ Friend Class frmPOSlist
             MsgBox(ex.Message)
             Call WriteLog("An error occured_frmPOSlist_cmdSave_Click" & Environment.NewLine & ex.Message)
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the terminal form for the selected terminal, where its voucher is registered with the
+    ''' licence cloud.
+    ''' </summary>
+    Private Sub cmdRegister_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRegister.Click
+        If grdTerminals.CurrentRow Is Nothing OrElse grdTerminals.CurrentRow.IsNewRow Then Exit Sub
+        frmPOS.txtPOSName.Text = grdTerminals.CurrentRow.Cells("POS_Name").Value & ""
+        frmPOS.ShowDialog(Me)
     End Sub
 
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
