@@ -3,7 +3,6 @@
 ' rules the jobs rest on.
 Imports System.Windows.Forms
 Imports LODGE
-Imports Dialogs = LODGE.Tests.OBDialogs
 
 <Collection("Program")>
 Public Class AreaCTests

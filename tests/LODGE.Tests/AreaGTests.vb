@@ -3,7 +3,6 @@
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
-Imports GDriver = LODGE.Tests.OBDialogs
 
 Friend Module GData
     ''' <summary>A room type; returns its typeID.</summary>

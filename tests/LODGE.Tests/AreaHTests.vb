@@ -7,6 +7,11 @@ Imports System.Windows.Forms
 
 <Collection("Program")>
 Public Class AreaHTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ''' <summary>Keys typed into a box: each goes through the box's KeyPress handlers and is added unless they reject it.</summary>
     Private Shared Sub Type(ByVal box As TextBox, ByVal keys As String)

@@ -7,7 +7,6 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
-Imports LicenceBoxes = LODGE.Tests.OBDialogs
 
 <Collection("Program")>
 Public Class AreaLTests

@@ -7,6 +7,11 @@ Imports System.Windows.Forms
 
 <Collection("Program")>
 Public Class AreaQTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
+    End Sub
 
     ''' <summary>The utility as built beside the tests; its exe folder is this folder.</summary>
     Private Shared ReadOnly Utility As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "quadaVia.exe")

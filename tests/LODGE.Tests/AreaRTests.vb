@@ -4,7 +4,6 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
-Imports Dialogs = LODGE.Tests.OBDialogs
 
 ''' <summary>
 ''' What the reservation and check-in tests share: a room type with rooms 101 and 102 (two adults
