@@ -540,8 +540,11 @@ Public Class AreaSTests
 
     ' ---- S12 closing -----------------------------------------------------------------------------
 
-    <Fact>
-    Public Sub S12_ClosingOnATerminal_ReleasesItsTerminalRow()
+    ''' <summary>
+    ''' The main window shown and closed by a user on a machine whose server share is path, with this
+    ''' computer's terminal row in use; the terminal's POS_RefID afterwards.
+    ''' </summary>
+    Private Function TerminalAfterClosing(ByVal path As String) As Integer
         LoggedOn()
         Cnn.Execute("insert into Terminals (POS_Name, POS_IPAddress, POS_RefID) values ('Till', '" & GetComputerNameAPI() & "', 1)")
         Dim f = NewMain()
@@ -549,22 +552,19 @@ Public Class AreaSTests
             f.Show()
             Settle(f)
         End Using
-        serverPath = "\\lodgeserver\c\4LodgeServer\"
+        serverPath = path
         f.Close()
-        Assert.Equal(0, Count("select POS_RefID from Terminals where POS_Name = 'Till'"))
+        Return Count("select POS_RefID from Terminals where POS_Name = 'Till'")
+    End Function
+
+    <Fact>
+    Public Sub S12_ClosingOnATerminal_ReleasesItsTerminalRow()
+        Assert.Equal(0, TerminalAfterClosing("\\lodgeserver\c\4LodgeServer\"))
     End Sub
 
     <Fact>
     Public Sub S12_ClosingOnTheServer_LeavesTheTerminalsAlone()
-        LoggedOn()
-        Cnn.Execute("insert into Terminals (POS_Name, POS_IPAddress, POS_RefID) values ('Till', '" & GetComputerNameAPI() & "', 1)")
-        Dim f = NewMain()
-        Using d As New OBDialogs()
-            f.Show()
-            Settle(f)
-        End Using
-        f.Close()
-        Assert.Equal(1, Count("select POS_RefID from Terminals where POS_Name = 'Till'"))
+        Assert.Equal(1, TerminalAfterClosing("c:\4LodgeServer\"))
     End Sub
 
 End Class
