@@ -17,8 +17,22 @@ Public Module TestDb
         Return d.FullName
     End Function
 
+    Private Watching As Boolean
+
+    ''' <summary>
+    ''' Mono's Windows Forms can keep a disposed window as the active one; a drop-down made next asks it for
+    ''' its handle and fails, and with no handler Application.Exit closes every window. On Windows a
+    ''' destroyed window is never active: that failure is passed over, any other is written out.
+    ''' </summary>
+    Private Sub ThreadFailed(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        If TypeOf e.Exception Is ObjectDisposedException Then Exit Sub
+        Console.Error.WriteLine(e.Exception.ToString())
+    End Sub
+
     ''' <summary>Drops and creates the databases, points the DSNs at them and opens the program's connections.</summary>
     Public Sub Reset()
+        If Not Watching Then AddHandler System.Windows.Forms.Application.ThreadException, AddressOf ThreadFailed
+        Watching = True
         If Environment.GetEnvironmentVariable("LODGE_DB_PORT") Is Nothing Then
             Environment.SetEnvironmentVariable("LODGE_RUN", Path.Combine(Root, "run", "test"))
             Environment.SetEnvironmentVariable("LODGE_DB_PORT", "3307")
