@@ -119,6 +119,8 @@ INSERT INTO Menu (MenuID, Menu_Section, Menu_Name, Menu_ParentID, Menu_Order, Me
   (19, 'LODGE', 'Transfer', 10, 3, 'Form', 'frmroomtransfer', NULL, 0, NULL, 0, 0),
   (20, 'LODGE', 'Checkout', 10, 4, 'Form', 'frmcheckout', NULL, 0, NULL, 0, 0),
   (21, 'LODGE', 'Restaurant', 10, 5, 'Form', 'frmrestaurant', NULL, 0, NULL, 0, 0),
+  (34, 'LODGE', 'Bar', 10, 6, 'Form', 'frmbar', NULL, 0, NULL, 0, 0),
+  (35, 'LODGE', 'Pool', 10, 7, 'Form', 'frmpool', NULL, 0, NULL, 0, 0),
   (22, 'LODGE', 'Reservation', 1, 3, 'Menu', NULL, NULL, 0, NULL, 0, 0),
   (23, 'LODGE', 'Room', 22, 1, 'Form', 'frmreservation', NULL, 0, NULL, 0, 0),
   (24, 'LODGE', 'Maintain Reservations', 22, 2, 'Form', 'frmmaintainreservations', NULL, 0, NULL, 0, 0),

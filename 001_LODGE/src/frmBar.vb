@@ -5,34 +5,39 @@ Imports VB = Microsoft.VisualBasic
 ''' Bar order entry: double-click a liquor item to put it on the order of a stay (or a walk-in) with a
 ''' quantity, then Proceed writes the bar header and opens Bar2 to settle. Bar2 closes this form
 ''' after a save and resets Command1, cboGuestType, lvtran, Label8, amount and TotalAmount when the
-''' order is cancelled.
+''' order is cancelled. frmPool is this form over the swimming pool's items and order tables.
 ''' </summary>
 Friend Class frmBar
     Inherits System.Windows.Forms.Form
     Public TotalAmount, amount As Decimal
     Dim btn As Integer
     Dim RoomTransNo As String
+    ' The outlet: its items (the price in field PriceField) and its order tables Outlet and
+    ' Outlet_details, keyed on Outlet_trans_no.
+    Protected ItemTable As String = "liquor"
+    Protected PriceField As Integer = 4
+    Protected Outlet As String = "bar"
 
     Private Sub frmBar_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         TotalAmount = 0
         amount = 0
         lv.ListItems.Clear()
         check_RS()
-        rs.Open("select * from liquor order by liquor_no asc", Cnn)
+        rs.Open("select * from " & ItemTable & " order by " & ItemTable & "_no asc", Cnn)
         Do While Not rs.EOF
             lst = lv.ListItems.Add(, , rs.Fields(0).Value)
             lst.SubItems(1) = CStr(rs.Fields(1).Value)
-            lst.SubItems(2) = FormatNumber(rs.Fields(4).Value, 2)
+            lst.SubItems(2) = FormatNumber(rs.Fields(PriceField).Value, 2)
             rs.MoveNext()
         Loop
-        ' The first bar transaction number with no header row.
+        ' The first transaction number with no header row.
         btn = 1
         check_RS1()
-        rs1.Open("select * from bar where bar_trans_no = " & btn, Cnn)
+        rs1.Open("select * from " & Outlet & " where " & Outlet & "_trans_no = " & btn, Cnn)
         Do Until rs1.RecordCount = 0
             check_RS1()
             btn = btn + 1
-            rs1.Open("select * from bar where bar_trans_no = " & btn, Cnn)
+            rs1.Open("select * from " & Outlet & " where " & Outlet & "_trans_no = " & btn, Cnn)
         Loop
         Label5.Text = CStr(btn)
         l.ListItems.Clear()
@@ -83,14 +88,14 @@ Friend Class frmBar
         TotalAmount = TotalAmount + amount
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = Cnn
-        cmd.CommandText = "insert into bar_details values(?,?,?,?)"
+        cmd.CommandText = "insert into " & Outlet & "_details values(?,?,?,?)"
         cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , btn))
         cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , CInt(lv.SelectedItem.Text)))
         cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , CDec(QTY)))
         cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , amount))
         cmd.Execute()
         check_RS()
-        rs.Open("select * from bar_details where bar_trans_no = " & btn, Cnn)
+        rs.Open("select * from " & Outlet & "_details where " & Outlet & "_trans_no = " & btn, Cnn)
         lvtran.ListItems.Clear()
         Do While Not rs.EOF
             lst = lvtran.ListItems.Add(, , rs.Fields(1).Value)
@@ -112,24 +117,25 @@ Friend Class frmBar
             Dim cmd As New ADODB.Command
             cmd.ActiveConnection = Cnn
             check_RS1()
-            rs1.Open("select * from bar where bar_trans_no = " & btn, Cnn)
+            rs1.Open("select * from " & Outlet & " where " & Outlet & "_trans_no = " & btn, Cnn)
             If rs1.RecordCount = 0 Then
-                cmd.CommandText = "insert into bar (bar_trans_no, room_trans_no, trans_date, total) values (?, ?, ?, ?)"
+                cmd.CommandText = "insert into " & Outlet & " (" & Outlet & "_trans_no, room_trans_no, trans_date, total) values (?, ?, ?, ?)"
                 cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , btn))
                 cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , CInt(RoomTransNo)))
                 cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adDBTimeStamp, , , Today))
                 cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , TotalAmount))
             Else
-                cmd.CommandText = "update bar set total = ? where bar_trans_no = ?"
+                cmd.CommandText = "update " & Outlet & " set total = ? where " & Outlet & "_trans_no = ?"
                 cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , TotalAmount))
                 cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , btn))
             End If
             cmd.Execute()
-            ' Bar2 searches on txtsearch only while the shared rs holds rows (its designer text has
-            ' already searched once when it was made), so rs holds this order's lines first.
-            Dim settle As Bar2 = My.Forms.Bar2
+            ' Bar2 (Pool2) searches on txtsearch only while the shared rs holds rows (its designer
+            ' text has already searched once when it was made), so rs holds this order's lines first.
+            Dim settle As Object
+            If Outlet = "pool" Then settle = My.Forms.Pool2 Else settle = My.Forms.Bar2
             check_RS()
-            rs.Open("select * from bar_details where bar_trans_no = " & btn, Cnn)
+            rs.Open("select * from " & Outlet & "_details where " & Outlet & "_trans_no = " & btn, Cnn)
             settle.txtsearch.Text = CStr(btn)
             settle.ShowDialog()
         End If

@@ -107,6 +107,12 @@ Partial Friend Class frmMain
                 frmSearch.ShowDialog(Me)
             Case "frmrestaurant"
                 frmRestaurant.ShowDialog(Me)
+            Case "frmbar"
+                frmBar.Dispose()
+                frmBar.ShowDialog(Me)
+            Case "frmpool"
+                frmPool.Dispose()
+                frmPool.ShowDialog(Me)
             Case "frmpayout"
                 frmPayout.ShowDialog(Me)
             Case "frmfloatlister"

@@ -26,6 +26,16 @@ Partial Class frmOthers2
     Friend WithEvents BtnEdit As System.Windows.Forms.Button
     Friend WithEvents BtnAdd As System.Windows.Forms.Button
     Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+    Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+    Public WithEvents lvD As AxMSComctlLib.AxListView
+    Friend WithEvents BtnAdd2 As System.Windows.Forms.Button
+    Friend WithEvents BtnEdit2 As System.Windows.Forms.Button
+    Friend WithEvents Btndelete2 As System.Windows.Forms.Button
+    Public WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents lvP As AxMSComctlLib.AxListView
+    Friend WithEvents BtnAdd3 As System.Windows.Forms.Button
+    Friend WithEvents BtnEdit3 As System.Windows.Forms.Button
+    Friend WithEvents Btndelete3 As System.Windows.Forms.Button
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
 	'Do not modify it using the code editor.
@@ -41,9 +51,21 @@ Partial Class frmOthers2
         Me.BtnEdit = New System.Windows.Forms.Button()
         Me.BtnAdd = New System.Windows.Forms.Button()
         Me.lvF = New AxMSComctlLib.AxListView()
+        Me._SSTab1_TabPage1 = New System.Windows.Forms.TabPage()
+        Me.lvD = New AxMSComctlLib.AxListView()
+        Me.BtnAdd2 = New System.Windows.Forms.Button()
+        Me.BtnEdit2 = New System.Windows.Forms.Button()
+        Me.Btndelete2 = New System.Windows.Forms.Button()
+        Me._SSTab1_TabPage2 = New System.Windows.Forms.TabPage()
+        Me.lvP = New AxMSComctlLib.AxListView()
+        Me.BtnAdd3 = New System.Windows.Forms.Button()
+        Me.BtnEdit3 = New System.Windows.Forms.Button()
+        Me.Btndelete3 = New System.Windows.Forms.Button()
         Me.SSTab1.SuspendLayout()
         Me._SSTab1_TabPage0.SuspendLayout()
         CType(Me.lvF, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lvD, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.lvP, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Command1
@@ -64,6 +86,8 @@ Partial Class frmOthers2
         '
         Me.SSTab1.Appearance = System.Windows.Forms.TabAppearance.FlatButtons
         Me.SSTab1.Controls.Add(Me._SSTab1_TabPage0)
+        Me.SSTab1.Controls.Add(Me._SSTab1_TabPage1)
+        Me.SSTab1.Controls.Add(Me._SSTab1_TabPage2)
         Me.SSTab1.Font = New System.Drawing.Font("Century Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.SSTab1.ItemSize = New System.Drawing.Size(42, 18)
         Me.SSTab1.Location = New System.Drawing.Point(8, 8)
@@ -152,6 +176,124 @@ Partial Class frmOthers2
         Me.lvF.Size = New System.Drawing.Size(609, 302)
         Me.lvF.TabIndex = 1
         '
+        '_SSTab1_TabPage1
+        '
+        Me._SSTab1_TabPage1.Controls.Add(Me.Btndelete2)
+        Me._SSTab1_TabPage1.Controls.Add(Me.BtnEdit2)
+        Me._SSTab1_TabPage1.Controls.Add(Me.BtnAdd2)
+        Me._SSTab1_TabPage1.Controls.Add(Me.lvD)
+        Me._SSTab1_TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me._SSTab1_TabPage1.Name = "_SSTab1_TabPage1"
+        Me._SSTab1_TabPage1.Size = New System.Drawing.Size(617, 361)
+        Me._SSTab1_TabPage1.TabIndex = 1
+        Me._SSTab1_TabPage1.Text = "Liquor"
+        '
+        'BtnAdd2
+        '
+        Me.BtnAdd2.BackColor = System.Drawing.Color.White
+        Me.BtnAdd2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnAdd2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnAdd2.Location = New System.Drawing.Point(366, 311)
+        Me.BtnAdd2.Name = "BtnAdd2"
+        Me.BtnAdd2.Size = New System.Drawing.Size(79, 40)
+        Me.BtnAdd2.TabIndex = 17
+        Me.BtnAdd2.Tag = "Add"
+        Me.BtnAdd2.Text = "Add"
+        Me.BtnAdd2.UseVisualStyleBackColor = False
+        '
+        'BtnEdit2
+        '
+        Me.BtnEdit2.BackColor = System.Drawing.Color.White
+        Me.BtnEdit2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnEdit2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnEdit2.Location = New System.Drawing.Point(447, 311)
+        Me.BtnEdit2.Name = "BtnEdit2"
+        Me.BtnEdit2.Size = New System.Drawing.Size(79, 40)
+        Me.BtnEdit2.TabIndex = 18
+        Me.BtnEdit2.Tag = "Edit"
+        Me.BtnEdit2.Text = "Edit"
+        Me.BtnEdit2.UseVisualStyleBackColor = False
+        '
+        'Btndelete2
+        '
+        Me.Btndelete2.BackColor = System.Drawing.Color.White
+        Me.Btndelete2.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Btndelete2.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Btndelete2.Location = New System.Drawing.Point(530, 311)
+        Me.Btndelete2.Name = "Btndelete2"
+        Me.Btndelete2.Size = New System.Drawing.Size(79, 40)
+        Me.Btndelete2.TabIndex = 19
+        Me.Btndelete2.Tag = "Trash"
+        Me.Btndelete2.Text = "Delete"
+        Me.Btndelete2.UseVisualStyleBackColor = False
+        '
+        'lvD
+        '
+        Me.lvD.Location = New System.Drawing.Point(3, 3)
+        Me.lvD.Name = "lvD"
+        Me.lvD.OcxState = CType(resources.GetObject("lvD.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.lvD.Size = New System.Drawing.Size(609, 302)
+        Me.lvD.TabIndex = 1
+        '
+        '_SSTab1_TabPage2
+        '
+        Me._SSTab1_TabPage2.Controls.Add(Me.Btndelete3)
+        Me._SSTab1_TabPage2.Controls.Add(Me.BtnEdit3)
+        Me._SSTab1_TabPage2.Controls.Add(Me.BtnAdd3)
+        Me._SSTab1_TabPage2.Controls.Add(Me.lvP)
+        Me._SSTab1_TabPage2.Location = New System.Drawing.Point(4, 22)
+        Me._SSTab1_TabPage2.Name = "_SSTab1_TabPage2"
+        Me._SSTab1_TabPage2.Size = New System.Drawing.Size(617, 361)
+        Me._SSTab1_TabPage2.TabIndex = 2
+        Me._SSTab1_TabPage2.Text = "Swimming Pool"
+        '
+        'BtnAdd3
+        '
+        Me.BtnAdd3.BackColor = System.Drawing.Color.White
+        Me.BtnAdd3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnAdd3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnAdd3.Location = New System.Drawing.Point(366, 311)
+        Me.BtnAdd3.Name = "BtnAdd3"
+        Me.BtnAdd3.Size = New System.Drawing.Size(79, 40)
+        Me.BtnAdd3.TabIndex = 17
+        Me.BtnAdd3.Tag = "Add"
+        Me.BtnAdd3.Text = "Add"
+        Me.BtnAdd3.UseVisualStyleBackColor = False
+        '
+        'BtnEdit3
+        '
+        Me.BtnEdit3.BackColor = System.Drawing.Color.White
+        Me.BtnEdit3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnEdit3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnEdit3.Location = New System.Drawing.Point(447, 311)
+        Me.BtnEdit3.Name = "BtnEdit3"
+        Me.BtnEdit3.Size = New System.Drawing.Size(79, 40)
+        Me.BtnEdit3.TabIndex = 18
+        Me.BtnEdit3.Tag = "Edit"
+        Me.BtnEdit3.Text = "Edit"
+        Me.BtnEdit3.UseVisualStyleBackColor = False
+        '
+        'Btndelete3
+        '
+        Me.Btndelete3.BackColor = System.Drawing.Color.White
+        Me.Btndelete3.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Btndelete3.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Btndelete3.Location = New System.Drawing.Point(530, 311)
+        Me.Btndelete3.Name = "Btndelete3"
+        Me.Btndelete3.Size = New System.Drawing.Size(79, 40)
+        Me.Btndelete3.TabIndex = 19
+        Me.Btndelete3.Tag = "Trash"
+        Me.Btndelete3.Text = "Delete"
+        Me.Btndelete3.UseVisualStyleBackColor = False
+        '
+        'lvP
+        '
+        Me.lvP.Location = New System.Drawing.Point(3, 3)
+        Me.lvP.Name = "lvP"
+        Me.lvP.OcxState = CType(resources.GetObject("lvP.OcxState"), System.Windows.Forms.AxHost.State)
+        Me.lvP.Size = New System.Drawing.Size(609, 302)
+        Me.lvP.TabIndex = 1
+        '
         'frmOthers2
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
@@ -175,6 +317,8 @@ Partial Class frmOthers2
         Me.SSTab1.ResumeLayout(False)
         Me._SSTab1_TabPage0.ResumeLayout(False)
         CType(Me.lvF, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lvD, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.lvP, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
     End Sub

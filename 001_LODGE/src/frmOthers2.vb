@@ -27,10 +27,12 @@ Friend Class frmOthers2
         rs1.Open("select * from food order by food_no asc", Cnn)
 
         Call fillFood()
+        Call fillDrinks()
+        Call fillPool()
     End Sub
 
     Sub fillPool()
-        Dim ls As Object
+        Dim ls As Object = lvP
         Dim i As Short
         On Error GoTo err_Renamed
 
@@ -68,8 +70,22 @@ err_Renamed:
         Loop
     End Sub
 
+    ''' <summary>
+    ''' Lists the liquor items in lvD: number, description, quantity, price, selling price, re-order
+    ''' point and expiry date (fillrop lists the same fields for the items at their re-order point).
+    ''' </summary>
     Sub fillDrinks()
-
+        Dim i As Short
+        check_RS()
+        rs.Open("select * from liquor order by liquor_no asc", Cnn)
+        lvD.ListItems.Clear()
+        Do While rs.EOF = False
+            lst = lvD.ListItems.Add(, , rs(0))
+            For i = 1 To 6
+                lst.SubItems(i) = rs(i).Value & ""
+            Next
+            rs.MoveNext()
+        Loop
     End Sub
 
     Sub fillFood()
@@ -92,11 +108,11 @@ err_Renamed:
         Loop
     End Sub
 
-    Private Sub lvD_DblClick()
+    Private Sub lvD_DblClick() Handles lvD.DblClick
         Dim i As Short
         ron = "edit"
 
-        Dim lvd As Object
+        Dim lvd As Object = Me.lvD
         LiquorData.data(0).Text = lvd.SelectedItem.Text
         LiquorData.data(0).ReadOnly = True
         For i = 1 To 6
@@ -126,11 +142,11 @@ err_Renamed:
 err_Renamed:
     End Sub
 
-    Private Sub lvP_DblClick()
+    Private Sub lvP_DblClick() Handles lvP.DblClick
         Dim i As Short
         ron = "edit"
 
-        Dim lvp As Object
+        Dim lvp As Object = Me.lvP
 
         PoolData.data(0).Text = lvp.SelectedItem.Text
         PoolData.data(0).ReadOnly = True
@@ -175,8 +191,17 @@ err_Renamed:
 
     End Sub
 
+    ''' <summary>The buttons of the liquor tab (BtnAdd2) and the pool tab (BtnAdd3) carry their toolbar keys as Tag.</summary>
+    Private Sub BtnAdd2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd2.Click, BtnEdit2.Click, Btndelete2.Click
+        Toolbar2_ButtonClick(New MSComctlLib.Button(sender.Tag))
+    End Sub
+
+    Private Sub BtnAdd3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdd3.Click, BtnEdit3.Click, Btndelete3.Click
+        Toolbar3_ButtonClick(New MSComctlLib.Button(sender.Tag))
+    End Sub
+
     Private Sub Toolbar2_ButtonClick(ByVal Button As MSComctlLib.Button)
-        Dim Tday As Object
+        Dim Tday As Object = lvD
 
         Select Case Button.Key
 
@@ -204,7 +229,7 @@ err_Renamed:
 
     Private Sub Toolbar3_ButtonClick(ByVal Button As MSComctlLib.Button)
 
-        Dim Tday As Object
+        Dim Tday As Object = lvP
 
         Select Case Button.Key
 

@@ -341,28 +341,26 @@ Public Class AreaBTests
         Assert.Equal(190D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
-    ' B11: a bar order charged to the guest's room lands on the stay.
+    ' B11: Transaction > Bar: a bar order charged to the guest's room lands on the stay.
     <Fact>
     Public Sub BarOrder_ChargedToRoom()
         Start()
         SeedStay()
         Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25, 12)")
-        LODGE.My.MyProject.Forms.frmBar = Nothing
-        LODGE.My.MyProject.Forms.Bar2 = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmBar
-        f.Show()
-        f.l.Items(0).Selected = True
-        OBDialogs.CallPrivate(f, "l_ClickEvent", f.l, EventArgs.Empty)
-        f.lv.Items(0).Selected = True
-        Using d As New OBDialogs(OBDialogs.Input("2"))
-            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
-            d.WaitAll()
-        End Using
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.Bar2)(Sub(w)
-                                                                    w.Option2.Checked = True
-                                                                    w.Command1.PerformClick()
-                                                                End Sub))
-            f.Command1.PerformClick()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmBar)(Sub(f)
+                                                  f.l.Items(0).Selected = True
+                                                  OBDialogs.CallPrivate(f.l, "OnClick", EventArgs.Empty)
+                                                  f.lv.Items(0).Selected = True
+                                                  OBDialogs.CallPrivate(f.lv, "OnDoubleClick", EventArgs.Empty)
+                                                  f.Command1.PerformClick()
+                                              End Sub),
+            OBDialogs.Input("2"),
+            OBDialogs.Window(Of LODGE.Bar2)(Sub(w)
+                                                w.Option2.Checked = True
+                                                w.Command1.PerformClick()
+                                            End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbar")
             d.WaitAll()
             d.AssertNone()
         End Using
@@ -370,28 +368,87 @@ Public Class AreaBTests
         Assert.Equal(200D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
-    ' B12: a pool order paid in cash is a payment.
+    ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment.
     <Fact>
     Public Sub PoolOrder_PaidCash()
         Start()
         SeedStay()
         Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
-        LODGE.My.MyProject.Forms.frmPool = Nothing
-        LODGE.My.MyProject.Forms.Pool2 = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmPool
-        f.Show()
-        f.cboGuestType.SelectedIndex = 1
-        f.lv.Items(0).Selected = True
-        Using d As New OBDialogs(OBDialogs.Input("2"))
-            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
-            d.WaitAll()
-        End Using
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.Pool2)(Sub(w) w.Command1.PerformClick()))
-            f.Command1.PerformClick()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmPool)(Sub(f)
+                                                   f.cboGuestType.SelectedIndex = 1
+                                                   f.lv.Items(0).Selected = True
+                                                   OBDialogs.CallPrivate(f.lv, "OnDoubleClick", EventArgs.Empty)
+                                                   f.Command1.PerformClick()
+                                               End Sub),
+            OBDialogs.Input("2"),
+            OBDialogs.Window(Of LODGE.Pool2)(Sub(w) w.Command1.PerformClick()))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmpool")
             d.WaitAll()
             d.AssertNone()
         End Using
         Assert.Equal(70D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
+        Assert.Equal(70D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
+    End Sub
+
+    ' B13: Update > Extra Charges, Liquor tab: a liquor item added is saved with its stock, prices,
+    ' re-order point and expiry date, and listed.
+    <Fact>
+    Public Sub LiquorItems_AddListed()
+        Start()
+        Dim listed As String = Nothing
+        Dim expiry = Today.AddMonths(6)
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
+                                                      f.SSTab1.SelectedIndex = 1
+                                                      f.BtnAdd2.PerformClick()
+                                                      listed = f.lvD.ListItems(1).SubItems(1) & "|" & f.lvD.ListItems(1).SubItems(5)
+                                                      f.Command1.PerformClick()
+                                                  End Sub),
+            OBDialogs.Window(Of LODGE.LiquorData)(Sub(w)
+                                                      w.data(1).Text = "Gin"
+                                                      w.data(2).Text = "24"
+                                                      w.data(3).Text = "80"
+                                                      w.data(4).Text = "120"
+                                                      w.data(5).Text = "6"
+                                                      w.dt1.Value = expiry
+                                                      OBDialogs.CallPrivate(w, "dt1_Change", w.dt1, EventArgs.Empty)
+                                                      w.BtnUpdate.PerformClick()
+                                                  End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers2")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(120D, CDec(TestDb.Scalar("select selling_price from liquor where description = 'Gin' and quantity = 24 and price = 80 and ROP = 6")))
+        Assert.Equal(expiry, CDate(TestDb.Scalar("select expiry_date from liquor where description = 'Gin'")).Date)
+        Assert.Equal("Gin|6", listed)
+    End Sub
+
+    ' B14: Update > Extra Charges, Swimming Pool tab: a pool item edited keeps its number and takes
+    ' the new price.
+    <Fact>
+    Public Sub PoolItems_EditSaved()
+        Start()
+        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        Dim listed As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
+                                                      f.SSTab1.SelectedIndex = 2
+                                                      f.lvP.Items(0).Selected = True
+                                                      f.BtnEdit3.PerformClick()
+                                                      listed = f.lvP.ListItems(1).SubItems(2)
+                                                      f.Command1.PerformClick()
+                                                  End Sub),
+            OBDialogs.Window(Of LODGE.PoolData)(Sub(w)
+                                                    w.data(2).Text = "40"
+                                                    w.cmdClose.PerformClick()
+                                                End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers2")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(40D, CDec(TestDb.Scalar("select price from swimmingpool where swimmingpool_no = 1 and description = 'Day pass'")))
+        Assert.Equal(40D, CDec(listed))
     End Sub
 
 End Class
