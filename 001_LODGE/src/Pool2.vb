@@ -383,49 +383,18 @@ Friend Class Pool2
 Last: 
 	End Sub
 
-    ''' <summary>
-    ''' Lists the lines of the open rs (pool_details): transaction no., item no., quantity and amount.
-    ''' </summary>
     Private Sub fill2()
-        Dim n As Short
-        lvtran.ListItems.Clear()
-        Do While Not rs.EOF
-            lst = lvtran.ListItems.Add(, , rs.Fields(0).Value)
-            For n = 1 To 3
-                lst.SubItems(n) = CStr(rs.Fields(n).Value)
-            Next
-            rs.MoveNext()
-        Loop
+        FillLines(lvtran)
     End Sub
 
-    ''' <summary>
-    ''' Delete/Void Line: the line selected in lvtran leaves the order, and the order total, the
-    ''' room's new charge total and the list are worked out again.
-    ''' </summary>
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If lvtran.SelectedItem Is Nothing Then
-            MsgBox("Please select a line to delete/void...", MsgBoxStyle.Information, "4LODGE")
-            Exit Sub
-        End If
-        If MsgBox("Are you sure do you want to delete/void this line? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-        VoidLine("pool_details", "pool_trans_no", "swimmingpool_no", lvtran.SelectedItem)
-        Call check_RS1()
-        rs1.Open("select sum(amount) from pool_details where pool_trans_no = " & Val(txtsearch.Text), Cnn)
-        Dim s As Decimal = IIf(IsDBNull(rs1.Fields(0).Value), 0, rs1.Fields(0).Value)
-        Dim cmd As New ADODB.Command
-        cmd.ActiveConnection = Cnn
-        cmd.CommandText = "update pool set total = ? where pool_trans_no = ?"
-        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , s))
-        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , Val(txtsearch.Text)))
-        cmd.Execute()
+        Dim s As Decimal = VoidSelectedLine(lvtran, "pool", "pool_details", "pool_trans_no", "swimmingpool_no", Val(txtsearch.Text))
+        If s < 0 Then Exit Sub
         lblTP.Text = s
         Label9.Text = FormatNumber(s, 0)
         frmPool.Gtotal = s
         totcharj = Val(tot.Text) + s
         totalcharj.Text = totcharj
-        Call check_RS()
-        rs.Open("select * from pool_details where pool_trans_no = " & Val(txtsearch.Text), Cnn)
-        Call fill2()
     End Sub
 
     Private Sub lvtran_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)

@@ -308,49 +308,17 @@ Friend Class Restaurant2
             End Try
         End If
     End Sub
-    ''' <summary>
-    ''' Lists the order lines of the open rs (restaurant_order_details): transaction no., food
-    ''' no., quantity and amount.
-    ''' </summary>
     Private Sub fill2()
-        Dim i As Short
-        lvtran.ListItems.Clear()
-        Do While Not rs.EOF
-            lst = lvtran.ListItems.Add(, , rs.Fields(0).Value)
-            For i = 1 To 3
-                lst.SubItems(i) = CStr(rs.Fields(i).Value)
-            Next
-            rs.MoveNext()
-        Loop
+        FillLines(lvtran)
     End Sub
-    ''' <summary>
-    ''' Delete/Void Line: the line selected in lvtran leaves the order, and the order total,
-    ''' the room's new charge total and the list are worked out again.
-    ''' </summary>
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        If lvtran.SelectedItem Is Nothing Then
-            MsgBox("Please select a line to delete/void...", MsgBoxStyle.Information, "4LODGE")
-            Exit Sub
-        End If
-        If MsgBox("Are you sure do you want to delete/void this line? ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-        VoidLine("restaurant_order_details", "restaurant_trans_no", "food_no", lvtran.SelectedItem)
-        check_RS1()
-        rs1.Open("select sum(amount) from restaurant_order_details where restaurant_trans_no = " & Val(Restaurant_Trans_No), Cnn)
-        Dim s As Decimal = IIf(IsDBNull(rs1.Fields(0).Value), 0, rs1.Fields(0).Value)
-        Dim cmd As New ADODB.Command
-        cmd.ActiveConnection = Cnn
-        cmd.CommandText = "update restaurantorder set total = ? where restaurant_trans_no = ?"
-        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adCurrency, , , s))
-        cmd.Parameters.Append(cmd.CreateParameter(, ADODB.DataTypeEnum.adInteger, , , Val(Restaurant_Trans_No)))
-        cmd.Execute()
+        Dim s As Decimal = VoidSelectedLine(lvtran, "restaurantorder", "restaurant_order_details", "restaurant_trans_no", "food_no", Val(Restaurant_Trans_No))
+        If s < 0 Then Exit Sub
         lblTP.Text = s
         LblTotal.Text = FormatNumber(s, 2)
         totcharj = Val(tot.Text) + s
         totalcharj.Text = totcharj
         frmRestaurant.TotalAmount = s
-        check_RS()
-        rs.Open("select * from restaurant_order_details where restaurant_trans_no = " & Val(Restaurant_Trans_No), Cnn)
-        fill2()
     End Sub
     Private Sub lvtran_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Command3_Click(Command3, New System.EventArgs())
