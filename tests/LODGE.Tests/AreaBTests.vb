@@ -187,6 +187,30 @@ Public Class AreaBTests
         f.Dispose()
     End Sub
 
+    ' B4: Banqueting > Banquet Confirmation: a booking picked from the list and confirmed is Confirmed.
+    <Fact>
+    Public Sub Confirmation_ConfirmsPickedBooking()
+        Start()
+        SeedBanquet()
+        SeedBooking(Today.AddDays(20))
+        Dim listed As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(f)
+                                                           f.lv.Items(0).Selected = True
+                                                           OBDialogs.CallPrivate(f.lv, "OnClick", EventArgs.Empty)
+                                                           f.Command11.PerformClick()
+                                                           listed = f.lv.ListItems(1).SubItems(6)
+                                                           f.Command6.PerformClick()
+                                                       End Sub),
+            OBDialogs.Answer("OK", "has been confirmed"))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmconfirmation")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal("Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
+        Assert.Equal("Confirmed", listed)
+    End Sub
+
     ' B6: a hall added through the hall list is saved and listed.
     <Fact>
     Public Sub Halls_AddListed()
