@@ -261,16 +261,20 @@ Public Class AreaRTests
     Public Sub ReservationLetter_IsAQuotationUntilADepositIsHeld()
         Seed()
         Dim fri = NextFriday()
+        Dim resNo As Integer
+        Using New Dialogs(DialogResult.No)
+            resNo = Booked(fri)
+        End Using
+        ' Each letter has a hand of its own, which takes the viewer afresh however it was shown before.
         Using d As New Dialogs(DialogResult.No)
-            Dim resNo = Booked(fri)
-            d.Reports.Clear()
             LODGE.My.MyProject.Forms.EditReservation_NEW.GenerateReport(resNo, False)
             Dim r = CType(d.Reports.Single(), cryReservation)
             Assert.Equal("Quotation for your reservation", r.lblInv.Text)
             Assert.Equal("2", r.lblLOS.Text)
             Assert.Equal("JOHN SMITH", r.lblName.Text)
-            Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 100)")
-            d.Reports.Clear()
+        End Using
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 100)")
+        Using d As New Dialogs(DialogResult.No)
             LODGE.My.MyProject.Forms.EditReservation_NEW.GenerateReport(resNo, False)
             Assert.NotEqual("Quotation for your reservation", CType(d.Reports.Single(), cryReservation).lblInv.Text)
         End Using

@@ -20,9 +20,10 @@ Public Module TestDb
     Private Watching As Boolean
 
     ''' <summary>
-    ''' Mono's Windows Forms can keep a disposed window as the active one; a drop-down made next asks it for
-    ''' its handle and fails, and with no handler Application.Exit closes every window. On Windows a
-    ''' destroyed window is never active: that failure is passed over, any other is written out.
+    ''' Outside Application.Run, Mono's Windows Forms keeps the context of the first modal window as the
+    ''' thread's, so a drop-down made later asks that window, long disposed, for its handle; unhandled,
+    ''' that makes Application.Exit close every window. In the program, Application.Run gives the main
+    ''' window as the context's: that failure is passed over here, any other is written out.
     ''' </summary>
     Private Sub ThreadFailed(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
         If TypeOf e.Exception Is ObjectDisposedException Then Exit Sub
