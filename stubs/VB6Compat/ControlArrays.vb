@@ -100,8 +100,38 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
         End Sub
     End Class
 
-    Public Class TextBoxArray
+    ''' <summary>The typed part every array shares: T is the element type the designers and forms use.</summary>
+    Public MustInherit Class ControlArray(Of T As Control)
         Inherits BaseControlArray
+
+        Protected Sub New()
+        End Sub
+
+        Protected Sub New(ByVal Container As IContainer)
+            MyBase.New(Container)
+        End Sub
+
+        Public Sub SetIndex(ByVal o As T, ByVal Index As Short)
+            BaseSetIndex(o, Index)
+        End Sub
+
+        Public Function GetIndex(ByVal o As T) As Short
+            Return BaseGetIndex(o)
+        End Function
+
+        Default Public ReadOnly Property Item(ByVal Index As Short) As T
+            Get
+                Return CType(BaseGetItem(Index), T)
+            End Get
+        End Property
+
+        ' An array whose elements' events the forms handle through it overrides this.
+        Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
+        End Sub
+    End Class
+
+    Public Class TextBoxArray
+        Inherits ControlArray(Of TextBox)
 
         Public Event Enter As EventHandler
         Public Event Leave As EventHandler
@@ -116,20 +146,6 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
             MyBase.New(Container)
         End Sub
 
-        Public Sub SetIndex(ByVal o As TextBox, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As TextBox) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As TextBox
-            Get
-                Return CType(BaseGetItem(Index), TextBox)
-            End Get
-        End Property
-
         Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
             AddHandler o.Enter, Sub(sender, e) RaiseEvent Enter(sender, e)
             AddHandler o.Leave, Sub(sender, e) RaiseEvent Leave(sender, e)
@@ -140,91 +156,40 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
     End Class
 
     Public Class LabelArray
-        Inherits BaseControlArray
+        Inherits ControlArray(Of Label)
 
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
-        End Sub
-
-        Public Sub SetIndex(ByVal o As Label, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As Label) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As Label
-            Get
-                Return CType(BaseGetItem(Index), Label)
-            End Get
-        End Property
-
-        Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
         End Sub
     End Class
 
     Public Class GroupBoxArray
-        Inherits BaseControlArray
+        Inherits ControlArray(Of GroupBox)
 
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
-        End Sub
-
-        Public Sub SetIndex(ByVal o As GroupBox, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As GroupBox) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As GroupBox
-            Get
-                Return CType(BaseGetItem(Index), GroupBox)
-            End Get
-        End Property
-
-        Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
         End Sub
     End Class
 
     Public Class CheckBoxArray
-        Inherits BaseControlArray
+        Inherits ControlArray(Of CheckBox)
 
         Public Sub New()
         End Sub
 
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
-        End Sub
-
-        Public Sub SetIndex(ByVal o As CheckBox, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As CheckBox) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As CheckBox
-            Get
-                Return CType(BaseGetItem(Index), CheckBox)
-            End Get
-        End Property
-
-        Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
         End Sub
     End Class
 
     Public Class PanelArray
-        Inherits BaseControlArray
+        Inherits ControlArray(Of Panel)
 
         Public Sub New()
         End Sub
@@ -232,27 +197,10 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
         End Sub
-
-        Public Sub SetIndex(ByVal o As Panel, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As Panel) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As Panel
-            Get
-                Return CType(BaseGetItem(Index), Panel)
-            End Get
-        End Property
-
-        Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
-        End Sub
     End Class
 
     Public Class ButtonArray
-        Inherits BaseControlArray
+        Inherits ControlArray(Of Button)
 
         Public Event Click As EventHandler
 
@@ -262,20 +210,6 @@ Namespace Global.Microsoft.VisualBasic.Compatibility.VB6
         Public Sub New(ByVal Container As IContainer)
             MyBase.New(Container)
         End Sub
-
-        Public Sub SetIndex(ByVal o As Button, ByVal Index As Short)
-            BaseSetIndex(o, Index)
-        End Sub
-
-        Public Function GetIndex(ByVal o As Button) As Short
-            Return BaseGetIndex(o)
-        End Function
-
-        Default Public ReadOnly Property Item(ByVal Index As Short) As Button
-            Get
-                Return CType(BaseGetItem(Index), Button)
-            End Get
-        End Property
 
         Protected Overrides Sub HookUpControlEvents(ByVal o As Control)
             AddHandler o.Click, Sub(sender, e) RaiseEvent Click(sender, e)
