@@ -290,13 +290,38 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
         End Property
     End Class
 
+    ''' <summary>The base of the report's collections: a list read in order, by index or by name (ignoring case).</summary>
+    Public MustInherit Class NamedList(Of T As Class)
+        Implements IEnumerable
+
+        Protected ReadOnly mList As New List(Of T)
+
+        Protected MustOverride Function ItemName(ByVal item As T) As String
+
+        Protected Function Find(ByVal name As String) As T
+            For Each o As T In mList
+                If String.Equals(ItemName(o), name, StringComparison.OrdinalIgnoreCase) Then Return o
+            Next
+            Return Nothing
+        End Function
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return mList.Count
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return mList.GetEnumerator()
+        End Function
+    End Class
+
     ''' <summary>The sections in layout order; a name or index the layout lacks makes a new empty section.</summary>
     Public Class Sections
-        Implements IEnumerable
+        Inherits NamedList(Of Section)
 
         Private mLayout As RptLayout
         Private mDoc As ReportDocument
-        Private mList As New List(Of Section)
 
         Friend Sub New(ByVal layout As RptLayout, ByVal doc As ReportDocument)
             mLayout = layout
@@ -330,21 +355,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Private Function Find(ByVal name As String) As Section
-            For Each s As Section In mList
-                If String.Equals(s.Name, name, StringComparison.OrdinalIgnoreCase) Then Return s
-            Next
-            Return Nothing
-        End Function
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mList.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return mList.GetEnumerator()
+        Protected Overrides Function ItemName(ByVal item As Section) As String
+            Return item.Name
         End Function
     End Class
 
@@ -401,10 +413,9 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
     ''' <summary>The objects of a section by name or index; an unknown name makes a new text object.</summary>
     Public Class ReportObjects
-        Implements IEnumerable
+        Inherits NamedList(Of ReportObject)
 
         Private mDef As RptLayout.SectionDef
-        Private mList As New List(Of ReportObject)
 
         Friend Sub New(ByVal def As RptLayout.SectionDef, ByVal doc As ReportDocument)
             mDef = def
@@ -424,9 +435,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As ReportObject
             Get
-                For Each o As ReportObject In mList
-                    If String.Equals(o.Name, name, StringComparison.OrdinalIgnoreCase) Then Return o
-                Next
+                Dim o As ReportObject = Find(name)
+                If o IsNot Nothing Then Return o
                 Dim t As New TextObject(name, "")
                 If mDef IsNot Nothing Then mDef.Texts.Add(New RptLayout.TextDef(name, ""))
                 mList.Add(t)
@@ -440,14 +450,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mList.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return mList.GetEnumerator()
+        Protected Overrides Function ItemName(ByVal item As ReportObject) As String
+            Return item.Name
         End Function
     End Class
 
@@ -534,9 +538,7 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
     ''' <summary>The report's data tables by index (a new index makes a new table).</summary>
     Public Class Tables
-        Implements IEnumerable
-
-        Private mList As New List(Of Table)
+        Inherits NamedList(Of Table)
 
         Default Public ReadOnly Property Item(ByVal index As Integer) As Table
             Get
@@ -549,23 +551,16 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As Table
             Get
-                For Each t As Table In mList
-                    If String.Equals(t.Name, name, StringComparison.OrdinalIgnoreCase) Then Return t
-                Next
+                Dim t As Table = Find(name)
+                If t IsNot Nothing Then Return t
                 Dim n As New Table(name)
                 mList.Add(n)
                 Return n
             End Get
         End Property
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mList.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return mList.GetEnumerator()
+        Protected Overrides Function ItemName(ByVal item As Table) As String
+            Return item.Name
         End Function
     End Class
 
@@ -598,10 +593,9 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
     ''' <summary>The subreports of a report by name; an unknown name makes a new empty subreport.</summary>
     Public Class Subreports
-        Implements IEnumerable
+        Inherits NamedList(Of ReportDocument)
 
         Private mLayout As RptLayout
-        Private mList As New List(Of ReportDocument)
 
         Friend Sub New(ByVal layout As RptLayout)
             mLayout = layout
@@ -612,9 +606,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As ReportDocument
             Get
-                For Each d As ReportDocument In mList
-                    If String.Equals(d.Name, name, StringComparison.OrdinalIgnoreCase) Then Return d
-                Next
+                Dim d As ReportDocument = Find(name)
+                If d IsNot Nothing Then Return d
                 Dim s As New RptLayout
                 s.Name = name
                 mLayout.Subreports.Add(s)
@@ -630,14 +623,8 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return mList.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return mList.GetEnumerator()
+        Protected Overrides Function ItemName(ByVal item As ReportDocument) As String
+            Return item.Name
         End Function
     End Class
 
