@@ -9,10 +9,7 @@ Partial Friend Class Reservation_NEW
     ''' </summary>
     Private Sub Reservation_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
-            g_SplitCash = 0
-            g_SplitDebit = 0
-            g_SplitCheque = 0
-            g_SplitCredit = 0
+            ClearSplitTender()
             TotalAmount = 0
             Status = "Not Confirmed"
             lblDate.Text = Today
@@ -32,17 +29,11 @@ Partial Friend Class Reservation_NEW
             check_RS()
             rs.Open("select * from room order by room_no asc", Cnn)
             fill()
-            cmbNational.Items.Clear()
-            check_RS2()
-            rs2.Open("select * from country order by cName", Cnn)
-            While Not rs2.EOF
-                cmbNational.Items.Add(rs2.Fields("cName").Value)
-                rs2.MoveNext()
-            End While
+            FillNationalities(cmbNational)
 
             blnAdd = True
             Call CreateRD()
-            ShowRoomRate()
+            ShowRoomRate(lblRoomNo.Text, lblTransCode.Text, "room_reservation_rate_tran", "room_res_no", lblRoomNoCat, lblRoomRate)
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in Reservation_NEW->Reservation_NEW_Load() !.. " & vbNewLine & ex.Message)
@@ -59,26 +50,11 @@ Partial Friend Class Reservation_NEW
             If lvroom.SelectedItem.Text = lblRoomNo.Text Then Exit Sub
             lblRoomNo.Text = lvroom.SelectedItem.Text
             Call CreateRoomReservationRates()
-            ShowRoomRate()
+            ShowRoomRate(lblRoomNo.Text, lblTransCode.Text, "room_reservation_rate_tran", "room_res_no", lblRoomNoCat, lblRoomRate)
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in Reservation_NEW->lvroom_ClickEvent() !.. " & vbNewLine & ex.Message)
         End Try
-    End Sub
-
-    ''' <summary>The room's type and the rate this reservation holds in its rate rows.</summary>
-    Private Sub ShowRoomRate()
-        check_RStemp()
-        rstemp.Open(QueryParams("select room_type.typeDesc from room inner join room_type on room.typeID = room_type.typeID where room.room_no = ?", lblRoomNo.Text))
-        lblRoomNoCat.Text = If(rstemp.RecordCount = 0, "", rstemp.Fields("typeDesc").Value & "")
-        check_RStemp()
-        rstemp.Open(QueryParams("select rateID, rateDesc, rateWDay1Adult from room_reservation_rate_tran where room_res_no = ?", lblTransCode.Text))
-        If rstemp.RecordCount <> 0 Then
-            lblRoomRate.Text = rstemp.Fields("rateDesc").Value & "  " & "@" & "  " & FormatCurrency(rstemp.Fields("rateWDay1Adult").Value, 2)
-            lblRoomRate.Tag = rstemp.Fields("rateID").Value
-        Else
-            lblRoomRate.Text = "UNKNOWN"
-        End If
     End Sub
 
     ''' <summary>
@@ -97,10 +73,7 @@ Partial Friend Class Reservation_NEW
 
     ''' <summary>Prints the summary as the form shows it.</summary>
     Private Sub cmdPSumm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPSumm.Click
-        Dim PrintForm1 As New Microsoft.VisualBasic.PowerPacks.Printing.PrintForm
-        PrintForm1.Form = Me
-        PrintForm1.PrintAction = System.Drawing.Printing.PrintAction.PrintToPrinter
-        PrintForm1.Print()
+        PrintSummary(Me)
     End Sub
 
     ''' <summary>

@@ -9,10 +9,7 @@ Partial Friend Class frmCheckin_NEW
     ''' </summary>
     Private Sub frmCheckin_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
-            g_SplitCash = 0
-            g_SplitDebit = 0
-            g_SplitCheque = 0
-            g_SplitCredit = 0
+            ClearSplitTender()
             TransType = "Room Transaction"
             TotalAmount = 0
             Status = "OCCUPIED"
@@ -39,17 +36,11 @@ Partial Friend Class frmCheckin_NEW
                 End If
                 rs.MoveNext()
             End While
-            cmbNational.Items.Clear()
-            check_RS2()
-            rs2.Open("select * from country order by cName", Cnn)
-            While Not rs2.EOF
-                cmbNational.Items.Add(rs2.Fields("cName").Value)
-                rs2.MoveNext()
-            End While
+            FillNationalities(cmbNational)
 
             blnAdd = True
             Call CreateRD()
-            ShowRoomRate()
+            ShowRoomRate(lblRoomNo.Text, lblTransCode.Text, "room_transaction_rate_tran", "room_trans_no", lblRoomNoCat, lblRoomRate)
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in frmCheckin_NEW->frmCheckin_NEW_Load() !.. " & vbNewLine & ex.Message)
@@ -67,7 +58,7 @@ Partial Friend Class frmCheckin_NEW
             If lvroom.SelectedItem Is Nothing Then Exit Sub
             If lvroom.SelectedItem.Text = lblRoomNo.Text Then Exit Sub
             check_RStemp()
-            rstemp.Open(RoomCommand("select status from room where room_no = ?", lvroom.SelectedItem.Text))
+            rstemp.Open(TextCommand("select status from room where room_no = ?", lvroom.SelectedItem.Text))
             If rstemp.RecordCount <> 0 Then
                 If rstemp.Fields("status").Value & "" = "OCCUPIED" Then
                     MsgBox("Room No. " & lvroom.SelectedItem.Text & " is occupied.", MsgBoxStyle.Information)
@@ -82,33 +73,12 @@ Partial Friend Class frmCheckin_NEW
                 lblRoomNo.Text = lvroom.SelectedItem.Text
                 Call CreateRoomReservationRates()
             End If
-            ShowRoomRate()
+            ShowRoomRate(lblRoomNo.Text, lblTransCode.Text, "room_transaction_rate_tran", "room_trans_no", lblRoomNoCat, lblRoomRate)
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in frmCheckin_NEW->lvroom_ClickEvent() !.. " & vbNewLine & ex.Message)
         End Try
     End Sub
-
-    ''' <summary>The room's type and the rate this stay holds in its rate rows.</summary>
-    Private Sub ShowRoomRate()
-        check_RStemp()
-        rstemp.Open(RoomCommand("select room_type.typeDesc from room inner join room_type on room.typeID = room_type.typeID where room.room_no = ?", lblRoomNo.Text))
-        lblRoomNoCat.Text = If(rstemp.RecordCount = 0, "", rstemp.Fields("typeDesc").Value & "")
-        check_RStemp()
-        rstemp.Open(RoomCommand("select rateID, rateDesc, rateWDay1Adult from room_transaction_rate_tran where room_trans_no = ?", lblTransCode.Text))
-        If rstemp.RecordCount <> 0 Then
-            lblRoomRate.Text = rstemp.Fields("rateDesc").Value & "  " & "@" & "  " & FormatCurrency(rstemp.Fields("rateWDay1Adult").Value, 2)
-            lblRoomRate.Tag = rstemp.Fields("rateID").Value
-        Else
-            lblRoomRate.Text = "UNKNOWN"
-        End If
-    End Sub
-
-    Private Function RoomCommand(ByVal sql As String, ByVal value As String) As ADODB.Command
-        Dim cmd As ADODB.Command = CreateTextCommand(sql)
-        AddTextParam(cmd, value)
-        Return cmd
-    End Function
 
     ''' <summary>Set once "Check In" has saved the stay; until then a closed window rolls it back.</summary>
     Private SavedExec As Boolean
@@ -123,7 +93,7 @@ Partial Friend Class frmCheckin_NEW
             For Each no As String In New String() {lblTransCode.Text, CStr(OldCode)}
                 If Val(no) = 0 Then Continue For
                 For Each table As String In New String() {"room_transaction_rate_tran", "room_transaction_rate_builder_tran", "room_transaction_rate", "room_transaction_rate_builder", "room_transaction_night_audit", "room_transaction"}
-                    RoomCommand("delete from " & table & " where room_trans_no = ?", no).Execute()
+                    TextCommand("delete from " & table & " where room_trans_no = ?", no).Execute()
                 Next
             Next
         Catch ex As Exception
@@ -133,10 +103,7 @@ Partial Friend Class frmCheckin_NEW
 
     ''' <summary>Prints the summary as the form shows it.</summary>
     Private Sub cmdPSumm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPSumm.Click
-        Dim PrintForm1 As New Microsoft.VisualBasic.PowerPacks.Printing.PrintForm
-        PrintForm1.Form = Me
-        PrintForm1.PrintAction = System.Drawing.Printing.PrintAction.PrintToPrinter
-        PrintForm1.Print()
+        PrintSummary(Me)
     End Sub
 
     ''' <summary>
