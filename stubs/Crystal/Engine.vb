@@ -305,6 +305,16 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             Return Nothing
         End Function
 
+        ''' <summary>The item of that name, else the new one make makes, added at the end.</summary>
+        Protected Function FindOrAdd(ByVal name As String, ByVal make As Func(Of T)) As T
+            Dim o As T = Find(name)
+            If o Is Nothing Then
+                o = make()
+                mList.Add(o)
+            End If
+            Return o
+        End Function
+
         Public ReadOnly Property Count() As Integer
             Get
                 Return mList.Count
@@ -346,12 +356,7 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As Section
             Get
-                Dim s As Section = Find(name)
-                If s Is Nothing Then
-                    s = New Section(mLayout.AddSection(name), mDoc)
-                    mList.Add(s)
-                End If
-                Return s
+                Return FindOrAdd(name, Function() New Section(mLayout.AddSection(name), mDoc))
             End Get
         End Property
 
@@ -435,12 +440,10 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As ReportObject
             Get
-                Dim o As ReportObject = Find(name)
-                If o IsNot Nothing Then Return o
-                Dim t As New TextObject(name, "")
-                If mDef IsNot Nothing Then mDef.Texts.Add(New RptLayout.TextDef(name, ""))
-                mList.Add(t)
-                Return t
+                Return FindOrAdd(name, Function()
+                                           If mDef IsNot Nothing Then mDef.Texts.Add(New RptLayout.TextDef(name, ""))
+                                           Return New TextObject(name, "")
+                                       End Function)
             End Get
         End Property
 
@@ -551,11 +554,7 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As Table
             Get
-                Dim t As Table = Find(name)
-                If t IsNot Nothing Then Return t
-                Dim n As New Table(name)
-                mList.Add(n)
-                Return n
+                Return FindOrAdd(name, Function() New Table(name))
             End Get
         End Property
 
@@ -606,14 +605,12 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         Default Public ReadOnly Property Item(ByVal name As String) As ReportDocument
             Get
-                Dim d As ReportDocument = Find(name)
-                If d IsNot Nothing Then Return d
-                Dim s As New RptLayout
-                s.Name = name
-                mLayout.Subreports.Add(s)
-                Dim n As New ReportDocument(s)
-                mList.Add(n)
-                Return n
+                Return FindOrAdd(name, Function()
+                                           Dim s As New RptLayout
+                                           s.Name = name
+                                           mLayout.Subreports.Add(s)
+                                           Return New ReportDocument(s)
+                                       End Function)
             End Get
         End Property
 
