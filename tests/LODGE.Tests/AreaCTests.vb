@@ -6,25 +6,11 @@ Imports LODGE
 
 <Collection("Program")>
 Public Class AreaCTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ''' <summary>A walk-in of guest 1 into the room of the selected cell, made up to the summary ("Next").</summary>
     Private Function CheckIn(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As frmCheckin_NEW
-        SelectCell(roomNo)
-        Dim f As New frmCheckin_NEW
-        f.Show()
-        f.lblGuestCode.Text = "1"
-        f.datelbl.Text = arrival
-        f.txtEndDate.Text = departure
-        f.lblNights.Text = (departure - arrival).Days
-        f.txtAdults.Value = adults
-        f.txtChilds.Value = children
-        f.cmdClose.PerformClick()
-        Return f
+        Return UpToSummary(Of frmCheckin_NEW)(arrival, departure, adults, children, roomNo)
     End Function
 
     ''' <summary>Room 101 checked in from Friday for two nights; the stay's number.</summary>
@@ -33,18 +19,11 @@ Public Class AreaCTests
         Return CInt(TestDb.Scalar("select max(room_trans_no) from room_transaction"))
     End Function
 
-    Private Function OpenEdit(ByVal transNo As Integer) As frmEditCheckin_NEW
-        SelectCell("101", CStr(transNo))
-        Dim f As New frmEditCheckin_NEW
-        f.Show()
-        Return f
-    End Function
-
     <Fact>
     Public Sub WalkIn_LeavesTheStayItsRatesNightlyChargesDepositAndTheRoomOccupied()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim f = CheckIn(fri, fri.AddDays(2), 2, 1)
             g_SplitCash = 100
             f.txtDep.Text = "100.00"
@@ -67,7 +46,7 @@ Public Class AreaCTests
     Public Sub WalkIn_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             CheckIn(fri, fri.AddDays(2), 3, 2)
             Dim transNo = TestDb.Scalar("select max(room_trans_no) from room_transaction")
             Assert.Equal(Day1 + Day2 + DayExtra + DayChild, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
@@ -79,7 +58,7 @@ Public Class AreaCTests
     Public Sub WalkIn_RefusesAnOccupiedRoomFromTheRoomList()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Stay(fri)
             SelectCell("102")
             Dim f As New frmCheckin_NEW
@@ -96,7 +75,7 @@ Public Class AreaCTests
         Seed()
         Dim fri = NextFriday()
         Cnn.Execute("insert into room_reservation (guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (1, '101', '" & Today & "', '" & fri.AddDays(1) & "', '" & fri.AddDays(3) & "', 'Confirmed')")
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
             Assert.True(d.SaidAny("Conflict Detected"))
             Assert.Equal(0, Count("select count(*) from room_transaction_night_audit"))
@@ -107,9 +86,9 @@ Public Class AreaCTests
     Public Sub EditStay_MovesItToAnotherRoom_CopiesTheEditedRatesBack_AndFreesTheOldRoom()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim transNo = Stay(fri)
-            Dim f = OpenEdit(transNo)
+            Dim f = OpenEdit(Of frmEditCheckin_NEW)(transNo)
             Assert.Equal("101", f.lblRoomNo.Text)
             Assert.Equal(8, Count("select count(*) from room_transaction_rate_builder_tran_temp where room_trans_no = " & transNo))
             ClickRow(f.lvroom, "102")
@@ -129,10 +108,10 @@ Public Class AreaCTests
     Public Sub EditStay_IsRefusedWhenALaterNightMeetsAReservation()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim transNo = Stay(fri)
             Cnn.Execute("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (50, 1, '101', '" & Today & "', '" & fri.AddDays(3) & "', '" & fri.AddDays(5) & "', 'Confirmed')")
-            Dim f = OpenEdit(transNo)
+            Dim f = OpenEdit(Of frmEditCheckin_NEW)(transNo)
             d.Said.Clear()
             f.txtEndDate.Text = fri.AddDays(5)
             f.cmdClose.PerformClick()
@@ -145,7 +124,7 @@ Public Class AreaCTests
     Public Sub RegistrationCard_ShowsTheStayGuestRateAndDeposit()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
             g_SplitCash = 50
             f.txtDep.Text = "50.00"
@@ -163,7 +142,7 @@ Public Class AreaCTests
     Public Sub WalkIn_ClosedAfterNext_LeavesNoHalfMadeStay_ButAStayCheckedInStays()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
             Assert.Equal(2, Count("select count(*) from room_transaction_night_audit"))
             f.Close()

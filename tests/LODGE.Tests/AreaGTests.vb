@@ -41,7 +41,7 @@ Friend Module GData
     End Sub
 
     ''' <summary>The builder dialog of one price cell: picks the account, gives its price, exits.</summary>
-    Public Sub BuildPrice(ByVal d As GDriver, ByVal account As String, ByVal price As String)
+    Public Sub BuildPrice(ByVal d As OBDialogs, ByVal account As String, ByVal price As String)
         d.On(Of frmRoomRateAccAlloc)(Sub(f)
                                          Click(f.BtnAdd)
                                          Click(f.BtnClose)
@@ -63,11 +63,7 @@ End Module
 
 <Collection("Program")>
 Public Class AreaGTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ' ---- G1 rooms ---------------------------------------------------------------------------
 
@@ -75,7 +71,7 @@ Public Class AreaGTests
     Public Sub Room_IsAddedWithItsTypeAndHousekeeping_AndEditedInPlace()
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmRoom)(Sub(r)
                                  d.On(Of frmRoomData)(Sub(f)
                                                           f.Text1.Text = "101"
@@ -107,7 +103,7 @@ Public Class AreaGTests
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
         Cnn.Execute("insert into room (room_no, typeID, maxAdult) values ('101', " & typeID & ", 2)")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Forms.frmRoom.Show()
             Forms.frmRoom.mowd = "add"
             Dim f = Forms.frmRoomData
@@ -127,7 +123,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub RoomType_IsAddedAndAnEditKeepsItsDisabledFlag()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmRoomCat)(Sub(c)
                                     d.On(Of frmRoomCatData)(Sub(f)
                                                                 f._data_1.Text = "DBL"
@@ -154,7 +150,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub RoomType_WithoutACodeIsRefused()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmRoomCatData
             f.blnAdd = True
             f.Show()
@@ -185,7 +181,7 @@ Public Class AreaGTests
         Dim typeID = RoomType("DBL", "Double Room")
         Account("Room Charge")
         Dim rateID As Integer
-        Using d As New GDriver(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             BuildPrice(d, "Room Charge", "100.00")
             d.On(Of frmRoomRate)(Sub(r)
                                      d.On(Of frmRoomRateData)(Sub(f)
@@ -228,7 +224,7 @@ Public Class AreaGTests
     Public Sub Rate_WithoutADescriptionIsRefused_AndUndoRemovesTheNewRate()
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f = NewRate(typeID, "")
             Click(f.cmdClose)
             Assert.True(d.SaidAny("Please enter the room rate description"))
@@ -244,7 +240,7 @@ Public Class AreaGTests
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
         Cnn.Execute("insert into room_rate (typeID, rateDesc, rateFromDate, rateToDate, rateWDay1Adult) values (" & typeID & ", 'Season', '" & Today.AddDays(10) & "', '" & Today.AddDays(40) & "', 90)")
-        Using d As New GDriver(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             Dim f = NewRate(typeID, "Standard")
             Dim rateID = CInt(f._data_3.Text)
             f.dtFrom.Value = Today
@@ -264,7 +260,7 @@ Public Class AreaGTests
         Account("Breakfast", 25)
         Cnn.Execute("insert into room_rate (typeID, rateDesc) values (" & typeID & ", 'Standard')")
         Dim rateID = Count("select max(rateID) from room_rate")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmAccAlloc)(Sub(a) DoubleClickRow(a.lv, "Breakfast"))
             d.On(Of frmAccAllocDataSelect)(Sub(s)
                                                Assert.True(s.txtFCost.ReadOnly)
@@ -288,7 +284,7 @@ Public Class AreaGTests
     Public Sub Builder_ACellLeftWithoutAccountsShowsZero()
         TestDb.Reset()
         Dim typeID = RoomType("DBL", "Double Room")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmRoomRateAccAlloc)(Sub(a) Click(a.BtnClose))
             Dim f = NewRate(typeID, "Standard")
             Click(f.cmdWD2Ad)
@@ -301,7 +297,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub Account_IsAdded_AndADuplicateDescriptionIsRefused()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmAccAlloc)(Sub(a)
                                      d.On(Of frmAccAllocData)(Sub(f)
                                                                   f.Text1.Text = "Room Charge"
@@ -351,7 +347,7 @@ Public Class AreaGTests
         LODGE.UserID = 2
         blnuserSupervisor = True
         blnUser_Night_Audit = True
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmUserPasswords)(Sub(u)
                                           d.On(Of frmUserPasswordsAE)(Sub(f)
                                                                           f.txtUserName.Text = "mary"
@@ -378,7 +374,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub User_WithUnmatchedPasswordsIsRefused_AndTheLastActiveUserStaysEnabled()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f = NewUser("mary", "secret", "secrets")
             Click(f.cmdSaveUser)
             Assert.True(d.SaidAny("Your passwords do not match."))
@@ -400,7 +396,7 @@ Public Class AreaGTests
     Public Sub Permissions_TickedUnderCheckedInAreStoredAsTheCheckedInMask()
         TestDb.Reset()
         Cnn.Execute("update user_login set CheckedInReservationsSecuritBit = 0, UnconfirmedReservationsSecuritBit = 1 where user_id = 2")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmPermissions)(Sub(p)
                                         Assert.Equal(6, p.lstMenuItems.Items.Count)
                                         Assert.Equal(0, p.lstMenuItems.CheckedItems.Count)
@@ -428,7 +424,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub Company_DetailsAndCompulsoryFieldsAreSaved()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmCompul)(Sub(c)
                                    For i = 0 To c.lstFilter.Items.Count - 1
                                        c.lstFilter.SetItemChecked(i, CStr(c.lstFilter.Items(i)) <> "email")
@@ -458,7 +454,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub Company_ATimeNotWrittenAsHHMMIsRefused()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmCompany
             f.Show()
             f.txtTelephone.Text = "021 555 1234"
@@ -473,7 +469,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub CompulsoryFields_AllTickedMakesEveryFieldCompulsoryAgain()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmCompul)(Sub(c)
                                    Assert.False(c.lstFilter.GetItemChecked(c.lstFilter.Items.IndexOf("email")))
                                    For i = 0 To c.lstFilter.Items.Count - 1
@@ -496,7 +492,7 @@ Public Class AreaGTests
         Using k = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\LODGE")
             k.DeleteValue("NewCompanyName4LODGE", False)
         End Using
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of FrmChangeCompanyName)(Sub(f)
                                               f.TxtCompanyName.Text = "Sea'view"
                                               Click(f.cmdOK)
@@ -531,7 +527,7 @@ Public Class AreaGTests
     Public Sub Terminals_AChangedAddressAndFloatAreSaved_AndATerminalOpensForRegistration()
         TestDb.Reset()
         Dim opened As String = Nothing
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmPOSlist)(Sub(f)
                                     Assert.Equal("Server", f.grdTerminals.Rows(0).Cells("POS_Name").Value)
                                     f.grdTerminals.Rows(0).Cells("POS_IPAddress").Value = "till1"
@@ -556,7 +552,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub PastelDetails_ARowIsSavedWithAnEmptyCostCodeAsZero()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmPastelVariables)(Sub(f)
                                             CType(f.grdPastel.DataSource, DataTable).Rows.Add("1", "2026/12/01", "G", "1000/000", "LODGE", "Room sales", "100.00")
                                             Click(f.cmdSave)
@@ -573,7 +569,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub Denominations_ANoteLeftOutOfTheCashupIsSaved()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmFloatLister)(Sub(f)
                                         Assert.Equal("R200", f.grdFloat.Rows(0).Cells("Float_Name").Value)
                                         f.grdFloat.Rows(0).Cells("Float_Disabled").Value = True
@@ -592,7 +588,7 @@ Public Class AreaGTests
     <Fact>
     Public Sub Employee_IsAddedFromTheStaffListOfTheMenu_AndANamelessOneIsRefused()
         TestDb.Reset()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmEmpData)(Sub(e)
                                     e.data(1).Text = "Peter Pan"
                                     e.data(2).Text = "1 Main Road"
@@ -627,7 +623,7 @@ Public Class AreaGTests
     Public Sub Configuration_IsWrittenToTheServerKey()
         TestDb.Reset()
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server").Close()
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of SetupDB)(Sub(f)
                                  f.txtTillFont.Text = "Courier"
                                  f.chkMultipleCheckinforaGuest.Checked = True
@@ -654,7 +650,7 @@ Public Class AreaGTests
         Cnn.Execute("update company set Company_DeclarationID = 9")
         UserID = 2
         RestoreDataBase("Lodgereport2", "4LodgeTemplateReport", StrPubSqlDataPath, cnnDB)
-        Using d As New GDriver(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             Forms.frmMain.doMenuForms("4lodgeinitialize")
             Dim f = Forms.frminitialize
             f.txtPassword.Text = "00##00"
@@ -690,7 +686,7 @@ Public Class AreaGTests
         Seed()
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri, fri.AddDays(2))
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmViewArchive)(Sub(f)
                                         f.SSTab1.SelectedIndex = 0
                                         ClickRow(f.ll, CStr(resNo))
@@ -717,7 +713,7 @@ Public Class AreaGTests
         For i = 0 To 2
             Cnn.Execute("insert into room_reservation_night_audit (room_res_no, room_no, rateID, room_night_audit_date, room_night_audit_total) values (" & resNo & ", '101', " & RateID & ", '" & fri.AddDays(i) & "', 100)")
         Next
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmViewArchive
             f.Show()
             f.SSTab1.SelectedIndex = 0
@@ -744,7 +740,7 @@ Public Class AreaGTests
         Cnn.Execute("update room_reservation set status = 'CHECKED-IN' where room_res_no = " & resNo)
         Cnn.Execute("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, room_adults, room_childs, room_res_no) values (" & resNo & ", '" & fri.AddDays(-3) & "', 1, '101', '" & fri & "', 2, 0, " & resNo & ")")
         Cnn.Execute("insert into archive (room_trans_no, guest_id, room_no, checkout_date) values (" & resNo & ", 1, '101', '" & fri & "')")
-        Using d As New GDriver(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmViewArchive
             f.Show()
             ClickRow(f.l, CStr(resNo))

@@ -7,11 +7,7 @@ Imports System.Windows.Forms
 
 <Collection("Program")>
 Public Class AreaHTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ''' <summary>Keys typed into a box: each goes through the box's KeyPress handlers and is added unless they reject it.</summary>
     Private Shared Sub Type(ByVal box As TextBox, ByVal keys As String)
@@ -65,7 +61,7 @@ Public Class AreaHTests
     <Fact>
     Public Sub RoomHousekeepingAmount_IsSelectedWholeWhileHighlighted()
         TestDb.Reset()
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             LODGE.My.MyProject.Forms.frmRoom.mowd = "add"
             Dim f = LODGE.My.MyProject.Forms.frmRoomData
             Try
@@ -95,7 +91,7 @@ Public Class AreaHTests
             For i = 0 To settings.Length - 1 Step 2
                 k.SetValue(settings(i), settings(i + 1))
             Next
-            Using d As New Dialogs(DialogResult.OK)
+            Using d As New OBDialogs(DialogResult.OK)
                 Dim f As New LODGE.SetupDB
                 Try
                     f.Show()

@@ -51,7 +51,7 @@ Public Class AreaLTests
     <Fact>
     Public Sub VerifyLicence_RegisteredServer_IsRefusedWhenTheLicenceServiceDoesNotAnswer()
         RegisteredServer()
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Forms.FrmAbout.ManualLicenseVerfiy = False
             Forms.FrmAbout.LicenseVerification()
             Assert.False(LicenseMgmt.IsTrial)
@@ -67,7 +67,7 @@ Public Class AreaLTests
     <Fact>
     Public Sub TrialStart_IsAnExpiredTrialAsTheCodeStands()
         Unregistered()
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Assert.True(LicenseMgmt.IsApplicationTrial())
             LicenseMgmt.CheckTrialValidity()
             Assert.True(d.SaidAny("4LODGE is unable to establish connection to 4Lodge license cloud"))
@@ -81,7 +81,7 @@ Public Class AreaLTests
     Public Sub GracePeriod_FirstRefusalStampsTheDate_NewBookingsOpenForTenDaysThenAreRefused()
         Unregistered()
         SelectCell("101")
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             LicenseMgmt.IsApplicationTrial()
             ' First refusal: today is kept as the start of the grace period and nothing opens.
             Forms.frmMain.mnuResRoom_Click(Nothing, Nothing)
@@ -107,7 +107,7 @@ Public Class AreaLTests
     Public Sub LicenceGate_RegisteredInstallWithoutConfirmedLicence_IsRefusedWithAMessage()
         RegisteredServer()
         SelectCell("101")
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             LicenseMgmt.IsApplicationTrial()
             Assert.False(Forms.frmMain.checkSecurity())
             Assert.True(d.SaidAny("Unable to determine License for 4LODGE !"))
@@ -117,7 +117,7 @@ Public Class AreaLTests
     <Fact>
     Public Sub MonthEnd_IsRefusedOnATrial()
         Unregistered()
-        Using d As New LicenceBoxes(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             LicenseMgmt.IsApplicationTrial()
             Forms.frmMain.DoMonthEnd()
             Assert.True(d.SaidAny("This PC is not registered"))
@@ -145,7 +145,7 @@ Public Class AreaLTests
     <Fact>
     Public Sub RegisterOnline_VoucherTheServiceDoesNotConfirm_IsRefusedAndNothingIsWritten()
         Unregistered()
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmRegister
             f.Show()
             f.txtVoucherNumber.Text = "LV-2002"
@@ -176,7 +176,7 @@ Public Class AreaLTests
     Public Sub TerminalVouchers_EachIsCheckedOnline_AnUnconfirmedOneStopsTheRegistration()
         Unregistered()
         AddTerminal("Bar")
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Forms.frmRegister.txtVoucherNumber.Text = "LV-2002"
             Dim f As New frmCheckVoucher
             f.Show()
@@ -210,7 +210,7 @@ Public Class AreaLTests
                         accepted = reg.IsValidVoucher
                         reg.btnCancel.PerformClick()
                     End Sub
-        Using d As New LicenceBoxes(DialogResult.OK, GetType(frmRegisterPos), drive)
+        Using d As New OBDialogs(DialogResult.OK, GetType(frmRegisterPos), drive)
             Forms.frmPOS.txtPOSName.Text = "Bar"
             Forms.frmPOS.Show()
             Forms.frmPOS.cmdRegister.PerformClick()
@@ -226,7 +226,7 @@ Public Class AreaLTests
     <Fact>
     Public Sub CheckForUpdate_VersionServerDoesNotAnswer_NoUpdateIsOffered()
         Unregistered()
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Forms.frmMain.doMenuForms("checkforupdate")
             Assert.True(d.SaidAny("No Update is available!"))
         End Using
@@ -244,7 +244,7 @@ Public Class AreaLTests
                         upd.btnInstall.PerformClick()
                         upd.btnCancel.PerformClick()
                     End Sub
-        Using d As New LicenceBoxes(DialogResult.OK, GetType(frmCheckforUpdate), drive)
+        Using d As New OBDialogs(DialogResult.OK, GetType(frmCheckforUpdate), drive)
             Forms.frmMain.doMenuForms("downloadnewversion")
             Assert.Equal("", features)
             Assert.True(d.SaidAny("No 4LODGE Upgrade is available!"))
@@ -265,7 +265,7 @@ Public Class AreaLTests
         Dim serverCopy = "\\lodge-server\c\4lodge\4LODGE.exe"
         File.Copy(newer, serverCopy, True)
         Try
-            Using d As New LicenceBoxes(DialogResult.OK)
+            Using d As New OBDialogs(DialogResult.OK)
                 GetType(frmAddGuest).GetMethod("UpgradeOnTerminals", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.frmAddGuest, Nothing)
                 Assert.True(d.SaidAny("An upgrade is required, but the upgrade utility can not be located!"))
                 Assert.False(File.Exists("C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe"))
@@ -286,7 +286,7 @@ Public Class AreaLTests
                         w.TxtCellNumber.Text = "0821234567"
                         w.cmdSubmit.PerformClick()
                     End Sub
-        Using d As New LicenceBoxes(DialogResult.OK, GetType(FrmCompanyContactDetailsForWhatsApp), drive)
+        Using d As New OBDialogs(DialogResult.OK, GetType(FrmCompanyContactDetailsForWhatsApp), drive)
             Forms.frmMain.doMenuForms("frmwupreg")
             Assert.Equal(0, CInt(TestDb.Scalar("select IsNull(Company_IsAppliedForWhatsApp, 0) from CompanyExt where CompanyID = 1")))
             Assert.True(IsDBNull(TestDb.Scalar("select Company_WhatsAppMobileNo from CompanyExt where CompanyID = 1")))
@@ -317,7 +317,7 @@ Public Class AreaLTests
                         shown = a.LblApplicationVersionText.Text & "|" & a.LblVoucherNo.Text & "|" & a.LblCompany.Text.Trim() & "|" & a.TimerAction.Enabled
                         a.Close()
                     End Sub
-        Using d As New LicenceBoxes(DialogResult.OK, GetType(FrmAbout), drive)
+        Using d As New OBDialogs(DialogResult.OK, GetType(FrmAbout), drive)
             Forms.frmMain.doMenuForms("frmabout")
         End Using
         Dim v = GetType(frmAddGuest).Assembly.GetName().Version
@@ -341,7 +341,7 @@ Public Class AreaLTests
                         a.Command2.PerformClick()
                     End Sub
         Try
-            Using d As New LicenceBoxes(DialogResult.OK, GetType(frmRegisterAgree), drive)
+            Using d As New OBDialogs(DialogResult.OK, GetType(frmRegisterAgree), drive)
                 Forms.frmMain.doMenuForms("frmeula")
             End Using
             Assert.Equal("4LODGE EULA|End-user licence agreement of this test.|True|False|Exit", shown)
@@ -355,7 +355,7 @@ Public Class AreaLTests
     <Fact>
     Public Sub HelpFile_Missing_AsksForItToBeCopied()
         Unregistered()
-        Using d As New LicenceBoxes(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Forms.frmMain.doMenuForms("frmhelp")
             Assert.True(d.SaidAny("Please copy the 4LODGE4CleverDummies.chm to the c:\4lodge folder"))
         End Using

@@ -128,11 +128,7 @@ End Module
 
 <Collection("LODGE")>
 Public Class AreaOTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ' O1: "Checkout" on the stay's cell, paid with a split tender (cash and card): the nights are
     ' closed, the archive and a payment net of the deposit are written, the stay is done and the

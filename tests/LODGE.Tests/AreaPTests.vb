@@ -1,11 +1,11 @@
 ' Area P: reports, the report viewer, night-audit reprint and cash-up, run through the program's own forms against
-' the test database. The modal forms the code opens are answered as they show; message boxes are closed and kept.
+' the test database. The modal forms the code opens are answered as they show; message boxes are answered by OBDialogs and kept.
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports LODGE
 
 Public Class AreaPTests
-    Implements IDisposable
+    Inherits WindowTests
 
     Private Shared Function Forms() As LODGE.My.MyProject.MyForms
         Return LODGE.My.MyProject.Forms
@@ -27,30 +27,18 @@ Public Class AreaPTests
         poll.Enabled = True
     End Sub
 
-    ''' <summary>Message boxes the code shows while a test runs: their texts, each closed as it opens.</summary>
-    Private ReadOnly Messages As New List(Of String)
+    ''' <summary>Message boxes the code shows while a test runs: their texts, each answered as it opens.</summary>
+    Private ReadOnly Boxes As OBDialogs = OBDialogs.Boxes()
+    Private ReadOnly Messages As List(Of String) = Boxes.Messages
     Private ReadOnly Pollers As New List(Of Timer)
-    Private WithEvents MessageCloser As New Timer With {.Interval = 100, .Enabled = True}
-
-    Private Sub MessageCloser_Tick(sender As Object, e As EventArgs) Handles MessageCloser.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If f.GetType().Name = "MessageBoxForm" Then
-                ' Mono's message box keeps its text in a field of its own.
-                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.Close()
-            End If
-        Next
-    End Sub
 
     ''' <summary>Each test starts from fresh forms: the ones a test leaves open are disposed with its timers.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        MessageCloser.Dispose()
+    Public Overrides Sub Dispose()
+        Boxes.Dispose()
         For Each poll In Pollers
             poll.Dispose()
         Next
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            f.Dispose()
-        Next
+        MyBase.Dispose()
         Forms().frmReportShow.Dispose()
         Forms().frmCashup.Dispose()
         Forms().frmDeclare.Dispose()
@@ -75,6 +63,17 @@ Public Class AreaPTests
     Private Shared Function ViewerText(ByVal viewer As frmReportShow) As String
         Return viewer.CrViewer1.Controls(0).Text
     End Function
+
+    ''' <summary>The text the report viewer showed (see WhenViewed).</summary>
+    Private Viewed As String
+
+    ''' <summary>The next report viewer shown: its text is kept in Viewed, then Esc closes it.</summary>
+    Private Sub WhenViewed()
+        WhenShown(Of frmReportShow)(Sub(f)
+                                        Viewed = ViewerText(f)
+                                        PressEsc(f)
+                                    End Sub)
+    End Sub
 
     ''' <summary>
     ''' Two rooms and two audited nights (2 and 3 November) with a stay in room 101 (guest Smith): its nightly charges, a payment, a
@@ -113,14 +112,32 @@ Public Class AreaPTests
 
     ''' <summary>Runs a report from its menu key and gives the text the report viewer shows.</summary>
     Private Function RunReport(ByVal menuKey As String) As String
-        Dim text As String = Nothing
-        WhenShown(Of frmReportShow)(Sub(f)
-                                        text = ViewerText(f)
-                                        PressEsc(f)
-                                    End Sub)
+        WhenViewed()
         Forms().frmMain.doMenuForms(menuKey)
-        Return text
+        Return Viewed
     End Function
+
+    ''' <summary>
+    ''' Loads the nights fromDay..toDay (LoadReports), runs the report of menuKey, and checks that the viewer
+    ''' shows each of the parts and that no message box was shown.
+    ''' </summary>
+    Private Sub ReportShows(ByVal fromDay As Date, ByVal toDay As Date, ByVal menuKey As String, ByVal ParamArray parts() As String)
+        LoadReports(fromDay, toDay)
+        Dim shown = RunReport(menuKey)
+        For Each part In parts
+            Assert.Contains(part, shown)
+        Next
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>Reservations 7 (Smith, two nights of 300, deposit 100) and 8 (Jones, one night of 250, paid in full by its deposit).</summary>
+    Private Shared Sub SeedReservationsWithDeposits()
+        TestDb.Reset()
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna'), (2, 'Jones', 'Ben')")
+        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (7, 1, '101', '2026/12/20', '2026/12/22', 'Reserved', 300), (8, 2, '102', '2026/12/20', '2026/12/21', 'Reserved', 250)")
+        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (7, '101', '2026/12/20', 300), (7, '101', '2026/12/21', 300), (8, '102', '2026/12/20', 250)")
+        Cnn.Execute("INSERT INTO deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) VALUES (7, 1, '101', '2026/12/14', 100, 100), (8, 2, '102', '2026/12/14', 250, 250)")
+    End Sub
 
     <Fact>
     Public Sub CashupSavesADeclarationTheNightAuditAccepts()
@@ -132,7 +149,6 @@ Public Class AreaPTests
 
         ' Day End > Cashup: the till is counted, then Declaration.
         Dim netCash As String = Nothing
-        Dim printed As String = Nothing
         WhenShown(Of frmCashup)(Sub(cashup)
                                     ' Two R100 notes in the till and one pack of 10c coins (50 x 10c) in the drawer: 205.00 cash.
                                     For i As Short = 0 To cashup.txtTillNote.UBound
@@ -145,18 +161,15 @@ Public Class AreaPTests
                                     GetType(frmCashup).GetMethod("CalculateGrid", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cashup, New Object() {CShort(0)})
                                     netCash = cashup.lblNetCash.Text
                                     WhenShown(Of frmDeclare)(Sub(f) f.cmdDeclare.PerformClick())
-                                    WhenShown(Of frmReportShow)(Sub(f)
-                                                                    printed = ViewerText(f)
-                                                                    PressEsc(f)
-                                                                End Sub)
+                                    WhenViewed()
                                     cashup.frmCashupDeclation_Click()
                                 End Sub)
         Forms().frmMain.doMenuForms("frmcashup")
 
         Assert.Equal("205.00", netCash)
         ' The cash-up print shows the completed declaration.
-        Assert.Contains("Complete", printed)
-        Assert.Contains("205.00", printed)
+        Assert.Contains("Complete", Viewed)
+        Assert.Contains("205.00", Viewed)
 
         Assert.Equal(2, CInt(TestDb.Scalar("SELECT Company_DeclarationID FROM company")))
         Dim rs = getRS("SELECT * FROM Declaration WHERE DeclarationID = 1")
@@ -180,7 +193,6 @@ Public Class AreaPTests
         Cnn.Execute("INSERT INTO room_transaction_night_audit (room_trans_no, room_no, room_night_audit_date, room_night_audit_total, room_night_audit_done, NightAuditID) VALUES (1, '101', '2026/11/02', 450, 1, 2), (2, '102', '2026/11/02', 300, 1, 2), (3, '101', '2026/11/03', 99, 1, 3)")
         Dim list = Forms().frmNightAuditListNew
         Dim days As New List(Of String)
-        Dim printed As String = ""
         WhenShown(Of frmNightAuditListNew)(Sub(f)
                             For Each row As DataGridViewRow In list.DataList1.Rows
                                 days.Add(CStr(row.Cells(1).Value))
@@ -190,18 +202,15 @@ Public Class AreaPTests
                             GetType(frmNightAuditListNew).GetMethod("DataList1_DblClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {list.DataList1, EventArgs.Empty})
                             list.BeginInvoke(Sub() list.cmdExit.PerformClick())
                         End Sub)
-        WhenShown(Of frmReportShow)(Sub(f)
-                                             printed = ViewerText(f)
-                                             PressEsc(f)
-                                         End Sub)
+        WhenViewed()
         list.loadItem()
 
         ' Newest first, the ID column hidden, the day as ddd dd MMM yyyy.
         Assert.Equal(3, days.Count)
         Assert.Equal("Tue 03 Nov 2026", days(0))
         Assert.Equal("Mon 02 Nov 2026", days(1))
-        Assert.Contains("Night Audit Report for 2026/11/02", printed)
-        Assert.Contains("750.00", printed)
+        Assert.Contains("Night Audit Report for 2026/11/02", Viewed)
+        Assert.Contains("750.00", Viewed)
         Assert.Empty(Messages)
     End Sub
 
@@ -302,68 +311,34 @@ Public Class AreaPTests
 
     <Fact>
     Public Sub MonetaryMovementReportShowsTheLoadedNights()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("rptmonetarymovement")
-
         ' Payments, deposits and extra charges of both nights.
-        Assert.Contains("Hotel Collection", shown)
-        Assert.Contains("120.00", shown)
-        Assert.Contains("70.00", shown)
-        Assert.Contains("15.00", shown)
-        Assert.Contains("(6 records)", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "rptmonetarymovement", "Hotel Collection", "120.00", "70.00", "15.00", "(6 records)")
     End Sub
 
     <Fact>
     Public Sub TransactionsListShowsDepositsAndPaymentsOfThePeriod()
-        LoadReports(#11/2/2026#, #11/2/2026#)
-        Dim shown = RunReport("rpttransactionlist")
-
         ' The deposit and the payment of 2 November only.
-        Assert.Contains("Transaction Report", shown)
-        Assert.Contains("200.00", shown)
-        Assert.Contains("120.00", shown)
-        Assert.Contains("(2 records)", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/2/2026#, "rpttransactionlist", "Transaction Report", "200.00", "120.00", "(2 records)")
     End Sub
 
     <Fact>
     Public Sub AccommodationChargesReportShowsTheNightlyCharges()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("accommodationchargesreport")
-
-        Assert.Contains("Accommodation Charges Report", shown)
-        Assert.Contains("Smith", shown)
-        Assert.Contains("450.00", shown)
-        Assert.Contains("(2 records)", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "accommodationchargesreport", "Accommodation Charges Report", "Smith", "450.00", "(2 records)")
     End Sub
 
     <Fact>
     Public Sub VatReportSplitsTheLoadedChargesAtTheCompanyRate()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("rptvatreport")
-
-        Assert.Contains("117.39", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "rptvatreport", "117.39")
     End Sub
 
     <Fact>
     Public Sub NtbReportShowsTheLoadedCharges()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("rptnbtreport")
-
-        Assert.Contains("My Lodge", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "rptnbtreport", "My Lodge")
     End Sub
 
     <Fact>
     Public Sub OutstandingDepositsListsReservationsNotCoveredByTheirDeposits()
-        TestDb.Reset()
-        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna'), (2, 'Jones', 'Ben')")
-        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (7, 1, '101', '2026/12/20', '2026/12/22', 'Reserved', 300), (8, 2, '102', '2026/12/20', '2026/12/21', 'Reserved', 250)")
-        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (7, '101', '2026/12/20', 300), (7, '101', '2026/12/21', 300), (8, '102', '2026/12/20', 250)")
-        Cnn.Execute("INSERT INTO deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) VALUES (7, 1, '101', '2026/12/14', 100, 100), (8, 2, '102', '2026/12/14', 250, 250)")
+        SeedReservationsWithDeposits()
         Dim shown = RunReport("rptcurrentoutstandingprofit")
 
         Assert.Contains("Smith", shown)
@@ -373,35 +348,18 @@ Public Class AreaPTests
 
     <Fact>
     Public Sub SalesDashboardTotalsTheLoadedNights()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("rptsalesdashboard")
-
         ' Room nights 900 and extra charges 50; payments 200 and deposits 270 received.
-        Assert.Contains("950.00", shown)
-        Assert.Contains("470.00", shown)
-        Assert.Contains("100.00%", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "rptsalesdashboard", "950.00", "470.00", "100.00%")
     End Sub
 
     <Fact>
     Public Sub AllocationSalesPerformanceReportSumsTheNightsPerAccount()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("rptallocsalesperformance")
-
-        Assert.Contains("Accommodation", shown)
-        Assert.Contains("800.00", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "rptallocsalesperformance", "Accommodation", "800.00")
     End Sub
 
     <Fact>
     Public Sub RoomSheetShowsTheRooms()
-        LoadReports(#11/2/2026#, #11/3/2026#)
-        Dim shown = RunReport("rptroomsheets")
-
-        Assert.Contains("My Lodge", shown)
-        Assert.Contains("VACANT", shown)
-        Assert.Contains("(2 records)", shown)
-        Assert.Empty(Messages)
+        ReportShows(#11/2/2026#, #11/3/2026#, "rptroomsheets", "My Lodge", "VACANT", "(2 records)")
     End Sub
 
     ''' <summary>Runs a button's Click handler of a form (buttons on frames the window hides can't be clicked).</summary>
@@ -424,20 +382,32 @@ Public Class AreaPTests
         Return report.Text & vbLf & String.Join(vbLf, lines)
     End Function
 
-    <Fact>
-    Public Sub LegacyReportsWindowShowsTheDailyHotelCollection()
-        LoadReports(#11/2/2026#, #11/3/2026#)
+    ''' <summary>
+    ''' Opens the legacy Reports window, where choose picks a report (sets its fields, clicks its button), then closes
+    ''' it; the text of the report window that opened (a legacy report window, or the report viewer).
+    ''' </summary>
+    Private Function LegacyReport(ByVal choose As Action(Of frmReports)) As String
         Dim shown As String = Nothing
         WhenShown(Of frmReports)(Sub(f)
                                      WhenShown(Of rptCollection)(Sub(r)
                                                                      shown = ReportWindowText(r)
                                                                      r.Close()
                                                                  End Sub)
-                                     f.dtDaily.Value = #11/2/2026#
-                                     Click(f, "cmdDaily_Click")
+                                     WhenViewed()
+                                     choose(f)
                                      f.BeginInvoke(Sub() f.cmdClose.PerformClick())
                                  End Sub)
         Forms().frmReports.ShowDialog()
+        Return If(shown, Viewed)
+    End Function
+
+    <Fact>
+    Public Sub LegacyReportsWindowShowsTheDailyHotelCollection()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown = LegacyReport(Sub(f)
+                                     f.dtDaily.Value = #11/2/2026#
+                                     Click(f, "cmdDaily_Click")
+                                 End Sub)
 
         ' The day's payment (120.00) and deposit (200.00): sub-total 320.
         Assert.Contains("Daily Hotel Collection", shown)
@@ -453,18 +423,11 @@ Public Class AreaPTests
         Cnn.Execute("INSERT INTO swimmingpool (swimmingpool_no, description, price) VALUES (1, 'Day pass', 60)")
         Cnn.Execute("INSERT INTO pool (pool_trans_no, room_trans_no, trans_date, total) VALUES (1, 5, '2026/11/02', 120), (2, 5, '2026/10/30', 60)")
         Cnn.Execute("INSERT INTO pool_details (pool_trans_no, swimmingpool_no, quantity, amount) VALUES (1, 1, 2, 120), (2, 1, 1, 60)")
-        Dim shown As String = Nothing
-        WhenShown(Of frmReports)(Sub(f)
-                                     WhenShown(Of rptCollection)(Sub(r)
-                                                                     shown = ReportWindowText(r)
-                                                                     r.Close()
-                                                                 End Sub)
+        Dim shown = LegacyReport(Sub(f)
                                      f.Combo3.SelectedIndex = 10
                                      f.Text5.Text = "2026"
                                      Click(f, "Command6_Click")
-                                     f.BeginInvoke(Sub() f.cmdClose.PerformClick())
                                  End Sub)
-        Forms().frmReports.ShowDialog()
 
         ' November 2026's pool tab only (PoolMonthly takes the month first).
         Assert.Contains("Pool Monthly Collection", shown)
@@ -477,21 +440,8 @@ Public Class AreaPTests
 
     <Fact>
     Public Sub LegacyOutstandingDepositsReportRunsOnTheServer()
-        TestDb.Reset()
-        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna'), (2, 'Jones', 'Ben')")
-        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (7, 1, '101', '2026/12/20', '2026/12/22', 'Reserved', 300), (8, 2, '102', '2026/12/20', '2026/12/21', 'Reserved', 250)")
-        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (7, '101', '2026/12/20', 300), (7, '101', '2026/12/21', 300), (8, '102', '2026/12/20', 250)")
-        Cnn.Execute("INSERT INTO deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) VALUES (7, 1, '101', '2026/12/14', 100, 100), (8, 2, '102', '2026/12/14', 250, 250)")
-        Dim shown As String = Nothing
-        WhenShown(Of frmReports)(Sub(f)
-                                     WhenShown(Of frmReportShow)(Sub(v)
-                                                                     shown = ViewerText(v)
-                                                                     PressEsc(v)
-                                                                 End Sub)
-                                     Click(f, "cmdOSD_Click")
-                                     f.BeginInvoke(Sub() f.cmdClose.PerformClick())
-                                 End Sub)
-        Forms().frmReports.ShowDialog()
+        SeedReservationsWithDeposits()
+        Dim shown = LegacyReport(Sub(f) Click(f, "cmdOSD_Click"))
 
         ' Reservation 7: two nights of 300 against a deposit of 100.
         Assert.Contains("Outstanding Deposits", shown)

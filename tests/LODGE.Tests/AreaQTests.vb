@@ -7,11 +7,7 @@ Imports System.Windows.Forms
 
 <Collection("Program")>
 Public Class AreaQTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ''' <summary>The utility as built beside the tests; its exe folder is this folder.</summary>
     Private Shared ReadOnly Utility As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "quadaVia.exe")
@@ -98,7 +94,7 @@ Public Class AreaQTests
         Directory.CreateDirectory("C:\ELVERIOServer\SQLData")
         File.WriteAllText("C:\ELVERIOServer\SQLData\ELVERIO.bak", "earlier backup")
         Dim took = Stopwatch.StartNew()
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             _quadaVia.UtilityBackup.TakeBackupAndCompress()
             Assert.Empty(d.Said)
         End Using
@@ -131,7 +127,7 @@ Public Class AreaQTests
     Public Sub BackupFolder_ExeFolderRefused_TheDefaultFolderTakesIt()
         Machine(Folder("default"))
         Directory.CreateDirectory("C:\ELVERIO")
-        Using d As New Dialogs(DialogResult.OK), r As New ExeFolderRefused
+        Using d As New OBDialogs(DialogResult.OK), r As New ExeFolderRefused
             _quadaVia.UtilityBackup.TakeBackupAndCompress()
             Assert.True(d.SaidAny("is read only!"))
         End Using
@@ -146,7 +142,7 @@ Public Class AreaQTests
         ' The DSN names this machine, so the server path is the local one.
         Assert.Equal("c:\ELVERIOServer\", _quadaVia.UtilityBackup.serverPath)
         Directory.CreateDirectory("c:\ELVERIOServer\")
-        Using d As New Dialogs(DialogResult.OK), r As New ExeFolderRefused
+        Using d As New OBDialogs(DialogResult.OK), r As New ExeFolderRefused
             _quadaVia.UtilityBackup.TakeBackupAndCompress()
             Assert.True(d.SaidAny("The backup path C:\ELVERIO does not exists, now trying to create backup on server!"))
         End Using
@@ -180,7 +176,7 @@ Public Class AreaQTests
         File.WriteAllText(Folder & "BackUp_test.rar", "")
         File.WriteAllText(Folder & "4Lodge.bak", "")
         Dim took = Stopwatch.StartNew()
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New LODGE.FrmRestoreProgress
             f.RestoreBackup("/elsewhere/BackUp_test.rar")
             Assert.True(f.IsDisposed)

@@ -65,6 +65,36 @@ Friend Module RoomFixture
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' A new reservation or check-in form (T) on the cell of roomNo, filled in for guest 1 and made up to the
+    ''' summary ("Next"), as the user fills it.
+    ''' </summary>
+    Public Function UpToSummary(Of T As {Form, New})(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, ByVal roomNo As String) As T
+        SelectCell(roomNo)
+        Dim f As New T
+        f.Show()
+        ' The two forms have the same fields (Friend, so found by name).
+        Dim field = Function(name As String) As Object
+                        Return f.Controls.Find(name, True)(0)
+                    End Function
+        field("lblGuestCode").Text = "1"
+        field("datelbl").Text = arrival
+        field("txtEndDate").Text = departure
+        field("lblNights").Text = (departure - arrival).Days
+        field("txtAdults").Value = adults
+        field("txtChilds").Value = children
+        field("cmdClose").PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>The edit form (T) opened on the chart cell of room 101 that holds stay or reservation no.</summary>
+    Public Function OpenEdit(Of T As {Form, New})(ByVal no As Integer) As T
+        SelectCell("101", CStr(no))
+        Dim f As New T
+        f.Show()
+        Return f
+    End Function
+
     Public Function Count(ByVal sql As String) As Integer
         Return CInt(TestDb.Scalar(sql))
     End Function
@@ -78,32 +108,18 @@ End Module
 
 <Collection("Program")>
 Public Class AreaRTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ''' <summary>A new reservation of room 101 for guest 1, made up to the summary ("Next").</summary>
     Private Function Reserve(ByVal arrival As Date, ByVal departure As Date, ByVal adults As Integer, ByVal children As Integer, Optional ByVal roomNo As String = "101") As Reservation_NEW
-        SelectCell(roomNo)
-        Dim f As New Reservation_NEW
-        f.Show()
-        f.lblGuestCode.Text = "1"
-        f.datelbl.Text = arrival
-        f.txtEndDate.Text = departure
-        f.lblNights.Text = (departure - arrival).Days
-        f.txtAdults.Value = adults
-        f.txtChilds.Value = children
-        f.cmdClose.PerformClick()
-        Return f
+        Return UpToSummary(Of Reservation_NEW)(arrival, departure, adults, children, roomNo)
     End Function
 
     <Fact>
     Public Sub NewReservation_SavesTheBookingItsRateAndEachNightPriced()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim f = Reserve(fri, fri.AddDays(2), 2, 1)
             f.cmdSummUpdate.PerformClick()
             Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
@@ -124,7 +140,7 @@ Public Class AreaRTests
     Public Sub NewReservation_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Reserve(fri, fri.AddDays(2), 3, 2)
             Dim resNo = TestDb.Scalar("select max(room_res_no) from room_reservation")
             Assert.Equal(Day1 + Day2 + DayExtra + DayChild, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
@@ -136,7 +152,7 @@ Public Class AreaRTests
     Public Sub NewReservation_OpensOnTheCellsRoomWithTheDefaultRate_AndUndoRemovesOnlyItsOwnRow()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Reserve(fri, fri.AddDays(2), 2, 0).cmdSummUpdate.PerformClick()
             Dim kept = TestDb.Scalar("select max(room_res_no) from room_reservation")
             SelectCell("102")
@@ -157,7 +173,7 @@ Public Class AreaRTests
     Public Sub NewReservation_ClosedBeforeReserving_LeavesNothingBehind()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim f = Reserve(fri, fri.AddDays(2), 2, 0)
             Assert.Equal(2, Count("select count(*) from room_reservation_night_audit"))
             f.Close()
@@ -171,7 +187,7 @@ Public Class AreaRTests
     Public Sub NewReservation_IsRefusedWhenNoRateCoversANight()
         Seed(NextFriday())
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f = Reserve(fri, fri.AddDays(2), 2, 0)
             Assert.True(d.SaidAny("You do not have any Room Rate available"))
             Assert.False(f.frmSumm.Visible)
@@ -183,7 +199,7 @@ Public Class AreaRTests
     Public Sub NewReservation_IsRefusedOverAnotherBookingOfTheRoom()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Reserve(fri, fri.AddDays(3), 2, 0).cmdSummUpdate.PerformClick()
             d.Said.Clear()
             Dim f = Reserve(fri.AddDays(1), fri.AddDays(2), 2, 0)
@@ -196,7 +212,7 @@ Public Class AreaRTests
     Public Sub RoomList_MovesTheNewReservationToTheRoomPicked()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             SelectCell("101")
             Dim f As New Reservation_NEW
             f.Show()
@@ -213,20 +229,13 @@ Public Class AreaRTests
         Return CInt(TestDb.Scalar("select max(room_res_no) from room_reservation"))
     End Function
 
-    Private Function OpenEdit(ByVal resNo As Integer) As EditReservation_NEW
-        SelectCell("101", CStr(resNo))
-        Dim f As New EditReservation_NEW
-        f.Show()
-        Return f
-    End Function
-
     <Fact>
     Public Sub EditReservation_RepricesTheLongerStayAndWritesTheChangeToTheAuditTrail()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim resNo = Booked(fri)
-            Dim f = OpenEdit(resNo)
+            Dim f = OpenEdit(Of EditReservation_NEW)(resNo)
             Assert.Equal("Not Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
             Assert.Equal(CStr(resNo), f.lblTransCode.Text)
             Assert.Equal(8, Count("select count(*) from room_reservation_rate_builder_tran_temp where room_res_no = " & resNo))
@@ -245,10 +254,10 @@ Public Class AreaRTests
     Public Sub EditReservation_IsRefusedWhenTheNewDepartureFallsInAnotherBooking()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim first = Booked(fri)
             Reserve(fri.AddDays(3), fri.AddDays(6), 2, 0).cmdSummUpdate.PerformClick()
-            Dim f = OpenEdit(first)
+            Dim f = OpenEdit(Of EditReservation_NEW)(first)
             d.Said.Clear()
             f.txtEndDate.Text = fri.AddDays(5)
             f.cmdClose.PerformClick()
@@ -261,7 +270,7 @@ Public Class AreaRTests
     Public Sub ReservationLetter_IsAQuotationUntilADepositIsHeld()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.No)
+        Using d As New OBDialogs(DialogResult.No)
             Dim resNo = Booked(fri)
             d.Reports.Clear()
             LODGE.My.MyProject.Forms.EditReservation_NEW.GenerateReport(resNo, False)
@@ -281,7 +290,7 @@ Public Class AreaRTests
         Seed()
         Dim fri = NextFriday()
         SelectCell("101")
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmGroupReservation
             f.Show()
             f.txtGuestID.Text = "1"
@@ -313,7 +322,7 @@ Public Class AreaRTests
         Cnn.Execute("insert into banquet_res_details (banquet_res_no, banquet_no, engineering_no, meal_no, quantity, amount) values (1, 4, 0, 0, 10, 500)")
         Cnn.Execute("insert into deposit (banquet_res_no, guest_id, room_no, deposit) values (1, 0, '4', 300)")
         bBanquetOut = True
-        Using d As New Dialogs(DialogResult.OK)
+        Using d As New OBDialogs(DialogResult.OK)
             Dim f As New frmConfirmation
             f.Show()
             Assert.Equal({"1"}, f.lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
@@ -457,7 +466,7 @@ Public Class AreaRTests
         Cnn.Execute("insert into guest (guest_id, last_name, first_name, mi, address, age, sex, nationality, tel_no, company, cell_no, fax_no, email, tax_no) values (2, 'Jones', 'Mary', 'B', '2 Hill Road', '30', 'Female', 'Kenya', '456', 'Acme', '0', '0', 'mary@example.com', 'Nill')")
         Dim f As New frmGuestInfo
         Try
-            Using d As New Dialogs(DialogResult.No)
+            Using d As New OBDialogs(DialogResult.No)
                 Dim resNo = Booked(fri)
                 Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 75)")
                 f.depA(resNo, "R")
@@ -494,7 +503,7 @@ Public Class AreaRTests
     Public Sub Confirm_MarksTheReservationConfirmedAndWritesTheAuditTrail()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             Dim resNo = Booked(fri)
             MainOn(resNo).mnuConfirmationRes_Click(Nothing, EventArgs.Empty)
             Assert.True(d.SaidAny("Room Reservation No " & resNo & " has been confirmed"))
@@ -507,7 +516,7 @@ Public Class AreaRTests
     Public Sub Cancel_DeletesTheReservationWithItsRatesAndNights()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             Dim resNo = Booked(fri)
             MainOn(resNo).mnuConfirmationCancel_Click(Nothing, EventArgs.Empty)
             For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_rate_builder", "room_reservation_night_audit"}
@@ -520,7 +529,7 @@ Public Class AreaRTests
     Public Sub Cancel_IsRefusedWhileTheReservationHoldsADeposit()
         Seed()
         Dim fri = NextFriday()
-        Using d As New Dialogs(DialogResult.Yes)
+        Using d As New OBDialogs(DialogResult.Yes)
             Dim resNo = Booked(fri)
             Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, deposit) values (" & resNo & ", 1, '101', 100)")
             MainOn(resNo).mnuConfirmationCancel_Click(Nothing, EventArgs.Empty)
@@ -536,7 +545,7 @@ Public Class AreaRTests
         Dim file = Application.StartupPath & "\4LODGE_Customer.csv"
         Dim f As New frmGuestData
         Try
-            Using d As New Dialogs(DialogResult.OK)
+            Using d As New OBDialogs(DialogResult.OK)
                 f.Show()
                 f.BtnExport.PerformClick()
                 Assert.True(d.SaidAny("Guest File Exported and Saved as " & file))

@@ -19,6 +19,7 @@ Friend Class OBDialogs
     Private ReadOnly mWork As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private ReadOnly mRules As New List(Of KeyValuePair(Of String, String))
     Private ReadOnly mAnswer As DialogResult?
+    Private mBoxesOnly As Boolean
     Private ReadOnly mSeen As New HashSet(Of Form)
     Private ReadOnly mFailures As New List(Of Exception)
     Private mTop As Form
@@ -67,6 +68,11 @@ Friend Class OBDialogs
         Next
     End Sub
 
+    ''' <summary>Message boxes only: each is answered OK (and kept); the test drives every other window itself.</summary>
+    Public Shared Function Boxes() As OBDialogs
+        Return New OBDialogs(DialogResult.OK) With {.mBoxesOnly = True}
+    End Function
+
     ''' <summary>
     ''' A window of type T gets the work each time it shows (run after the tick, so the work may open
     ''' the next window); a work that fails, or leaves its window open, fails the test at Dispose.
@@ -106,7 +112,7 @@ Friend Class OBDialogs
             top.BeginInvoke(New MethodInvoker(AddressOf top.Close))
         End If
         For Each f In modal.Reverse()
-            If mSeen.Contains(f) OrElse TypeOf f Is frmUpdateDayEnd Then Continue For
+            If mSeen.Contains(f) OrElse TypeOf f Is frmUpdateDayEnd OrElse (mBoxesOnly AndAlso Text(f) Is Nothing) Then Continue For
             ' Steps are offered the window on top only.
             If f IsNot top AndAlso Not mAnswer.HasValue Then Continue For
             Take(f)
@@ -276,5 +282,14 @@ Friend Class OBDialogs
         mTimer.Stop()
         mTimer.Dispose()
         If mFailures.Count > 0 Then Throw New AggregateException(mFailures)
+    End Sub
+End Class
+
+''' <summary>A class of tests of the program's windows: each of its tests starts with none open (those a test leaves are disposed after it).</summary>
+Public MustInherit Class WindowTests
+    Implements IDisposable
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.CloseForms()
     End Sub
 End Class
