@@ -21,10 +21,10 @@ Friend Module BData
         Exec("insert into food (food_no, description, price) values (2, 'Sandwich', 45.50)")
     End Sub
 
-    ''' <summary>An unpaid booking 1 of the Main Hall on the day, from 11:30 to 14:00.</summary>
-    Public Sub SeedBooking(ByVal day As Date)
-        Exec("insert into banquet_reservation (banquet_res_no, reservation_date, client_name, address, contact_no, date_reserved, time_start, time_end, function_no, setup_no, backdrop, meal_total, confirmation_date, time_served, status, guest_id, Paid) values (1, " & D(Today) & ", 'Beta Club', 'Hill Road', '555', " & D(day) & ", '" & day.ToString("yyyy-MM-dd") & " 11:30:00', '" & day.ToString("yyyy-MM-dd") & " 14:00:00', 1, 1, 'Red', 850, " & D(day) & ", '" & day.ToString("yyyy-MM-dd") & " 12:00:00', 'Not Confirmed', 0, 0)")
-        Exec("insert into banquet_res_details (banquet_res_no, banquet_no, engineering_no, meal_no, quantity, amount) values (1, 1, 1, 1, 10, 850)")
+    ''' <summary>An unpaid booking (1 unless told) of the Main Hall on the day, from 11:30 (unless told) to 14:00.</summary>
+    Public Sub SeedBooking(ByVal day As Date, Optional ByVal no As Integer = 1, Optional ByVal client As String = "Beta Club", Optional ByVal start As String = "11:30:00")
+        Exec("insert into banquet_reservation (banquet_res_no, reservation_date, client_name, address, contact_no, date_reserved, time_start, time_end, function_no, setup_no, backdrop, meal_total, confirmation_date, time_served, status, guest_id, Paid) values (" & no & ", " & D(Today) & ", '" & client & "', 'Hill Road', '555', " & D(day) & ", '" & day.ToString("yyyy-MM-dd") & " " & start & "', '" & day.ToString("yyyy-MM-dd") & " 14:00:00', 1, 1, 'Red', 850, " & D(day) & ", '" & day.ToString("yyyy-MM-dd") & " 12:00:00', 'Not Confirmed', 0, 0)")
+        Exec("insert into banquet_res_details (banquet_res_no, banquet_no, engineering_no, meal_no, quantity, amount) values (" & no & ", 1, 1, 1, 10, 850)")
     End Sub
 
     ''' <summary>
@@ -35,6 +35,11 @@ Friend Module BData
         LODGE.My.MyProject.Forms.frmBanquetRes = Nothing
         Dim f = LODGE.My.MyProject.Forms.frmBanquetRes
         f.Show()
+        FillBooking(f, day)
+        Return f
+    End Function
+
+    Public Sub FillBooking(ByVal f As LODGE.frmBanquetRes, ByVal day As Date)
         f.txtClient.Text = "Acme"
         f.txtAddress.Text = "2 Long Street"
         f.txtContactNo.Text = "555 0100"
@@ -51,8 +56,7 @@ Friend Module BData
         f.cboMealDes.SelectedIndex = 0
         f.txtQuantity.Text = "10"
         f.txtBackdrop.Text = "Blue"
-        Return f
-    End Function
+    End Sub
 
     ''' <summary>The extra-charges form on stay 1 (Restaurant2 settles what it takes).</summary>
     Public Function ChargesForm(ByVal walkIn As Boolean) As LODGE.frmRestaurant
@@ -88,37 +92,70 @@ Public Class AreaBTests
         OBDialogs.CloseForms()
     End Sub
 
-    ' B1: a booking writes its detail line, the header with the meal total (quantity x price) and the
-    ' deposit taken, and shows the confirmation letter.
+    ' B1: Banqueting > New Banquet Reservation: a booking writes its detail line, the header with the
+    ' meal total (quantity x price) and the deposit taken, and shows the confirmation letter.
     <Fact>
     Public Sub Booking_WritesDetailHeaderDeposit()
         Start()
         SeedBanquet()
         NoPrinter()
         Dim day = Today.AddDays(20)
-        Dim f = BookingForm(day)
-        Assert.Equal("850.00", f.lblAmount.Text)
-        Using d As New OBDialogs(
-            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "30000")),
-            OBDialogs.Answer("Yes", "Deposit"))
-            f.cmdDeposit.PerformClick()
-            d.WaitAll()
-        End Using
+        Dim amount As String = Nothing
         Dim letter As Object = Nothing
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
-                                                                              letter = r.CrViewer1.ReportSource
-                                                                              r.Dispose()
-                                                                          End Sub))
-            f.BtnUpdate.PerformClick()
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmBanquetRes)(Sub(f)
+                                                         FillBooking(f, day)
+                                                         amount = f.lblAmount.Text
+                                                         f.cmdDeposit.PerformClick()
+                                                         ' As Windows does once the tender pad (ended by Dispose) is gone.
+                                                         f.Enabled = True
+                                                         f.BtnUpdate.PerformClick()
+                                                     End Sub),
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "30000")),
+            OBDialogs.Answer("Yes", "Deposit"),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                         letter = r.CrViewer1.ReportSource
+                                                         r.Close()
+                                                     End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanquetres")
             d.WaitAll()
             d.AssertNone()
         End Using
+        Assert.Equal("850.00", amount)
         Assert.IsType(Of LODGE.cryReserveBanquet)(letter)
         Assert.Equal(850D, CDec(TestDb.Scalar("select amount from banquet_res_details where banquet_res_no = 1 and banquet_no = 1 and meal_no = 1")))
         Assert.Equal(850D, CDec(TestDb.Scalar("select meal_total from banquet_reservation where banquet_res_no = 1")))
         Assert.Equal("Not Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
         Assert.Equal(day.Date, CDate(TestDb.Scalar("select date_reserved from banquet_reservation where banquet_res_no = 1")).Date)
         Assert.Equal(300D, CDec(TestDb.Scalar("select deposit from deposit where banquet_res_no = 1")))
+    End Sub
+
+    ' The letter names the set-up chosen, and its body (the template beside the program) the deposit
+    ' owed at the company's percent and the day it is due, the company's deposit days from today.
+    <Fact>
+    Public Sub Booking_LetterSetupAndDepositDue()
+        Start()
+        SeedBanquet()
+        NoPrinter()
+        Exec("update company set Company_DepositDays = 10, Company_DepositPercent = 20")
+        Dim template = Application.StartupPath & "\4LODGE_BANQUET.txt"
+        IO.File.WriteAllText(template, "Pay #5 by #4.")
+        Try
+            Dim f = BookingForm(Today.AddDays(20))
+            Dim letter As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+            Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
+                                                                                  letter = r.CrViewer1.ReportSource
+                                                                                  r.Dispose()
+                                                                              End Sub))
+                f.BtnUpdate.PerformClick()
+                d.WaitAll()
+                d.AssertNone()
+            End Using
+            Assert.Equal("Theatre", CType(letter.ReportDefinition.Sections("Section6").ReportObjects("lblSetup"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)
+            Assert.Equal("Pay " & FormatCurrency(170, 2) & " by " & Today.AddDays(10) & ".", CType(letter, LODGE.cryReserveBanquet).lblBody.Text)
+        Finally
+            IO.File.Delete(template)
+        End Try
     End Sub
 
     ' A booking of the same hall, day and start time as an unpaid one is refused.
@@ -157,39 +194,59 @@ Public Class AreaBTests
         f.Dispose()
     End Sub
 
-    ' B2: a booking opened to view shows its values and cannot be changed.
+    ' B2: a booking double-clicked in the month view of the calendar opens to view, with its values,
+    ' and cannot be changed.
     <Fact>
     Public Sub Booking_ViewOnly()
         Start()
         SeedBanquet()
-        SeedBooking(Today.AddDays(20))
-        LODGE.My.MyProject.Forms.frmBanquetRes = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmBanquetRes
-        f.showOnly = True
-        f.ResId = 1
-        f.Show()
-        Assert.Equal("Beta Club", f.txtClient.Text)
-        Assert.Equal("Main Hall(100)", f.cboLoc.Text)
-        Assert.False(f.BtnUpdate.Enabled)
-        f.Dispose()
+        Dim day = Today.AddDays(20)
+        SeedBooking(day)
+        Dim shown As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+                                                            f.dtStart.Value = day
+                                                            f.btnShow.PerformClick()
+                                                            f.Grd1.CurrentCell = f.Grd1.Rows(0).Cells(1)
+                                                            OBDialogs.CallPrivate(f, "Grd1_CellDoubleClick", f.Grd1, New DataGridViewCellEventArgs(1, 0))
+                                                            f.btnExit.PerformClick()
+                                                        End Sub),
+            OBDialogs.Window(Of LODGE.frmBanquetRes)(Sub(v)
+                                                         shown = v.txtClient.Text & "|" & v.cboLoc.Text & "|" & v.BtnUpdate.Enabled
+                                                         v.Close()
+                                                     End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanqdashboard")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal("Beta Club|Main Hall(100)|False", shown)
     End Sub
 
-    ' B3: the day view shows a booking that starts at 11:30 in the 11 AM - 12 PM row of its hall on
-    ' the day of the event.
+    ' B3: Banqueting > Show Banqueting Bookings, day view: each booking in the hour row it starts in,
+    ' of its hall, on the day of the event; a start at 11:30 in "11 AM - 12 PM", one at 23:30 in
+    ' "11 PM - 12 AM".
     <Fact>
     Public Sub Dashboard_DayView_ShowsBookingOnEventDay()
         Start()
         SeedBanquet()
         Dim day = Today.AddDays(20)
         SeedBooking(day)
-        Dim f As New LODGE.frmBanqDashBoard
-        f.Show()
-        f.cmbType.SelectedIndex = 1
-        f.dtStart.Value = day
-        f.btnShow.PerformClick()
-        Assert.Equal("11 AM - 12 PM", f.Grd1.Rows(10).Cells(0).Value)
-        Assert.Equal("1 - Beta Club", CStr(f.Grd1.Rows(10).Cells(1).Value))
-        f.Dispose()
+        SeedBooking(day, 2, "Late Club", "23:30:00")
+        Dim rows As New List(Of String)
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+                                                                                  f.cmbType.SelectedIndex = 1
+                                                                                  f.dtStart.Value = day
+                                                                                  f.btnShow.PerformClick()
+                                                                                  For Each i In {10, 22}
+                                                                                      rows.Add(f.Grd1.Rows(i).Cells(0).Value & ": " & CStr(f.Grd1.Rows(i).Cells(1).Value))
+                                                                                  Next
+                                                                                  f.btnExit.PerformClick()
+                                                                              End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanqdashboard")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal({"11 AM - 12 PM: 1 - Beta Club", "11 PM - 12 AM: 2 - Late Club"}, rows.ToArray())
     End Sub
 
     ' B4: Banqueting > Banquet Confirmation: a booking picked from the list and confirmed is Confirmed.
@@ -216,88 +273,116 @@ Public Class AreaBTests
         Assert.Equal("Confirmed", listed)
     End Sub
 
-    ' B6: a hall added through the hall list is saved and listed.
+    ' B6: Update > Banquet Database: a hall added through the hall list is saved and listed.
     <Fact>
     Public Sub Halls_AddListed()
         Start()
-        LODGE.My.MyProject.Forms.frmFuncRoom = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmFuncRoom
-        f.Show()
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmFuncRoomData)(Sub(w)
-                                                                                w.data(1).Text = "Garden"
-                                                                                w.data(2).Text = "60"
-                                                                                w.cmdClose.PerformClick()
-                                                                            End Sub))
-            f.BtnAdd.PerformClick()
+        Dim listed As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmFuncRoom)(Sub(f)
+                                                       f.BtnAdd.PerformClick()
+                                                       ' As Windows does once the edit dialog (ended by Dispose) is gone.
+                                                       f.Enabled = True
+                                                       listed = f.lv.ListItems(1).SubItems(1)
+                                                       f.BtnClose.PerformClick()
+                                                   End Sub),
+            OBDialogs.Window(Of LODGE.frmFuncRoomData)(Sub(w)
+                                                           w.data(1).Text = "Garden"
+                                                           w.data(2).Text = "60"
+                                                           w.cmdClose.PerformClick()
+                                                       End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmfuncroom")
             d.WaitAll()
+            d.AssertNone()
         End Using
         Assert.Equal("60", TestDb.Scalar("select pax from banquet where location = 'Garden'"))
-        Assert.Equal("Garden", f.lv.ListItems(1).SubItems(1))
-        f.Dispose()
+        Assert.Equal("Garden", listed)
     End Sub
 
-    ' B7: a function added on the first tab is saved and listed.
+    ' B7: Update > Banquet Others: a function added on the first tab is saved and listed.
     <Fact>
     Public Sub Functions_AddListed()
         Start()
-        LODGE.My.MyProject.Forms.frmOthers = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmOthers
-        f.Show()
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.FunctionData)(Sub(w)
-                                                                             w.data(1).Text = "Conference"
-                                                                             w.BtnUpdate.PerformClick()
-                                                                         End Sub))
-            f.BtnAdd.PerformClick()
+        Dim listed As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmOthers)(Sub(f)
+                                                     f.BtnAdd.PerformClick()
+                                                     ' As Windows does once the edit dialog (ended by Dispose) is gone.
+                                                     f.Enabled = True
+                                                     listed = f.lvF.ListItems(1).SubItems(1)
+                                                     f.BtnClose.PerformClick()
+                                                 End Sub),
+            OBDialogs.Window(Of LODGE.FunctionData)(Sub(w)
+                                                        w.data(1).Text = "Conference"
+                                                        w.BtnUpdate.PerformClick()
+                                                    End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers")
             d.WaitAll()
+            d.AssertNone()
         End Using
         Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from [function] where description = 'Conference'")))
-        Assert.Equal("Conference", f.lvF.ListItems(1).SubItems(1))
-        f.Dispose()
+        Assert.Equal("Conference", listed)
     End Sub
 
-    ' B8: a meal added through the meal list takes its meal type and the price typed in cents.
+    ' B8: Update > Meals: a meal added through the meal list takes its meal type and the price typed
+    ' in cents.
     <Fact>
     Public Sub Meals_AddListed()
         Start()
         SeedBanquet()
-        LODGE.My.MyProject.Forms.frmMeal = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmMeal
-        f.Show()
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmMealData)(Sub(w)
-                                                                            w.Combo1.SelectedItem = "Plate-In"
-                                                                            w.data(2).Text = "Fish"
-                                                                            w.data(3).Text = "9550"
-                                                                            w.cmdClose.PerformClick()
-                                                                        End Sub))
-            f.BtnAdd.PerformClick()
+        Dim listed As Integer
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmMeal)(Sub(f)
+                                                   f.BtnAdd.PerformClick()
+                                                   ' As Windows does once the edit dialog (ended by Dispose) is gone.
+                                                   f.Enabled = True
+                                                   listed = f.lv.ListItems.Count
+                                                   f.BtnClose.PerformClick()
+                                               End Sub),
+            OBDialogs.Window(Of LODGE.frmMealData)(Sub(w)
+                                                       w.Combo1.SelectedItem = "Plate-In"
+                                                       w.data(2).Text = "Fish"
+                                                       w.data(3).Text = "9550"
+                                                       w.cmdClose.PerformClick()
+                                                   End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmmeal")
             d.WaitAll()
+            d.AssertNone()
         End Using
         Assert.Equal(95.5D, CDec(TestDb.Scalar("select price from meal where description = 'Fish' and mealtype_no = 2")))
-        Assert.Equal(2, f.lv.ListItems.Count)
-        f.Dispose()
+        Assert.Equal(2, listed)
     End Sub
 
-    ' B9: an extra-charge item added through the list is saved with its price.
+    ' B9: Update > Extra Charges: an extra-charge item added through the list is saved with its price.
     <Fact>
     Public Sub ExtraItems_AddListed()
         Start()
-        LODGE.My.MyProject.Forms.frmOthers2 = Nothing
-        Dim f = LODGE.My.MyProject.Forms.frmOthers2
-        f.Show()
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.FoodData)(Sub(w)
-                                                                         w.data(1).Text = "Laundry"
-                                                                         w.data(2).Text = "3000"
-                                                                         w.BtnUpdate.PerformClick()
-                                                                     End Sub))
-            f.BtnAdd.PerformClick()
+        Dim listed As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
+                                                      f.SSTab1.SelectedIndex = 0
+                                                      f.BtnAdd.PerformClick()
+                                                      ' As Windows does once the edit dialog (ended by Dispose) is gone.
+                                                      f.Enabled = True
+                                                      listed = f.lvF.ListItems(1).SubItems(1)
+                                                      f.Command1.PerformClick()
+                                                  End Sub),
+            OBDialogs.Window(Of LODGE.FoodData)(Sub(w)
+                                                    w.data(1).Text = "Laundry"
+                                                    w.data(2).Text = "3000"
+                                                    w.BtnUpdate.PerformClick()
+                                                End Sub))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers2")
             d.WaitAll()
+            d.AssertNone()
         End Using
         Assert.Equal(30D, CDec(TestDb.Scalar("select price from food where description = 'Laundry'")))
-        Assert.Equal("Laundry", f.lvF.ListItems(1).SubItems(1))
-        f.Dispose()
+        Assert.Equal("Laundry", listed)
     End Sub
 
-    ' B10: an extra charge to a room lands on the stay: a charge row and the stay's charge total.
+    ' B10: an extra charge to a room lands on the stay: a charge row and the stay's charge total. (The
+    ' order form is opened here, not from the menu: opened modally, it is disposed by the settle form
+    ' inside that form's modal loop, and under Mono the second loop ended by Dispose never returns.)
     <Fact>
     Public Sub ExtraCharge_ToRoom_LandsOnStay()
         Start()
