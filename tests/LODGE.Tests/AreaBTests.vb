@@ -194,6 +194,25 @@ Public Class AreaBTests
         f.Dispose()
     End Sub
 
+    ' An end time picked before the start time on the same afternoon is refused when the end picker
+    ' is left (an evening start with a morning end runs overnight).
+    <Fact>
+    Public Sub Booking_EndBeforeStart_Refused()
+        Start()
+        SeedBanquet()
+        Dim day = Today.AddDays(20)
+        Dim f = BookingForm(day)
+        f.Combo1.Value = day.Date.AddHours(14)
+        f.Combo2.Value = day.Date.AddHours(13)
+        Using d As New OBDialogs(OBDialogs.Answer("OK", "Time End must be higher than Time Start"))
+            OBDialogs.CallPrivate(f, "Combo1_SelectedIndexChanged", f.Combo1, EventArgs.Empty)
+            OBDialogs.CallPrivate(f, "Combo2_SelectedIndexChanged", f.Combo2, EventArgs.Empty)
+            d.WaitAll()
+            Assert.Equal(0, d.Left)
+        End Using
+        f.Dispose()
+    End Sub
+
     ' B2: a booking double-clicked in the month view of the calendar opens to view, with its values,
     ' and cannot be changed.
     <Fact>
@@ -455,12 +474,12 @@ Public Class AreaBTests
         Assert.Equal(190D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
-    ' B11: Transaction > Bar: a bar order charged to the guest's room lands on the stay.
+    ' B11: Transaction > Bar: a bar order charged to the guest's room lands on the stay, in cents.
     <Fact>
     Public Sub BarOrder_ChargedToRoom()
         Start()
         SeedStay()
-        Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25, 12)")
+        Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25.25, 12)")
         Using d As New OBDialogs(
             OBDialogs.Window(Of LODGE.frmBar)(Sub(f)
                                                   f.l.Items(0).Selected = True
@@ -478,8 +497,8 @@ Public Class AreaBTests
             d.WaitAll()
             d.AssertNone()
         End Using
-        Assert.Equal(50D, CDec(TestDb.Scalar("select amount from charges where trans_code = 4")))
-        Assert.Equal(200D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+        Assert.Equal(50.5D, CDec(TestDb.Scalar("select amount from charges where trans_code = 4")))
+        Assert.Equal(200.5D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
     ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment.
