@@ -121,6 +121,8 @@ Public Class AreaBTests
             d.WaitAll()
             d.AssertNone()
         End Using
+        ' The viewer, closed (not disposed) inside the booking's modal loop, is disposed now.
+        LODGE.My.MyProject.Forms.frmReportShow = Nothing
         Assert.Equal("850.00", amount)
         Assert.IsType(Of LODGE.cryReserveBanquet)(letter)
         Assert.Equal(850D, CDec(TestDb.Scalar("select amount from banquet_res_details where banquet_res_no = 1 and banquet_no = 1 and meal_no = 1")))
@@ -228,11 +230,13 @@ Public Class AreaBTests
                                                             f.btnShow.PerformClick()
                                                             f.Grd1.CurrentCell = f.Grd1.Rows(0).Cells(1)
                                                             OBDialogs.CallPrivate(f, "Grd1_CellDoubleClick", f.Grd1, New DataGridViewCellEventArgs(1, 0))
+                                                            ' As Windows does once the booking (ended by Dispose) is gone.
+                                                            f.Enabled = True
                                                             f.btnExit.PerformClick()
                                                         End Sub),
             OBDialogs.Window(Of LODGE.frmBanquetRes)(Sub(v)
                                                          shown = v.txtClient.Text & "|" & v.cboLoc.Text & "|" & v.BtnUpdate.Enabled
-                                                         v.Close()
+                                                         v.BtnExit.PerformClick()
                                                      End Sub))
             LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanqdashboard")
             d.WaitAll()
