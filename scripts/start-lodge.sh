@@ -33,6 +33,9 @@ done
 cp stubs/launchers/unrar.exe "$RUN/C:\4Lodge\unrar.exe"
 cp stubs/launchers/unrar.exe "$RUN/c:/4Lodge/unrar.exe"
 for f in stubs/launchers/*; do [ -f "$f" ] && cp "$f" "$RUN/$(basename "$f")" && chmod +x "$RUN/$(basename "$f")"; done
+# The banquet letter's body, read as StartupPath & "\4LODGE_BANQUET.txt": one file of that literal name beside the
+# program's folder.
+cp 001_LODGE/src/4LODGE_BANQUET.txt "$RUN\\4LODGE_BANQUET.txt"
 # The installer's DB.Ini: the server and the login of the SQL Server stand-in, the password encrypted with the
 # program's own Encryption64 (read back by frmAddGuest, which then writes the DSN itself).
 if [ ! -f "$RUN/C:\\4LodgeServer\\DB.Ini" ]; then

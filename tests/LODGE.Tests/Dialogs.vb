@@ -149,15 +149,23 @@ Friend Class OBDialogs
                 TextBoxes(f).First().Text = reply.Substring(1)
                 reply = "OK"
             End If
-            f.DialogResult = CType([Enum].Parse(GetType(DialogResult), reply), DialogResult)
+            AnswerWith(f, CType([Enum].Parse(GetType(DialogResult), reply), DialogResult))
             Exit Sub
         Next
         If mAnswer.HasValue Then
-            f.DialogResult = mAnswer.Value
+            AnswerWith(f, mAnswer.Value)
             Exit Sub
         End If
         Unexpected.Add(f.GetType().Name & ": " & If(msg, f.Text))
         f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+    End Sub
+
+    ''' <summary>
+    ''' Answers through the window's own message loop, once its modal loop runs: an answer set while
+    ''' the window was still being shown was now and then lost, and the window stayed open.
+    ''' </summary>
+    Private Shared Sub AnswerWith(ByVal f As Form, ByVal result As DialogResult)
+        f.BeginInvoke(New MethodInvoker(Sub() f.DialogResult = result))
     End Sub
 
     Private Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
