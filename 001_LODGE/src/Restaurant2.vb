@@ -87,9 +87,11 @@ Friend Class Restaurant2
             check_RStemp()
             rstemp.Open("select * from payment", Cnn)
             Cnn.Execute("INSERT INTO payment (OR_no, trans_code, trans_no, date_paid, total, payment_DeclarationID, payment_PersonID,NightAuditID) VALUES (" & lblORNo.Text & ", '" & Trans_Code & "', '" & Restaurant_Trans_No & "', '" & lbldate.Text & "', '" & lblTP.Text & "', " & PersonID & ", " & UserID & ", " & GetNewNightAuditID & " )")
-            ' This form is disposed before the order form that opened it.
+            ' This form is disposed and the order form that opened it hidden; the order form disposes
+            ' itself once this form's modal loop has ended (under Mono a modal loop whose form is disposed
+            ' inside another modal loop never returns).
             Me.Dispose()
-            frmRestaurant.Dispose()
+            frmRestaurant.Hide()
         ElseIf bar = "charge" Then
             check_RS()
             rs.Open("select * from charges", Cnn)
@@ -101,7 +103,7 @@ Friend Class Restaurant2
             ' For example, 500 already charged plus a 150 order gives 650.
             Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where  room_trans_no=" & Val(Room_Trans_No) & "")
             Me.Dispose()
-            frmRestaurant.Dispose()
+            frmRestaurant.Hide()
         ElseIf bar = "c" Then
             ' An empty name stops the save and leaves the button disabled until the name changes.
             If txtName.Text = "" Then
@@ -115,7 +117,7 @@ Friend Class Restaurant2
                 rs1.Open("select * from room_transaction", Cnn)
                 Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where  room_trans_no=" & Val(Room_Trans_No) & "")
                 Me.Dispose()
-                frmRestaurant.Dispose()
+                frmRestaurant.Hide()
             End If
         End If
         rs.Requery(1)

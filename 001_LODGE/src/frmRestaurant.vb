@@ -102,6 +102,7 @@ Friend Class frmRestaurant
             My.Forms.Restaurant2.txtsearch.Text = rtn
             My.Forms.Restaurant2.LblTotal.Text = Label9.Text
             My.Forms.Restaurant2.ShowDialog()
+            If Not Visible Then Me.Dispose()
         End If
     End Sub
 
@@ -297,6 +298,7 @@ L0:
             My.Forms.Restaurant2.Option2.Checked = True
 
             My.Forms.Restaurant2.ShowDialog()
+            If Not Visible Then Me.Dispose()
         End If
 L0:
     End Sub

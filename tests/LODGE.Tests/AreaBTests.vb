@@ -403,16 +403,29 @@ Public Class AreaBTests
         Assert.Equal("Laundry", listed)
     End Sub
 
-    ' B10: an extra charge to a room lands on the stay: a charge row and the stay's charge total. (The
-    ' order form is opened here, not from the menu: opened modally, it is disposed by the settle form
-    ' inside that form's modal loop, and under Mono the second loop ended by Dispose never returns.)
+    ' B10: Transaction > Extra Charges: an extra charge to a room lands on the stay: a charge row and
+    ' the stay's charge total.
     <Fact>
     Public Sub ExtraCharge_ToRoom_LandsOnStay()
         Start()
         SeedStay()
         SeedBanquet()
-        Dim f = ChargesForm(False)
-        TakeItem(f, 0, "2", OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w) w.Command1.PerformClick()))
+        LODGE.My.MyProject.Forms.frmRestaurant = Nothing
+        LODGE.My.MyProject.Forms.Restaurant2 = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmRestaurant)(Sub(f)
+                                                         f.l.Items(0).Selected = True
+                                                         OBDialogs.CallPrivate(f, "l_ClickEvent", f.l, EventArgs.Empty)
+                                                         f.lv.Items(0).Selected = True
+                                                         OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+                                                     End Sub),
+            OBDialogs.Input("2"),
+            OBDialogs.Answer("No", "another charge"),
+            OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w) w.Command1.PerformClick()))
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmrestaurant")
+            d.WaitAll()
+            d.AssertNone()
+        End Using
         Assert.Equal(40D, CDec(TestDb.Scalar("select amount from charges where charge_no = 2 and room_trans_no = 1")))
         Assert.Equal(190D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
