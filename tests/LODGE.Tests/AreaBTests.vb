@@ -102,7 +102,7 @@ Public Class AreaBTests
         Dim day = Today.AddDays(20)
         Dim amount As String = Nothing
         Dim letter As Object = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmbanquetres",
             OBDialogs.Window(Of LODGE.frmBanquetRes)(Sub(f)
                                                          FillBooking(f, day)
                                                          amount = f.lblAmount.Text
@@ -117,10 +117,6 @@ Public Class AreaBTests
                                                          letter = r.CrViewer1.ReportSource
                                                          r.Close()
                                                      End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanquetres")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         ' The viewer, closed (not disposed) inside the booking's modal loop, is disposed now.
         LODGE.My.MyProject.Forms.frmReportShow = Nothing
         Assert.Equal("850.00", amount)
@@ -224,7 +220,7 @@ Public Class AreaBTests
         Dim day = Today.AddDays(20)
         SeedBooking(day)
         Dim shown As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmbanqdashboard",
             OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
                                                             f.dtStart.Value = day
                                                             f.btnShow.PerformClick()
@@ -238,10 +234,6 @@ Public Class AreaBTests
                                                          shown = v.txtClient.Text & "|" & v.cboLoc.Text & "|" & v.BtnUpdate.Enabled
                                                          v.BtnExit.PerformClick()
                                                      End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanqdashboard")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal("Beta Club|Main Hall(100)|False", shown)
     End Sub
 
@@ -256,7 +248,7 @@ Public Class AreaBTests
         SeedBooking(day)
         SeedBooking(day, 2, "Late Club", "23:30:00")
         Dim rows As New List(Of String)
-        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+        OBDialogs.FromMenu("frmbanqdashboard", OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
                                                                                   f.cmbType.SelectedIndex = 1
                                                                                   f.dtStart.Value = day
                                                                                   f.btnShow.PerformClick()
@@ -265,10 +257,6 @@ Public Class AreaBTests
                                                                                   Next
                                                                                   f.btnExit.PerformClick()
                                                                               End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbanqdashboard")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal({"11 AM - 12 PM: 1 - Beta Club", "11 PM - 12 AM: 2 - Late Club"}, rows.ToArray())
     End Sub
 
@@ -279,7 +267,7 @@ Public Class AreaBTests
         SeedBanquet()
         SeedBooking(Today.AddDays(20))
         Dim listed As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmconfirmation",
             OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(f)
                                                            f.lv.Items(0).Selected = True
                                                            OBDialogs.CallPrivate(f.lv, "OnClick", EventArgs.Empty)
@@ -288,10 +276,6 @@ Public Class AreaBTests
                                                            f.Command6.PerformClick()
                                                        End Sub),
             OBDialogs.Answer("OK", "has been confirmed"))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmconfirmation")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal("Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
         Assert.Equal("Confirmed", listed)
     End Sub
@@ -301,7 +285,7 @@ Public Class AreaBTests
     Public Sub Halls_AddListed()
         Start()
         Dim listed As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmfuncroom",
             OBDialogs.Window(Of LODGE.frmFuncRoom)(Sub(f)
                                                        f.BtnAdd.PerformClick()
                                                        ' As Windows does once the edit dialog (ended by Dispose) is gone.
@@ -314,10 +298,6 @@ Public Class AreaBTests
                                                            w.data(2).Text = "60"
                                                            w.cmdClose.PerformClick()
                                                        End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmfuncroom")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal("60", TestDb.Scalar("select pax from banquet where location = 'Garden'"))
         Assert.Equal("Garden", listed)
     End Sub
@@ -327,7 +307,7 @@ Public Class AreaBTests
     Public Sub Functions_AddListed()
         Start()
         Dim listed As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmothers",
             OBDialogs.Window(Of LODGE.frmOthers)(Sub(f)
                                                      f.BtnAdd.PerformClick()
                                                      ' As Windows does once the edit dialog (ended by Dispose) is gone.
@@ -339,10 +319,6 @@ Public Class AreaBTests
                                                         w.data(1).Text = "Conference"
                                                         w.BtnUpdate.PerformClick()
                                                     End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from [function] where description = 'Conference'")))
         Assert.Equal("Conference", listed)
     End Sub
@@ -354,7 +330,7 @@ Public Class AreaBTests
         Start()
         SeedBanquet()
         Dim listed As Integer
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmmeal",
             OBDialogs.Window(Of LODGE.frmMeal)(Sub(f)
                                                    f.BtnAdd.PerformClick()
                                                    ' As Windows does once the edit dialog (ended by Dispose) is gone.
@@ -368,10 +344,6 @@ Public Class AreaBTests
                                                        w.data(3).Text = "9550"
                                                        w.cmdClose.PerformClick()
                                                    End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmmeal")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(95.5D, CDec(TestDb.Scalar("select price from meal where description = 'Fish' and mealtype_no = 2")))
         Assert.Equal(2, listed)
     End Sub
@@ -381,7 +353,7 @@ Public Class AreaBTests
     Public Sub ExtraItems_AddListed()
         Start()
         Dim listed As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 0
                                                       f.BtnAdd.PerformClick()
@@ -395,10 +367,6 @@ Public Class AreaBTests
                                                     w.data(2).Text = "3000"
                                                     w.BtnUpdate.PerformClick()
                                                 End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers2")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(30D, CDec(TestDb.Scalar("select price from food where description = 'Laundry'")))
         Assert.Equal("Laundry", listed)
     End Sub
@@ -412,7 +380,7 @@ Public Class AreaBTests
         SeedBanquet()
         LODGE.My.MyProject.Forms.frmRestaurant = Nothing
         LODGE.My.MyProject.Forms.Restaurant2 = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmrestaurant",
             OBDialogs.Window(Of LODGE.frmRestaurant)(Sub(f)
                                                          f.l.Items(0).Selected = True
                                                          OBDialogs.CallPrivate(f, "l_ClickEvent", f.l, EventArgs.Empty)
@@ -422,10 +390,6 @@ Public Class AreaBTests
             OBDialogs.Input("2"),
             OBDialogs.Answer("No", "another charge"),
             OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w) w.Command1.PerformClick()))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmrestaurant")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(40D, CDec(TestDb.Scalar("select amount from charges where charge_no = 2 and room_trans_no = 1")))
         Assert.Equal(190D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
@@ -497,7 +461,7 @@ Public Class AreaBTests
         Start()
         SeedStay()
         Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25.25, 12)")
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmbar",
             OBDialogs.Window(Of LODGE.frmBar)(Sub(f)
                                                   f.l.Items(0).Selected = True
                                                   OBDialogs.CallPrivate(f.l, "OnClick", EventArgs.Empty)
@@ -510,10 +474,6 @@ Public Class AreaBTests
                                                 w.Option2.Checked = True
                                                 w.Command1.PerformClick()
                                             End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmbar")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(50.5D, CDec(TestDb.Scalar("select amount from charges where trans_code = 4")))
         Assert.Equal(200.5D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
@@ -524,7 +484,7 @@ Public Class AreaBTests
         Start()
         SeedStay()
         Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmpool",
             OBDialogs.Window(Of LODGE.frmPool)(Sub(f)
                                                    f.cboGuestType.SelectedIndex = 1
                                                    f.lv.Items(0).Selected = True
@@ -533,10 +493,6 @@ Public Class AreaBTests
                                                End Sub),
             OBDialogs.Input("2"),
             OBDialogs.Window(Of LODGE.Pool2)(Sub(w) w.Command1.PerformClick()))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmpool")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(70D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
         Assert.Equal(70D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
     End Sub
@@ -548,7 +504,7 @@ Public Class AreaBTests
         Start()
         Dim listed As String = Nothing
         Dim expiry = Today.AddMonths(6)
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 1
                                                       f.BtnAdd2.PerformClick()
@@ -565,10 +521,6 @@ Public Class AreaBTests
                                                       OBDialogs.CallPrivate(w, "dt1_Change", w.dt1, EventArgs.Empty)
                                                       w.BtnUpdate.PerformClick()
                                                   End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers2")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(120D, CDec(TestDb.Scalar("select selling_price from liquor where description = 'Gin' and quantity = 24 and price = 80 and ROP = 6")))
         Assert.Equal(expiry, CDate(TestDb.Scalar("select expiry_date from liquor where description = 'Gin'")).Date)
         Assert.Equal("Gin|6", listed)
@@ -581,7 +533,7 @@ Public Class AreaBTests
         Start()
         Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
         Dim listed As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 2
                                                       f.lvP.Items(0).Selected = True
@@ -593,10 +545,6 @@ Public Class AreaBTests
                                                     w.data(2).Text = "40"
                                                     w.cmdClose.PerformClick()
                                                 End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmothers2")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal(40D, CDec(TestDb.Scalar("select price from swimmingpool where swimmingpool_no = 1 and description = 'Day pass'")))
         Assert.Equal(40D, CDec(listed))
     End Sub

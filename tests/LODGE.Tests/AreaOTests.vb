@@ -352,7 +352,7 @@ Public Class AreaOTests
         SeedStay()
         Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (5, 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
         Dim amount As String = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("frmconfirmation",
             OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(c)
                                                            c.SSTab1.SelectedIndex = 1
                                                            c.ll.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "5").Selected = True
@@ -371,10 +371,6 @@ Public Class AreaOTests
                                               End Sub),
             OBDialogs.Answer("Yes", "confirm"),
             OBDialogs.Answer("OK", "confirmed"))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmconfirmation")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.Equal("125.00", amount)
         Assert.Equal(125D, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = 5")))
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
@@ -435,7 +431,7 @@ Public Class AreaOTests
         Start()
         NoPrinter()
         For Each sign In {"+", "-"}
-            Using d As New OBDialogs(
+            OBDialogs.FromMenu("frmpayout",
                 OBDialogs.Window(Of LODGE.frmPayout)(Sub(f)
                                                          f.txtPerson.Text = "Front desk"
                                                          f.txtNarrative.Text = "Taxi " & sign
@@ -445,10 +441,6 @@ Public Class AreaOTests
                                                      End Sub),
                 OBDialogs.Answer("Yes", "payout"),
                 OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
-                LODGE.My.MyProject.Forms.frmMain.doMenuForms("frmpayout")
-                d.WaitAll()
-                d.AssertNone()
-            End Using
         Next
         Dim declaration = CInt(TestDb.Scalar("select Company_DeclarationID from company"))
         Assert.Equal(125.5D, CDec(TestDb.Scalar("select Payout_Amount from payout where Payout_Narrative = 'Taxi +'")))
@@ -489,7 +481,7 @@ Public Class AreaOTests
         SeedStay()
         LODGE.My.MyProject.Forms.frmINOUT = Nothing
         Dim report As Object = Nothing
-        Using d As New OBDialogs(
+        OBDialogs.FromMenu("rptexpectedinoutguest",
             OBDialogs.Window(Of LODGE.frmINOUT)(Sub(f)
                                                     f.cmbMonth.SelectedIndex = 1
                                                     f.BtnPrint.PerformClick()
@@ -499,10 +491,6 @@ Public Class AreaOTests
                                                          report = r.CrViewer1.ReportSource
                                                          r.Dispose()
                                                      End Sub))
-            LODGE.My.MyProject.Forms.frmMain.doMenuForms("rptexpectedinoutguest")
-            d.WaitAll()
-            d.AssertNone()
-        End Using
         Assert.IsType(Of LODGE.RptOut)(report)
         Assert.Equal(1, LODGE.rstemp.RecordCount)
         Assert.Equal("Guest Checkout Today", DirectCast(DirectCast(report, CrystalDecisions.CrystalReports.Engine.ReportDocument).ReportDefinition.Sections("Section1").ReportObjects("txtTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)

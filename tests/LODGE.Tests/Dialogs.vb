@@ -276,6 +276,18 @@ Friend Class OBDialogs
     End Sub
 
     ''' <summary>
+    ''' Runs the main window's menu action key with the steps given, until every step is used, and
+    ''' fails if a window no step took was opened.
+    ''' </summary>
+    Public Shared Sub FromMenu(ByVal key As String, ByVal ParamArray steps() As Func(Of Form, Boolean))
+        Using d As New OBDialogs(steps)
+            LODGE.My.MyProject.Forms.frmMain.doMenuForms(key)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Disposes every window still open, so that the next test starts with none (and gets fresh
     ''' default form instances): each test class runs it after each of its tests.
     ''' </summary>
