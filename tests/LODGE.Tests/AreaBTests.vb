@@ -86,11 +86,7 @@ End Module
 
 <Collection("LODGE")>
 Public Class AreaBTests
-    Implements IDisposable
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
-    End Sub
+    Inherits WindowTests
 
     ' B1: Banqueting > New Banquet Reservation: a booking writes its detail line, the header with the
     ' meal total (quantity x price) and the deposit taken, and shows the confirmation letter.

@@ -10,7 +10,7 @@ Imports LODGE
 
 <Collection("Program")>
 Public Class AreaLTests
-    Implements IDisposable
+    Inherits WindowTests
 
     ''' <summary>The program's default form instances (My.Forms), as its own code reaches them.</summary>
     Private Shared Function Forms() As LODGE.My.MyProject.MyForms
@@ -18,11 +18,11 @@ Public Class AreaLTests
     End Function
 
     ''' <summary>The licence state goes back to how the program starts, for the tests that follow.</summary>
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OBDialogs.CloseForms()
+    Public Overrides Sub Dispose()
         LicenseMgmt.IsTrial = False
         LicenseMgmt.TrialExpired = False
         SecurityCheck = False
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>The test database as the seed leaves it (unregistered), the licence state as at start-up.</summary>

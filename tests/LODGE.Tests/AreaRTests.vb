@@ -615,6 +615,7 @@ Friend Class OnModal(Of T As Form)
 
     Public Sub New(ByVal act As Action(Of T))
         Me.Act = act
+        OBDialogs.Alive += 1
         Tick.Start()
     End Sub
 
@@ -638,6 +639,7 @@ Friend Class OnModal(Of T As Form)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        OBDialogs.Alive -= 1
         Tick.Stop()
         Tick.Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()

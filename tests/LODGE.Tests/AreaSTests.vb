@@ -8,7 +8,7 @@ Imports LODGE
 
 <Collection("Program")>
 Public Class AreaSTests
-    Implements IDisposable
+    Inherits WindowTests
 
     ''' <summary>The main windows a test made; their chart redraw is stopped after it, so that none redraws later.</summary>
     Private ReadOnly Mains As New List(Of frmMain)
@@ -19,11 +19,11 @@ Public Class AreaSTests
         Return f
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         For Each f In Mains
             f.Timer1.Enabled = False
         Next
-        OBDialogs.CloseForms()
+        MyBase.Dispose()
     End Sub
 
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance

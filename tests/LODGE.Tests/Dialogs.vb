@@ -32,8 +32,11 @@ Friend Class OBDialogs
     ''' <summary>The type name of each window answered.</summary>
     Public ReadOnly Windows As New List(Of String)
     Public ReadOnly Reports As New List(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)
+    ''' <summary>How many are answering windows now (WindowTests closes message boxes while none is).</summary>
+    Friend Shared Alive As Integer
 
     Public Sub New()
+        Alive += 1
         mTimer.Start()
     End Sub
 
@@ -299,17 +302,35 @@ Friend Class OBDialogs
 
     ''' <summary>A work given with On that failed fails the test here (its window was closed so the test could go on).</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        If mTimer.Enabled Then Alive -= 1
         mTimer.Stop()
         mTimer.Dispose()
         If mFailures.Count > 0 Then Throw New AggregateException(mFailures)
     End Sub
 End Class
 
-''' <summary>A class of tests of the program's windows: each of its tests starts with none open (those a test leaves are disposed after it).</summary>
+''' <summary>
+''' A class of tests of the program's windows: each of its tests starts with none open (those a test
+''' leaves are disposed after it). A message box that shows while no OBDialogs answers windows is
+''' closed at once and fails the test, so that no run waits on it.
+''' </summary>
 Public MustInherit Class WindowTests
     Implements IDisposable
 
+    Private WithEvents mGuard As New Timer With {.Interval = 100, .Enabled = True}
+    Private ReadOnly mStray As New List(Of String)
+
+    Private Sub mGuard_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mGuard.Tick
+        If OBDialogs.Alive > 0 Then Exit Sub
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal AndAlso OBDialogs.Text(x) IsNot Nothing).ToArray()
+            mStray.Add(OBDialogs.Text(f))
+            f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+        Next
+    End Sub
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        mGuard.Dispose()
         OBDialogs.CloseForms()
+        Assert.True(mStray.Count = 0, "Unexpected message box: " & String.Join(" | ", mStray))
     End Sub
 End Class
