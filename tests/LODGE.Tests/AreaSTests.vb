@@ -127,7 +127,9 @@ Public Class AreaSTests
         TestDb.Reset()
         Dim login As New frmAddGuest
         Assert.True(Run(login, "AddDSN", "4Lodge", "4Lodge Database", "(local)", "sa", "Lodge2026", False))
-        Assert.Equal("C:\\WINDOWS\\System32\\sqlsrv32.dll", Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\ODBC\odbc.ini\4Lodge\", "Driver", ""))
+        ' Read under the key name the program wrote (Mono keeps a name with doubled backslashes apart from
+        ' the plain one until it is written out).
+        Assert.Equal("C:\\WINDOWS\\System32\\sqlsrv32.dll", Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\\ODBC\\ODBC.INI\\4Lodge").GetValue("Driver"))
         StrConnectionProvider = ""
         Assert.True(openConnectionLocal())
         Assert.True(openConnection())

@@ -312,7 +312,8 @@ End Class
 ''' <summary>
 ''' A class of tests of the program's windows: each of its tests starts with none open (those a test
 ''' leaves are disposed after it). A message box that shows while no OBDialogs answers windows is
-''' closed at once and fails the test, so that no run waits on it.
+''' closed at once and fails the test (thrown into the program's call of it, then at Dispose), so
+''' that no run waits on it.
 ''' </summary>
 Public MustInherit Class WindowTests
     Implements IDisposable
@@ -323,8 +324,9 @@ Public MustInherit Class WindowTests
     Private Sub mGuard_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles mGuard.Tick
         If OBDialogs.Alive > 0 Then Exit Sub
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.Modal AndAlso OBDialogs.Text(x) IsNot Nothing).ToArray()
-            mStray.Add(OBDialogs.Text(f))
-            f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+            If Not mStray.Contains(OBDialogs.Text(f)) Then mStray.Add(OBDialogs.Text(f))
+            f.BeginInvoke(New MethodInvoker(Sub() f.DialogResult = DialogResult.Cancel))
+            Throw New InvalidOperationException("Unexpected message box: " & OBDialogs.Text(f))
         Next
     End Sub
 
