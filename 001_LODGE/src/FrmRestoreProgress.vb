@@ -24,16 +24,18 @@ Public Class FrmRestoreProgress
             Directory.CreateDirectory("C:\4LODGEServer\SqlData\RestoreBackup")
         End If
         WriteLog("Restore Started...")
+        ' Each stop closes the form from the message queue: under Mono a form disposed inside its own
+        ' Load can't go on to ShowDialog.
         If IsServer() = False Then
             MsgBox("Restore can be run from server PC only!")
-            Me.Dispose()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         Dim Password As String = FrmInputBox.InputText("Restore Authorization")
         Dim ErrorMessage As String = String.Empty
         If Password <> DateTime.Today.ToString("dd") & "##" & DateTime.Today.ToString("MM") Then
             MsgBox("The password you provided is incorrect!")
-            Me.Dispose()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         Dim F As New OpenFileDialog
@@ -47,7 +49,7 @@ Public Class FrmRestoreProgress
         BackupFile = F.FileName
         If BackupFile = "" Then
             WriteLog("No backup file selected, restore process aborted...")
-            Me.Dispose()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         If File.Exists(BackupFile) = False Then
@@ -56,7 +58,7 @@ Public Class FrmRestoreProgress
             WriteLog(ErrorMessage)
             WriteLog("Restore process aborted...")
             MsgBox("write cleaning code!")
-            Me.Dispose()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         Dim FileInTemp As String = "C:\4LODGEServer\SqlData\RestoreBackup\" & IO.Path.GetFileName(BackupFile)
@@ -68,13 +70,13 @@ Public Class FrmRestoreProgress
             WriteLog("cmd.exe /c c:\4Lodge\unrar /o+ x " & """" & BackupFile & """" & " C:\4LODGEServer\SqlData\RestoreBackup\")
         Else
             MsgBox("4LODGE Restore process requires unrar.exe file at [C:\4Lodge\] folder!Unable to continue..!")
-            Me.Dispose()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         If File.Exists("C:\4LODGEServer\SqlData\RestoreBackup\4Lodge.bak") = False Then
             MsgBox("No Backup files could be extract process can not continue!")
             WriteLog("No Backup files could be extract process can not continue!" + ControlChars.NewLine)
-            Me.Dispose()
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End If
         Timer1.Enabled = True

@@ -333,14 +333,18 @@ Partial Module UtilityBackup
             oConR.Open(ostrConnection)
             oRs.Open(sql, oConR, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic, -1)
 
-            Dim adapter As New OleDb.OleDbDataAdapter
-            Dim resultSet As New DataSet
-
-
-            adapter.Fill(resultSet, oRs, "table1")
+            ' The table is built from the recordset's fields (Mono has no OLE DB to fill it from).
+            Dim fld As ADODB.Field
+            For Each fld In oRs.Fields
+                datT.Columns.Add(fld.Name, GetType(Object))
+            Next
+            Do Until oRs.EOF
+                datT.Rows.Add((From f As ADODB.Field In oRs.Fields Select f.Value).ToArray())
+                oRs.MoveNext()
+            Loop
 
             oConR.Close()
-            Return resultSet.Tables("table1")
+            Return datT
 
         Catch ex As Exception
 

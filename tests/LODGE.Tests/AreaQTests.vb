@@ -169,6 +169,14 @@ Public Class AreaQTests
     ' ---- Q4 ------------------------------------------------------------------------------------------------
 
     <Fact>
+    Public Sub Restore_AWrongAuthorisationCode_IsSaidAndTheMainWindowStays()
+        TestDb.Reset()
+        OBDialogs.FromMenu("restorebackup", OBDialogs.Input("00##00"), OBDialogs.Answer("OK", "The password you provided is incorrect!"))
+        Assert.False(Application.OpenForms.OfType(Of LODGE.FrmRestoreProgress)().Any(Function(f) f.Visible))
+        Assert.True(LODGE.My.MyProject.Forms.frmMain.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub Restore_ReachesNoLocalServerPromptly_AbortsAndRemovesTheCopiedArchive()
         Machine(TestDb.Machine)
         Const Folder As String = "C:\4LODGEServer\SqlData\RestoreBackup\"
