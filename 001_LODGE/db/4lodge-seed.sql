@@ -172,6 +172,37 @@ INSERT INTO Menu (MenuID, Menu_Section, Menu_Name, Menu_ParentID, Menu_Order, Me
   (79, 'LODGE', 'View EULA', 63, 6, 'Form', 'frmeula', NULL, 0, NULL, 0, 0),
   (77, 'LODGE', 'Verify Licence', 63, 7, 'Form', 'VerifyLicence', NULL, 0, NULL, 0, 0);
 
+-- The permission map (frmMain.SetPermissions, FirePermissions): one row per SecurityBit item that has a
+-- menu item, Menu_ParentID its SecurityBit_Type (1-5 the menu bar, MnuName the item's Menu_Action;
+-- 4 checked-in and 3 reserved cells, MnuName the cell menu item).
+INSERT INTO Menus (MnuCaption, MnuName, Mnu_Bit, Menu_ParentID, MenuType) VALUES
+  ('Room', 'frmroom', 1, 1, 'menu'), ('Room Categories', 'frmroomcat', 2, 1, 'menu'),
+  ('Extra Charges', 'frmothers2', 4, 1, 'menu'), ('Account Allocations', 'frmaccalloc', 8, 1, 'menu'),
+  ('Accommodation Rates', 'frmroomrate', 16, 1, 'menu'), ('Guest', 'frmguestdata', 32, 1, 'menu'),
+  ('Countries List', 'frmcountry', 64, 1, 'menu'), ('Maintain Pastel Details', 'frmpastelvariables', 128, 1, 'menu'),
+  ('Banquet', 'frmfuncroom', 256, 1, 'menu'), ('Meals', 'frmmeal', 512, 1, 'menu'),
+  ('Function/Setup/Engineering', 'frmothers', 1024, 1, 'menu'), ('Hotel Details', 'frmcompany', 2048, 1, 'menu'),
+  ('Maintain Passwords', 'frmuserpasswords', 1, 2, 'menu'), ('Configuration', 'setupdb', 2, 2, 'menu'),
+  ('Maintain Denominations', 'frmfloatlister', 4, 2, 'menu'), ('Maintain Terminals', 'frmposlist', 8, 2, 'menu'),
+  ('Payouts', 'frmpayout', 16, 2, 'menu'), ('Cashup', 'frmcashup', 32, 2, 'menu'),
+  ('Room', 'frmreservation', 1, 3, 'menu'), ('Banquet', 'frmbanquetres', 2, 3, 'menu'),
+  ('Banquet Confirmation', 'frmconfirmation', 4, 3, 'menu'), ('Banquet Checkout', 'frmbanquetout', 8, 3, 'menu'),
+  ('Walk-Ins', 'frmchekin', 1, 4, 'menu'), ('Transfer', 'frmroomtransfer', 2, 4, 'menu'), ('Checkout', 'frmcheckout', 4, 4, 'menu'),
+  ('Sales Dashboard', 'rptsalesdashboard', 2, 5, 'menu'), ('Monetary Movement Report', 'rptmonetarymovement', 4, 5, 'menu'),
+  ('Allocation Sales Performance', 'rptallocsalesperformance', 16, 5, 'menu'), ('VAT Report', 'rptvatreport', 32, 5, 'menu'),
+  ('NTB Report', 'rptnbtreport', 64, 5, 'menu'), ('Transactions Lists', 'rpttransactionlist', 256, 5, 'menu'),
+  ('Current Outstanding Deposits Report', 'rptcurrentoutstandingprofit', 512, 5, 'menu'),
+  ('Print Rooms Sheet', 'rptroomsheets', 1024, 5, 'menu'), ('Room Status', 'rptroomstatus', 2048, 5, 'menu'),
+  ('Expected In/Out Guest', 'rptexpectedinoutguest', 4096, 5, 'menu'), ('Room Update', 'frmviewarchive', 8192, 5, 'menu'),
+  ('Pastel Export File', 'rptexporttocsvfile', 16384, 5, 'menu'), ('About 4LODGE', 'frmabout', 32768, 5, 'menu'),
+  ('Extra Charges', 'mnuExtraC', 1, 4, 'menu'), ('Transfer', 'mnutransferC', 2, 4, 'menu'), ('Checkout', 'mnuoutC', 4, 4, 'menu'),
+  ('Edit Check IN', 'mnuEditCheckIn', 8, 4, 'menu'), ('Deposit', 'mnuDepositC', 16, 4, 'menu'),
+  ('Check In Info', 'mnuGuestInfoC', 32, 4, 'menu'),
+  ('Deposit', 'mnuDeposit', 1, 3, 'menu'), ('Confirm', 'mnuConfirmationRes', 2, 3, 'menu'),
+  ('Cancel', 'mnuConfirmationCancel', 4, 3, 'menu'), ('Check In', 'mnuConfirmationC', 8, 3, 'menu'),
+  ('Edit Reservation', 'mnuEditReservation', 16, 3, 'menu'), ('Reservation Info', 'mnuGuestInfoR', 32, 3, 'menu'),
+  ('Re-Print Reservation', 'mnuReprint', 64, 3, 'menu');
+
 -- As frmAddGuest.ManageCountryCode fills it when missing (its positional INSERT ... SELECT skips
 -- the identity column, which MariaDB does not do, so the rows are here).
 INSERT INTO CountryCode (Code, Name) VALUES

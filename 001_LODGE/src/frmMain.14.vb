@@ -5,6 +5,7 @@ Partial Friend Class frmMain
 	Private f As Object
 
 	Friend WithEvents MainMenu1 As System.Windows.Forms.ToolStrip
+	Dim MenuItems As New Dictionary(Of String, ToolStripItem)
 	Friend WithEvents LblCompany As System.Windows.Forms.Label
 	Public WithEvents mnuResRoom As System.Windows.Forms.ToolStripMenuItem
 	Public WithEvents btnToday As System.Windows.Forms.Button
@@ -67,6 +68,7 @@ Partial Friend Class frmMain
         FormLoading_NightAudit = False
 		lblVersion.Text = "Version: " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Build
 		loadMenu()
+		SetPermissions()
 		btnToday_Click(btnToday, Nothing)
 		cmdCurrentMonth_Click(cmdCurrentMonth, Nothing)
 
@@ -137,6 +139,7 @@ Partial Friend Class frmMain
             ' A NULL action becomes an empty tag, which the click handler ignores, so submenu
             ' headers do nothing when clicked.
             it.Tag = IIf(IsDBNull(rsMenu.Fields("Menu_Action").Value), "", rsMenu.Fields("Menu_Action").Value)
+            MenuItems(it.Tag) = it
             buildMenusNew(rsMenu.Fields("MenuID").Value, rsMain, it)
             rsMenu.MoveNext()
         End While

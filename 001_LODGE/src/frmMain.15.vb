@@ -293,7 +293,7 @@ Partial Friend Class frmMain
     Private Function SetPermissions() As Boolean
         Dim wLv1 As Short, lv_level
         Dim rs As New ADODB.Recordset
-        ' Any failing row, such as a MnuName with no matching control, is skipped and the loop
+        ' Any failing row, such as a MnuName with no matching menu item, is skipped and the loop
         ' carries on.
         On Error Resume Next
         ' Menu_ParentID values 1 to 5 map in order to gUpBit, gMaBit, gReBit, gRTBit and gRPBit.
@@ -319,9 +319,9 @@ Partial Friend Class frmMain
                     ' Mnu_Bit is a bitmask tested against the user's level. With Mnu_Bit 4, level
                     ' 6 gives 4 and enables the item, while level 3 gives 0 and disables it.
                     If (rstemp.Fields("Mnu_Bit").Value And lv_level) Then
-                        Me.Controls.Item(rstemp.Fields("MnuName").Value).Enabled = True
+                        MenuItems(rstemp.Fields("MnuName").Value).Enabled = True
                     Else
-                        Me.Controls.Item(rstemp.Fields("MnuName").Value).Enabled = False
+                        MenuItems(rstemp.Fields("MnuName").Value).Enabled = False
                     End If
                     rstemp.MoveNext()
                 End While

@@ -192,6 +192,7 @@ Partial Friend Class frmMain
     ''' </summary>
     Private Sub FirePermissions(Optional ByRef Menu_ParentID As Integer = 4)
         Dim vPermit As Object = Nothing
+        Dim mnuCell As ContextMenuStrip = If(Menu_ParentID = 4, mnuViewCalC, mnuViewCalR)
         Dim tmpRst As New ADODB.Recordset
 
         On Error Resume Next
@@ -216,9 +217,9 @@ Partial Friend Class frmMain
             ' Bitwise test: a menu is enabled when it shares any bit with the mask, e.g. bit 4
             ' against mask 6.
             If rstemp.Fields("Mnu_Bit").Value And (vPermit) Then
-                Controls(rstemp.Fields("MnuName")).Enabled = True
+                mnuCell.Items(rstemp.Fields("MnuName").Value).Enabled = True
             Else
-                Controls(rstemp.Fields("MnuName")).Enabled = False
+                mnuCell.Items(rstemp.Fields("MnuName").Value).Enabled = False
             End If
             rstemp.MoveNext()
         Loop

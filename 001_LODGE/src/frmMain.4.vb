@@ -44,6 +44,7 @@ Partial Friend Class frmMain
 		Dim colDate As Object = Date.FromOADate(fill.GetColumnDate(fill.Col))
 		
 		fill.Row = eventArgs.RowIndex
+		FirePermissions(If(arrTag(fill.Row, fill.Col) = "IN", 4, 3))
 		
 		If colDate = Today Then 'col = today
 			If arrTag(fill.Row, fill.Col) = "C" Then 'Reserved / Checked In

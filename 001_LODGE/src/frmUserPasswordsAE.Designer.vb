@@ -121,7 +121,7 @@ Partial Class frmUserPasswordsAE
         Me.chkRunNightAudit.Cursor = System.Windows.Forms.Cursors.Default
         Me.chkRunNightAudit.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.chkRunNightAudit.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.chkRunNightAudit.Location = New System.Drawing.Point(459, 284)
+        Me.chkRunNightAudit.Location = New System.Drawing.Point(150, 284)
         Me.chkRunNightAudit.Name = "chkRunNightAudit"
         Me.chkRunNightAudit.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.chkRunNightAudit.Size = New System.Drawing.Size(100, 15)
@@ -137,7 +137,7 @@ Partial Class frmUserPasswordsAE
         Me.txtSupervisorPassword.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtSupervisorPassword.ForeColor = System.Drawing.SystemColors.WindowText
         Me.txtSupervisorPassword.ImeMode = System.Windows.Forms.ImeMode.Disable
-        Me.txtSupervisorPassword.Location = New System.Drawing.Point(344, 309)
+        Me.txtSupervisorPassword.Location = New System.Drawing.Point(344, 300)
         Me.txtSupervisorPassword.MaxLength = 0
         Me.txtSupervisorPassword.Name = "txtSupervisorPassword"
         Me.txtSupervisorPassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
@@ -188,10 +188,10 @@ Partial Class frmUserPasswordsAE
         Me.Frame1.Controls.Add(Me.UnConfirmedReservations)
         Me.Frame1.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Frame1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Frame1.Location = New System.Drawing.Point(11, 16)
+        Me.Frame1.Location = New System.Drawing.Point(11, 2)
         Me.Frame1.Name = "Frame1"
         Me.Frame1.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Frame1.Size = New System.Drawing.Size(506, 69)
+        Me.Frame1.Size = New System.Drawing.Size(506, 112)
         Me.Frame1.TabIndex = 6
         Me.Frame1.TabStop = False
         Me.Frame1.Text = "Permissions"
@@ -202,7 +202,7 @@ Partial Class frmUserPasswordsAE
         Me.cmdCheckedIn.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmdCheckedIn.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdCheckedIn.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.cmdCheckedIn.Location = New System.Drawing.Point(528, 64)
+        Me.cmdCheckedIn.Location = New System.Drawing.Point(374, 62)
         Me.cmdCheckedIn.Name = "cmdCheckedIn"
         Me.cmdCheckedIn.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmdCheckedIn.Size = New System.Drawing.Size(65, 41)
@@ -431,7 +431,7 @@ Partial Class frmUserPasswordsAE
         Me.cmdConfirmedReservations.Cursor = System.Windows.Forms.Cursors.Default
         Me.cmdConfirmedReservations.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdConfirmedReservations.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.cmdConfirmedReservations.Location = New System.Drawing.Point(448, 72)
+        Me.cmdConfirmedReservations.Location = New System.Drawing.Point(294, 62)
         Me.cmdConfirmedReservations.Name = "cmdConfirmedReservations"
         Me.cmdConfirmedReservations.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.cmdConfirmedReservations.Size = New System.Drawing.Size(73, 41)
@@ -446,7 +446,7 @@ Partial Class frmUserPasswordsAE
         Me.UnConfirmedReservations.Cursor = System.Windows.Forms.Cursors.Default
         Me.UnConfirmedReservations.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.UnConfirmedReservations.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.UnConfirmedReservations.Location = New System.Drawing.Point(368, 72)
+        Me.UnConfirmedReservations.Location = New System.Drawing.Point(214, 62)
         Me.UnConfirmedReservations.Name = "UnConfirmedReservations"
         Me.UnConfirmedReservations.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.UnConfirmedReservations.Size = New System.Drawing.Size(73, 41)
@@ -459,7 +459,7 @@ Partial Class frmUserPasswordsAE
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.ClientSize = New System.Drawing.Size(521, 276)
+        Me.ClientSize = New System.Drawing.Size(521, 322)
         Me.ControlBox = False
         Me.Controls.Add(Me.txtUserName)
         Me.Controls.Add(Me.txtFirstName)

@@ -419,6 +419,51 @@ Public Class AreaGTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' mbrown, saved with Room, Room Categories and Guest under Update (35) and Configuration under
+    ''' Maintenance (2), logs in; the main window gets the work, then is closed.
+    ''' </summary>
+    Private Sub LogInAsMBrown(ByVal d As OBDialogs, ByVal work As Action(Of frmMain))
+        Cnn.Execute("insert into user_login (user_id, user_name, user_password, FirstName, LastName, UpdateSecurityBit, MaintainSecurityBit) values (3, 'mbrown', 'secret', 'Mary', 'Brown', 35, 2)")
+        d.On(Of FrmWhatsAppRegPrompt)(Sub(w) Click(w.cmdLater))
+        d.On(Of frmMain)(Sub(m)
+                             work(m)
+                             m.Dispose()
+                         End Sub)
+        Forms.frmAddGuest.Text1.Text = "mbrown"
+        Forms.frmAddGuest.Text2.Text = "secret"
+        OBDialogs.CallPrivate(Forms.frmAddGuest, "Command1_Click", Nothing, EventArgs.Empty)
+        d.AssertNone()
+    End Sub
+
+    ''' <summary>An item of the main window's menu bar, by the captions a user reads.</summary>
+    Private Shared Function Item(ByVal m As frmMain, ByVal menu As String, ByVal caption As String) As ToolStripItem
+        Dim top = m.MainMenu1.Items.Cast(Of ToolStripItem).First(Function(x) x.Text = menu)
+        Return CType(top, ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem).First(Function(x) x.Text = caption)
+    End Function
+
+    <Fact>
+    Public Sub Permissions_AnItemSavedWithoutItsBitCantBeOpenedAfterLogin()
+        TestDb.Reset()
+        Using d As New OBDialogs()
+            LogInAsMBrown(d, Sub(m)
+                                 Assert.False(Item(m, "Maintenance", "Maintain Passwords").Enabled)
+                                 Item(m, "Update", "Account Allocations").PerformClick()
+                             End Sub)
+            Assert.DoesNotContain("frmAccAlloc", d.Windows)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Permissions_AnItemSavedWithItsBitOpensAfterLogin()
+        TestDb.Reset()
+        Using d As New OBDialogs()
+            d.On(Of frmRoom)(Sub(r) Click(r.BtnClose))
+            LogInAsMBrown(d, Sub(m) Item(m, "Update", "Room").PerformClick())
+            Assert.Contains("frmRoom", d.Windows)
+        End Using
+    End Sub
+
     ' ---- G8/G9/G10 company ------------------------------------------------------------------
 
     <Fact>

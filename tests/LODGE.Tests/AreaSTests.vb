@@ -311,6 +311,7 @@ Public Class AreaSTests
         Rooms()
         Reservation("101", Today, Today.AddDays(2), "Not Confirmed")
         Dim f = NewMain()
+        f.gUnBit = 127 ' the unconfirmed-reservation rights the login gives the seed user
         Using d As New OBDialogs()
             f.Show()
             Settle(f)
