@@ -42,6 +42,14 @@ if [ ! -f "$RUN/C:\\4LodgeServer\\DB.Ini" ]; then
   PASS="$(cd "$RUN" && csharp -r:LODGE.exe -e "print(LODGE.Encryption64.encryptString(\"${LODGE_DB_PASS:-Lodge2026}\"))")"
   printf 'Server=(local)\r\nUserName=%s\r\nPassword=%s\r\n' "${LODGE_DB_USER:-sa}" "$PASS" > "$RUN/C:\\4LodgeServer\\DB.Ini"
 fi
+# The ODBC data source "4pos" that the Account tender and Link Debtor open (modRecordSet.openConnection_Pricing): the
+# Pricing database stands for it. No program writes it, so it is seeded in Mono's registry as start-backup.sh seeds ELVERIO.
+DSN="$HOME/.mono/registry/CurrentUser/software/odbc/odbc.ini/4pos"
+if [ ! -f "$DSN/values.xml" ]; then
+  mkdir -p "$DSN"
+  printf '<values>\n<value name="Server" type="string">(local)</value>\n<value name="Database" type="string">Pricing</value>\n<value name="UserName" type="string">%s</value>\n<value name="Password" type="string">%s</value>\n</values>\n' \
+    "${LODGE_DB_USER:-sa}" "${LODGE_DB_PASS:-Lodge2026}" > "$DSN/values.xml"
+fi
 # The mail sink stands for the SMTP server the program sends through (App.config SmtpHost/SmtpPort).
 if ! (exec 3<>/dev/tcp/127.0.0.1/2525) 2>/dev/null; then
   (python3 stubs/mailsink/mailsink.py "$ROOT/run/mail" 2525 >/dev/null 2>&1 &)

@@ -81,8 +81,11 @@ Friend Class frmCheckoutDetails
             GvSearchResult.Columns.Add("lenght_of_stay", "Check Out Date")
 
             While rs.EOF = False
-                GvSearchResult.Rows.Add(New String() {rs.Fields("room_no").Value, rs.Fields("first_name").Value, rs.Fields("last_name").Value, rs.Fields("room_trans_date").Value, rs.Fields("lenght_of_stay").Value})
-                SetStatusColur(GvSearchResult.Rows(I))
+                ' The stay number is attached before the row is added: adding the first row enters its cell.
+                Dim row As New DataGridViewRow
+                row.CreateCells(GvSearchResult, New String() {rs.Fields("room_no").Value, rs.Fields("first_name").Value, rs.Fields("last_name").Value, rs.Fields("room_trans_date").Value, rs.Fields("lenght_of_stay").Value})
+                SetStatusColur(row)
+                GvSearchResult.Rows.Add(row)
                 I = I + 1
                 rs.MoveNext()
             End While

@@ -690,7 +690,7 @@ l0:
     ''' follows the .NET type: Short maps to adSmallInt, Integer to adInteger, Decimal to adCurrency
     ''' and Double to adDouble. Anything else, dates included, is sent as text.
     ''' </summary>
-    Private Function CreateSqlCommand(ByVal sql As String, ByVal ParamArray values() As Object) As ADODB.Command
+    Friend Function CreateSqlCommand(ByVal sql As String, ByVal ParamArray values() As Object) As ADODB.Command
         Dim cmd As New ADODB.Command
         cmd.ActiveConnection = Cnn
         cmd.CommandType = ADODB.CommandTypeEnum.adCmdText

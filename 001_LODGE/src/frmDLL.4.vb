@@ -38,7 +38,7 @@ Partial Friend Class frmDLL
                 Exit Sub
             Case Is = 1
                 strBuffer = ""
-                reg = RegOpenKeyEx(HKEY_LOCAL_MACHINE, "Software\elveRio\server", 0, KEY_QUERY_VALUE, typ)
+                reg = RegOpenKeyEx(HKEY_LOCAL_MACHINE, "Software\4Lodge\server", 0, KEY_QUERY_VALUE, typ)
                 reg = QueryValueEx(typ, "A4type", strBuffer)
                 Call RegCloseKey(typ)
 
@@ -72,7 +72,7 @@ Partial Friend Class frmDLL
                 Exit Sub
             Case Is = 3
                 strBuffer = ""
-                reg = RegOpenKeyEx(HKEY_LOCAL_MACHINE, "Software\elveRio\server", 0, KEY_QUERY_VALUE, typ)
+                reg = RegOpenKeyEx(HKEY_LOCAL_MACHINE, "Software\4Lodge\server", 0, KEY_QUERY_VALUE, typ)
                 reg = QueryValueEx(typ, "A4type", strBuffer)
                 Call RegCloseKey(typ)
 

@@ -80,7 +80,7 @@ Partial Friend Class frmDLL
             Case 1
                 A4 = ""
 
-                StringA4Type = RegOpenKeyEx(&H80000002, "Software\elveRio\server", 0, 1, hKey)
+                StringA4Type = RegOpenKeyEx(&H80000002, "Software\4Lodge\server", 0, 1, hKey)
                 StringA4Type = QueryValueEx(hKey, "A4type", A4)
                 RegCloseKey(hKey)
                 If A4 = "" Then
@@ -109,7 +109,7 @@ Partial Friend Class frmDLL
                 Exit Sub
             Case 3
                 A4 = ""
-                StringA4Type = RegOpenKeyEx(&H80000002, "Software\elveRio\server", 0, 1, hKey)
+                StringA4Type = RegOpenKeyEx(&H80000002, "Software\4Lodge\server", 0, 1, hKey)
                 StringA4Type = QueryValueEx(hKey, "A4type", A4)
                 RegCloseKey(hKey)
                 If A4 = "" Then

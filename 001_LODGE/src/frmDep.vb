@@ -53,6 +53,8 @@ Friend Class frmDep
 			Else
 				Cnn.Execute("update deposit set deposit = '" & SqlText(data(1).Text) & "', date_reserved = '" & SqlText(frmConfirmation.Label2.Text) & "' where room_res_no = " & CStr(CShort(rRes)) & " and guest_id = " & CStr(CShort(GuestID)) & " and room_no = '" & SqlText(rNo) & "'")
 			End If
+			' The split tendered in depA goes with the deposit, as the other deposit tenders write it.
+			frmConfirmation.CreateSqlCommand("update deposit set cash = ?, card = ?, cheque = ?, cdebit = ? where room_res_no = ? and guest_id = ? and room_no = ?", g_SplitCash, g_SplitCredit, g_SplitCheque, g_SplitDebit, CShort(rRes), CShort(GuestID), rNo).Execute()
 			
 			' change the reservation status from UnConfirmed to Confirmed
 			If MsgBox("Are you sure, you want to confirm Room Reservation No " & CStr(CShort(rRes)) & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then

@@ -82,18 +82,23 @@ Friend Module OBData
         Return rs.Fields(0).Value
     End Function
 
-    ''' <summary>A receipt printer named POS (a folder of the print folder), chosen in the program's settings.</summary>
+    ''' <summary>
+    ''' A receipt printer named POS (a folder of the print folder), chosen in Maintenance > Configuration with
+    ''' Checkout Receipt and Deposits ticked.
+    ''' </summary>
     Public Function SlipPrinter() As String
         Dim dir = Path.Combine(TestDb.Machine, "printer")
         Environment.SetEnvironmentVariable("LODGE_PRINT_DIR", dir)
         If Directory.Exists(dir) Then Directory.Delete(dir, True)
         Directory.CreateDirectory(Path.Combine(dir, "POS"))
-        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
-        key.SetValue("printerPOS", "POS")
-        key.SetValue("A4type", "15")
-        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\elveRio\server").SetValue("A4type", "15")
-        LODGE.My.MyProject.Forms.frmDLL.Close()
-        LODGE.My.MyProject.Forms.frmDLL = Nothing
+        ' The settings key, as the login form creates it.
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server").Close()
+        OBDialogs.FromMenu("setupdb", OBDialogs.Window(Of LODGE.SetupDB)(Sub(f)
+                                                                            f.cmbReceiptPrinter.SelectedItem = "POS"
+                                                                            f.chkPrinter(0).Checked = True
+                                                                            f.chkPrinter(3).Checked = True
+                                                                            f.BtnUpdate.PerformClick()
+                                                                        End Sub))
         Return Path.Combine(dir, "POS")
     End Function
 
@@ -102,7 +107,6 @@ Friend Module OBData
         Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
         key.DeleteValue("printerPOS", False)
         key.DeleteValue("A4type", False)
-        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\elveRio\server").DeleteValue("A4type", False)
         LODGE.My.MyProject.Forms.frmDLL = Nothing
     End Sub
 
@@ -310,17 +314,27 @@ Public Class AreaOTests
         Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from payment")))
     End Sub
 
-    ' O5: the check-out slip on the receipt printer prints the tax held in the balance, not the tax
-    ' of the tax (950.00 at 15 % holds 123.91).
+    ' O5: "Checkout" on the stay's cell with a receipt printer chosen prints the slip to it, not the
+    ' A4 invoice; the slip's tax is the tax held in the balance, not the tax of the tax (950.00 at
+    ' 15 % holds 123.91).
     <Fact>
     Public Sub Slip_TaxOfBalance()
         Start()
         SeedStay()
         Dim dir = SlipPrinter()
-        Dim f = CheckoutForm()
-        LODGE.My.MyProject.Forms.frmDLL.GenerateBILL(1, False)
+        Cell("1")
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c) c.cmdSummUpdate.PerformClick()),
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "95000")),
+            OBDialogs.Answer("Yes", "continue"))
+            LODGE.My.MyProject.Forms.frmMain.mnuoutC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
         Dim slip = File.ReadAllText(Directory.GetFiles(dir).Single())
-        Assert.Contains("PRO-FORMA INVOICE", slip)
+        Assert.Contains("TAX INVOICE", slip)
         Assert.Contains(FormatCurrency(123.91, 2), slip)
         NoPrinter()
     End Sub
@@ -345,9 +359,10 @@ Public Class AreaOTests
     End Sub
 
     ' O7: "Deposit" on a reservation of the confirmation form's Room tab takes the deposit tendered
-    ' (the amount box, entered and left, keeps the amount) and confirms the reservation.
+    ' (the amount box, entered and left, keeps the amount) with its cash/card split and confirms the
+    ' reservation; Day End > Cashup then runs.
     <Fact>
-    Public Sub DepositUpdate_ConfirmsReservation()
+    Public Sub DepositUpdate_KeepsSplit_ConfirmsReservation()
         Start()
         SeedStay()
         Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (5, 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
@@ -361,7 +376,7 @@ Public Class AreaOTests
                                                            c.Enabled = True
                                                            c.Close()
                                                        End Sub),
-            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "12500")),
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "10000", "2500")),
             OBDialogs.Answer("Yes", "Deposit"),
             OBDialogs.Window(Of LODGE.frmDep)(Sub(p)
                                                   p.ActiveControl = p.data(1)
@@ -373,7 +388,11 @@ Public Class AreaOTests
             OBDialogs.Answer("OK", "confirmed"))
         Assert.Equal("125.00", amount)
         Assert.Equal(125D, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = 5")))
+        Assert.Equal(100D, CDec(TestDb.Scalar("select cash from deposit where room_res_no = 5")))
+        Assert.Equal(25D, CDec(TestDb.Scalar("select card from deposit where room_res_no = 5")))
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
+        LODGE.My.MyProject.Forms.frmCashup = Nothing
+        OBDialogs.FromMenu("frmcashup", OBDialogs.Window(Of LODGE.frmCashup)(Sub(c) c.Close()))
     End Sub
 
     ' O8: "Transfer" on the stay's cell, the stay found by its number and the vacant room double-
@@ -448,7 +467,8 @@ Public Class AreaOTests
         Assert.Equal(2, CInt(TestDb.Scalar("select count(*) from payout where Payout_DeclarationID = " & declaration)))
     End Sub
 
-    ' O10: an overdue stay is listed and checked out from the list, which then empties.
+    ' O10: Day End > Cashup lists the overdue stay; "Checkout" on the row as loaded checks it out,
+    ' the list empties and the cash-up goes on.
     <Fact>
     Public Sub OverdueList_ChecksOutSelectedStay()
         Start()
@@ -456,21 +476,17 @@ Public Class AreaOTests
         NoPrinter()
         Exec("update room_transaction set lenght_of_stay = " & D(Today.AddDays(-1)) & " where room_trans_no = 1")
         LODGE.My.MyProject.Forms.frmCheckoutDetails = Nothing
-        Dim l = LODGE.My.MyProject.Forms.frmCheckoutDetails
-        l.Show()
-        Assert.Equal(1, l.GvSearchResult.Rows.Count)
-        l.GvSearchResult.CurrentCell = l.GvSearchResult.Rows(0).Cells(1)
-        Using d As New OBDialogs(
+        LODGE.My.MyProject.Forms.frmCashup = Nothing
+        OBDialogs.FromMenu("frmcashup",
+            OBDialogs.Answer("OK", "Checkouts"),
+            OBDialogs.Window(Of LODGE.frmCheckoutDetails)(Sub(l) l.cmdCheckout.PerformClick()),
             OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c) c.cmdSummUpdate.PerformClick()),
             OBDialogs.Answer("OK", "Checkout"),
             OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "95000")),
             OBDialogs.Answer("Yes", "continue"),
-            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()))
-            l.cmdCheckout.PerformClick()
-            d.WaitAll()
-        End Using
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()),
+            OBDialogs.Window(Of LODGE.frmCashup)(Sub(c) c.Close()))
         Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
-        Assert.True(l.IsDisposed)
     End Sub
 
     ' O11: the "expected in/out guests" menu action: expected departures between two dates are
