@@ -535,6 +535,51 @@ L1:
     End Function
 
     ''' <summary>
+    ''' Shows the rows of dt in grd, one column per column of dt (a check box for a Boolean), and
+    ''' keeps dt for GridToTable. The grid holds the rows itself: bound to the table, Mono's
+    ''' DataGridView commits a blank row when its new-row line is entered and puts what is typed
+    ''' there in yet another row.
+    ''' </summary>
+    Public Sub TableToGrid(ByVal grd As DataGridView, ByVal dt As DataTable)
+        Dim dc As DataColumn
+        Dim dr As DataRow
+        grd.Columns.Clear()
+        For Each dc In dt.Columns
+            grd.Columns.Add(IIf(dc.DataType Is GetType(Boolean), New DataGridViewCheckBoxColumn, New DataGridViewTextBoxColumn))
+            grd.Columns(dc.Ordinal).Name = dc.ColumnName
+            grd.Columns(dc.Ordinal).HeaderText = dc.ColumnName
+            grd.Columns(dc.Ordinal).ValueType = dc.DataType
+        Next
+        For Each dr In dt.Rows
+            grd.Rows(grd.Rows.Add(dr.ItemArray)).Tag = dr
+        Next
+        grd.Tag = dt
+    End Sub
+
+    ''' <summary>
+    ''' The table TableToGrid showed in grd, with the user's edits: a changed cell changes its row
+    ''' (each grid row keeps its table row, so sorting the grid moves nothing), a row typed on the
+    ''' new-row line is added (a cell left empty keeps the column's default).
+    ''' </summary>
+    Public Function GridToTable(ByVal grd As DataGridView) As DataTable
+        Dim dt As DataTable = grd.Tag
+        Dim row As DataGridViewRow
+        Dim dr As DataRow
+        Dim i As Integer
+        grd.EndEdit()
+        For Each row In grd.Rows
+            If Not row.IsNewRow Then
+                If row.Tag Is Nothing Then row.Tag = dt.Rows.Add()
+                dr = row.Tag
+                For i = 0 To dt.Columns.Count - 1
+                    If Not IsNothing(row.Cells(i).Value) AndAlso Not row.Cells(i).Value.Equals(dr(i)) Then dr(i) = row.Cells(i).Value
+                Next i
+            End If
+        Next
+        Return dt
+    End Function
+
+    ''' <summary>
     ''' Restore Database
     ''' </summary>
     ''' <param name="RestoreDBName">Restore DB Name</param>

@@ -24,7 +24,7 @@ Friend Class frmFloatLister
             dt.Rows.Add(rsFloat.Fields("Float_Unit").Value, rsFloat.Fields("Float_Pack").Value, rsFloat.Fields("Float_Name").Value, CBool(rsFloat.Fields("Float_Type").Value), CBool(rsFloat.Fields("Float_Disabled").Value))
             rsFloat.MoveNext()
         Loop
-        grdFloat.DataSource = dt
+        TableToGrid(grdFloat, dt)
         grdFloat.Columns("Float_Unit").HeaderText = "Value (cents)"
         grdFloat.Columns("Float_Pack").HeaderText = "Pack"
         grdFloat.Columns("Float_Name").HeaderText = "Name"
@@ -36,11 +36,10 @@ Friend Class frmFloatLister
     ''' Writes the list back: the table is emptied and every row with a value is inserted again.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Dim dt As DataTable = grdFloat.DataSource
+        Dim dt As DataTable = GridToTable(grdFloat)
         Dim dr As DataRow
         Dim cmd As ADODB.Command
         Try
-            grdFloat.EndEdit()
             Cnn.Execute("DELETE FROM [float]")
             For Each dr In dt.Rows
                 If dr.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(dr("Float_Unit")) Then

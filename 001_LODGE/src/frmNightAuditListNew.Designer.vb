@@ -57,7 +57,7 @@
         Me.DataList1.Name = "DataList1"
         Me.DataList1.ReadOnly = True
         Me.DataList1.RowHeadersWidth = 14
-        Me.DataList1.RowTemplate.Height = 14
+        Me.DataList1.RowTemplate.Height = 18
         Me.DataList1.ShowCellToolTips = False
         Me.DataList1.Size = New System.Drawing.Size(240, 345)
         Me.DataList1.TabIndex = 3

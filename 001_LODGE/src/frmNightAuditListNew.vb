@@ -58,12 +58,13 @@ Friend Class frmNightAuditListNew
     Public Sub loadItem()
         Dim dummy As Button = New Button()
 
-        ' The grid is filled before the modal dialog opens, so it appears already loaded.
-        doSearch()
         Me.ShowDialog(frmMain)
     End Sub
 
     Private Sub frmDayEndList_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        ' The grid is filled as the dialog opens, so it appears already loaded; filled before, its
+        ' columns are made again when the form is shown under Mono, and the hidden ID shows.
+        doSearch()
     End Sub
 
     Private Sub frmDayEndList_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

@@ -28,7 +28,7 @@ Friend Class frmPOSlist
             rsPOS.MoveNext()
         Loop
         dt.AcceptChanges()
-        grdTerminals.DataSource = dt
+        TableToGrid(grdTerminals, dt)
         grdTerminals.Columns("POS_CID").Visible = False
         grdTerminals.Columns("POS_Name").HeaderText = "Terminal"
         grdTerminals.Columns("POS_IPAddress").HeaderText = "Computer name / IP"
@@ -40,13 +40,10 @@ Friend Class frmPOSlist
     ''' Updates the changed terminals by POS_CID and inserts the new ones.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Dim dt As DataTable = grdTerminals.DataSource
+        Dim dt As DataTable = GridToTable(grdTerminals)
         Dim dr As DataRow
         Dim cmd As ADODB.Command
         Try
-            grdTerminals.EndEdit()
-            ' The row being edited is kept as a proposed version until its edit ends; only then is it Modified.
-            Me.BindingContext(dt).EndCurrentEdit()
             For Each dr In dt.Rows
                 If dr.RowState = DataRowState.Added Or dr.RowState = DataRowState.Modified Then
                     cmd = New ADODB.Command

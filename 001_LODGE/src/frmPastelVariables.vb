@@ -36,7 +36,7 @@ Friend Class frmPastelVariables
             dt.Rows.Add(values)
             rsPastel.MoveNext()
         Loop
-        grdPastel.DataSource = dt
+        TableToGrid(grdPastel, dt)
         Me.ShowDialog()
     End Sub
 
@@ -45,13 +45,12 @@ Friend Class frmPastelVariables
     ''' stored as NULL (CostCode as 0).
     ''' </summary>
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Dim dt As DataTable = grdPastel.DataSource
+        Dim dt As DataTable = GridToTable(grdPastel)
         Dim dr As DataRow
         Dim cmd As ADODB.Command
         Dim i As Integer
         Dim sMarks As String = ""
         Try
-            grdPastel.EndEdit()
             For i = 0 To dt.Columns.Count - 1
                 sMarks = sMarks & IIf(i = 0, "?", ", ?")
             Next i

@@ -113,7 +113,7 @@ Partial Friend Class frmViewArchive
 		Me.SSTab1.Location = New System.Drawing.Point(12, 8)
 		Me.SSTab1.Name = "SSTab1"
 		Me.SSTab1.SelectedIndex = 1
-		Me.SSTab1.Size = New System.Drawing.Size(629, 313)
+		Me.SSTab1.Size = New System.Drawing.Size(633, 345)
 		Me.SSTab1.TabIndex = 0
 		'
 		'_SSTab1_TabPage0
@@ -418,7 +418,7 @@ Partial Friend Class frmViewArchive
 		'
 		Me.AutoScaleBaseSize = New System.Drawing.Size(6, 15)
 		Me.BackColor = System.Drawing.SystemColors.Control
-		Me.ClientSize = New System.Drawing.Size(651, 330)
+		Me.ClientSize = New System.Drawing.Size(651, 361)
 		Me.ControlBox = False
 		Me.Controls.Add(Me.txtChilds)
 		Me.Controls.Add(Me.txtAdults)

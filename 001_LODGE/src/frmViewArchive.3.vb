@@ -203,7 +203,7 @@ Partial Friend Class frmViewArchive
                 MsgBox("Checkout Date in transaction Updated!", MsgBoxStyle.Information)
                 ronald = "pangit"
                 Application.DoEvents()
-                GenerateRePrint(CShort(Val(l.SelectedItem.Text)))
+                RegistrationCard(CShort(Val(l.SelectedItem.Text)), False)
                 Application.DoEvents()
             End If
         End If

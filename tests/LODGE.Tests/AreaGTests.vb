@@ -40,6 +40,18 @@ Friend Module GData
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyPressEventArgs(key)})
     End Sub
 
+    ''' <summary>A row typed on a grid's new-row line: each value into the next shown cell, as the user types and tabs.</summary>
+    Public Sub TypeRow(ByVal grd As DataGridView, ByVal ParamArray values() As String)
+        Dim row = grd.NewRowIndex
+        Dim cols = grd.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToArray()
+        For i = 0 To values.Length - 1
+            grd.CurrentCell = grd.Rows(row).Cells(cols(i).Index)
+            grd.BeginEdit(True)
+            grd.EditingControl.Text = values(i)
+            grd.EndEdit()
+        Next
+    End Sub
+
     ''' <summary>The builder dialog of one price cell: picks the account, gives its price, exits.</summary>
     Public Sub BuildPrice(ByVal d As OBDialogs, ByVal account As String, ByVal price As String)
         d.On(Of frmRoomRateAccAlloc)(Sub(f)
@@ -532,6 +544,8 @@ Public Class AreaGTests
                                     Assert.Equal("Server", f.grdTerminals.Rows(0).Cells("POS_Name").Value)
                                     f.grdTerminals.Rows(0).Cells("POS_IPAddress").Value = "till1"
                                     f.grdTerminals.Rows(0).Cells("POS_Float").Value = 250D
+                                    TypeRow(f.grdTerminals, "Till2", "10.0.0.2", "150")
+                                    TypeRow(f.grdTerminals, "Till3", "till3pc")
                                     Click(f.cmdSave)
                                     ' Register opens the terminal's own form (the licence side is area L's).
                                     d.On(Of frmPOS)(Sub(p)
@@ -547,14 +561,18 @@ Public Class AreaGTests
         End Using
         Assert.Equal("till1", TestDb.Scalar("select POS_IPAddress from Terminals where POS_CID = 1"))
         Assert.Equal(250D, CDec(TestDb.Scalar("select POS_Float from Terminals where POS_CID = 1")))
+        Assert.Equal(3, Count("select count(*) from Terminals"))
+        Assert.Equal(150D, CDec(TestDb.Scalar("select POS_Float from Terminals where POS_Name = 'Till2' and POS_IPAddress = '10.0.0.2'")))
+        Assert.Equal("till3pc", TestDb.Scalar("select POS_IPAddress from Terminals where POS_Name = 'Till3'"))
     End Sub
 
     <Fact>
-    Public Sub PastelDetails_ARowIsSavedWithAnEmptyCostCodeAsZero()
+    Public Sub PastelDetails_TwoTypedRowsAreSavedWithAnEmptyCostCodeAsZero()
         TestDb.Reset()
         Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmPastelVariables)(Sub(f)
-                                            CType(f.grdPastel.DataSource, DataTable).Rows.Add("1", "2026/12/01", "G", "1000/000", "LODGE", "Room sales", "100.00")
+                                            TypeRow(f.grdPastel, "1", "2026/12/01", "G", "1000/000", "LODGE", "Room sales", "100.00")
+                                            TypeRow(f.grdPastel, "1", "2026/12/02", "G", "2000/000", "BAR", "Bar sales", "40.50")
                                             Click(f.cmdSave)
                                             Click(f.cmdClose)
                                         End Sub)
@@ -564,15 +582,19 @@ Public Class AreaGTests
         Assert.Equal("1000/000", TestDb.Scalar("select AccountNumber from PastelDescription where Reference = 'LODGE'"))
         Assert.Equal(100D, CDec(TestDb.Scalar("select Amount from PastelDescription where Reference = 'LODGE'")))
         Assert.Equal(0, Count("select CostCode from PastelDescription where Reference = 'LODGE'"))
+        Assert.Equal(40.5D, CDec(TestDb.Scalar("select Amount from PastelDescription where Reference = 'BAR'")))
+        Assert.Equal(2, Count("select count(*) from PastelDescription"))
     End Sub
 
     <Fact>
-    Public Sub Denominations_ANoteLeftOutOfTheCashupIsSaved()
+    Public Sub Denominations_TwoTypedCoinsAndANoteLeftOutOfTheCashupAreSaved()
         TestDb.Reset()
         Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmFloatLister)(Sub(f)
                                         Assert.Equal("R200", f.grdFloat.Rows(0).Cells("Float_Name").Value)
                                         f.grdFloat.Rows(0).Cells("Float_Disabled").Value = True
+                                        TypeRow(f.grdFloat, "5", "50", "5c")
+                                        TypeRow(f.grdFloat, "1", "20", "1c")
                                         Click(f.cmdSave)
                                         Click(f.cmdClose)
                                     End Sub)
@@ -581,6 +603,9 @@ Public Class AreaGTests
         End Using
         Assert.True(CBool(TestDb.Scalar("select Float_Disabled from [float] where Float_Unit = 20000")))
         Assert.False(CBool(TestDb.Scalar("select Float_Disabled from [float] where Float_Unit = 10000")))
+        Assert.Equal("5c", TestDb.Scalar("select Float_Name from [float] where Float_Unit = 5 and Float_Pack = 50"))
+        Assert.Equal("1c", TestDb.Scalar("select Float_Name from [float] where Float_Unit = 1 and Float_Pack = 20"))
+        Assert.Equal(13, Count("select count(*) from [float]"))
     End Sub
 
     ' ---- G14 employees ----------------------------------------------------------------------
@@ -733,25 +758,32 @@ Public Class AreaGTests
     End Sub
 
     <Fact>
-    Public Sub CheckoutDate_ExtendingAStayPricesTheAddedNight()
+    Public Sub CheckoutDate_ExtendingAStayPricesTheAddedNight_AndShowsTheStaysCard()
         Seed()
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri.AddDays(-3), fri)
+        ' The stay's number is not its reservation's.
+        Dim transNo = resNo + 10
         Cnn.Execute("update room_reservation set status = 'CHECKED-IN' where room_res_no = " & resNo)
-        Cnn.Execute("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, room_adults, room_childs, room_res_no) values (" & resNo & ", '" & fri.AddDays(-3) & "', 1, '101', '" & fri & "', 2, 0, " & resNo & ")")
-        Cnn.Execute("insert into archive (room_trans_no, guest_id, room_no, checkout_date) values (" & resNo & ", 1, '101', '" & fri & "')")
+        Cnn.Execute("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, room_adults, room_childs, room_res_no) values (" & transNo & ", '" & fri.AddDays(-3) & "', 1, '101', '" & fri & "', 2, 0, " & resNo & ")")
+        Cnn.Execute("insert into archive (room_trans_no, guest_id, room_no, checkout_date) values (" & transNo & ", 1, '101', '" & fri & "')")
         Using d As New OBDialogs(DialogResult.OK)
-            Dim f As New frmViewArchive
-            f.Show()
-            ClickRow(f.l, CStr(resNo))
-            f.DTPicker1.Value = fri.AddDays(1)
-            Click(f.Command1)
+            d.On(Of frmViewArchive)(Sub(f)
+                                        ' The buttons lie on the tab page, in view.
+                                        Assert.True(f._SSTab1_TabPage1.ClientRectangle.Contains(f.Command1.Bounds))
+                                        Assert.True(f._SSTab1_TabPage1.ClientRectangle.Contains(f.Command4.Bounds))
+                                        ClickRow(f.l, CStr(transNo))
+                                        f.DTPicker1.Value = fri.AddDays(1)
+                                        Click(f.Command1)
+                                        Click(f.Command4)
+                                    End Sub)
+            Forms.frmMain.doMenuForms("frmviewarchive")
             Assert.True(d.SaidAny("Checkout Date in transaction Updated!"))
-            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & resNo)))
-            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select checkout_date from archive where room_trans_no = " & resNo)))
+            Assert.Equal(CStr(transNo), CType(d.Reports.Single(), cryRegistration).lblResNo.Text)
+            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & transNo)))
+            Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select checkout_date from archive where room_trans_no = " & transNo)))
             ' The added night is the Friday: the weekday price of two adults.
-            Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & resNo & " and room_night_audit_date = '" & fri & "'")))
-            f.Dispose()
+            Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
         End Using
     End Sub
 End Class

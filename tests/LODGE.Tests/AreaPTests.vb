@@ -193,7 +193,14 @@ Public Class AreaPTests
         Cnn.Execute("INSERT INTO room_transaction_night_audit (room_trans_no, room_no, room_night_audit_date, room_night_audit_total, room_night_audit_done, NightAuditID) VALUES (1, '101', '2026/11/02', 450, 1, 2), (2, '102', '2026/11/02', 300, 1, 2), (3, '101', '2026/11/03', 99, 1, 3)")
         Dim list = Forms().frmNightAuditListNew
         Dim days As New List(Of String)
+        Dim idShown, dayInked As Boolean
         WhenShown(Of frmNightAuditListNew)(Sub(f)
+                            ' What the user sees: the ID column hidden, the day's text drawn in its cell.
+                            idShown = list.DataList1.Columns(0).Visible
+                            Dim shot As New Drawing.Bitmap(list.DataList1.Width, list.DataList1.Height)
+                            list.DataList1.DrawToBitmap(shot, New Drawing.Rectangle(Drawing.Point.Empty, shot.Size))
+                            Dim cell = list.DataList1.GetCellDisplayRectangle(1, 1, False)
+                            dayInked = Enumerable.Range(cell.Left, cell.Width).Any(Function(x) Enumerable.Range(cell.Top, cell.Height).Any(Function(y) shot.GetPixel(x, y).GetBrightness() < 0.5))
                             For Each row As DataGridViewRow In list.DataList1.Rows
                                 days.Add(CStr(row.Cells(1).Value))
                             Next
@@ -209,6 +216,8 @@ Public Class AreaPTests
         Assert.Equal(3, days.Count)
         Assert.Equal("Tue 03 Nov 2026", days(0))
         Assert.Equal("Mon 02 Nov 2026", days(1))
+        Assert.False(idShown)
+        Assert.True(dayInked)
         Assert.Contains("Night Audit Report for 2026/11/02", Viewed)
         Assert.Contains("750.00", Viewed)
         Assert.Empty(Messages)
