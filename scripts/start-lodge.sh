@@ -33,9 +33,12 @@ done
 cp stubs/launchers/unrar.exe "$RUN/C:\4Lodge\unrar.exe"
 cp stubs/launchers/unrar.exe "$RUN/c:/4Lodge/unrar.exe"
 for f in stubs/launchers/*; do [ -f "$f" ] && cp "$f" "$RUN/$(basename "$f")" && chmod +x "$RUN/$(basename "$f")"; done
-# The banquet letter's body, read as StartupPath & "\4LODGE_BANQUET.txt": one file of that literal name beside the
-# program's folder.
-cp 001_LODGE/src/4LODGE_BANQUET.txt "$RUN\\4LODGE_BANQUET.txt"
+# The letter bodies (banquet letter, reservation letter, registration card), read as StartupPath & "\4LODGE_BANQUET.txt"
+# and so on: one file of that literal name beside the program's folder.
+for f in 4LODGE_BANQUET.txt 4LODGE.txt 4LODGE_SIGN-IN.txt; do cp "001_LODGE/src/$f" "$RUN\\$f"; done
+# The e-mail templates in the folder the program copies them from (C:\Temp4LODGE\EmailTemplate\): a folder of that literal name.
+mkdir -p "$RUN/C:\\Temp4LODGE\\EmailTemplate\\"
+cp 001_LODGE/src/EmailTemplate/*.html "$RUN/C:\\Temp4LODGE\\EmailTemplate\\/"
 # The installer's DB.Ini: the server and the login of the SQL Server stand-in, the password encrypted with the
 # program's own Encryption64 (read back by frmAddGuest, which then writes the DSN itself).
 if [ ! -f "$RUN/C:\\4LodgeServer\\DB.Ini" ]; then

@@ -13,7 +13,7 @@ Partial Friend Class frmMain
     Private Sub GenerateReportRePrint(ByRef resNo As Object)
         Dim FSO As New Scripting.FileSystemObject
         Dim idleTime As Object
-        Dim cr As Object
+        Dim cr As Object = New cryRegistration
         Dim ws As Object
         Dim file As Object
         Dim tmp As Object
@@ -111,7 +111,7 @@ Partial Friend Class frmMain
             tmp = Replace(tmp, "#3", FormatCurrency(idleTime, 2))
             ' The due date is today plus Company_DepositDays. For example, 7 gives the date one
             ' week from today.
-            tmp = Replace(tmp, "#4", Today + rs1.Fields("Company_DepositDays").Value)
+            tmp = Replace(tmp, "#4", Today.AddDays(rs1.Fields("Company_DepositDays").Value))
             ' The deposit due is the night audit total times the percent divided by 100. For
             ' example, a total of 2000 at 25 percent gives 500.00.
             tmp = Replace(tmp, "#5", FormatCurrency((idleTime * rs1.Fields("Company_DepositPercent").Value) / 100, 2))

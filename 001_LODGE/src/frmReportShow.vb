@@ -74,8 +74,9 @@ Friend Class frmReportShow
         Me.CrViewer1.RefreshReport()
 
         ' Silent mode: the caller sets IsEMail or IsWUP before showing the form. The report is
-        ' sent while hidden, focus goes back to frmMain, and the form disposes itself without
-        ' being seen.
+        ' sent while hidden, focus goes back to frmMain, and the form closes itself without
+        ' being seen (a form disposed while ShowDialog is still showing it stays the modal
+        ' loop's form, and later windows use it).
         If IsEMail = True Or IsWUP = True Then
             Me.Hide()
             If IsEMail = True Then
@@ -88,7 +89,7 @@ Friend Class frmReportShow
             IsWUP = False
             frmMain.Activate()
             frmMain.Focus()
-            Dispose()
+            Close()
         End If
     End Sub
 

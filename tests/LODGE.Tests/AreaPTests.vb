@@ -451,3 +451,139 @@ Public Class AreaPTests
         Assert.Empty(Messages)
     End Sub
 End Class
+
+''' <summary>
+''' Area P, the room letters (reservation letter, registration card), their e-mail and the room forms' Print
+''' Summary, against the rooms, rate and guest of RoomFixture (AreaRTests.vb), with the letter bodies and e-mail
+''' templates the program ships (001_LODGE/src) laid out where it reads them.
+''' </summary>
+<Collection("Program")>
+Public Class AreaPLetterTests
+    Inherits WindowTests
+
+    ''' <summary>Reservation 40 of guest 1 in room 102, today for two nights of 180 at the seeded rate.</summary>
+    Private Shared Sub Reservation()
+        Seed()
+        Cnn.Execute("insert into room_reservation (room_res_no, guest_id, inv_guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status, room_adults, room_childs) values (40, 1, 1, '102', '" & Today & "', '" & Today & "', '" & Today.AddDays(2) & "', 'Confirmed', 2, 0)")
+        Cnn.Execute("insert into room_reservation_rate (room_res_no, room_no, rateID, typeID, rateDesc, rateWDay1Adult) select 40, '102', rateID, typeID, rateDesc, rateWDay1Adult from room_rate")
+        Cnn.Execute("insert into room_reservation_night_audit (room_res_no, room_no, rateID, room_night_audit_date, room_night_audit_total) values (40, '102', " & RateID & ", '" & Today & "', 180), (40, '102', " & RateID & ", '" & Today.AddDays(1) & "', 180)")
+        Cnn.Execute("update company set Company_DepositPercent = 20, Company_DepositDays = 10")
+    End Sub
+
+    ''' <summary>
+    ''' The main window with reservation 40's chart cell selected (the chart redraw it starts as it is made is
+    ''' stopped: it would refill the cells).
+    ''' </summary>
+    Private Shared Function CellOf40() As frmMain
+        Dim main = LODGE.My.MyProject.Forms.frmMain
+        main.Timer1.Enabled = False
+        SelectCell("102", "40")
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Runs a chart-cell action of the main window on reservation 40's cell with the shipped letter body beside
+    ''' the program, answering message boxes by rules; the text the report viewer showed (left with its Exit button).
+    ''' </summary>
+    Private Shared Function FromCell(ByVal body As String, ByVal action As Action(Of frmMain), ByVal ParamArray rules() As String) As String
+        Dim shown As String = Nothing
+        Dim template = Application.StartupPath & "\" & body
+        IO.File.Copy(IO.Path.Combine(TestDb.Root, "001_LODGE", "src", body), template, True)
+        Try
+            Using d As New OBDialogs(rules)
+                d.On(Of frmReportShow)(Sub(v)
+                                           shown = v.CrViewer1.Controls(0).Text
+                                           v.cmdClose.PerformClick()
+                                       End Sub)
+                action(CellOf40())
+            End Using
+        Finally
+            IO.File.Delete(template)
+        End Try
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub CheckIn_ShowsTheRegistrationCardWithItsBody()
+        Reservation()
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+
+        Assert.Contains("Registration Card", shown)
+        Assert.Contains("JOHN SMITH", shown)
+        Assert.Contains("The charges for your stay as set out above come to " & FormatCurrency(360, 2), shown)
+    End Sub
+
+    <Fact>
+    Public Sub ReservationLetter_ShowsItsBody()
+        Reservation()
+        Dim shown = FromCell("4LODGE.txt", Sub(m) m.mnuReprint_Click(Nothing, EventArgs.Empty))
+
+        Assert.Contains("Quotation for your reservation", shown)
+        Assert.Contains("a deposit of 20.00% of the total amount of " & FormatCurrency(360, 2) & ", that is " & FormatCurrency(72, 2) & ", by " & Today.AddDays(10), shown)
+    End Sub
+
+    ''' <summary>The one mail the mail sink (on the port the program's SmtpPort setting names) received while send ran.</summary>
+    Private Shared Function Mailed(ByVal send As Action) As String
+        Dim mailDir = IO.Path.Combine(TestDb.Machine, "mail")
+        If IO.Directory.Exists(mailDir) Then IO.Directory.Delete(mailDir, True)
+        Using sink = Process.Start("python3", "'" & TestDb.Root & "/stubs/mailsink/mailsink.py' '" & mailDir & "' " & Configuration.ConfigurationManager.AppSettings("SmtpPort"))
+            Threading.Thread.Sleep(1000)
+            Try
+                send()
+            Finally
+                sink.Kill()
+            End Try
+        End Using
+        Return IO.File.ReadAllText(Assert.Single(IO.Directory.GetFiles(mailDir, "*.eml")))
+    End Function
+
+    <Fact>
+    Public Sub CheckInCardEmailed_LandsInTheMailSinkWithItsPdf_AndTheChartGoesOn()
+        Reservation()
+        ' The templates where the program copies them from, none yet where it sends them from.
+        Dim from = IO.Path.Combine(TestDb.Machine, "C:\Temp4LODGE\EmailTemplate\")
+        IO.Directory.CreateDirectory(from)
+        For Each html In IO.Directory.GetFiles(IO.Path.Combine(TestDb.Root, "001_LODGE", "src", "EmailTemplate"))
+            IO.File.Copy(html, IO.Path.Combine(from, IO.Path.GetFileName(html)), True)
+        Next
+        IO.File.Delete("C:\4LODGE\EmailTemplate\StatementEmailTemplate_LODGE.html")
+        Dim mail = Mailed(Sub()
+                              Using d As New OBDialogs("email the reservation quote=Yes")
+                                  UpToSummary(Of frmCheckin_NEW)(NextFriday(), NextFriday().AddDays(2), 2, 0, "101").cmdSummUpdate.PerformClick()
+                                  Assert.True(d.SaidAny("Email sent successfully to : john@example.com"))
+                              End Using
+                          End Sub)
+        Assert.Contains("Your Reservation details from My Lodge", mail)
+        Assert.Contains("Dear Guest", mail)
+        Assert.Matches("filename=.*Reservation_.*\.pdf", mail)
+
+        ' The viewer that sent it is no disposed window left among the open ones (the next modal window would use it),
+        ' and the next message box of the chart shows and takes its answer.
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) f.IsDisposed)
+        Using d As New OBDialogs("Are you sure you wish to confirm=Yes")
+            CellOf40().mnuConfirmationRes_Click(Nothing, EventArgs.Empty)
+            Assert.True(d.SaidAny("has been confirmed"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintSummary_PrintsTheSummaryText_OrSaysNoPrinterIsInstalled()
+        Seed()
+        Dim printDir = IO.Path.Combine(TestDb.Machine, "printer")
+        If IO.Directory.Exists(printDir) Then IO.Directory.Delete(printDir, True)
+        Try
+            Using d As New OBDialogs(DialogResult.OK)
+                Dim f = UpToSummary(Of frmCheckin_NEW)(NextFriday(), NextFriday().AddDays(2), 2, 0, "101")
+                f.cmdPSumm.PerformClick()
+                Assert.True(d.SaidAny("No printers are installed."))
+                IO.Directory.CreateDirectory(IO.Path.Combine(printDir, "Office"))
+                f.cmdPSumm.PerformClick()
+            End Using
+            Dim printed = IO.File.ReadAllText(Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(printDir, "Office"))))
+            Assert.Matches("Room Number +: +101", printed)
+            Assert.Contains("Standard", printed)
+        Finally
+            If IO.Directory.Exists(printDir) Then IO.Directory.Delete(printDir, True)
+        End Try
+    End Sub
+End Class
