@@ -52,6 +52,8 @@ Public Module TestDb
         LODGE.setShortDateFormat()
         Assert.True(LODGE.openConnectionLocal())
         Assert.True(LODGE.openConnection())
+        ' The per-user report database is opened anew for the user the test logs on (an earlier test may have dropped it).
+        LODGE.cnnDBreport = Nothing
     End Sub
 
     ''' <summary>The program's SmtpPort setting, in the tests' own config file: a mail sink port of their own.</summary>
