@@ -1037,6 +1037,8 @@ Friend Class frmRegister
         LicenseMgmt.IsApplicationTrial()
         LicenseMgmt.CheckTrialValidity()
         LODGE.SecurityCheck = True
+        ' Ends ShowDialog as hiding does on Windows: under Mono a modal form only hidden leaves the windows under it disabled.
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 

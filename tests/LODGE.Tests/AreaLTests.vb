@@ -143,21 +143,32 @@ Public Class AreaLTests
     ' ---- L3 ------------------------------------------------------------------------------------------------
 
     <Fact>
-    Public Sub RegisterOnline_VoucherTheServiceDoesNotConfirm_IsRefusedAndNothingIsWritten()
+    Public Sub RegisterOnline_FromVerifyLicenceOnATrial_VoucherTheServiceDoesNotConfirm_IsRefusedAndNothingIsWritten()
         Unregistered()
-        Using d As New OBDialogs(DialogResult.OK)
-            Dim f As New frmRegister
-            f.Show()
-            f.txtVoucherNumber.Text = "LV-2002"
-            f.txtEMailAddress.Text = "desk@hill-lodge.example"
-            f.txtAddress.Text = "1 Hill Road"
-            f.txtContactNumber.Text = "0123456789"
-            f.cmdNext.PerformClick()
+        Dim shown As String = Nothing
+        Dim drive = Sub(form As Form)
+                        Dim f = CType(form, frmRegister)
+                        shown = f.Text
+                        f.cmdNext.PerformClick()
+                        f.txtVoucherNumber.Text = "LV-2002"
+                        f.txtEMailAddress.Text = "desk@hill-lodge.example"
+                        f.txtAddress.Text = "1 Hill Road"
+                        f.txtContactNumber.Text = "0123456789"
+                        f.cmdNext.PerformClick()
+                        f.cmdRegisterLater.PerformClick()
+                    End Sub
+        Using d As New OBDialogs(DialogResult.OK, GetType(frmRegister), drive)
+            Forms.frmMain.Show()
+            Forms.frmMain.doMenuForms("verifylicence")
+            Assert.Equal("Online Registration", shown)
+            Assert.True(d.SaidAny("Please enter Voucher Number!"))
             Assert.True(d.SaidAny("Voucher number is not valid!"))
             Assert.True(IsDBNull(TestDb.Scalar("select Company_VNO from CompanyExt where CompanyID = 1")))
             Assert.True(IsDBNull(TestDb.Scalar("select POS_Code from Terminals where POS_Name = 'Server'")))
             Assert.Equal("My Lodge", TestDb.Scalar("select Company_Name from company where CompanyID = 1"))
-            f.Dispose()
+            ' Register Later leaves the trial expired, and the main window in use again.
+            Assert.True(LicenseMgmt.TrialExpired)
+            Assert.True(Forms.frmMain.Enabled)
         End Using
     End Sub
 
