@@ -84,7 +84,7 @@ Partial Class frmBanquetRes
 
                     GenerateReport(brn)
 
-                    Me.Close()
+                    Me.Dispose()
                 End If
         End Select
     End Sub

@@ -183,8 +183,8 @@ Friend Class frmSplitTenderDep
             t_SplitTender = t_SplitTender + 1
             lblCash.BackColor = lblDue.BackColor
             lblCheque.BackColor = Color.White
-            If Val(lblCheque.text) <> 0 Then
-                txtAction.text = Val(lblCheque.Text) * 100
+            If CDbl(lblCheque.text) <> 0 Then
+                txtAction.text = CDbl(lblCheque.Text) * 100
             Else
                 txtAction.Text = ""
             End If
@@ -200,8 +200,8 @@ Friend Class frmSplitTenderDep
             lblCheque.BackColor = lblDue.BackColor
             lblCredit.BackColor = Color.White
             t_SplitTender = t_SplitTender + 1
-            If Val(lblCredit.text) <> 0 Then
-                txtAction.text = Val(lblCredit.Text) * 100
+            If CDbl(lblCredit.text) <> 0 Then
+                txtAction.text = CDbl(lblCredit.Text) * 100
             Else
                 txtAction.Text = ""
             End If
@@ -215,8 +215,8 @@ Friend Class frmSplitTenderDep
             lblCredit.BackColor = lblDue.BackColor
             lblDebit.BackColor = Color.White
             t_SplitTender = t_SplitTender + 1
-            If Val(lblDebit.Text) <> 0 Then
-                txtAction.Text = Val(lblDebit.Text) * 100
+            If CDbl(lblDebit.Text) <> 0 Then
+                txtAction.Text = CDbl(lblDebit.Text) * 100
             Else
                 txtAction.Text = ""
             End If
@@ -231,9 +231,9 @@ Friend Class frmSplitTenderDep
             ' Each branch advances to the next tender, wrapping from debit (4) back to cash (1).
             ' This is why the label handlers preset the state one step back.
             t_SplitTender = 1
-            If Val(lblCash.Text) <> 0 Then
+            If CDbl(lblCash.Text) <> 0 Then
                 ' The entry box holds cents, so a tender showing 12.50 reloads as 1250.
-                txtAction.Text = Val(lblCash.Text) * 100
+                txtAction.Text = CDbl(lblCash.Text) * 100
             Else
                 txtAction.Text = ""
             End If
@@ -292,14 +292,14 @@ Friend Class frmSplitTenderDep
     Private Sub picFinish_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles picFinish.Click
         Dim TransNo As Short
         Dim subtotal As Decimal
-        subtotal = Val(lblCash.Text) + Val(lblCheque.Text) + Val(lblCredit.Text) + Val(lblDebit.Text)
+        subtotal = CDbl(lblCash.Text) + CDbl(lblCheque.Text) + CDbl(lblCredit.Text) + CDbl(lblDebit.Text)
         ' A zero total never saves; it only offers to close.
         If Val(subtotal) <> 0 Then
             If MsgBox("Are you sure you wish to process Deposit transaction?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Deposit Transaction!") = MsgBoxResult.No Then Exit Sub
-            g_SplitCash = Val(lblCash.Text)
-            g_SplitDebit = Val(lblDebit.Text)
-            g_SplitCheque = Val(lblCheque.Text)
-            g_SplitCredit = Val(lblCredit.Text)
+            g_SplitCash = CDbl(lblCash.Text)
+            g_SplitDebit = CDbl(lblDebit.Text)
+            g_SplitCheque = CDbl(lblCheque.Text)
+            g_SplitCredit = CDbl(lblCredit.Text)
             ' With pyEmptyDeposit set, the caller reads the split from the g_Split* values;
             ' nothing is saved here.
             If pyEmptyDeposit = True Then
@@ -360,7 +360,7 @@ Friend Class frmSplitTenderDep
         End If
         Dim SubT As Decimal
         ' The Total label shows the sum of all four tenders, not an amount owed.
-        SubT = Val(lblCash.Text) + Val(lblCheque.Text) + Val(lblCredit.Text) + Val(lblDebit.Text)
+        SubT = CDbl(lblCash.Text) + CDbl(lblCheque.Text) + CDbl(lblCredit.Text) + CDbl(lblDebit.Text)
         If Val(SubT) <> 0 Then
             lblDue.Text = FormatNumber(Val(SubT), 2)
         Else

@@ -90,17 +90,19 @@ Namespace Global.ADODB
             Return v
         End Function
 
-        Private Shared ReadOnly AmPm As New Regex("^\s*(\d{4})[/\-.](\d{1,2})[/\-.](\d{1,2})\s+(\d{1,2}):(\d{2})(?::(\d{2}))?(?:\.\d+)?\s*([AaPp])\.?[Mm]\.?\s*$")
+        Private Shared ReadOnly AmPm As New Regex("^\s*(?:(\d{4})[/\-.](\d{1,2})[/\-.](\d{1,2})\s+)?(\d{1,2}):(\d{2})(?::(\d{2}))?(?:\.\d+)?\s*([AaPp])\.?[Mm]\.?\s*$")
 
         ''' <summary>
         ''' "2026/12/14 10:00:00 PM" (the program's culture) becomes "2026/12/14 22:00:00", which
-        ''' MariaDB reads as a datetime; other text stays as it is.
+        ''' MariaDB reads as a datetime; in SQL text (timeAlone) a time alone ("10:00:00 PM") is that time
+        ''' on 1900/01/01, as SQL Server stores it in a datetime; other text stays as it is.
         ''' </summary>
-        Private Shared Function DateText(s As String) As String
+        Private Shared Function DateText(s As String, Optional timeAlone As Boolean = False) As String
             Dim m As Match = AmPm.Match(s)
-            If Not m.Success Then Return s
+            If Not m.Success OrElse Not (timeAlone OrElse m.Groups(1).Success) Then Return s
             Dim h As Integer = CInt(m.Groups(4).Value) Mod 12
             If Char.ToUpperInvariant(m.Groups(7).Value(0)) = "P"c Then h += 12
+            If Not m.Groups(1).Success Then Return String.Format(CultureInfo.InvariantCulture, "1900/01/01 {0:00}:{1}:{2}", h, m.Groups(5).Value, If(m.Groups(6).Success, m.Groups(6).Value, "00"))
             Return String.Format(CultureInfo.InvariantCulture, "{0}/{1:00}/{2:00} {3:00}:{4}:{5}", m.Groups(1).Value, CInt(m.Groups(2).Value), CInt(m.Groups(3).Value), h, m.Groups(5).Value, If(m.Groups(6).Success, m.Groups(6).Value, "00"))
         End Function
 
@@ -499,7 +501,7 @@ Namespace Global.ADODB
                 If t.Space AndAlso sb.Length > 0 Then sb.Append(" "c)
                 Select Case t.Kind
                     Case K.Str
-                        sb.Append("'").Append(DateText(t.Text).Replace("\", "\\").Replace("'", "''")).Append("'")
+                        sb.Append("'").Append(DateText(t.Text, True).Replace("\", "\\").Replace("'", "''")).Append("'")
                     Case K.Quoted
                         sb.Append("`").Append(t.Text.Replace("`", "``")).Append("`")
                     Case K.Group

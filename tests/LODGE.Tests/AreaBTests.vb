@@ -89,7 +89,8 @@ Public Class AreaBTests
     Inherits WindowTests
 
     ' B1: Banqueting > New Banquet Reservation: a booking writes its detail line, the header with the
-    ' meal total (quantity x price) and the deposit taken, and shows the confirmation letter.
+    ' meal total (quantity x price) and the deposit taken (2,000.00 in full), and shows the confirmation
+    ' letter.
     <Fact>
     Public Sub Booking_WritesDetailHeaderDeposit()
         Start()
@@ -107,7 +108,7 @@ Public Class AreaBTests
                                                          f.Enabled = True
                                                          f.BtnUpdate.PerformClick()
                                                      End Sub),
-            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "30000")),
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "200000")),
             OBDialogs.Answer("Yes", "Deposit"),
             OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r)
                                                          letter = r.CrViewer1.ReportSource
@@ -121,7 +122,32 @@ Public Class AreaBTests
         Assert.Equal(850D, CDec(TestDb.Scalar("select meal_total from banquet_reservation where banquet_res_no = 1")))
         Assert.Equal("Not Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
         Assert.Equal(day.Date, CDate(TestDb.Scalar("select date_reserved from banquet_reservation where banquet_res_no = 1")).Date)
-        Assert.Equal(300D, CDec(TestDb.Scalar("select deposit from deposit where banquet_res_no = 1")))
+        Assert.Equal(2000D, CDec(TestDb.Scalar("select deposit from deposit where banquet_res_no = 1")))
+    End Sub
+
+    ' B1, B3: a booking saved through its form keeps its times, and the calendar shows it at those
+    ' times; the letter's Exit closes the booking form.
+    <Fact>
+    Public Sub Booking_TimesShownOnCalendar()
+        Start()
+        SeedBanquet()
+        Dim day = Today.AddDays(20)
+        Dim shown As String = Nothing
+        OBDialogs.FromMenu("frmbanquetres",
+            OBDialogs.Window(Of LODGE.frmBanquetRes)(Sub(f)
+                                                         FillBooking(f, day)
+                                                         f.Combo2.Value = day.Date.AddHours(16).AddMinutes(43)
+                                                         f.BtnUpdate.PerformClick()
+                                                     End Sub),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.cmdClose.PerformClick()))
+        OBDialogs.FromMenu("frmbanqdashboard",
+            OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+                                                            f.dtStart.Value = day
+                                                            f.btnShow.PerformClick()
+                                                            shown = CStr(f.Grd1.Rows(0).Cells(1).Value)
+                                                            f.btnExit.PerformClick()
+                                                        End Sub))
+        Assert.Equal("11:30 AM - 4:43 PM", shown)
     End Sub
 
     ' The letter names the set-up chosen, and its body (the template beside the program) the deposit
