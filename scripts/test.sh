@@ -14,5 +14,6 @@ bash stubs/native/build.sh tests/LODGE.Tests/bin/Debug/net48
 rm -rf "$LODGE_RUN/home" "$LODGE_RUN/registry"
 mkdir -p "$LODGE_RUN/home" "$LODGE_RUN/registry"
 if [ -z "${DISPLAY:-}" ]; then X="xvfb-run -a"; else X=""; fi
+# A test host that dies in native code (Mono's libgdiplus) leaves the run waiting: it ends after 30 minutes.
 NUGET_PACKAGES="${NUGET_PACKAGES:-$HOME/.nuget/packages}" DOTNET_CLI_HOME="$HOME" HOME="$LODGE_RUN/home" MONO_REGISTRY_PATH="$LODGE_RUN/registry" \
-  $X dotnet test tests/LODGE.Tests/LODGE.Tests.vbproj --no-build -v q --logger "console;verbosity=normal" "$@"
+  timeout -k 30 1800 $X dotnet test tests/LODGE.Tests/LODGE.Tests.vbproj --no-build -v q --logger "console;verbosity=normal" "$@"

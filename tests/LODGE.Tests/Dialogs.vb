@@ -333,6 +333,10 @@ Public MustInherit Class WindowTests
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         mGuard.Dispose()
         OBDialogs.CloseForms()
+        ' The fonts of the windows closed are finalized now, while no window draws: libgdiplus frees a font's
+        ' fontconfig data on the finalizer thread, which raced a window drawing text (a double free ended the run).
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Assert.True(mStray.Count = 0, "Unexpected message box: " & String.Join(" | ", mStray))
     End Sub
 End Class
