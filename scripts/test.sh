@@ -11,6 +11,8 @@ scripts/mariadb.sh start
 dotnet build 002_quadaVia/src/quadaVia.vbproj -v q -nologo
 dotnet build tests/LODGE.Tests/LODGE.Tests.vbproj -v q -nologo
 bash stubs/native/build.sh tests/LODGE.Tests/bin/Debug/net48
+# The program's SmtpPort setting, in the tests' own copy of its config: the tests' mail sink port.
+sed -i "s/\"SmtpPort\" value=\"[0-9]*\"/\"SmtpPort\" value=\"$LODGE_SMTP_PORT\"/" tests/LODGE.Tests/bin/Debug/net48/LODGE.Tests.dll.config
 rm -rf "$LODGE_RUN/home" "$LODGE_RUN/registry"
 mkdir -p "$LODGE_RUN/home" "$LODGE_RUN/registry"
 if [ -z "${DISPLAY:-}" ]; then X="xvfb-run -a"; else X=""; fi

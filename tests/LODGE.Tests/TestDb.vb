@@ -38,7 +38,6 @@ Public Module TestDb
             Environment.SetEnvironmentVariable("LODGE_RUN", Path.Combine(Root, "run", "test"))
             Environment.SetEnvironmentVariable("LODGE_DB_PORT", "3307")
         End If
-        SmtpPort(If(Environment.GetEnvironmentVariable("LODGE_SMTP_PORT"), "2535"))
         Shell("scripts/mariadb.sh start && scripts/mariadb.sh sql -e 'DROP DATABASE IF EXISTS `4lodge`; DROP DATABASE IF EXISTS pricing; DROP DATABASE IF EXISTS `4lodgetemplatereport`' && scripts/db-create.sh")
         For Each dsn In {"4Lodge", "4pos"}
             Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\ODBC\ODBC.INI\" & dsn)
@@ -54,16 +53,6 @@ Public Module TestDb
         Assert.True(LODGE.openConnection())
         ' The per-user report database is opened anew for the user the test logs on (an earlier test may have dropped it).
         LODGE.cnnDBreport = Nothing
-    End Sub
-
-    ''' <summary>The program's SmtpPort setting, in the tests' own config file: a mail sink port of their own.</summary>
-    Private Sub SmtpPort(ByVal port As String)
-        If Configuration.ConfigurationManager.AppSettings("SmtpPort") = port Then Exit Sub
-        Dim cfg = Configuration.ConfigurationManager.OpenMappedExeConfiguration(New Configuration.ExeConfigurationFileMap With {
-            .ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile}, Configuration.ConfigurationUserLevel.None)
-        cfg.AppSettings.Settings("SmtpPort").Value = port
-        cfg.Save()
-        Configuration.ConfigurationManager.RefreshSection("appSettings")
     End Sub
 
     ''' <summary>The first value of a query on the main database.</summary>
