@@ -9,6 +9,8 @@ Partial Friend Class EditReservation_NEW
     Private Sub EditReservation_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
             ClearSplitTender()
+            Frame1.Visible = False
+            TabControl1.Visible = False
             Call GetReservationINfor()
             If strReservationNo = "" Then
                 MsgBox("The reservation could not be found.", MsgBoxStyle.Information)

@@ -81,11 +81,11 @@ Partial Friend Class EditReservation_NEW
                 GenerateReport(T, True)
             End If
 
-			Me.Dispose()
 			' fill is hidden while fillCal rebuilds the calendar and shown again afterwards.
 			frmMain.fill.Visible = False 
 			frmMain.fillCal
 			frmMain.fill.Visible = True
+			Me.Dispose()
         Catch ex As Exception
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in EditReservation_NEW->cmdSummUpdate_Click() !.. " & vbNewLine & ex.Message)

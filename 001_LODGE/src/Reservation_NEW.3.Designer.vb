@@ -165,7 +165,7 @@ Partial Class Reservation_NEW
         Me.frmRate.BackColor = System.Drawing.SystemColors.Control
         Me.frmRate.Controls.Add(Me.txtChilds)
         Me.frmRate.Controls.Add(Me.txtAdults)
-        Me.frmRate.Controls.Add(Me.TabControl1)
+        Me.frmSumm.Controls.Add(Me.TabControl1)
         Me.frmRate.Controls.Add(Me.lblGuestInvoiceToName)
         Me.frmRate.Controls.Add(Me.lblGuestName)
         Me.frmRate.Controls.Add(Me.lblGuestBalance)

@@ -41,11 +41,6 @@ Partial Friend Class Reservation_NEW
 			End If
 		End If
 		
-		If CDate(datelbl.Text) = CDate(txtEndDate.Text) Then
-			MsgBox("Check-In date and Check-Out date can not be same.", MsgBoxStyle.Information)
-			txtEndDate.Focus()
-			Exit Sub
-		End If
 		
 		
 		Dim Status2 As String
@@ -56,6 +51,11 @@ Partial Friend Class Reservation_NEW
 		Try
 			
 			If ValidDataT = True Then
+				If CDate(datelbl.Text) = CDate(txtEndDate.Text) Then
+					MsgBox("Check-In date and Check-Out date can not be same.", MsgBoxStyle.Information)
+					txtEndDate.Focus()
+					Exit Sub
+				End If
 				
 				Dim TotalDays As Short
 				TotalDays = IIf(DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(Microsoft.VisualBasic.DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)))

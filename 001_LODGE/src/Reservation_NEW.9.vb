@@ -10,6 +10,7 @@ Partial Friend Class Reservation_NEW
     Private Sub Reservation_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
             ClearSplitTender()
+            Frame1.Visible = False
             TotalAmount = 0
             Status = "Not Confirmed"
             lblDate.Text = Today

@@ -52,6 +52,10 @@ Partial Friend Class frmCheckin_NEW
             End If
             '*****************************************
 
+            '****************STEP 2 check validate date******************************
+            If ValidDataT() = False Then Exit Sub
+            '************************************************************************
+
             '******************STEP 1 check end-date is not equal to start date
             If CDate(datelbl.Text) = CDate(txtEndDate.Text) Then
                 MsgBox("Check-In date and Check-Out date can not be same.", MsgBoxStyle.Information)
@@ -59,10 +63,6 @@ Partial Friend Class frmCheckin_NEW
                 Exit Sub
             End If
             '***************************************
-
-            '****************STEP 2 check validate date******************************
-            If ValidDataT() = False Then Exit Sub
-            '************************************************************************
 
             '******************STEP 3 chk for condition previous bookings corresponds to dates ******************
             daystay = IIf(DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text)) = 0, 1, DateDiff(DateInterval.Day, CDate(datelbl.Text), CDate(txtEndDate.Text))) 'total number of days stay

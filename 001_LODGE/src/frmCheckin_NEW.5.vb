@@ -41,6 +41,10 @@ Partial Friend Class frmCheckin_NEW
                             & IIf(txtEmail.Text = "", "none", SqlText(txtEmail.Text)) & "', '" & IIf(txtTaxNo.Text = "", "Nill", SqlText(txtTaxNo.Text)) & "')")
             End If
 
+            ' The rate copies Next worked from go once the stay holds its own, as Undo removes them.
+            TextCommand("Delete from room_transaction_rate_tran where room_trans_no = ?", lblTransCode.Text).Execute()
+            TextCommand("Delete from room_transaction_rate_builder_tran where room_trans_no = ?", lblTransCode.Text).Execute()
+
             '''''''AUDIT TRAIL INFORMATION'''''''''
             AuditTrack(userLogin & " has  made a Check In for room " & lblRoomNo.Text & " from " & datelbl.Text & " to " & txtEndDate.Text & " for Guest " & lblGuestCode.Text & ": " & _
                        lblGuestName.Text)

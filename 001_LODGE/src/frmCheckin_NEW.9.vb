@@ -10,6 +10,8 @@ Partial Friend Class frmCheckin_NEW
     Private Sub frmCheckin_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
             ClearSplitTender()
+            Frame1.Visible = False
+            TabControl1.Visible = False
             TransType = "Room Transaction"
             TotalAmount = 0
             Status = "OCCUPIED"

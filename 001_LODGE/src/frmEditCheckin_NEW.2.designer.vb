@@ -159,7 +159,7 @@ Partial Friend Class frmEditCheckin_NEW
         'frmRate
         '
         Me.frmRate.BackColor = System.Drawing.SystemColors.Control
-        Me.frmRate.Controls.Add(Me.TabControl1)
+        Me.frmSumm.Controls.Add(Me.TabControl1)
         Me.frmRate.Controls.Add(Me.txtChilds)
         Me.frmRate.Controls.Add(Me.txtAdults)
         Me.frmRate.Controls.Add(Me.lblGuestInvoiceToName)

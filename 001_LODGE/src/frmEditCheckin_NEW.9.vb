@@ -9,6 +9,7 @@ Partial Friend Class frmEditCheckin_NEW
     Private Sub frmEditCheckin_NEW_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
             ClearSplitTender()
+            Frame1.Visible = False
             Status = "OCCUPIED"
             Call GetReservationINfor()
             If strReservationNo = "" Then

@@ -43,6 +43,28 @@ Public Class AreaCTests
     End Sub
 
     <Fact>
+    Public Sub WalkIn_FromAnEmptyCell_OpensOnItsFields_AsksForTheCheckoutDate_AndLeavesNoWorkingRateRows()
+        Seed()
+        Dim fri = NextFriday()
+        Dim d As OBDialogs = Nothing
+        ' The licence gate's first refusal only stamps the day its grace period starts.
+        FromCell(Of frmCheckin_NEW)("", "mnuInC_Click", Nothing)
+        Assert.True(FromCell(Of frmCheckin_NEW)("", "mnuInC_Click",
+            Sub(f)
+                f.lblGuestCode.Text = "1"
+                f.datelbl.Text = fri
+                f.txtAdults.Value = 2
+                f.cmdClose.PerformClick()
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.lblNights.Text = 2
+            End Sub, d))
+        Assert.True(d.SaidAny("Please enter the Checkout Date"))
+        Assert.Equal(2, Count("select count(*) from room_transaction_night_audit"))
+        ' The rows Next copied the rate from are gone, so no later walk-in copies them again.
+        Assert.Equal(0, Count("select count(*) from room_transaction_rate_builder_tran"))
+    End Sub
+
+    <Fact>
     Public Sub WalkIn_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
         Seed()
         Dim fri = NextFriday()
@@ -102,6 +124,18 @@ Public Class AreaCTests
             Assert.Equal("OCCUPIED", TestDb.Scalar("select status from room where room_no = '102'"))
             Assert.Equal("VACANT", TestDb.Scalar("select status from room where room_no = '101'"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditStay_FromItsCell_OpensOnItsFields_AndShowsTheSummaryAtNext()
+        Seed()
+        Dim fri = NextFriday()
+        Dim transNo As Integer
+        Using d As New OBDialogs(DialogResult.No)
+            transNo = Stay(fri)
+        End Using
+        Assert.True(FromCell(Of frmEditCheckin_NEW)(CStr(transNo), "mnuEditCheckIn_Click", Sub(f) f.txtEndDate.Text = fri.AddDays(3)))
+        Assert.Equal(3, Count("select count(*) from room_transaction_night_audit where room_trans_no = " & transNo))
     End Sub
 
     <Fact>

@@ -95,6 +95,30 @@ Friend Module RoomFixture
         Return f
     End Function
 
+    ''' <summary>
+    ''' A chart cell's item (the main window's handler named item) on the cell of room 101 holding data:
+    ''' the form it opens (T) is filled by fill, then Next and the summary's save button are pressed,
+    ''' every other window answered No (said). True when the form opened on its fields (summary tabs
+    ''' and guest page hidden) and showed the summary tabs at Next.
+    ''' </summary>
+    Public Function FromCell(Of T As Form)(ByVal data As String, ByVal item As String, ByVal fill As Action(Of T), Optional ByRef said As OBDialogs = Nothing) As Boolean
+        Dim shown As Boolean
+        SelectCell("101", data)
+        Using d As New OBDialogs(DialogResult.No)
+            d.On(Of T)(Sub(f)
+                           Dim field = Function(name As String) f.Controls.Find(name, True)(0)
+                           shown = Not field("TabControl1").Visible AndAlso Not field("Frame1").Visible
+                           fill(f)
+                           CType(field("cmdClose"), Button).PerformClick()
+                           shown = shown AndAlso field("TabControl1").Visible
+                           CType(field("cmdSummUpdate"), Button).PerformClick()
+                       End Sub)
+            CallByName(LODGE.My.MyProject.Forms.frmMain, item, CallType.Method, Nothing, EventArgs.Empty)
+            said = d
+        End Using
+        Return shown
+    End Function
+
     Public Function Count(ByVal sql As String) As Integer
         Return CInt(TestDb.Scalar(sql))
     End Function
@@ -184,6 +208,28 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
+    Public Sub NewReservation_FromAnEmptyCell_OpensOnItsFields_AsksForTheCheckoutDate_AndShowsTheSummary()
+        Seed()
+        Dim fri = NextFriday()
+        Dim d As OBDialogs = Nothing
+        ' The licence gate's first refusal only stamps the day its grace period starts.
+        FromCell(Of Reservation_NEW)("", "mnuResRoomC_Click", Nothing)
+        Assert.True(FromCell(Of Reservation_NEW)("", "mnuResRoomC_Click",
+            Sub(f)
+                f.cmdClose.PerformClick()
+                f.lblGuestCode.Text = "1"
+                f.datelbl.Text = fri
+                f.txtAdults.Value = 2
+                f.cmdClose.PerformClick()
+                f.txtEndDate.Text = fri.AddDays(2)
+                f.lblNights.Text = 2
+            End Sub, d))
+        Assert.True(d.SaidAny("Please select/create guest"))
+        Assert.True(d.SaidAny("Please enter the Checkout Date"))
+        Assert.Equal(2, Count("select count(*) from room_reservation_night_audit"))
+    End Sub
+
+    <Fact>
     Public Sub NewReservation_IsRefusedWhenNoRateCoversANight()
         Seed(NextFriday())
         Dim fri = NextFriday()
@@ -248,6 +294,18 @@ Public Class AreaRTests
             Assert.Equal(0, Count("select count(*) from room_reservation_rate_tran_temp"))
             Assert.Contains("has  made the following changes", AuditText())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditReservation_FromItsCell_OpensOnItsFields_AndShowsTheSummaryAtNext()
+        Seed()
+        Dim fri = NextFriday()
+        Dim resNo As Integer
+        Using d As New OBDialogs(DialogResult.No)
+            resNo = Booked(fri)
+        End Using
+        Assert.True(FromCell(Of EditReservation_NEW)(CStr(resNo), "mnuEditReservation_Click", Sub(f) f.txtEndDate.Text = fri.AddDays(3)))
+        Assert.Equal(3, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
     End Sub
 
     <Fact>
