@@ -69,7 +69,6 @@ Friend Class frmCheckoutDetails
         GvSearchResult.Columns.Clear()
         check_RS()
         rs.Open("select room_transaction.room_no,room_transaction.room_trans_no,room_transaction.room_trans_date,room_transaction.lenght_of_stay,guest.first_name,guest.last_name from room_transaction inner join guest  on room_transaction.guest_id=guest.guest_id  where Status<>1 and lenght_of_stay < '" & Today & "';", Cnn)
-        Dim I As Integer
         ' With no overdue stays the form disposes itself during Load and is never shown.
         If rs.BOF Or rs.EOF Then
             Dispose()
@@ -86,7 +85,6 @@ Friend Class frmCheckoutDetails
                 row.CreateCells(GvSearchResult, New String() {rs.Fields("room_no").Value, rs.Fields("first_name").Value, rs.Fields("last_name").Value, rs.Fields("room_trans_date").Value, rs.Fields("lenght_of_stay").Value})
                 SetStatusColur(row)
                 GvSearchResult.Rows.Add(row)
-                I = I + 1
                 rs.MoveNext()
             End While
             GvSearchResult.Rows(0).Cells(0).Selected = False
