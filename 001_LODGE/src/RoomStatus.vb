@@ -25,7 +25,7 @@ Friend Class RoomStatus
         dt.Columns.Add("Departure", GetType(String))
         rsRooms = getRSL("SELECT room.room_no, room_type.typeCode, room.status, guest.first_name, guest.last_name, room_transaction.lenght_of_stay FROM room LEFT JOIN room_type ON room_type.typeID = room.typeID LEFT JOIN room_transaction ON room_transaction.room_no = room.room_no AND room_transaction.status <> 1 LEFT JOIN guest ON guest.guest_id = room_transaction.guest_id ORDER BY room.room_no")
         Do While Not rsRooms.EOF
-            dt.Rows.Add(rsRooms.Fields("room_no").Value, rsRooms.Fields("typeCode").Value & "", rsRooms.Fields("status").Value & "", Trim(rsRooms.Fields("first_name").Value & " " & rsRooms.Fields("last_name").Value), IIf(IsDBNull(rsRooms.Fields("lenght_of_stay").Value), "", Format(rsRooms.Fields("lenght_of_stay").Value, "yyyy/MM/dd")))
+            dt.Rows.Add(rsRooms.Fields("room_no").Value, rsRooms.Fields("typeCode").Value & "", rsRooms.Fields("status").Value & "", Trim(rsRooms.Fields("first_name").Value & " " & rsRooms.Fields("last_name").Value), If(IsDBNull(rsRooms.Fields("lenght_of_stay").Value), "", Format(rsRooms.Fields("lenght_of_stay").Value, "yyyy/MM/dd")))
             rsRooms.MoveNext()
         Loop
         grdRooms.DataSource = dt

@@ -371,6 +371,31 @@ Public Class AreaPTests
         ReportShows(#11/2/2026#, #11/3/2026#, "rptroomsheets", "My Lodge", "VACANT", "(2 records)")
     End Sub
 
+    <Fact>
+    Public Sub RoomStatusListsTheOccupiedRoomWithItsGuestAndTheVacantRoomEmpty()
+        TestDb.Reset()
+        Cnn.Execute("INSERT INTO room_type (typeID, typeCode, typeDesc) VALUES (1, 'DBL', 'Double')")
+        Cnn.Execute("INSERT INTO room (room_no, typeID, status, maxAdult) VALUES ('101', 1, 'OCCUPIED', 2), ('102', 1, 'VACANT', 2)")
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (1, 'Smith', 'Anna')")
+        Cnn.Execute("INSERT INTO room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, status) VALUES (5, '2026/11/02', 1, '101', '2026/11/04', 0)")
+        ' The list as it opens and after Refresh.
+        Dim shown As New List(Of String)
+        WhenShown(Of RoomStatus)(Sub(f)
+                                     shown.Add(ReportWindowText(f))
+                                     f.cmdRefresh.PerformClick()
+                                     shown.Add(ReportWindowText(f))
+                                     f.cmdClose.PerformClick()
+                                 End Sub)
+        Forms().frmMain.doMenuForms("rptroomstatus")
+
+        Assert.Equal(2, shown.Count)
+        For Each list In shown
+            Assert.Contains("101 DBL OCCUPIED Anna Smith 2026/11/04", list.Split(CChar(vbLf)))
+            Assert.Contains("102 DBL VACANT  ", list.Split(CChar(vbLf)))
+        Next
+        Assert.Empty(Messages)
+    End Sub
+
     ''' <summary>Runs a button's Click handler of a form (buttons on frames the window hides can't be clicked).</summary>
     Private Shared Sub Click(ByVal form As Form, ByVal handler As String)
         form.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {form, EventArgs.Empty})
