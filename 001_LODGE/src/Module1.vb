@@ -560,6 +560,7 @@ L1:
     ''' The table TableToGrid showed in grd, with the user's edits: a changed cell changes its row
     ''' (each grid row keeps its table row, so sorting the grid moves nothing), a row typed on the
     ''' new-row line is added (a cell left empty keeps the column's default).
+    ''' A value its column can't hold throws before anything is saved: call it inside the save's Try.
     ''' </summary>
     Public Function GridToTable(ByVal grd As DataGridView) As DataTable
         Dim dt As DataTable = grd.Tag

@@ -36,10 +36,11 @@ Friend Class frmFloatLister
     ''' Writes the list back: the table is emptied and every row with a value is inserted again.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Dim dt As DataTable = GridToTable(grdFloat)
+        Dim dt As DataTable
         Dim dr As DataRow
         Dim cmd As ADODB.Command
         Try
+            dt = GridToTable(grdFloat)
             Cnn.Execute("DELETE FROM [float]")
             For Each dr In dt.Rows
                 If dr.RowState <> DataRowState.Deleted AndAlso Not IsDBNull(dr("Float_Unit")) Then

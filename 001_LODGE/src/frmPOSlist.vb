@@ -40,10 +40,11 @@ Friend Class frmPOSlist
     ''' Updates the changed terminals by POS_CID and inserts the new ones.
     ''' </summary>
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Dim dt As DataTable = GridToTable(grdTerminals)
+        Dim dt As DataTable
         Dim dr As DataRow
         Dim cmd As ADODB.Command
         Try
+            dt = GridToTable(grdTerminals)
             For Each dr In dt.Rows
                 If dr.RowState = DataRowState.Added Or dr.RowState = DataRowState.Modified Then
                     cmd = New ADODB.Command

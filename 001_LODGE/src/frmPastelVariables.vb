@@ -45,12 +45,13 @@ Friend Class frmPastelVariables
     ''' stored as NULL (CostCode as 0).
     ''' </summary>
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-        Dim dt As DataTable = GridToTable(grdPastel)
+        Dim dt As DataTable
         Dim dr As DataRow
         Dim cmd As ADODB.Command
         Dim i As Integer
         Dim sMarks As String = ""
         Try
+            dt = GridToTable(grdPastel)
             For i = 0 To dt.Columns.Count - 1
                 sMarks = sMarks & IIf(i = 0, "?", ", ?")
             Next i

@@ -45,11 +45,16 @@ Friend Module GData
         Dim row = grd.NewRowIndex
         Dim cols = grd.Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).ToArray()
         For i = 0 To values.Length - 1
-            grd.CurrentCell = grd.Rows(row).Cells(cols(i).Index)
-            grd.BeginEdit(True)
-            grd.EditingControl.Text = values(i)
-            grd.EndEdit()
+            TypeCell(grd.Rows(row).Cells(cols(i).Index), values(i))
         Next
+    End Sub
+
+    ''' <summary>A value typed into a grid cell: the user clicks it, types and leaves it.</summary>
+    Public Sub TypeCell(ByVal cell As DataGridViewCell, ByVal value As String)
+        cell.DataGridView.CurrentCell = cell
+        cell.DataGridView.BeginEdit(True)
+        cell.DataGridView.EditingControl.Text = value
+        cell.DataGridView.EndEdit()
     End Sub
 
     ''' <summary>The builder dialog of one price cell: picks the account, gives its price, exits.</summary>
@@ -581,7 +586,7 @@ Public Class AreaGTests
     ' ---- G11/G12/G13 terminals, Pastel details, denominations ---------------------------------
 
     <Fact>
-    Public Sub Terminals_AChangedAddressAndFloatAreSaved_AndATerminalOpensForRegistration()
+    Public Sub Terminals_AFloatTheColumnCantHoldIsRefusedWithNothingSaved_ThenTheChangesAreSaved_AndATerminalOpensForRegistration()
         TestDb.Reset()
         Dim opened As String = Nothing
         Using d As New OBDialogs(DialogResult.OK)
@@ -589,7 +594,12 @@ Public Class AreaGTests
                                     Assert.Equal("Server", f.grdTerminals.Rows(0).Cells("POS_Name").Value)
                                     f.grdTerminals.Rows(0).Cells("POS_IPAddress").Value = "till1"
                                     f.grdTerminals.Rows(0).Cells("POS_Float").Value = 250D
-                                    TypeRow(f.grdTerminals, "Till2", "10.0.0.2", "150")
+                                    TypeRow(f.grdTerminals, "Till2", "10.0.0.2", "1x0")
+                                    Click(f.cmdSave)
+                                    Assert.True(d.SaidAny("Couldn't store <1x0> in POS_Float Column"))
+                                    Assert.True(f.Visible)
+                                    Assert.Equal(0, Count("select count(*) from Terminals where POS_IPAddress <> 'localhost' or POS_Float <> 0"))
+                                    TypeCell(f.grdTerminals.Rows(1).Cells("POS_Float"), "150")
                                     TypeRow(f.grdTerminals, "Till3", "till3pc")
                                     Click(f.cmdSave)
                                     ' Register opens the terminal's own form (the licence side is area L's).
@@ -632,13 +642,18 @@ Public Class AreaGTests
     End Sub
 
     <Fact>
-    Public Sub Denominations_TwoTypedCoinsAndANoteLeftOutOfTheCashupAreSaved()
+    Public Sub Denominations_APackTheColumnCantHoldIsRefusedWithNothingSaved_ThenTwoTypedCoinsAndANoteLeftOutOfTheCashupAreSaved()
         TestDb.Reset()
         Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmFloatLister)(Sub(f)
                                         Assert.Equal("R200", f.grdFloat.Rows(0).Cells("Float_Name").Value)
                                         f.grdFloat.Rows(0).Cells("Float_Disabled").Value = True
-                                        TypeRow(f.grdFloat, "5", "50", "5c")
+                                        TypeRow(f.grdFloat, "5", "5o", "5c")
+                                        Click(f.cmdSave)
+                                        Assert.True(d.SaidAny("Couldn't store <5o> in Float_Pack Column"))
+                                        Assert.True(f.Visible)
+                                        Assert.Equal(11, Count("select count(*) from [float] where Float_Disabled = 0"))
+                                        TypeCell(f.grdFloat.Rows(f.grdFloat.NewRowIndex - 1).Cells("Float_Pack"), "50")
                                         TypeRow(f.grdFloat, "1", "20", "1c")
                                         Click(f.cmdSave)
                                         Click(f.cmdClose)
