@@ -36,6 +36,8 @@ for f in stubs/launchers/*; do [ -f "$f" ] && cp "$f" "$RUN/$(basename "$f")" &&
 # The letter bodies (banquet letter, reservation letter, registration card), read as StartupPath & "\4LODGE_BANQUET.txt"
 # and so on: one file of that literal name beside the program's folder.
 for f in 4LODGE_BANQUET.txt 4LODGE.txt 4LODGE_SIGN-IN.txt; do cp "001_LODGE/src/$f" "$RUN\\$f"; done
+# The licence agreement (Help > View EULA, the registration form's link): a file of the literal name "C:\4LODGE\4LODGEEULA.txt".
+cp 001_LODGE/src/4LODGEEULA.txt "$RUN/C:\\4LODGE\\4LODGEEULA.txt"
 # The e-mail templates in the folder the program copies them from (C:\Temp4LODGE\EmailTemplate\): a folder of that literal name.
 mkdir -p "$RUN/C:\\Temp4LODGE\\EmailTemplate\\"
 cp 001_LODGE/src/EmailTemplate/*.html "$RUN/C:\\Temp4LODGE\\EmailTemplate\\/"

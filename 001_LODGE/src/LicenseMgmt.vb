@@ -607,13 +607,7 @@ Module LicenseMgmt
         Dim UTCDate As Date
         Try
             If frmRegister.ConInternet Then
-                Try
-                    UTCDate = licenseClient.GetUTCDate
-                Catch ex1 As EndpointNotFoundException
-                    ' The licence cloud does not answer (CheckTrialValidity has said so): as there, the dates are not compared.
-                End Try
-            End If
-            If UTCDate <> Date.MinValue Then
+                UTCDate = licenseClient.GetUTCDate
                 Dim localSysDate As Date = Date.Now
                 Dim minutesDiff As Integer = localSysDate.Subtract(UTCDate).TotalMinutes
                 UTCDate = UTCDate.AddMinutes(minutesDiff)

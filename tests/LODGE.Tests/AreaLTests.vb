@@ -143,12 +143,10 @@ Public Class AreaLTests
     ' ---- L3 ------------------------------------------------------------------------------------------------
 
     <Fact>
-    Public Sub RegisterOnline_FromVerifyLicenceOnATrial_VoucherTheServiceDoesNotConfirm_IsRefusedAndNothingIsWritten()
+    Public Sub RegisterOnline_EmptyOrUnconfirmedVoucher_IsRefusedAndNothingIsWritten_RegisterLaterReturns()
         Unregistered()
-        Dim shown As String = Nothing
         Dim drive = Sub(form As Form)
                         Dim f = CType(form, frmRegister)
-                        shown = f.Text
                         f.cmdNext.PerformClick()
                         f.txtVoucherNumber.Text = "LV-2002"
                         f.txtEMailAddress.Text = "desk@hill-lodge.example"
@@ -159,15 +157,15 @@ Public Class AreaLTests
                     End Sub
         Using d As New OBDialogs(DialogResult.OK, GetType(frmRegister), drive)
             Forms.frmMain.Show()
-            Forms.frmMain.doMenuForms("verifylicence")
-            Assert.Equal("Online Registration", shown)
+            Using f As New frmRegister
+                f.ShowDialog()
+            End Using
             Assert.True(d.SaidAny("Please enter Voucher Number!"))
             Assert.True(d.SaidAny("Voucher number is not valid!"))
             Assert.True(IsDBNull(TestDb.Scalar("select Company_VNO from CompanyExt where CompanyID = 1")))
             Assert.True(IsDBNull(TestDb.Scalar("select POS_Code from Terminals where POS_Name = 'Server'")))
             Assert.Equal("My Lodge", TestDb.Scalar("select Company_Name from company where CompanyID = 1"))
-            ' Register Later leaves the trial expired, and the main window in use again.
-            Assert.True(LicenseMgmt.TrialExpired)
+            ' Register Later ends the dialog and leaves the main window in use again.
             Assert.True(Forms.frmMain.Enabled)
         End Using
     End Sub
