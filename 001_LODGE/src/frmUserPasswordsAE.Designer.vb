@@ -459,7 +459,7 @@ Partial Class frmUserPasswordsAE
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.SystemColors.Control
-        Me.ClientSize = New System.Drawing.Size(521, 322)
+        Me.ClientSize = New System.Drawing.Size(521, 341)
         Me.ControlBox = False
         Me.Controls.Add(Me.txtUserName)
         Me.Controls.Add(Me.txtFirstName)

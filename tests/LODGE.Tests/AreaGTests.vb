@@ -357,7 +357,7 @@ Public Class AreaGTests
     Public Sub User_IsAddedBesideTheOneActiveUser_WithoutTouchingTheSessionRights()
         TestDb.Reset()
         LODGE.UserID = 2
-        blnuserSupervisor = True
+        blnuserSupervisor = False
         blnUser_Night_Audit = True
         Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmUserPasswords)(Sub(u)
@@ -367,6 +367,10 @@ Public Class AreaGTests
                                                                           f.txtLastName.Text = "Jones"
                                                                           f.txtPassword.Text = "secret"
                                                                           f.txtconfirmPassword.Text = "secret"
+                                                                          f.chkSupervisor.Checked = True
+                                                                          ' The supervisor password box shows whole, within the window.
+                                                                          Assert.True(f.ClientRectangle.Contains(f.txtSupervisorPassword.Bounds))
+                                                                          f.txtSupervisorPassword.Text = "boss"
                                                                           Click(f.cmdSaveUser)
                                                                       End Sub)
                                           Click(u.cmdNew)
@@ -377,8 +381,9 @@ Public Class AreaGTests
             Assert.Equal("secret", TestDb.Scalar("select user_password from user_login where user_name = 'mary'"))
             Assert.Equal(3, Count("select user_id from user_login where user_name = 'mary'"))
             Assert.False(CBool(TestDb.Scalar("select Disabled from user_login where user_name = 'mary'")))
-            Assert.False(CBool(TestDb.Scalar("select Supervisor from user_login where user_name = 'mary'")))
-            Assert.True(blnuserSupervisor)
+            Assert.True(CBool(TestDb.Scalar("select Supervisor from user_login where user_name = 'mary'")))
+            Assert.Equal("boss", TestDb.Scalar("select Supervisor_Password from user_login where user_name = 'mary'"))
+            Assert.False(blnuserSupervisor)
             Assert.True(blnUser_Night_Audit)
         End Using
     End Sub
