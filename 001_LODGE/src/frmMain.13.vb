@@ -121,7 +121,7 @@ Partial Friend Class frmMain
             End If
             TextLines = Replace(TextLines, "#3", FormatCurrency(mysum, 2))
             ' The payment due date is today plus the company's deposit days.
-            TextLines = Replace(TextLines, "#4", Today + rs1.Fields("Company_DepositDays").Value)
+            TextLines = Replace(TextLines, "#4", Today.AddDays(rs1.Fields("Company_DepositDays").Value))
             ' The deposit due is the stay total times the company percentage. For example, 3
             ' nights at 120.00 is 360.00, and at 25 percent that gives 90.00.
             TextLines = Replace(TextLines, "#5", FormatCurrency(((mysum * rs1.Fields("Company_DepositPercent").Value) / 100), 2))

@@ -123,7 +123,7 @@ Partial Friend Class frmViewArchive
             mBody = Replace(mBody, "#3", FormatCurrency(cDep, 2))
             ' Due date is today plus the company's deposit days, e.g. 7 days gives one week from
             ' today.
-            mBody = Replace(mBody, "#4", (Today + rs1.Fields("Company_DepositDays").Value))
+            mBody = Replace(mBody, "#4", Today.AddDays(rs1.Fields("Company_DepositDays").Value))
             ' Deposit due is the night-audit total times the percent, e.g. 1000 at 30% gives
             ' 300.00.
             mBody = Replace(mBody, "#5", FormatCurrency((cDep * rs1.Fields("Company_DepositPercent").Value) / 100, 2))

@@ -79,6 +79,8 @@ Friend Class OBDialogs
     ''' <summary>
     ''' A window of type T gets the work each time it shows (run after the tick, so the work may open
     ''' the next window); a work that fails, or leaves its window open, fails the test at Dispose.
+    ''' Its window is closed, not disposed: Mono's ShowDialog of a window disposed under it was seen
+    ''' not to return.
     ''' A later work for the same type takes the place of the earlier one.
     ''' </summary>
     Public Sub [On](Of T As Form)(ByVal work As Action(Of T))
@@ -90,7 +92,7 @@ Friend Class OBDialogs
                     If Not f.IsDisposed AndAlso f.Visible Then Throw New InvalidOperationException(f.Text & " stayed open after its step")
                 Catch ex As Exception
                     mFailures.Add(ex)
-                    f.Dispose()
+                    f.Close()
                 End Try
             End Sub))
     End Sub
