@@ -192,6 +192,8 @@ Partial Friend Class frmBanquetRes
 
         amount = 0
         TotalAmount = 0
+        ' No deposit is taken yet: the shared tender totals may still hold an earlier tender's.
+        g_SplitCash = 0 : g_SplitCredit = 0 : g_SplitCheque = 0 : g_SplitDebit = 0
 
         ' If banquet_res_details has no rows, the number stays 1. Otherwise each number from 2
         ' upward is tried until one has no detail rows. For example, details for 2 and 3 give 4.

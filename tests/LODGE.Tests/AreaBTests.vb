@@ -123,6 +123,14 @@ Public Class AreaBTests
         Assert.Equal("Not Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
         Assert.Equal(day.Date, CDate(TestDb.Scalar("select date_reserved from banquet_reservation where banquet_res_no = 1")).Date)
         Assert.Equal(2000D, CDec(TestDb.Scalar("select deposit from deposit where banquet_res_no = 1")))
+        ' The next booking, saved without a deposit, takes no cash from this one's tender.
+        OBDialogs.FromMenu("frmbanquetres",
+            OBDialogs.Window(Of LODGE.frmBanquetRes)(Sub(f)
+                                                         FillBooking(f, day.AddDays(1))
+                                                         f.BtnUpdate.PerformClick()
+                                                     End Sub),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.cmdClose.PerformClick()))
+        Assert.Equal(0D, CDec(TestDb.Scalar("select cash from deposit where banquet_res_no = 2")))
     End Sub
 
     ' B1, B3: a booking saved through its form keeps its times, and the calendar shows it at those
