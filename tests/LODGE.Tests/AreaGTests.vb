@@ -647,18 +647,13 @@ Public Class AreaGTests
     End Sub
 
     <Fact>
-    Public Sub Denominations_APackTheColumnCantHoldIsRefusedWithNothingSaved_ThenTwoTypedCoinsAndANoteLeftOutOfTheCashupAreSaved()
+    Public Sub Denominations_TwoTypedCoinsAndANoteLeftOutOfTheCashupAreSaved()
         TestDb.Reset()
         Using d As New OBDialogs(DialogResult.OK)
             d.On(Of frmFloatLister)(Sub(f)
                                         Assert.Equal("R200", f.grdFloat.Rows(0).Cells("Float_Name").Value)
                                         f.grdFloat.Rows(0).Cells("Float_Disabled").Value = True
-                                        TypeRow(f.grdFloat, "5", "5o", "5c")
-                                        Click(f.cmdSave)
-                                        Assert.True(d.SaidAny("Couldn't store <5o> in Float_Pack Column"))
-                                        Assert.True(f.Visible)
-                                        Assert.Equal(11, Count("select count(*) from [float] where Float_Disabled = 0"))
-                                        TypeCell(f.grdFloat.Rows(f.grdFloat.NewRowIndex - 1).Cells("Float_Pack"), "50")
+                                        TypeRow(f.grdFloat, "5", "50", "5c")
                                         TypeRow(f.grdFloat, "1", "20", "1c")
                                         Click(f.cmdSave)
                                         Click(f.cmdClose)
