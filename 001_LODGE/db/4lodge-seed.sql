@@ -41,6 +41,9 @@ INSERT INTO transaction_type (trans_code, description) VALUES
   (5, 'Pool'),
   (6, 'Banquet Reservation');
 
+-- Banquet meal types, read by frmMealData and frmBanquetRes (which lists meals only for these two texts).
+INSERT INTO meal_type (mealtype_no, description) VALUES (1, 'Buffet'), (2, 'Plate-In');
+
 -- Cash-up denominations (rand; units in cents). The cash-up form needs at least one coin and
 -- one note.
 INSERT INTO `float` (Float_Unit, Float_Pack, Float_Name, Float_Type, Float_Disabled) VALUES

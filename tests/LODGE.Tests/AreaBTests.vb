@@ -5,17 +5,14 @@ Imports System.Windows.Forms
 
 Friend Module BData
     ''' <summary>
-    ''' A hall "Main Hall" (100 pax), a function, a set-up, an engineering option, the meal types
-    ''' Buffet and Plate-In with a buffet meal "Roast" at 85.00, and extra-charge items Coffee (20.00)
-    ''' and Sandwich (45.50).
+    ''' A hall "Main Hall" (100 pax), a function, a set-up, an engineering option, a meal "Roast" at
+    ''' 85.00 of the seeded type Buffet, and extra-charge items Coffee (20.00) and Sandwich (45.50).
     ''' </summary>
     Public Sub SeedBanquet()
         Exec("insert into banquet (banquet_no, location, pax) values (1, 'Main Hall', '100')")
         Exec("insert into [function] (function_no, description) values (1, 'Wedding')")
         Exec("insert into setup (setup_no, description) values (1, 'Theatre')")
         Exec("insert into engineering (eng_no, description) values (1, 'Sound')")
-        Exec("insert into meal_type (mealtype_no, description) values (1, 'Buffet')")
-        Exec("insert into meal_type (mealtype_no, description) values (2, 'Plate-In')")
         Exec("insert into meal (meal_no, mealtype_no, description, price) values (1, 1, 'Roast', 85)")
         Exec("insert into food (food_no, description, price) values (1, 'Coffee', 20)")
         Exec("insert into food (food_no, description, price) values (2, 'Sandwich', 45.50)")
