@@ -39,7 +39,7 @@ Public Class DataGridViewEx
                 End If
 
                 dgvColumn.CellTemplate = dgvCell
-                dgvColumn.HeaderText = value
+                dgvColumn.HeaderText = i
                 dgvColumn.SortMode = DataGridViewColumnSortMode.NotSortable
                 dgvColumn.Name = "Col" & i
                 MyBase.Columns.Add(dgvColumn)
@@ -109,7 +109,7 @@ Public Class DataGridViewEx
 
     Public WriteOnly Property WordWrap() As Boolean
         Set(value As Boolean)
-            MyBase.Rows(Row).Cells(Col).Style.WrapMode = DataGridViewTriState.True
+            MyBase.Rows(Row).Cells(Col).Style.WrapMode = If(value, DataGridViewTriState.True, DataGridViewTriState.False)
         End Set
     End Property
 
@@ -162,7 +162,7 @@ Public Class DataGridViewEx
                 Case AlignmentSettingsEx.flexAlignLeftCenter
                     MyBase.Rows(Row).Cells(Col).Style.Alignment = DataGridViewContentAlignment.MiddleLeft
                 Case AlignmentSettingsEx.flexAlignLeftBottom
-                    MyBase.Rows(Row).Cells(Col).Style.Alignment = DataGridViewContentAlignment.TopLeft
+                    MyBase.Rows(Row).Cells(Col).Style.Alignment = DataGridViewContentAlignment.BottomLeft
                 Case AlignmentSettingsEx.flexAlignCenterTop
                     MyBase.Rows(Row).Cells(Col).Style.Alignment = DataGridViewContentAlignment.TopCenter
                 Case Else
