@@ -24,9 +24,13 @@ Partial Friend Class EditReservation_NEW
     End Function
 
     Private Sub cmdSummUpdate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSummUpdate.Click
+        Dim inTrans As Boolean = False
         Try
 
             Dim DecID = GetDecID()
+
+            Cnn.BeginTrans()
+            inTrans = True
 
             ''AND PAYMENT SPLITS TO deposit
             If (Val(g_SplitCash) + Val(g_SplitDebit) + Val(g_SplitCheque) + Val(g_SplitCredit)) <> 0 Then
@@ -74,6 +78,9 @@ Partial Friend Class EditReservation_NEW
             Cnn.Execute(" delete from room_reservation_rate_builder_tran_temp  WHERE room_res_no = " & T)
             Cnn.Execute(" delete from room_reservation_rate_tran_temp  WHERE room_res_no = " & T)
 
+            Cnn.CommitTrans()
+            inTrans = False
+
 
             CheckChanges()
 
@@ -87,6 +94,7 @@ Partial Friend Class EditReservation_NEW
 			frmMain.fill.Visible = True
 			Me.Dispose()
         Catch ex As Exception
+            If inTrans Then Cnn.RollbackTrans()
             MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured an error in EditReservation_NEW->cmdSummUpdate_Click() !.. " & vbNewLine & ex.Message)
         End Try

@@ -180,6 +180,23 @@ Namespace Global.ADODB
             Return Recordset.FromRows(rows, Me, CommandText)
         End Function
 
+        ''' <summary>
+        ''' BeginTrans, CommitTrans and RollbackTrans run as statements on the open connection, so the
+        ''' commands that Execute and Recordset send in between belong to the transaction.
+        ''' </summary>
+        Public Function BeginTrans() As Integer
+            TSql.Query(Me, "START TRANSACTION")
+            Return 1
+        End Function
+
+        Public Sub CommitTrans()
+            TSql.Query(Me, "COMMIT")
+        End Sub
+
+        Public Sub RollbackTrans()
+            TSql.Query(Me, "ROLLBACK")
+        End Sub
+
         Public Sub Close()
             If State <> ObjectStateEnum.adStateOpen Then Throw Recordset.Closed("Operation is not allowed when the object is closed.")
             Db.Close()
