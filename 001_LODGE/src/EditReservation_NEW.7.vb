@@ -6,10 +6,13 @@ Partial Class EditReservation_NEW
 
     Private Sub MonthView1_DateClick(ByVal eventSender As System.Object, ByVal eventArgs As AxMSComCtl2.DMonthViewEvents_DateClickEvent) Handles MonthView1.DateClick
         On Error GoTo EH
-        ' Only dates before today are rejected. Today itself is accepted and enables the Reserve
-        ' button.
+        ' Dates before today, or after a checkout date already set, are rejected. Today itself is
+        ' accepted and enables the Reserve button.
         If MonthView1.Value < Today() Then
             MsgBox("Date reserved must be higher than date today...", MsgBoxStyle.Information)
+            cmdOut.Enabled = False '//Disable Reserve CmdButton
+        ElseIf txtEndDate.Text <> "" AndAlso MonthView1.Value > CDate(txtEndDate.Text) Then
+            MsgBox("Date reserved must not be later than checkout date...", MsgBoxStyle.Information)
             cmdOut.Enabled = False '//Disable Reserve CmdButton
         Else
             datelbl.Text = MonthView1.Value
