@@ -90,6 +90,7 @@ Friend Class EngData
 			End Select
 		Catch ex As Exception
 			Call WriteLog("There occured some error while Loading data_EngData_Toolbar1_ButtonClick" & Environment.NewLine & ex.Message)
+			MsgBox("The engineering data could not be saved." & Environment.NewLine & ex.Message, MsgBoxStyle.Critical, "4LODGE")
 		End Try
 		
 	End Sub
