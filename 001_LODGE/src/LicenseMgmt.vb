@@ -168,7 +168,9 @@ Module LicenseMgmt
                 IO.File.Delete(path)
             End If
             Application.Exit()
-            Shell("C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe", AppWinStyle.NormalFocus)
+            If IO.File.Exists("C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe") Then
+                Shell("C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe", AppWinStyle.NormalFocus)
+            End If
             If IO.File.Exists("C:\4LODGE\quadaVia.exe") Then
                 Shell("C:\4LODGE\quadaVia.exe", AppWinStyle.NormalFocus)
             End If
@@ -201,8 +203,8 @@ Module LicenseMgmt
 
         Catch ex As Exception
         Finally
-            sw.Close()
-            filestream.Close()
+            If sw IsNot Nothing Then sw.Close()
+            If filestream IsNot Nothing Then filestream.Close()
         End Try
     End Sub
     Public Function GetApplicationFeaturesOnCloud(ByVal AppType As String) As String
