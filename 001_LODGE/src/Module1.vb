@@ -445,6 +445,7 @@ L1:
 
         ' File number 1 is fixed, so nothing else may hold number 1 open while this runs.
         FileOpen(1, path & ".csv", OpenMode.Output)
+        Try
         Dim fieldIndex As Int16
         Dim rec As String
         Dim rs As ADODB.Recordset
@@ -486,7 +487,9 @@ L1:
             End While
 
         End If
-        FileClose(1)
+        Finally
+            FileClose(1)
+        End Try
         If blpastel Then MsgBox("Pastel CSV File, was succesfully exported to " & path, MsgBoxStyle.Information, System.Reflection.Assembly.GetExecutingAssembly().GetName().Name)
 
 
