@@ -12,6 +12,10 @@ Partial Friend Class Reservation_NEW
 			MsgBox("Date reserved must be higher than date today...", MsgBoxStyle.Information)
 			datelbl.Text = ""
 			cmdOut.Enabled = False
+		ElseIf IsDate(txtEndDate.Text) AndAlso MonthView1.Value > CDate(txtEndDate.Text) Then
+			MsgBox("Date reserved must not be later than checkout date...", MsgBoxStyle.Information)
+			datelbl.Text = ""
+			cmdOut.Enabled = False
 		Else
 			datelbl.Text = MonthView1.Value
 			cmdOut.Enabled = True
