@@ -99,9 +99,9 @@ Friend Class Restaurant2
             Cnn.Execute("INSERT INTO charges (charge_no, room_trans_no, trans_code, trans_no, amount, charge_date, charges_DeclarationID, charges_PersonID,NightAuditID) VALUES (" & c & ", '" & lblGNo.Text & "', '" & Trans_Code & "', '" & Restaurant_Trans_No & "', '" & lblTP.Text & "', '" & lbldate.Text & "', " & PersonID & ", " & UserID & ", " & GetNewNightAuditID & ")")
             check_RS1()
             rs1.Open("select * from room_transaction", Cnn)
-            ' total_charges is overwritten with the sum shown on screen, not incremented in SQL.
+            ' total_charges is incremented in SQL by this order's total.
             ' For example, 500 already charged plus a 150 order gives 650.
-            Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where  room_trans_no=" & Val(Room_Trans_No) & "")
+            Cnn.Execute("update room_transaction set total_charges = total_charges + " & Str(CDec(lblTP.Text)) & " where  room_trans_no=" & Val(Room_Trans_No) & "")
             Me.Dispose()
             frmRestaurant.Hide()
         ElseIf bar = "c" Then
@@ -252,8 +252,8 @@ Friend Class Restaurant2
         End If
     End Sub
     Private Sub txtName_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtName.TextChanged
-        ' Only the empty string and runs of 1, 2, 3 or 5 spaces count as blank here.
-        If txtName.Text = "" Or txtName.Text = " " Or txtName.Text = "  " Or txtName.Text = "   " Or txtName.Text = "     " Then
+        ' The empty string and any text of only whitespace count as blank here.
+        If txtName.Text.Trim() = "" Then
             Command1.Enabled = False
         Else
             Command1.Enabled = True
@@ -306,7 +306,8 @@ Friend Class Restaurant2
                     End If
                 End If
             Catch ex As Exception
-                MsgBox("There occured an error!")
+                MsgBox("There occured an error! " & ex.Message)
+                Command1.Enabled = False
             End Try
         End If
     End Sub
