@@ -77,6 +77,10 @@ Friend Class SetupDB
         ' More Printer Stuff
 
         regData = RegOpenKeyEx(HKEY_LOCAL_MACHINE, regSection, 0, 63, regKey)
+        If regData <> 0 Then
+            MsgBox("Unable to open the settings registry key for writing. The settings were not saved.", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
         regValue = VB6.GetItemString(cmbA4Printer, cmbA4Printer.SelectedIndex)
         SetValueEx(regKey, "printerA4", REG_SZ, regValue)
         RegCloseKey(regKey)
@@ -420,7 +424,7 @@ Friend Class SetupDB
             End If
 
         Catch ex As Exception
-
+            MsgBox("Unable to save the backup folder: " & ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Function
 
