@@ -29,12 +29,13 @@ Friend Class SetupData
                         check_RStemp()
                         rstemp.Open("select * from setup", Cnn)
                         ' Finds the lowest free setup_no starting at 1. For example, rows 1, 2 and
-                        ' 4 give 3. An empty table never enters the loop and inserts 0.
+                        ' 4 give 3. An empty table never enters the loop and is given 1.
                         Do While rstemp.RecordCount > 0
                             check_RStemp()
                             coun = coun + 1
                             rstemp.Open("select * from setup where setup_no = " & coun, Cnn)
                         Loop
+                        If coun = 0 Then coun = 1
                         ' Doubling single quotes lets descriptions contain apostrophes inside the
                         ' quoted SQL literal.
                         Cnn.Execute("INSERT INTO setup (setup_no,description) VALUES (" & coun & ", '" & data(1).Text.Replace("'", "''") & "')")
@@ -49,6 +50,7 @@ Friend Class SetupData
         Catch ex As Exception
             WriteLog("There occured some error while Loading data_SetupData_Toolbar1_ButtonClick" & _
                   Environment.NewLine & ex.Message)
+            MsgBox("The setup could not be saved." & Environment.NewLine & ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
 
