@@ -82,6 +82,7 @@ Friend Class frmAccAllocDataSelect
             Me.Dispose()
         Catch ex As Exception
             WriteLog("There occured some error while Loading data_" & "frmAccAllocDataSelect" & "_" & "cmdClose_Click" & System.Environment.NewLine & ex.Message)
+            MsgBox("The allocation could not be saved: " & ex.Message)
         End Try
     End Sub
 	
