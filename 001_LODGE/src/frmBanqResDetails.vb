@@ -16,6 +16,7 @@ Public Class frmBanqResDetails
             Grd1.Rows.Add(rs("banquet_res_no").Value, strTime, rs("client_name").Value)
             rs.MoveNext()
         Loop
+        rs.Close()
     End Sub
 
     Private Sub Grd1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grd1.CellDoubleClick
