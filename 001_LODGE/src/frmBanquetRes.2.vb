@@ -281,7 +281,8 @@ find:
     End Sub
 
     Private Sub cmdFunc_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFunc.Click
-        ' The dialog opens on whichever tab it last had selected, because no tab is set here.
+        ' Tab 0 is selected before the modal dialog opens.
+        frmOthers.SSTab1.SelectedIndex = 0
         frmOthers.ShowDialog()
         cboFunc.Items.Clear()
         check_RS1()
