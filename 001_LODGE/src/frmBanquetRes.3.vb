@@ -281,6 +281,7 @@ Partial Friend Class frmBanquetRes
                 " LEFT JOIN Meal_Type MT ON MT.mealtype_no=M.mealtype_no Where R.banquet_res_no=" & ResId & ""
 
                 rs.Open(s, Cnn)
+                Try
                 If rs.RecordCount > 0 Then
                     txtClient.Text = rs("client_name").Value
                     txtAddress.Text = rs("address").Value
@@ -313,9 +314,21 @@ Partial Friend Class frmBanquetRes
                     txtConfirmDate.Enabled = False
                     BtnUpdate.Enabled = False
                 End If
+                Finally
+                    rs.Close()
+                End Try
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            If showOnly = True Then
+                Frame1.Enabled = False
+                Frame2.Enabled = False
+                Frame3.Enabled = False
+                txtDep.Enabled = False
+                cmdDeposit.Enabled = False
+                txtConfirmDate.Enabled = False
+                BtnUpdate.Enabled = False
+            End If
         End Try
     End Sub
 
