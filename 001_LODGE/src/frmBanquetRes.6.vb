@@ -23,9 +23,9 @@ Thing1:
 		
 		If showOnly Then Exit Sub
 		
-		' Price text is read as if it always has two decimals: separators are stripped and the
-		' result is divided by 100, so "1,250.00" becomes 125000 / 100 = 1250.
-		MealPrice = IIf(lblMealPrice.Text = "", 0, Val(Replace(Replace(lblMealPrice.Text, ",", ""), ".", "")) / 100)
+		' Price text is read with thousands separators stripped. Without a decimal point it is in
+		' cents, as MyLostFocus reads it: "125000" and "1,250.00" both become 1250, "12.5" 12.5.
+		MealPrice = IIf(lblMealPrice.Text = "", 0, Val(Replace(lblMealPrice.Text, ",", "")) / IIf(InStr(lblMealPrice.Text, ".") = 0, 100, 1))
 		MealQTY = IIf(txtQuantity.Text = "", 0, txtQuantity.Text)
 		amount = MealQTY * MealPrice
 		lblAmount.Text = FormatNumber(amount, 2, , , TriState.False)
