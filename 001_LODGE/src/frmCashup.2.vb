@@ -43,12 +43,16 @@ Partial Friend Class frmCashup
             ' Every server total below is filtered by this declaration ID.
             declarationID = GetDecID 'Get the last ID in declaration table
             'Checking if user has any outstanding checkouts
+            sSql = "select * from room_transaction where Status<>1 and lenght_of_stay < '" & Today & "';"
             check_RStemp()
-            rstemp.Open("select * from room_transaction where Status<>1 and lenght_of_stay < '" & Today & "';", Cnn)
+            rstemp.Open(sSql, Cnn)
             If rstemp.RecordCount > 0 Then
                 MsgBox("A cashup can only be performed after all Checkouts have been completed.", MsgBoxStyle.Critical, "Outstanding Transactions")
                 ' The checkout dialog is modal, so Setup waits here until it is closed.
                 frmCheckoutDetails.ShowDialog()
+                check_RStemp()
+                rstemp.Open(sSql, Cnn)
+                If rstemp.RecordCount > 0 Then Exit Function
             End If
             gDeclaration.personName = userLogin 'Set the decralation's username
             gDeclaration.personID = UserID 'Set the decralation's userID
