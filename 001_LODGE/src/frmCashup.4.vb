@@ -51,7 +51,8 @@ Partial Friend Class frmCashup
                         ' This drops the first character, relying on a minus only ever being put
                         ' at the front by the branch above.
                         If InStr(txtEdit(Index).Text, "-") <> 0 Then
-                            Neg = txtEdit(Index).SelectionStart + 1
+                            Neg = txtEdit(Index).SelectionStart - 1
+                            If Neg < 0 Then Neg = 0
                             txtEdit(Index).Text = Strings.Right(txtEdit(Index).Text, Len(txtEdit(Index).Text) - 1)
                             If txtEdit(Index).Text < 0 Then
                                 txtEdit(Index).Text = 0
