@@ -189,8 +189,8 @@ Partial Friend Class frmCheckin_NEW
                 While Not rstemp.EOF
 
                     l = lvroom.ListItems.Add(, "a" & rstemp(0).Value, rstemp(0))
-                    l.SubItems(1) = rstemp(1).Value
-                    l.SubItems(2) = rstemp(2).Value
+                    l.SubItems(1) = IIf(IsDBNull(rstemp(1).Value), "", rstemp(1).Value)
+                    l.SubItems(2) = IIf(IsDBNull(rstemp(2).Value), "", rstemp(2).Value)
                     rstemp.MoveNext()
                 End While
             End If
@@ -245,18 +245,18 @@ Partial Friend Class frmCheckin_NEW
                         lblGC.Text = rs("guest_id").Value
                         lblGuestName.Text = rs("first_name").Value & " " & rs("last_name").Value
                     End If
-                    txtLN.Text = rs("last_name").Value
-                    txtFN.Text = rs("first_name").Value
-                    txtMI.Text = rs("MI").Value
-                    txtAddress.Text = rs("Address").Value
-                    txtAge.Text = rs("Age").Value
-                    cmbSex.Text = rs("Sex").Value
-                    cmbNational.Text = rs("Nationality").Value
-                    txtTelNo.Text = rs("tel_no").Value
-                    txtCompany.Text = rs("company").Value
-                    txtCellNo.Text = rs("cell_no").Value
-                    txtFaxNo.Text = rs("fax_no").Value
-                    txtEmail.Text = rs("email").Value
+                    txtLN.Text = IIf(IsDBNull(rs("last_name").Value), "", rs("last_name").Value)
+                    txtFN.Text = IIf(IsDBNull(rs("first_name").Value), "", rs("first_name").Value)
+                    txtMI.Text = IIf(IsDBNull(rs("MI").Value), "", rs("MI").Value)
+                    txtAddress.Text = IIf(IsDBNull(rs("Address").Value), "", rs("Address").Value)
+                    txtAge.Text = IIf(IsDBNull(rs("Age").Value), "", rs("Age").Value)
+                    cmbSex.Text = IIf(IsDBNull(rs("Sex").Value), "", rs("Sex").Value)
+                    cmbNational.Text = IIf(IsDBNull(rs("Nationality").Value), "", rs("Nationality").Value)
+                    txtTelNo.Text = IIf(IsDBNull(rs("tel_no").Value), "", rs("tel_no").Value)
+                    txtCompany.Text = IIf(IsDBNull(rs("company").Value), "", rs("company").Value)
+                    txtCellNo.Text = IIf(IsDBNull(rs("cell_no").Value), "", rs("cell_no").Value)
+                    txtFaxNo.Text = IIf(IsDBNull(rs("fax_no").Value), "", rs("fax_no").Value)
+                    txtEmail.Text = IIf(IsDBNull(rs("email").Value), "", rs("email").Value)
                     rs.MoveLast()
                     rs.MoveNext()
                 Else
