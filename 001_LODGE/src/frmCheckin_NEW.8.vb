@@ -11,7 +11,7 @@ Partial Friend Class frmCheckin_NEW
 
             Dim strURD As String
             strURD = " insert into room_transaction ( room_trans_date,room_trans_PersonID,room_adults,room_childs,NightAuditID) " &
-                     " values ( '" & Replace(datelbl.Text, "'", "''") & "', " & UserID & ", " & txtAdults.Text & ", " & txtChilds.Text & "," & NewNightAuditID & ")"
+                     " values ( '" & Replace(datelbl.Text, "'", "''") & "', " & UserID & ", " & CLng(txtAdults.Text) & ", " & CLng(txtChilds.Text) & "," & NewNightAuditID & ")"
 
             Cnn.Execute(strURD)
             check_RS()
