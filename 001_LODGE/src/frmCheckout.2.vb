@@ -127,6 +127,7 @@ Partial Friend Class frmCheckout
                                         Else
                                             strCmd = "UPDATE CustomerTransaction SET CustomerTransaction.CustomerTransaction_Done = 1 WHERE CustomerTransaction.CustomerTransaction_CustomerID = " & iCustomerID & ";"
                                             my_cn.Execute(strCmd)
+                                            my_cn.Close()
                                         End If
 
 
