@@ -61,7 +61,7 @@ Friend Class FrmCompanyContactDetailsForWhatsApp
             If rs.RecordCount > 0 Then
                 CompanyName = rs("Company_Name").Value
                 ToEmail = rs("Company_Email").Value
-                CompanyNameWithCheckpost = rs("Company_VNO").Value
+                CompanyNameWithCheckpost = If(IsDBNull(rs("Company_VNO").Value), "", CStr(rs("Company_VNO").Value))
 
                 ' An empty voucher number, no internet or a failed open all skip to the close
                 ' below without any message.
@@ -109,7 +109,9 @@ Friend Class FrmCompanyContactDetailsForWhatsApp
                                         Exit For
                                     End If
                                 Next
-                                End
+                                Me.Dispose()
+                                FrmWhatsAppRegPrompt.Dispose()
+                                Exit Sub
                             Else
                                 MsgBox("4LODGE cloud system is unable to process the request this time, please try again!")
                                 Exit Sub
