@@ -153,6 +153,8 @@ Friend Class frmConfirmation
             ID = GetDecID()
 
             If nad = "checkout" Then
+                Cnn.BeginTrans()
+                Try
 
                 ' Values bind to the ? marks by position. Cash goes to cash, credit to card,
                 ' cheque to cheque and debit to cdebit; the account split has no column. The
@@ -165,9 +167,14 @@ Friend Class frmConfirmation
                 ' goes in as text here but as a Decimal in the archive.
                 CreateSqlCommand("INSERT INTO payment (OR_no, trans_code, trans_no, date_paid, total, cash, card, cheque, cdebit, payment_DeclarationID, payment_PersonID) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", CDbl(lblORNo.Text), Label12.Text, lv.SelectedItem.Text, CStr(Today), Label8.Text, g_SplitCash, g_SplitCredit, g_SplitCheque, g_SplitDebit, ID, UserID).Execute()
 
-                ' Marked paid only after the archive and payment rows are written. Each statement
-                ' runs on its own, so rows already written stay if a later one throws.
+                ' Marked paid only after the archive and payment rows are written. The statements
+                ' share one transaction, so no row stays if a later one throws.
                 CreateSqlCommand("update banquet_reservation set paid = 1 where banquet_res_no = ?", CShort(lv.SelectedItem.Text)).Execute()
+                    Cnn.CommitTrans()
+                Catch
+                    Cnn.RollbackTrans()
+                    Throw
+                End Try
                 bolInv = True
                 ' True prints the invoice; the preview button passes False for the same report.
                 GenerateReport(CShort(lv.SelectedItem.Text), bolInv)
@@ -177,6 +184,7 @@ Friend Class frmConfirmation
     End Sub
     Private Sub cmdPreview_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPreview.Click
 
+        If lv.SelectedItem Is Nothing Then Exit Sub
         GenerateReport(lv.SelectedItem.Text, False)
 
     End Sub
