@@ -43,9 +43,10 @@ Friend Class frmCountryData
             Me.Dispose()
             Exit Sub
         Catch ex As Exception
-            ' Errors are only logged, so the form stays open after a failed save.
+            ' Errors are logged and shown to the user, and the form stays open after a failed save.
             WriteLog("There occured some error while Loading data_frmCountryData_cmdClose_Click" & System.Environment.NewLine &
                                  ex.Message)
+            MsgBox("The country could not be saved." & System.Environment.NewLine & ex.Message, MsgBoxStyle.Critical)
         End Try
 	End Sub
 	
