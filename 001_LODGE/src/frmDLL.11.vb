@@ -119,7 +119,7 @@ Partial Friend Class frmDLL
                 rstemp.Open("SELECT deposit.*, guest.* FROM deposit INNER JOIN guest ON deposit.guest_id = guest.guest_id WHERE (((deposit.dep_id)=" & depID & "));", Cnn)
                 ' Returns early when no deposit joined to a guest matches depID, so the rest of
                 ' the receipt is not printed.
-                If rstemp.RecordCount > 0 Then Else Exit Sub
+                If rstemp.RecordCount > 0 Then Else gObject.KillDoc() : Exit Sub
 
                 gObject.Line(0, gObject.CurrentY, 3600 - gRight, gObject.CurrentY + 1)
 

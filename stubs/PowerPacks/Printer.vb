@@ -174,6 +174,13 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             CurrentY = 0
         End Sub
 
+        ' Ends the document unprinted: the page is dropped.
+        Public Sub KillDoc()
+            page.Clear()
+            CurrentX = 0
+            CurrentY = 0
+        End Sub
+
         ' Items at (about) the same height share a text row; larger gaps leave blank rows.
         Private Function LayOut() As String
             Dim items As List(Of PageItem) = page.OrderBy(Function(p) p.Y).ToList()
