@@ -133,12 +133,12 @@ Partial Friend Class frmDLL
 
                 ' The first two and last two characters become hours and minutes. For example,
                 ' "1130" becomes "11:30:00".
-                cutofftime = IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, 0, Microsoft.VisualBasic.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
-                cutofftime = cutofftime & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, 0, Microsoft.VisualBasic.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                cutofftime = If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, "0", Microsoft.VisualBasic.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                cutofftime = cutofftime & ":" & If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, "0", Microsoft.VisualBasic.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
                 cutofftime = cutofftime & ":00"
 
-                NightAud = IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, 0, Microsoft.VisualBasic.Left(rstemp.Fields("Company_NightAudit").Value, 2))
-                NightAud = NightAud & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, 0, Microsoft.VisualBasic.Right(rstemp.Fields("Company_NightAudit").Value, 2))
+                NightAud = If(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, "0", Microsoft.VisualBasic.Left(rstemp.Fields("Company_NightAudit").Value, 2))
+                NightAud = NightAud & ":" & If(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, "0", Microsoft.VisualBasic.Right(rstemp.Fields("Company_NightAudit").Value, 2))
                 NightAud = NightAud & ":00"
 
                 ' A null cut-off or night-audit setting yields "0:0:00", and then the nights dated
