@@ -42,6 +42,9 @@ Partial Friend Class frmDLL
         ' The cursor is reset first because ShowDialog blocks until the preview is closed.
         Cursor.Current = Cursors.Default
         frmReportShow.ShowDialog()
+        frmReportShow.CrViewer1.ReportSource = Nothing
+        c.Close()
+        c.Dispose()
 
     End Sub
 
