@@ -24,7 +24,7 @@ Partial Friend Class frmEditCheckin_NEW
             ' The row is skipped only when the four parts sum to zero. Cash 50 with credit -50
             ' also sums to zero and records nothing.
             If Val(g_SplitCash) + Val(g_SplitDebit) + Val(g_SplitCheque) + Val(g_SplitCredit) <> 0 Then  ' amounts not zero
-                Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit," & "deposit_DeclarationID,deposit_PersonID,room_trans_id,room_res_id, cash, card, cheque, cdebit, NightAuditID) " & "values (0, " & T & ", '" & SqlText(lblGuestCode.Text) & "', '" & SqlText(lblRoomNo.Text) & "', '" & SqlText(datelbl.Text) & "', '" & Val(txtDep.Text) & "', " & DecID & ", " & UserID & ", " & T & ", 0, " & g_SplitCash & ", " & g_SplitCredit & " , " & g_SplitCheque & " , " & g_SplitDebit & " , " & GetNewNightAuditID & " )")
+                Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit," & "deposit_DeclarationID,deposit_PersonID,room_trans_id,room_res_id, cash, card, cheque, cdebit, NightAuditID) " & "values (0, " & T & ", '" & SqlText(lblGuestCode.Text) & "', '" & SqlText(lblRoomNo.Text) & "', '" & SqlText(datelbl.Text) & "', '" & Val(Replace(txtDep.Text, ",", "")) & "', " & DecID & ", " & UserID & ", " & T & ", 0, " & g_SplitCash & ", " & g_SplitCredit & " , " & g_SplitCheque & " , " & g_SplitDebit & " , " & GetNewNightAuditID & " )")
             End If
             check_RS1()
             rs1.Open("select * from archive", Cnn)
