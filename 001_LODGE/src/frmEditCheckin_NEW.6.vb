@@ -282,8 +282,8 @@ Partial Friend Class frmEditCheckin_NEW
             While (rstemp.EOF = False)
                 itmX = lvroom.ListItems.Add(, "a" & rstemp(0).Value, rstemp(0).Value)
                 With itmX
-                    .SubItems(1) = rstemp.Fields(1).Value
-                    .SubItems(2) = rstemp.Fields(2).Value
+                    .SubItems(1) = IIf(IsDBNull(rstemp.Fields(1).Value), "", rstemp.Fields(1).Value)
+                    .SubItems(2) = IIf(IsDBNull(rstemp.Fields(2).Value), "", rstemp.Fields(2).Value)
                 End With
                 rstemp.MoveNext()
             End While
