@@ -54,18 +54,18 @@ Partial Friend Class frmEditCheckin_NEW
                         lblGC.Text = rs.Fields("guest_id").Value
                         lblGuestName.Text = rs.Fields("first_name").Value & " " & rs.Fields("last_name").Value
                     End If
-                    txtLN.Text = rs.Fields("last_name").Value
-                    txtFN.Text = rs.Fields("first_name").Value
-                    txtMI.Text = rs.Fields("MI").Value
-                    txtAddress.Text = rs.Fields("Address").Value
-                    txtAge.Text = rs.Fields("Age").Value
-                    cmbSex.Text = rs.Fields("Sex").Value
-                    cmbNational.Text = rs.Fields("Nationality").Value
-                    txtTelNo.Text = rs.Fields("tel_no").Value
-                    txtCompany.Text = rs.Fields("company").Value
-                    txtCellNo.Text = rs.Fields("cell_no").Value
-                    txtFaxNo.Text = rs.Fields("fax_no").Value
-                    txtEmail.Text = rs.Fields("email").Value
+                    txtLN.Text = IIf(IsDBNull(rs.Fields("last_name").Value) = True, "", rs.Fields("last_name").Value)
+                    txtFN.Text = IIf(IsDBNull(rs.Fields("first_name").Value) = True, "", rs.Fields("first_name").Value)
+                    txtMI.Text = IIf(IsDBNull(rs.Fields("MI").Value) = True, "", rs.Fields("MI").Value)
+                    txtAddress.Text = IIf(IsDBNull(rs.Fields("Address").Value) = True, "", rs.Fields("Address").Value)
+                    txtAge.Text = IIf(IsDBNull(rs.Fields("Age").Value) = True, "", rs.Fields("Age").Value)
+                    cmbSex.Text = IIf(IsDBNull(rs.Fields("Sex").Value) = True, "", rs.Fields("Sex").Value)
+                    cmbNational.Text = IIf(IsDBNull(rs.Fields("Nationality").Value) = True, "", rs.Fields("Nationality").Value)
+                    txtTelNo.Text = IIf(IsDBNull(rs.Fields("tel_no").Value) = True, "", rs.Fields("tel_no").Value)
+                    txtCompany.Text = IIf(IsDBNull(rs.Fields("company").Value) = True, "", rs.Fields("company").Value)
+                    txtCellNo.Text = IIf(IsDBNull(rs.Fields("cell_no").Value) = True, "", rs.Fields("cell_no").Value)
+                    txtFaxNo.Text = IIf(IsDBNull(rs.Fields("fax_no").Value) = True, "", rs.Fields("fax_no").Value)
+                    txtEmail.Text = IIf(IsDBNull(rs.Fields("email").Value) = True, "", rs.Fields("email").Value)
                     ' Moving to the last record and then past it puts the recordset at EOF, so the
                     ' loop stops after the first guest whose id matches.
                     rs.MoveLast()
@@ -390,7 +390,7 @@ EventExitSub:
 			Do While Not rs.EOF
 				lst = l.ListItems.Add(, , rs.Fields(0))
 				For i = 1 To 9
-					lst.SubItems(i) = rs.Fields(i).Value
+					lst.SubItems(i) = IIf(IsDBNull(rs.Fields(i).Value) = True, "", rs.Fields(i).Value)
 				Next i
 				rs.MoveNext()
 			Loop
@@ -408,7 +408,7 @@ EventExitSub:
 		Do While Not rs.EOF
 			lst = l.ListItems.Add(, , rs.Fields(0))
 			For i = 1 To 9
-				lst.SubItems(i) = rs.Fields(i).Value
+				lst.SubItems(i) = IIf(IsDBNull(rs.Fields(i).Value) = True, "", rs.Fields(i).Value)
 			Next i
 			rs.MoveNext()
 		Loop
