@@ -12,8 +12,8 @@ Partial Friend Class frmEditCheckin_NEW
             check_RStemp()
 
             ' The stay comes from RoomTransNo when the form is opened from the menu, otherwise
-            ' from the selected grid cell. CShort throws above 32767, and the Catch below reports
-            ' that.
+            ' from the selected grid cell. The grid cell is read only when not opened from the
+            ' menu.
             strSQL = " SELECT room_transaction.room_trans_no, room_transaction.status, room_transaction.guest_id," & _
                      " guest.First_name+' '+guest.last_name AS GuestName, room_transaction.room_trans_date, " & _
                      "room_transaction.lenght_of_stay, room_transaction.room_no, room_transaction.snotes, " & _
@@ -26,7 +26,7 @@ Partial Friend Class frmEditCheckin_NEW
                      "room_transaction.guest_id = guest.guest_id) LEFT JOIN deposit ON room_transaction.room_trans_no = " & _
                      "deposit.room_trans_id) LEFT JOIN guest AS guest_1 ON room_transaction.inv_guest_id = guest_1.guest_id) INNER JOIN " & _
                      "room_transaction_rate ON room_transaction.room_trans_no = room_transaction_rate.room_trans_no " & _
-                     " WHERE room_transaction.room_trans_no = " & IIf(blnMenuCall = True, RoomTransNo, CShort(arrData(nRow, nCol)))
+                     " WHERE room_transaction.room_trans_no = " & If(blnMenuCall = True, CStr(RoomTransNo), CStr(CInt(arrData(nRow, nCol))))
 
             rstemp.Open(strSQL, Cnn)
 
@@ -64,7 +64,7 @@ Partial Friend Class frmEditCheckin_NEW
 
                     ' The deposits for the stay are summed. When there are no deposit rows the
                     ' query returns nothing, and the text falls back to "0.00".
-                    strSQL = " Select IsNull(Sum(Deposit),0) as Deposit from deposit where room_trans_no = " & IIf(blnMenuCall = True, RoomTransNo, CShort(arrData(nRow, nCol))) & " group by room_trans_no"
+                    strSQL = " Select IsNull(Sum(Deposit),0) as Deposit from deposit where room_trans_no = " & If(blnMenuCall = True, CStr(RoomTransNo), CStr(CInt(arrData(nRow, nCol)))) & " group by room_trans_no"
                     rs1.Open(strSQL, Cnn)
 
                     If rs1.RecordCount <> 0 Then
