@@ -71,6 +71,10 @@ Friend Class frmFuncRoom
                 lv_DblClick(lv, New System.EventArgs)
 
             ElseIf item = "Trash" Then
+                If lv.SelectedItem Is Nothing Then
+                    MsgBox("Please select a banquet to delete.")
+                    Exit Sub
+                End If
                 rslt = MsgBox("Are you sure do you want to delete banquet " & lv.SelectedItem.SubItems(1), MsgBoxStyle.YesNo)
 
                 If rslt = MsgBoxResult.Yes Then
@@ -78,7 +82,12 @@ Friend Class frmFuncRoom
                     cmd.ActiveConnection = Cnn
                     cmd.CommandText = "delete from banquet where banquet_no = ?"
                     cmd.Parameters.Append(cmd.CreateParameter("banquet_no", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , CDbl(lv.SelectedItem.Text)))
-                    cmd.Execute()
+                    Try
+                        cmd.Execute()
+                    Catch delEx As Exception
+                        MsgBox("The banquet could not be deleted." & vbNewLine & delEx.Message)
+                        Throw
+                    End Try
                     ' fill reads rs through to EOF, so the recordset is requeried first or the
                     ' reloaded list would come up empty.
                     rs.Requery(1)
