@@ -7,7 +7,7 @@ Friend Class frmFuncRoomData
 
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
         Try
-            ' Short overflows past 32767, which raises an exception that is only logged.
+            ' Short overflows past 32767, which raises an exception that is logged and reported.
             Dim counter As Short
 
             counter = 0
@@ -52,8 +52,9 @@ Friend Class frmFuncRoomData
             frmFuncRoom.fill()
             Me.Dispose()
         Catch ex As Exception
-            ' Failures are only logged, and the dialog stays open without refreshing.
+            ' Failures are logged and reported, and the dialog stays open without refreshing.
             WriteLog("There occured some error while Loading data_frmfuncRoomData_cmdClose_Click" + System.Environment.NewLine + ex.Message)
+            MsgBox("The record could not be saved." + System.Environment.NewLine + ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
     Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
