@@ -73,7 +73,7 @@ Partial Friend Class frmGroupReservation
         MonthView3.Visible = False
         MonthView4.Top = VB6.TwipsToPixelsY(VB6.PixelsToTwipsY(cmdOutDate.Top) + VB6.PixelsToTwipsY(cmdOutDate.Height) + 100)
         MonthView4.Visible = Not MonthView4.Visible
-        MonthView4.Value = IIf(datelbl.Text = "", Today, Date.FromOADate(CDate(datelbl.Text).ToOADate + 1))
+        MonthView4.Value = If(datelbl.Text = "", Today, Date.FromOADate(CDate(datelbl.Text).ToOADate + 1))
     End Sub
 
     Private Sub cmdRes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRes.Click
@@ -247,7 +247,7 @@ Partial Friend Class frmGroupReservation
 
                 txtLN.Text = rs.Fields("last_name").Value
                 txtFN.Text = rs.Fields("first_name").Value
-                txtMI.Text = rs.Fields("MI").Value
+                txtMI.Text = IIf(IsDBNull(rs.Fields("MI").Value), "", rs.Fields("MI").Value)
                 txtAddress.Text = rs.Fields("Address").Value
                 txtAge.Text = rs.Fields("Age").Value
                 txtSex.Text = rs.Fields("Sex").Value
@@ -255,8 +255,8 @@ Partial Friend Class frmGroupReservation
                 txtTelNo.Text = rs.Fields("tel_no").Value
                 txtCompany.Text = rs.Fields("company").Value
                 txtCellNo.Text = rs.Fields("cell_no").Value
-                txtFaxNo.Text = rs.Fields("fax_no").Value
-                txtEmail.Text = rs.Fields("email").Value
+                txtFaxNo.Text = IIf(IsDBNull(rs.Fields("fax_no").Value), "", rs.Fields("fax_no").Value)
+                txtEmail.Text = IIf(IsDBNull(rs.Fields("email").Value), "", rs.Fields("email").Value)
                 rs.MoveLast()
                 rs.MoveNext()
             Else
@@ -283,7 +283,7 @@ L0:
         Do While Not rs.EOF
             lst = l.ListItems.Add(, , rs.Fields(0))
             For x = 1 To 9
-                lst.SubItems(x) = rs.Fields(x).Value
+                lst.SubItems(x) = IIf(IsDBNull(rs.Fields(x).Value), "", rs.Fields(x).Value)
             Next
             rs.MoveNext()
         Loop
