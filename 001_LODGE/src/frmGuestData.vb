@@ -158,6 +158,7 @@ Friend Class frmGuestData
                 For i = 0 To rstemp.Fields.Count - 1
                     sLocalBuffer &= """" & rstemp.Fields(i).Name & ""","
                 Next i
+                sLocalBuffer = Microsoft.VisualBasic.Left(sLocalBuffer, Microsoft.VisualBasic.Len(sLocalBuffer) - 1)      'take out the last comma
                 PrintLine(1, sLocalBuffer)
                 While (rstemp.EOF = False)
                     'create row
@@ -166,7 +167,7 @@ Friend Class frmGuestData
                         ' Only adVarWChar fields are quoted. Other types are written bare, for
                         ' example 12,"Cruz",30.
                         If rstemp.Fields(i).Type = ADODB.DataTypeEnum.adVarWChar Then
-                            sLocalBuffer = sLocalBuffer & """" & rstemp.Fields.Item(i).Value & Chr(34) & ","
+                            sLocalBuffer = sLocalBuffer & """" & Replace("" & rstemp.Fields.Item(i).Value, """", """""") & Chr(34) & ","
                         Else
                             sLocalBuffer = sLocalBuffer & rstemp.Fields.Item(i).Value & ","
                         End If
@@ -188,6 +189,7 @@ Friend Class frmGuestData
         Catch ex As Exception
             ' Closing here releases file number 1 after a failed export.
             FileClose(1)
+            MsgBox("There occured an error!.. " & ex.Message)
             WriteLog("There occured some error while Loading data_frmGuestData_CreateFile" & vbNewLine _
                      & ex.Message)
 
