@@ -9,14 +9,21 @@ Partial Friend Class frmGuestInfo
     ''' here, never written back.
     ''' </summary>
     Sub depA(ByRef roomRes As Short, ByRef sType As String)
-        ' Because the handler resumes at the next statement, a failing line such as a missing
-        ' column, a null date or a closed connection is skipped. Its label then keeps whatever
-        ' text it had before.
+        ' The labels are blanked first, so a failing line such as a missing column, a null date
+        ' or a closed connection leaves no text from an earlier stay. The handler reports the
+        ' error and stops loading.
         On Error GoTo depLoadErr 'SET ERROR HANDLER
 
         ' Keeps the type and number on the form.
         localTypeR = sType
         localroomRes = roomRes
+        If sType = "R" Or sType = "C" Then
+            For Each ctl As System.Windows.Forms.Control In New System.Windows.Forms.Control() {lblFName, lblInt, lblLName, lblTel, lblCell, lblEmail, lblFax, lblAdd, _
+                    lblGuestIDInv, lblFNameInv, lblIntInv, lblLNameInv, lblTelInv, lblCellInv, lblEmailInv, lblFaxInv, lblAddInv, _
+                    lblGuestID, lblRoom, lblLOS, lblSDate, lblEDate, lblNote, lblAC, lblDep, lblRoomRate}
+                ctl.Text = " "
+            Next
+        End If
         If sType = "R" Then
 
 
@@ -193,6 +200,7 @@ Partial Friend Class frmGuestInfo
         ' Keeps the normal path from running into the handler.
         Exit Sub 'EXIT THIS LINE
 depLoadErr:
-        Resume Next 'PROCEED
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation) 'REPORT AND STOP
+        Exit Sub
     End Sub
 End Class
