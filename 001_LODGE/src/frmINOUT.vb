@@ -75,10 +75,10 @@ Friend Class frmINOUT
             Dim cmd As New ADODB.Command
             cmd.ActiveConnection = Cnn
             ' The two ? placeholders are bound by position, so the From date must be appended
-            ' before the To date. BETWEEN includes both ends.
-            cmd.CommandText = "SELECT room_transaction.room_trans_no, cast(room_transaction.room_trans_date as date) as room_trans_date, room_transaction.guest_id, room_transaction.room_no, cast(room_transaction.lenght_of_stay as date) as lenght_of_stay, guest.first_name, guest.last_name FROM guest INNER JOIN room_transaction ON guest.guest_id = room_transaction.guest_id GROUP BY room_transaction.room_trans_no, room_transaction.room_trans_date, room_transaction.guest_id, room_transaction.room_no, room_transaction.lenght_of_stay, guest.first_name, guest.last_name HAVING room_transaction.lenght_of_stay between ? and ? ;"
+            ' before the To date. The range includes the whole of both days.
+            cmd.CommandText = "SELECT room_transaction.room_trans_no, cast(room_transaction.room_trans_date as date) as room_trans_date, room_transaction.guest_id, room_transaction.room_no, cast(room_transaction.lenght_of_stay as date) as lenght_of_stay, guest.first_name, guest.last_name FROM guest INNER JOIN room_transaction ON guest.guest_id = room_transaction.guest_id GROUP BY room_transaction.room_trans_no, room_transaction.room_trans_date, room_transaction.guest_id, room_transaction.room_no, room_transaction.lenght_of_stay, guest.first_name, guest.last_name HAVING room_transaction.lenght_of_stay >= ? and room_transaction.lenght_of_stay < ? ;"
             cmd.Parameters.Append(cmd.CreateParameter("thedate", ADODB.DataTypeEnum.adDBTimeStamp, ADODB.ParameterDirectionEnum.adParamInput, , thedate))
-            cmd.Parameters.Append(cmd.CreateParameter("thedate1", ADODB.DataTypeEnum.adDBTimeStamp, ADODB.ParameterDirectionEnum.adParamInput, , thedate1))
+            cmd.Parameters.Append(cmd.CreateParameter("thedate1", ADODB.DataTypeEnum.adDBTimeStamp, ADODB.ParameterDirectionEnum.adParamInput, , thedate1.Date.AddDays(1)))
             rstemp.Open(cmd)
             ' With no matching rows, the no-records report is shown instead. It carries the same
             ' company name and title so both reports have the same header.
@@ -124,9 +124,9 @@ Friend Class frmINOUT
             cmd.ActiveConnection = Cnn
             ' Guests are picked by date_reserved, so a guest appears on the date the reservation
             ' was made.
-            cmd.CommandText = "SELECT room_reservation.room_res_no, CAST(room_reservation.date_reserved as date) as date_reserved, room_reservation.guest_id, room_reservation.room_no, cast(room_reservation.lenght_of_stay as date) as lenght_of_stay, guest.first_name, guest.last_name FROM room_reservation INNER JOIN guest ON room_reservation.guest_id = guest.guest_id GROUP BY room_reservation.room_res_no, room_reservation.date_reserved, room_reservation.guest_id, room_reservation.room_no, room_reservation.lenght_of_stay, room_reservation.rate_new, guest.first_name, guest.last_name HAVING room_reservation.date_reserved between ? And ?;"
+            cmd.CommandText = "SELECT room_reservation.room_res_no, CAST(room_reservation.date_reserved as date) as date_reserved, room_reservation.guest_id, room_reservation.room_no, cast(room_reservation.lenght_of_stay as date) as lenght_of_stay, guest.first_name, guest.last_name FROM room_reservation INNER JOIN guest ON room_reservation.guest_id = guest.guest_id GROUP BY room_reservation.room_res_no, room_reservation.date_reserved, room_reservation.guest_id, room_reservation.room_no, room_reservation.lenght_of_stay, room_reservation.rate_new, guest.first_name, guest.last_name HAVING room_reservation.date_reserved >= ? And room_reservation.date_reserved < ?;"
             cmd.Parameters.Append(cmd.CreateParameter("thedate", ADODB.DataTypeEnum.adDBTimeStamp, ADODB.ParameterDirectionEnum.adParamInput, , thedate))
-            cmd.Parameters.Append(cmd.CreateParameter("thedate1", ADODB.DataTypeEnum.adDBTimeStamp, ADODB.ParameterDirectionEnum.adParamInput, , thedate1))
+            cmd.Parameters.Append(cmd.CreateParameter("thedate1", ADODB.DataTypeEnum.adDBTimeStamp, ADODB.ParameterDirectionEnum.adParamInput, , thedate1.Date.AddDays(1)))
             rstemp.Open(cmd)
             If rstemp.RecordCount = 0 Then
                 CType(myReport.ReportDefinition.Sections("Section1").ReportObjects("txtCompanyName"), TextObject).Text = str
