@@ -45,7 +45,7 @@ Partial Friend Class frmMain
     End Sub
 
     Public Sub mnuConfirmationRes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuConfirmationRes.Click
-        ' With Resume Next, a failing step is skipped and the next statement still runs.
+        ' A failing step ends the handler and its error is shown.
         On Error GoTo ErrorHandler
 
         check_RS()  'check if Rs is open
@@ -82,7 +82,7 @@ Partial Friend Class frmMain
 
         Exit Sub
 ErrorHandler:
-        Resume Next
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
     End Sub
 
     Public Sub mnucountry_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
