@@ -122,6 +122,7 @@ Partial Friend Class frmMain
 
             check_RS()
         Catch ex As Exception
+            MessageBox.Show(Me, ex.Message, "Menu Error", MessageBoxButtons.OK)
 
         End Try
     End Sub
