@@ -161,12 +161,13 @@ Partial Friend Class frmMain
                 CheckApplicationVersionOnCloud(2)
             Case "frmhelp"
                 If File.Exists("c:\4lodge\4LODGE4CleverDummies.chm") Then
-                    Dim proc As New Process()
-                    Dim pi As New ProcessStartInfo("c:\4lodge\4LODGE4CleverDummies.chm")
-                    pi.Verb = "open"
-                    pi.WindowStyle = ProcessWindowStyle.Maximized
-                    proc.StartInfo = pi
-                    proc.Start()
+                    Using proc As New Process()
+                        Dim pi As New ProcessStartInfo("c:\4lodge\4LODGE4CleverDummies.chm")
+                        pi.Verb = "open"
+                        pi.WindowStyle = ProcessWindowStyle.Maximized
+                        proc.StartInfo = pi
+                        proc.Start()
+                    End Using
                 Else
                     MsgBox("Please copy the 4LODGE4CleverDummies.chm to the c:\4lodge folder")
                 End If
@@ -275,6 +276,10 @@ Partial Friend Class frmMain
                 frmReportShow.CrViewer1.ReportSource = cryRpt
                 Cursor.Current = Cursors.Default
                 frmReportShow.ShowDialog()
+                cryRpt.Close()
+                cryRpt.Dispose()
+                RptSource.Close()
+                RptSource.Dispose()
                 Exit Sub
             End If
 
@@ -282,6 +287,10 @@ Partial Friend Class frmMain
             RptSource.Database.Tables(0).SetDataSource(rstemp)
             frmReportShow.CrViewer1.ReportSource = RptSource
             frmReportShow.ShowDialog()
+            RptSource.Close()
+            RptSource.Dispose()
+            cryRpt.Close()
+            cryRpt.Dispose()
         Catch ex As Exception
             MsgBox("There occured some error while generating report!.." & ex.Message)
         End Try
