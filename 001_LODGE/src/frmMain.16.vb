@@ -56,7 +56,7 @@ Partial Friend Class frmMain
 
                 Reservation_NEW.ShowDialog(Me)
             Catch ex As Exception
-                MsgBox("No Room is created yet!..")
+                MsgBox(IIf(fill.Rows_ = 0, "No Room is created yet!..", ex.Message))
             End Try
         Else
             check_RStemp()
@@ -179,7 +179,7 @@ Partial Friend Class frmMain
         rstemp.Open("SELECT room_reservation.room_res_no, Sum(room_reservation_night_audit.room_night_audit_total) AS TLOS, DateDiff(day,room_reservation.date_reserved,room_reservation.lenght_of_stay) AS LOS, room_reservation.room_no, room_reservation.status, (SELECT SUM(deposit.deposit) FROM deposit WHERE deposit.room_res_no = room_reservation.room_res_no) AS TDEP, 0 AS Exp1, room_reservation.rate_new, guest.guest_id, guest.first_name, guest.last_name, guest.tel_no, room_reservation.date_reserved, room_reservation.lenght_of_stay " & _
                 "FROM (room_reservation INNER JOIN room_reservation_night_audit ON room_reservation.room_res_no = room_reservation_night_audit.room_res_no) INNER JOIN guest ON room_reservation.guest_id = guest.guest_id " & _
                 "GROUP BY room_reservation.room_res_no, DateDiff(day,room_reservation.date_reserved,room_reservation.lenght_of_stay), room_reservation.room_no, room_reservation.status, room_reservation.rate_new, guest.guest_id, guest.first_name, guest.last_name, guest.tel_no, room_reservation.date_reserved, room_reservation.lenght_of_stay " & _
-                "HAVING ((((SELECT SUM(deposit.deposit) FROM deposit WHERE deposit.room_res_no = room_reservation.room_res_no))<Sum(room_reservation_night_audit.room_night_audit_total)));", Cnn, ADODB.CursorTypeEnum.adOpenUnspecified, ADODB.LockTypeEnum.adLockUnspecified)
+                "HAVING (((ISNULL((SELECT SUM(deposit.deposit) FROM deposit WHERE deposit.room_res_no = room_reservation.room_res_no),0))<Sum(room_reservation_night_audit.room_night_audit_total)));", Cnn, ADODB.CursorTypeEnum.adOpenUnspecified, ADODB.LockTypeEnum.adLockUnspecified)
 		' An empty result shows the no-records report, with the company name read separately and
 		' the title set here.
 		If rstemp.BOF Or rstemp.EOF Then
