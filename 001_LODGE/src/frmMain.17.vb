@@ -4,9 +4,11 @@ Partial Friend Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Sub GenerateWeeklyReport(ByVal StartId As Integer, ByVal endId As Integer)
+        Dim rpt As cryNoRecords = Nothing
+        Dim oRpt As Object = Nothing
         Try
-            Dim rpt As New cryNoRecords
-            Dim oRpt As Object = New RptWeekly
+            rpt = New cryNoRecords
+            oRpt = New RptWeekly
             Dim CompName As String = ""
             Dim TitleReport As String = ""
             If openConnectionReport() = True Then
@@ -65,6 +67,15 @@ Partial Friend Class frmMain
             frmReportShow.ShowDialog()
         Catch ex As Exception
             MsgBox("There occured an error while generating report!" & Environment.NewLine & ex.Message)
+        Finally
+            If rpt IsNot Nothing Then
+                rpt.Close()
+                rpt.Dispose()
+            End If
+            If oRpt IsNot Nothing Then
+                oRpt.Close()
+                oRpt.Dispose()
+            End If
         End Try
     End Sub
 
