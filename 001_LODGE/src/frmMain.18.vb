@@ -31,6 +31,7 @@ Partial Friend Class frmMain
             strFilter = IIf(IsDBNull(rs.Fields("Report_Heading").Value) = True, "", rs.Fields("Report_Heading").Value)
             CType(objRpt.ReportDefinition.Sections("Section1").ReportObjects("txtCompanyName"), TextObject).Text = strCompanyName
             CType(objRpt.ReportDefinition.Sections("Section1").ReportObjects("txtFilter"), TextObject).Text = strFilter
+            rs.Close()
 
             'Get Payout
             strSQL = "SELECT Sum(apayout.Payout_Amount) AS [amount] FROM apayout;"
