@@ -7,9 +7,9 @@ Imports CrystalDecisions.Shared
 Partial Friend Class frmMain
     Inherits System.Windows.Forms.Form
     Public Sub mnuRptTransactionsLists_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
-        ' Errors here and inside GenerateTraReport are skipped without a message, so a failed
-        ' query may end with no report shown.
-        On Error Resume Next
+        ' Errors here and inside GenerateTraReport are shown in a message box, and no report
+        ' is shown.
+        On Error GoTo ErrorHandler
 
         Dim rsInvoice As ADODB.Recordset
         Dim sSql As String
@@ -24,6 +24,11 @@ Partial Friend Class frmMain
 
             rsInvoice.Close()
         End If
+
+        Exit Sub
+
+ErrorHandler:
+        MsgBox(Err.Number & Err.Description)
 
     End Sub
 
@@ -51,6 +56,8 @@ Partial Friend Class frmMain
         rsTempInv = getRSreport(sSql1)
 
         CType(crTransactions.ReportDefinition.Sections.Item("Section1").ReportObjects.Item("txtCompanyName"), TextObject).Text = companyname
+
+        rsTempInv.Close()
 
         ' rstemp is reused for the transaction query, so it goes through check_RStemp again before
         ' being reopened.
