@@ -21,8 +21,8 @@ Partial Class frmMain
         Dim VatRate1 As Decimal
         Dim vatrate2 As Object
 
-        ' Resume Next in the handler continues with the statement after the one that failed, so
-        ' later steps still run, possibly with unset values.
+        ' The handler shows the error and then leaves the method, so no later step runs with
+        ' unset values.
         On Error GoTo ErrorHandler
 
         Cursor.Current = Cursors.WaitCursor
@@ -52,6 +52,7 @@ Partial Class frmMain
 
             ' No night-audit rows at all, so the no-records report is shown and the method ends.
             If rsTemp1.BOF Or rsTemp1.EOF Then
+                rsTemp1.Close()
 
                 rsTemp1 = getRSreport("SELECT company1.Company_Name FROM [4Lodge].dbo.company as company1, Report;")
 
@@ -77,7 +78,8 @@ Partial Class frmMain
                 ' sTotal/(1+rate/100) and vat_excl the full sTotal; e.g. 1150 at 15 gives 1000 and
                 ' 1150.
                 cnnDBreport.Execute("INSERT INTO aroom_transaction_vat (heading,vat_rate,vat_incl,vat_excl) SELECT 'Total Sales VAT @ '," & IIf(rsTemp1.Fields("room_night_audit_TLevy").Value = 0, VatRate, rsTemp1.Fields("room_night_audit_TLevy").Value) & ", " & rsTemp1.Fields("sTotal").Value - (rsTemp1.Fields("sTotal").Value * 1 - (rsTemp1.Fields("sTotal").Value * 1 / (1 + (IIf(rsTemp1.Fields("room_night_audit_TLevy").Value = 0, VatRate, rsTemp1.Fields("room_night_audit_TLevy").Value) / 100)))) & ", " & rsTemp1.Fields("sTotal").Value & ";")
-            ElseIf rsTemp1.RecordCount = 2 Then ' only two records for the report
+                rsTemp1.Close()
+            Else ' two or more records for the report
                 TaxSales = 0
                 VatRate1 = 0
                 vatrate2 = 0
@@ -100,13 +102,14 @@ Partial Class frmMain
                 rsTemp1.Close()
             End If
 
-            ' Only one or two levy groups are written above; with three or more the table stays
-            ' empty and the no-records report below is shown.
+            ' Every levy group is written above; when the table is still empty the no-records
+            ' report below is shown.
             strFilter = "SELECT * FROM aroom_transaction_vat ORDER BY vat_rate;"
 
             rsTemp1 = getRSreport(strFilter)
 
             If rsTemp1.BOF Or rsTemp1.EOF Then
+                rsTemp1.Close()
 
                 rsTemp1 = getRSreport("SELECT company1.Company_Name FROM [4Lodge].dbo.company as company1, Report;")
 
@@ -121,6 +124,7 @@ Partial Class frmMain
                 Exit Sub
             End If
 
+            rsTemp1.Close()
             VatExcl = 0
             If VatRate > 0 Then
                 ' Negative totals are shown as 0.
@@ -180,7 +184,7 @@ Partial Class frmMain
 
 ErrorHandler:
         MsgBox(CStr(Err.Number) & Err.Description)
-        Resume Next
+        Exit Sub
 
     End Sub
 
