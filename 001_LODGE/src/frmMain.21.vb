@@ -47,6 +47,7 @@ Partial Friend Class frmMain
             rs = getRSreport(SQLstring)
             ' With no night-audit rows, the no-records report is shown and the handler exits.
             If rs.BOF Or rs.EOF Then
+                rs.Close()
                 SQLstring = "SELECT company1.Company_Name" +
                         " FROM [4Lodge].dbo.company as company1, Report;"
                 rs = getRSreport(SQLstring)
@@ -79,6 +80,7 @@ Partial Friend Class frmMain
                                                     rs.Fields.Item("room_night_audit_TLevy").Value) /
                                                       100)))) & ", " & rs.Fields.Item(
                                        "sTotal").Value & ";")
+                rs.Close()
             ElseIf rs.RecordCount = 2 Then  ' get to deal with incase the vat charge is 0 and tax is 0
                 ' With two groups, TaxSales sums both totals and Tax keeps the second row's levy,
                 ' which is the higher one because of the ORDER BY. Other group counts insert
@@ -112,8 +114,13 @@ Partial Friend Class frmMain
             SQLstring = "SELECT * FROM aroom_transaction_vat ORDER BY vat_rate;"
             rs = getRSreport(SQLstring)
             If rs.BOF Or rs.EOF Then
+                rs.Close()
+                SQLstring = "SELECT company1.Company_Name" +
+                        " FROM [4Lodge].dbo.company as company1, Report;"
+                rs = getRSreport(SQLstring)
                 crNoRecords.ReportDefinition.Sections("Section1").ReportObjects.item(
                         "txtCompanyName").Text = rs.Fields.Item("Company_Name").Value
+                rs.Close()
                 crNoRecords.ReportDefinition.Sections("Section1").ReportObjects.item(
                         "txtTitle").Text = "VAT Report"
                 frmReportShow.Text = CryVrep.ReportDefinition.Sections("Section1").ReportObjects.item(
@@ -124,6 +131,7 @@ Partial Friend Class frmMain
                 frmReportShow.ShowDialog()
                 Exit Sub
             Else
+                rs.Close()
                 vatrate = 0
                 ' The VAT share of an inclusive total is TaxSales - TaxSales/(1+TaxRate/100); for
                 ' example, 1150 at 15 gives 150. Negative totals are first clamped to 0.
