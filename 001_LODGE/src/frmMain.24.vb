@@ -88,11 +88,11 @@ Partial Friend Class frmMain
 
 
                 _DTPicker1_0.Format = DateTimePickerFormat.Custom
-                ' The custom format is built from the date's own digits rather than format codes,
-                ' so the picker shows that fixed date text.
-                _DTPicker1_0.CustomFormat = Format(CDate(rstemp.Fields("fromDate").Value), "yyyy") & "/" & Format(CDate(rstemp.Fields("fromDate").Value), "MM") & "/" & Format(CDate(rstemp.Fields("fromDate").Value), "dd")
+                ' The custom format uses format codes, so the picker shows its current value as
+                ' year/month/day.
+                _DTPicker1_0.CustomFormat = "yyyy/MM/dd"
                 _DTPicker1_1.Format = DateTimePickerFormat.Custom
-                _DTPicker1_1.CustomFormat = Format(CDate(rstemp.Fields("toDate").Value), "yyyy") & "/" & Format(CDate(rstemp.Fields("toDate").Value), "MM") & "/" & Format(CDate(rstemp.Fields("toDate").Value), "dd")
+                _DTPicker1_1.CustomFormat = "yyyy/MM/dd"
             End If
         Else
             check_RStemp()
@@ -241,6 +241,11 @@ Partial Friend Class frmMain
         Catch ex As Exception
             MsgBox("There occured an error" & Environment.NewLine & ex.Message)
             WriteLog("There occured an error_frmMain_NightAuditReport" & Environment.NewLine & ex.Message)
+        Finally
+            If rs.State = 1 Then rs.Close()
+            If rsBanking.State = 1 Then rsBanking.Close()
+            If rsPayout.State = 1 Then rsPayout.Close()
+            If rsTotal1.State = 1 Then rsTotal1.Close()
         End Try
     End Sub
 
@@ -261,7 +266,8 @@ Partial Friend Class frmMain
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox("There occured an error" & Environment.NewLine & ex.Message)
+            WriteLog("There occured an error_frmMain_CheckAndRunMonthEnd" & Environment.NewLine & ex.Message)
         End Try
     End Sub
 End Class
