@@ -52,7 +52,7 @@ Partial Friend Class frmMain
             If rst.RecordCount <> 0 Then
                 cnnDBreport.Execute("UPDATE Report SET Report.Report_NAStartID = " & gDayEndStart & ", Report.Report_NAStartDate = '" & _DTPicker1_0.Value & "', Report.Report_NAEndID = " & gDayEndEnd & ", Report.Report_NAEndDate = '" & _DTPicker1_1.Value & "', Report.Report_Heading = '" & Replace(lblDayEnd.Text, "'", "''") & "';")
             Else
-                cnnDBreport.Execute("INSERT INTO Report ( ReportID, Report_NAStartID, Report_NAStartDate, Report_NAEndID, Report_NAEndDate, Report_Heading ) SELECT 1 AS reportKey, " & gDayEndStart & " AS MaxOfNightAuditID, '" & _DTPicker1_0.Value & "' AS MaxNADate, " & gDayEndEnd & " AS MaxOfNightAuditID1, '" & _DTPicker1_1.Value & "' AS MaxNADate1, '" & Replace(lblDayEnd.Text, "'", "''") & "' AS theHeading FROM [4Lodge].dbo.night_audit as anight_audit1;")
+                cnnDBreport.Execute("INSERT INTO Report ( ReportID, Report_NAStartID, Report_NAStartDate, Report_NAEndID, Report_NAEndDate, Report_Heading ) SELECT 1 AS reportKey, " & gDayEndStart & " AS MaxOfNightAuditID, '" & _DTPicker1_0.Value & "' AS MaxNADate, " & gDayEndEnd & " AS MaxOfNightAuditID1, '" & _DTPicker1_1.Value & "' AS MaxNADate1, '" & Replace(lblDayEnd.Text, "'", "''") & "' AS theHeading;")
             End If
 
             If Not cnnDBreport Is Nothing Then
