@@ -280,7 +280,7 @@ Partial Friend Class frmMain
 		arr = New Object() {"January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"}
 		ComboMonthSelection.Items.Clear()
 		For I = 0 To 11
-			ComboMonthSelection.Items.Add(arr((I)))
+			ComboMonthSelection.Items.Add(New VB6.ListBoxItem(CStr(arr((I))), CInt(I) + 1))
 		Next I
 		For I = 0 To ComboMonthSelection.Items.Count - 1
 			If Month(Today) = VB6.GetItemData(ComboMonthSelection, I) Then
@@ -292,7 +292,7 @@ Partial Friend Class frmMain
 		ComboYearSelection.Items.Clear()
 		' Seven years are offered, from last year through five years ahead.
 		For y = Year(Today) - 1 To Year(Today) + 5
-			ComboYearSelection.Items.Add(y)
+			ComboYearSelection.Items.Add(New VB6.ListBoxItem(CStr(y), CInt(y)))
 		Next y
 		For I = 0 To ComboYearSelection.Items.Count - 1
 			If Year(Today) = VB6.GetItemData(ComboYearSelection, I) Then
