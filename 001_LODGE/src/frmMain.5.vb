@@ -147,7 +147,7 @@ Partial Friend Class frmMain
 
             For k = 0 To fill.Columns_ - 1
                 If k > 1 Then
-                    If Date.FromOADate(fill.GetColumnDate(k)) = Today Then
+                    If Date.FromOADate(fill.GetColumnDate(k)).Year = Today.Year AndAlso Date.FromOADate(fill.GetColumnDate(k)).Month = Today.Month Then
                         fill.Columns(k).HeaderCell.Style.BackColor = Drawing.Color.LightBlue
                     End If
                 End If
@@ -308,7 +308,7 @@ Partial Friend Class frmMain
 
             fill.CellForeColor = Color.Black
             fill.CellFontBold = True
-            fill.ColAlignment(c) = MSComCtl2.DataGridAlignmentConstants.dblgCenterTop
+            fill.ColAlignment(0) = MSComCtl2.DataGridAlignmentConstants.dblgCenterTop
             ' Lets the form repaint and handle events while each room is loaded.
             Application.DoEvents()
             fill.Col = 1
