@@ -147,6 +147,7 @@ Partial Friend Class frmMain
                         rs1.MoveNext()
                     End While
                 End If
+                rs1.Close()
 
                 check_RS1()
 
@@ -221,11 +222,14 @@ Partial Friend Class frmMain
                         rs1.MoveNext()
                     End While
                 End If
+                rs1.Close()
                 rs.MoveNext()
             End While
             System.GC.Collect()
         Catch ex As Exception
             MsgBox("There occured an error while filling calendar!" & Environment.NewLine & ex.Message)
+        Finally
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Sub
 
@@ -442,9 +446,13 @@ Partial Friend Class frmMain
 
         ' Color is a structure, so these IsNothing tests are always true and both halves are
         ' always filled.
-        If Not IsNothing(LeftColor) Then Gr.FillRectangle(New SolidBrush(LeftColor), New Rectangle(New Point(0, 0), New Size(CellWidth / 2 - heighDiff, CellHeight)))
-        If Not IsNothing(RightColor) Then Gr.FillRectangle(New SolidBrush(RightColor), New Rectangle(New Point(CellWidth / 2, 0), New Size(CellWidth / 2 - heighDiff, CellHeight)))
+        Using lBrush As New SolidBrush(LeftColor), rBrush As New SolidBrush(RightColor)
+            If Not IsNothing(LeftColor) Then Gr.FillRectangle(lBrush, New Rectangle(New Point(0, 0), New Size(CellWidth / 2 - heighDiff, CellHeight)))
+            If Not IsNothing(RightColor) Then Gr.FillRectangle(rBrush, New Rectangle(New Point(CellWidth / 2, 0), New Size(CellWidth / 2 - heighDiff, CellHeight)))
+        End Using
         Gr.DrawString(Text, TXTfont, Brushes.White, New Point(TextX - 8, 2))
+        TXTfont.Dispose()
+        Gr.Dispose()
         Return bmp
     End Function
 
