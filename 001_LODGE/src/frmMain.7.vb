@@ -45,6 +45,8 @@ Partial Friend Class frmMain
 
             rsReport = getRSreport(SQLstring)
             While rsReport.EOF = False
+                MaxAdults = 0
+                MaxChilds = 0
 
                 ' Saturday and Sunday nights use the weekend rules (rateBuilderWType = 1). Every
                 ' other night uses the weekday rules (rateBuilderWType = 0).
@@ -54,8 +56,7 @@ Partial Friend Class frmMain
                     ' full.
                     SQLstring = "SELECT room1.room_no, room1.maxAdult From [4Lodge].dbo.room as room1 WHERE (((room1.room_no)='" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "'));"
                     rsReportRates = getRSreport(SQLstring)
-                    ' If the room is not found, MaxAdults keeps the value from the previous night
-                    ' row, or 0 for the first row.
+                    ' If the room is not found, MaxAdults stays 0 for this night row.
                     If rsReportRates.RecordCount <> 0 Then
                         MaxAdults = rsReportRates.Fields("maxAdult").Value
                     End If
@@ -73,7 +74,7 @@ Partial Friend Class frmMain
                                 " from aroom_transaction_rate_builder where rateBuilderRateID = " & rsReport.Fields("rateID").Value & " AND rateBuilderWType = 1 AND rateBuilderAType = 0 AND rateBuilderAdults = " & i & " AND room_trans_no = " & rsReport.Fields("room_trans_no").Value & ";")
                         Next i
                         ' Extra adults use the adult rule row whose rateBuilderAdults is 0.
-                        For i = MaxAdults To rsReport.Fields("room_adults").Value - MaxAdults
+                        For i = 1 To rsReport.Fields("room_adults").Value - MaxAdults
                             cnnDBreport.Execute("" & _
                                 "INSERT INTO aroom_transaction_rate_builder_details (room_night_audit_date,room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults)" & _
                                 " SELECT '" & rsReport.Fields("room_night_audit_date").Value & "'," & rsReport.Fields("room_trans_no").Value & ", '" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "', aroom_transaction_rate_builder.rateBuilderID, aroom_transaction_rate_builder.rateBuilderRateID, aroom_transaction_rate_builder.rateBuilderAllocatedAccID, aroom_transaction_rate_builder.rateBuilderAllocatedAccPrice, aroom_transaction_rate_builder.rateBuilderWType, aroom_transaction_rate_builder.rateBuilderAType, aroom_transaction_rate_builder.rateBuilderAdults" & _
@@ -83,8 +84,7 @@ Partial Friend Class frmMain
                         rsReportRates.Close()
 
                         ' rateChildNotChargable is the number of children that stay free on this
-                        ' rate, room and transaction. If no row is found, MaxChilds keeps its
-                        ' earlier value.
+                        ' rate, room and transaction. If no row is found, MaxChilds stays 0.
                         SQLstring = "select rateChildNotChargable from aroom_transaction_rate where rateID = " & rsReport.Fields("rateID").Value & " AND room_no='" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "' AND room_trans_no = " & rsReport.Fields("room_trans_no").Value & ";"
                         rsReportRates = getRSreport(SQLstring)
                         If rsReportRates.RecordCount <> 0 Then
@@ -94,7 +94,7 @@ Partial Friend Class frmMain
                         ' only when the stay has more children than go free.
                         If rsReport.Fields("room_childs").Value > MaxChilds Then
                             'Insert Weekend Child Rules
-                            For i = MaxChilds To rsReport.Fields("room_childs").Value - MaxChilds
+                            For i = 1 To rsReport.Fields("room_childs").Value - MaxChilds
                                 cnnDBreport.Execute("" & _
                                     "INSERT INTO aroom_transaction_rate_builder_details (room_night_audit_date,room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults)" & _
                                     " SELECT '" & rsReport.Fields("room_night_audit_date").Value & "'," & rsReport.Fields("room_trans_no").Value & ", '" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "', aroom_transaction_rate_builder.rateBuilderID, aroom_transaction_rate_builder.rateBuilderRateID, aroom_transaction_rate_builder.rateBuilderAllocatedAccID, aroom_transaction_rate_builder.rateBuilderAllocatedAccPrice, aroom_transaction_rate_builder.rateBuilderWType, aroom_transaction_rate_builder.rateBuilderAType, aroom_transaction_rate_builder.rateBuilderAdults" & _
@@ -122,7 +122,7 @@ Partial Friend Class frmMain
                         End If
                         If rsReport.Fields("room_childs").Value > MaxChilds Then
                             'Insert Weekend Child Rules
-                            For i = MaxChilds To rsReport.Fields("room_childs").Value - MaxChilds
+                            For i = 1 To rsReport.Fields("room_childs").Value - MaxChilds
                                 cnnDBreport.Execute("" & _
                                     "INSERT INTO aroom_transaction_rate_builder_details (room_night_audit_date,room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults)" & _
                                     " SELECT '" & rsReport.Fields("room_night_audit_date").Value & "'," & rsReport.Fields("room_trans_no").Value & ", '" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "', aroom_transaction_rate_builder.rateBuilderID, aroom_transaction_rate_builder.rateBuilderRateID, aroom_transaction_rate_builder.rateBuilderAllocatedAccID, aroom_transaction_rate_builder.rateBuilderAllocatedAccPrice, aroom_transaction_rate_builder.rateBuilderWType, aroom_transaction_rate_builder.rateBuilderAType, aroom_transaction_rate_builder.rateBuilderAdults" & _
@@ -149,7 +149,7 @@ Partial Friend Class frmMain
                                 " from aroom_transaction_rate_builder where rateBuilderRateID = " & rsReport.Fields("rateID").Value & " AND rateBuilderWType = 0 AND rateBuilderAType = 0 AND rateBuilderAdults = " & i & " AND room_trans_no = " & rsReport.Fields("room_trans_no").Value & ";")
                         Next i
                         ' Extra weekday adults use the rule row with rateBuilderAdults = 0.
-                        For i = MaxAdults To rsReport.Fields("room_adults").Value - MaxAdults
+                        For i = 1 To rsReport.Fields("room_adults").Value - MaxAdults
                             cnnDBreport.Execute("" & _
                                 "INSERT INTO aroom_transaction_rate_builder_details (room_night_audit_date,room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults)" & _
                                 " SELECT '" & rsReport.Fields("room_night_audit_date").Value & "'," & rsReport.Fields("room_trans_no").Value & ", '" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "', aroom_transaction_rate_builder.rateBuilderID, aroom_transaction_rate_builder.rateBuilderRateID, aroom_transaction_rate_builder.rateBuilderAllocatedAccID, aroom_transaction_rate_builder.rateBuilderAllocatedAccPrice, aroom_transaction_rate_builder.rateBuilderWType, aroom_transaction_rate_builder.rateBuilderAType, aroom_transaction_rate_builder.rateBuilderAdults" & _
@@ -167,7 +167,7 @@ Partial Friend Class frmMain
                         ' 1, rateBuilderAdults = 0).
                         If rsReport.Fields("room_childs").Value > MaxChilds Then
                             'Insert Weekday Child Rules
-                            For i = MaxChilds To rsReport.Fields("room_childs").Value - MaxChilds
+                            For i = 1 To rsReport.Fields("room_childs").Value - MaxChilds
                                 cnnDBreport.Execute("" & _
                                     "INSERT INTO aroom_transaction_rate_builder_details (room_night_audit_date,room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults)" & _
                                     " SELECT '" & rsReport.Fields("room_night_audit_date").Value & "'," & rsReport.Fields("room_trans_no").Value & ", '" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "', aroom_transaction_rate_builder.rateBuilderID, aroom_transaction_rate_builder.rateBuilderRateID, aroom_transaction_rate_builder.rateBuilderAllocatedAccID, aroom_transaction_rate_builder.rateBuilderAllocatedAccPrice, aroom_transaction_rate_builder.rateBuilderWType, aroom_transaction_rate_builder.rateBuilderAType, aroom_transaction_rate_builder.rateBuilderAdults" & _
@@ -194,7 +194,7 @@ Partial Friend Class frmMain
                         ' Weekday child charges, applied only above the free child count.
                         If rsReport.Fields("room_childs").Value > MaxChilds Then
                             'Insert Weekday Child Rules
-                            For i = MaxChilds To rsReport.Fields("room_childs").Value - MaxChilds
+                            For i = 1 To rsReport.Fields("room_childs").Value - MaxChilds
                                 cnnDBreport.Execute("" & _
                                     "INSERT INTO aroom_transaction_rate_builder_details (room_night_audit_date,room_trans_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults)" & _
                                     " SELECT '" & rsReport.Fields("room_night_audit_date").Value & "'," & rsReport.Fields("room_trans_no").Value & ", '" & Replace(rsReport.Fields("room_no").Value & "", "'", "''") & "', aroom_transaction_rate_builder.rateBuilderID, aroom_transaction_rate_builder.rateBuilderRateID, aroom_transaction_rate_builder.rateBuilderAllocatedAccID, aroom_transaction_rate_builder.rateBuilderAllocatedAccPrice, aroom_transaction_rate_builder.rateBuilderWType, aroom_transaction_rate_builder.rateBuilderAType, aroom_transaction_rate_builder.rateBuilderAdults" & _
@@ -205,6 +205,7 @@ Partial Friend Class frmMain
                 End If
                 ' Moves on only after all inserts for this night are done, so each audit row is
                 ' handled exactly once.
+                rsReportRates.Close()
                 rsReport.MoveNext()
             End While
             rsReport.Close()
