@@ -170,7 +170,7 @@ Friend Class frmOthers
                         cmd.CommandText = "delete from setup where setup_no = ?"
                         cmd.Parameters.Append(cmd.CreateParameter("setup_no", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, lvS.SelectedItem.Text))
                         cmd.Execute()
-                        rs.Requery(1)
+                        rs1.Requery(1)
                         fillSetup()
                     End If
                 Case "Close"
@@ -195,7 +195,7 @@ Friend Class frmOthers
                         cmd.CommandText = "delete from engineering where eng_no = ?"
                         cmd.Parameters.Append(cmd.CreateParameter("eng_no", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, lvE.SelectedItem.Text))
                         cmd.Execute()
-                        rs.Requery(1)
+                        rs2.Requery(1)
                         fillEng()
                     End If
                 Case "Close"
