@@ -175,6 +175,7 @@ err_Renamed:
 
             Case "Trash"
 
+                If lvF.SelectedItem Is Nothing Then Exit Sub
                 If MsgBox("Are you sure do you want to delete " & lvF.SelectedItem(1), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ' Only a numeric item text is put into the delete statement. Otherwise nothing
                     ' is deleted, but the list is still reloaded.
