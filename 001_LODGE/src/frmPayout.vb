@@ -106,6 +106,7 @@ Partial Friend Class frmPayout
 
 	Private Sub txtAmount_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtAmount.Leave
 		'Converts data to cashier format
+		If txtAmount.Text = "" Then txtAmount.Text = "0"
 		txtAmount.Text = FormatNumber(CDec(txtAmount.Text) / 100, 2)
 	End Sub
 
