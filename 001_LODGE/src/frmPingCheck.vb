@@ -40,7 +40,10 @@ Public Class frmPingCheck
             End If
 
         Catch ex As Exception
-            MsgBox("Your internet connection is not stable - please ensure you use an Internet connection of 3G or better.")
+            Dim tmpFailedItem As New PingItem()
+            tmpFailedItem.Counter = XValue
+            tmpFailedItem.Status = False
+            QueueResult.Enqueue(tmpFailedItem)
             PingTest = False
             Exit Sub
         End Try
@@ -51,8 +54,8 @@ Public Class frmPingCheck
         lbltimes.Text = "Please Wait..." & vbNewLine & "Checking Internet Connection " & QueueResult.Count & " Time(s)"
 
 
-        ' Each work item enqueues one result, and only when the host resolves to at least one
-        ' address. Results arrive in any order, so only the count is checked.
+        ' Each work item enqueues one result, a failed one when the lookup or ping throws, but none
+        ' when the host resolves to no address. Results arrive in any order, so only the count is checked.
         If QueueResult.Count = 20 Then
             Dim Successes As Integer
             For Each Item As PingItem In QueueResult
