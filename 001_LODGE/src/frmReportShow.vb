@@ -134,9 +134,12 @@ Friend Class frmReportShow
                     mReport.ExportToDisk(CrystalDecisions.[Shared].ExportFormatType.PortableDocFormat, AttachmentPath)
                     If SendMail(ToEmailAddress, AttachmentPath, SubjectString, 10000) Then
                         MessageBox.Show(Me, "Email sent successfully to : " & ToEmailAddress, "Email")
+                    Else
+                        MessageBox.Show(Me, "Email could not be sent to : " & ToEmailAddress, "Email")
                     End If
                 Catch ex As Exception
                     Cursor.Current = Cursors.Default
+                    MsgBox("Error while sending email" & vbCrLf & ex.Message, vbInformation)
                 End Try
             Else
                 MsgBox("Email Address not found...")
@@ -159,9 +162,12 @@ Friend Class frmReportShow
             RsCompany = modRecordSet.getRS("Select Company_Name, Company_Email from company")
             CompanyName = RsCompany.Fields("Company_Name").Value
             CompanyEmail = RsCompany.Fields("Company_Email").Value
+            RsCompany.Close()
             Dim ErrMsg As String = ""
             Dim AEmailHelper As New _4POSCommon.EmailHelper
             SendMail = AEmailHelper.SendMailOneAttachment_LODGE(ToEmail, CompanyName, AttachmentPath, Subject, Timeout, ErrMsg)
+            message.Dispose()
+            smtp.Dispose()
         Catch ex As Exception
             SendMail = False
         End Try
@@ -204,6 +210,7 @@ Friend Class frmReportShow
 
                     Catch ex As Exception
                         Cursor.Current = Cursors.Default
+                        MsgBox("Error while sending Whatsup" & vbCrLf & ex.Message, vbInformation)
                     End Try
                 Else
                     MsgBox("Mobile no not found...")
@@ -236,6 +243,7 @@ Friend Class frmReportShow
 
                     Catch ex As Exception
                         Cursor.Current = Cursors.Default
+                        MsgBox("Error while sending Whatsup" & vbCrLf & ex.Message, vbInformation)
                     End Try
                 Else
                     MsgBox("Mobile no not found...")
@@ -269,6 +277,7 @@ Friend Class frmReportShow
                         End If
                     Catch ex As Exception
                         Cursor.Current = Cursors.Default
+                        MsgBox("Error while sending Whatsup" & vbCrLf & ex.Message, vbInformation)
                     End Try
                 Else
                     MsgBox("Mobile no not found...")
@@ -276,6 +285,7 @@ Friend Class frmReportShow
             End If
         Catch ex As Exception
             Cursor.Current = Cursors.Default
+            MsgBox("Error while sending Whatsup" & vbCrLf & ex.Message, vbInformation)
         Finally
             ' Restores the cursor on every exit path.
             Cursor.Current = Cursors.Default
