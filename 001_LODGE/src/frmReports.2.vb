@@ -24,13 +24,14 @@ Partial Friend Class frmReports
     End Property
 
     Private Sub cmdMonthly_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdMonthly.Click
-        ' Either empty field stops the report before the year text is converted.
-        If cbomonth.Text = "" Or txtyear.Text = "" Then
+        ' Either empty field, or a year that is not a whole number in range, stops the report.
+        Dim intYear As Short
+        If cbomonth.Text = "" Or txtyear.Text = "" OrElse Not Short.TryParse(txtyear.Text, intYear) Then
             MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
         Else
             ' The month number is the list position plus one, e.g. index 2 gives March. The list
             ' must therefore hold the months in calendar order.
-            GenerateMonthlyReport(cbomonth.SelectedIndex + 1, CShort(txtyear.Text))
+            GenerateMonthlyReport(cbomonth.SelectedIndex + 1, intYear)
         End If
     End Sub
 
@@ -97,8 +98,8 @@ Partial Friend Class frmReports
         ' So payment date_paid lands under date_reserved, total under deposit, and OR_no under
         ' dep_id. Payment rows carry 0 for guest_id and room_no. A deposit with room_trans_no 0
         ' shows its room_res_no instead. Both date bounds are inclusive.
-        strsql = "SELECT 'Deposit' AS type, 0 AS trans_code, IIf(deposit.room_trans_no=0,deposit.room_res_no,deposit.room_trans_no) AS room_trans_no, deposit.guest_id, deposit.room_no, deposit.date_reserved, deposit.deposit, deposit.cash, deposit.card, deposit.cheque, deposit.cdebit, declaration.DeclarationID, declaration.Declaration_Date, user_login.user_name, deposit.dep_id FROM (deposit LEFT JOIN declaration ON deposit.deposit_DeclarationID = declaration.DeclarationID) LEFT JOIN user_login ON deposit.deposit_PersonID = user_login.user_id WHERE (((deposit.date_reserved)<='" & finishdate & "' And (deposit.date_reserved)>='" & startDate & "')) Union "
-        strsql = strsql & "SELECT 'Payment' AS type, payment.trans_code, payment.trans_no, 0 AS guest_id, 0 AS room_no, payment.date_paid, payment.total, payment.cash, payment.card, payment.cheque, payment.cdebit, declaration.DeclarationID, declaration.Declaration_Date, user_login.user_name, payment.OR_no FROM (payment LEFT JOIN declaration ON payment.payment_DeclarationID = declaration.DeclarationID) LEFT JOIN user_login ON payment.payment_PersonID = user_login.user_id WHERE (((payment.date_paid)<='" & finishdate & "' And (payment.date_paid)>='" & startDate & "'));"
+        strsql = "SELECT 'Deposit' AS type, 0 AS trans_code, IIf(deposit.room_trans_no=0,deposit.room_res_no,deposit.room_trans_no) AS room_trans_no, deposit.guest_id, deposit.room_no, deposit.date_reserved, deposit.deposit, deposit.cash, deposit.card, deposit.cheque, deposit.cdebit, declaration.DeclarationID, declaration.Declaration_Date, user_login.user_name, deposit.dep_id FROM (deposit LEFT JOIN declaration ON deposit.deposit_DeclarationID = declaration.DeclarationID) LEFT JOIN user_login ON deposit.deposit_PersonID = user_login.user_id WHERE (((deposit.date_reserved)<'" & finishdate.Date.AddDays(1) & "' And (deposit.date_reserved)>='" & startDate.Date & "')) Union "
+        strsql = strsql & "SELECT 'Payment' AS type, payment.trans_code, payment.trans_no, 0 AS guest_id, 0 AS room_no, payment.date_paid, payment.total, payment.cash, payment.card, payment.cheque, payment.cdebit, declaration.DeclarationID, declaration.Declaration_Date, user_login.user_name, payment.OR_no FROM (payment LEFT JOIN declaration ON payment.payment_DeclarationID = declaration.DeclarationID) LEFT JOIN user_login ON payment.payment_PersonID = user_login.user_id WHERE (((payment.date_paid)<'" & finishdate.Date.AddDays(1) & "' And (payment.date_paid)>='" & startDate.Date & "'));"
 
         rstemp.Open(strsql, Cnn)
         If rstemp.BOF = True Or rstemp.EOF = True Then
