@@ -30,6 +30,7 @@ Partial Friend Class frmReports
         If rs.Fields("Company_TaxPer").Value > 0 Then
         Else
             MsgBox("You need to setup VAT information under Hotel Details in order to see this report!", MsgBoxStyle.Critical)
+            rs.Close()
             Exit Sub
         End If
 
@@ -41,6 +42,7 @@ Partial Friend Class frmReports
         Else
             Total = 0
         End If
+        rstemp.Close()
         ' Company_TaxPer is a percentage, and negative totals give no VAT. With a total of 1200
         ' and a rate of 20, VAT is 240.
         vat = IIf(Total <= 0, 0, Total) * rs.Fields("Company_TaxPer").Value / 100
@@ -120,9 +122,13 @@ Partial Friend Class frmReports
             MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        ' With Option Strict Off the text becomes a Short here, and text that is not a whole
-        ' number in Short range raises a cast error.
-        GenerateRestaurantYearly(Text1.Text)
+        ' Text that is not a whole number in Short range is refused before the report runs.
+        Dim yr As Short
+        If Not Short.TryParse(Text1.Text, yr) Then
+            MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        GenerateRestaurantYearly(yr)
     End Sub
 
     ''' <summary>
