@@ -237,8 +237,8 @@ L0:
         Dim QTY As String
         QTY = "0"
         ' Cancel returns an empty string, which leaves without saving. Any other entry is asked
-        ' again until it is numeric and not "0".
-        Do Until Val(QTY) >= 0 And QTY <> "0" And IsNumeric(QTY)
+        ' again until it is numeric and not zero.
+        Do Until IsNumeric(QTY) AndAlso Val(QTY) >= 0 AndAlso CDec(QTY) <> 0
             QTY = InputBox("Please enter the quantity.. ", lv.SelectedItems(0).SubItems(1).Text)
             If QTY = "" Then GoTo L0
             If IsNumeric(CStr(QTY)) Then
@@ -392,7 +392,7 @@ DivByZero:
             ' guest is found.
             lst.SubItems.AddRange(New String() {IIf(IsDBNull(rs2.Fields(3).Value), "", rs2.Fields(3).Value), IIf(IsDBNull(rs2.Fields(2).Value), "", rs2.Fields(2).Value)})
             check_RStemp()
-            rstemp.Open("select last_name, first_name, mi from guest where guest_id = " & rs2.Fields(2).Value, Cnn)
+            rstemp.Open("select last_name, first_name, mi from guest where guest_id = " & IIf(IsDBNull(rs2.Fields(2).Value), "NULL", rs2.Fields(2).Value), Cnn)
             If rstemp.RecordCount = 0 Then
             Else
                 lst.SubItems.Add(rstemp.Fields(0).Value & ", " & rstemp.Fields(1).Value & " " & rstemp.Fields(2).Value & ". ")
