@@ -33,6 +33,7 @@ Friend Class frmRoomCat
     End Sub
     Private Sub lv_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lv.DoubleClick
         mowd = "edit"
+        If lv.Items.Count = 0 Then Exit Sub
         With frmRoomCatData
             .blnAdd = False
             If lv.SelectedItems.Count = 0 Then
