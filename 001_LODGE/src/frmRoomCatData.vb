@@ -95,6 +95,7 @@ Friend Class frmRoomCatData
         ' Exit saves before closing. CallInt picks which calling list to reload: 1 room data, 2
         ' rate data.
         AddEdit()
+        If Not blnValid Then Exit Sub
         frmRoomCat.fill()
         If CallInt = 1 Then frmRoomData.LoadCombo()
         If CallInt = 2 Then frmRoomRateData.LoadCombo()
@@ -140,9 +141,12 @@ Friend Class frmRoomCatData
                 ' Once saved, later saves in this window update the same row instead of inserting
                 ' it again. This matters because the rate button and Exit both call AddEdit.
                 blnAdd = False
+                strCode = _data_1.Text
+                RoomCate = _data_2.Text
             End If
             Exit Sub
         Catch ex As Exception
+            blnValid = False
             WriteLog("There occured some error while Loading data_frmRoomCatData_AddEdit" & Environment.NewLine & ex.Message)
         End Try
     End Sub
