@@ -202,7 +202,7 @@ Friend Class frmRoomData
                             Roomtype & ", ?, " & CShort(txtMaxAdult.Text) & ", " & CShort(txtHKSheetDay.Text) & ", " & CDec(txtHKAmount.Text) & ", " & HKType & ", " & CShort(IIf(lblOwner.Text = "", 0, lblOwner.Text)) & ", '" & ColorTranslator.ToOle(lblColor.BackColor) & "', " & iRType & ", " & chkDisabled.CheckState & ",?)",
                             data.Item(0).Text, data.Item(3).Text, Trim(txtLocation.Text)).Execute()
 
-                AuditTrack((" has created room No '" & data.Item(0).Text & "'"))
+                AuditTrack((userLogin & " has created room No '" & data.Item(0).Text & "'"))
             ElseIf frmRoom.mowd = "edit" Then
 
                 ' The first "?" is Location and the second is room_no. The order of the values
@@ -226,7 +226,7 @@ Friend Class frmRoomData
     Private Sub cmdColor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdColor.Click
         On Error Resume Next
         ' Any error from the dialog leaves the current colour unchanged.
-        CD.ShowDialog(Me)
+        If CD.ShowDialog(Me) <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If Err.Number Then Exit Sub
         'Set GP color to backcolor
         lblColor.BackColor = CD.Color
@@ -272,8 +272,13 @@ Friend Class frmRoomData
 
     Private Sub cmdUnlink_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUnlink.Click
         On Error Resume Next
-        ' Writes immediately. Errors are ignored, so the label changes even if the update failed.
+        ' Writes immediately. The label only changes if the update succeeded.
         RoomCommand("update room set CustomerID = 0, CustomerLinked = 0 where room_no = ?", data.Item(0).Text).Execute()
+        If Err.Number Then
+            MsgBox("There occured some error while Un-Linking Debtor!.." & Err.Description)
+            WriteLog("There occured some error while Un-Linking customer_frmRoomData_cmdUnlink_Click " & Environment.NewLine & Err.Description)
+            Exit Sub
+        End If
         lblLink.Text = "Not Linked"
     End Sub
 
