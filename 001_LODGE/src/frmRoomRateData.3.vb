@@ -12,6 +12,7 @@ Partial Friend Class frmRoomRateData
 	''' only copy the displayed text and are not reloaded from the table.
 	''' </summary>
 	Private Sub cmdApplyAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdApplyAll.Click
+        Dim inTrans As Boolean
         Try
 
             Dim Nochanges As Boolean
@@ -53,6 +54,8 @@ Partial Friend Class frmRoomRateData
 
                     'all combinations of adults and children (except XX)
 
+                    Cnn.BeginTrans()
+                    inTrans = True
                     Cnn.Execute("Delete from rate_builder where rateBuilderRateID = " & Val(_data_3.Text) & " AND (rateBuilderWType <> " & 0 & " or rateBuilderAType <> " & 0 & " or rateBuilderAdults <> " & 1 & ");")
 
                     ' Each INSERT copies every source row for this rate, one per allocated
@@ -113,6 +116,8 @@ Partial Friend Class frmRoomRateData
                 ' The delete runs before the inserts so a repeated click replaces the copies
                 ' instead of adding to them. Its condition spares only the weekday, adult-type 0,
                 ' one-adult rows, which every following insert reads as its source.
+                Cnn.BeginTrans()
+                inTrans = True
                 Cnn.Execute("Delete from rate_builder where rateBuilderRateID = " & Val(_data_3.Text) & " AND (rateBuilderWType <> " & 0 & " or rateBuilderAType <> " & 0 & " or rateBuilderAdults <> " & 1 & ");")
 
                 'changes in adults and children (except XX)
@@ -144,11 +149,20 @@ Partial Friend Class frmRoomRateData
 
             End If
 
+            If inTrans Then
+                Cnn.CommitTrans()
+                inTrans = False
+            End If
+
         Catch ex As Exception
-            ' The statements run one by one, so a failure partway leaves in place the rows already
-            ' deleted and inserted. The error only goes to the log and nothing is shown to the
-            ' user.
+            ' The statements run inside one transaction, so a failure partway rolls back the rows
+            ' already deleted and inserted. The error is logged and shown to the user.
+            If inTrans Then
+                inTrans = False
+                Cnn.RollbackTrans()
+            End If
             WriteLog("There occured some error while Loading data_frmRoomRateData_cmdApplyAll_Click" & Environment.NewLine & ex.Message)
+            MsgBox("The rates could not be applied to all combinations and were not saved." & Environment.NewLine & ex.Message)
 
         End Try
 
