@@ -29,9 +29,9 @@ Partial Friend Class frmRoomRateData
                 Cnn.Execute("INSERT INTO room_rate (rateFromDate,rateToDate,rateAvailToUseSun,rateAvailToUseMon,rateAvailToUseTue,rateAvailToUseWed,rateAvailToUseThu,rateAvailToUseFri,rateAvailToUseSat)" & " VALUES ('" & Today & "', '" & System.Date.FromOADate(Today.ToOADate + 1) & "', " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ")")
 
                 Call check_RStemp()
-                ' The highest rateID is taken to be the row just inserted above, and it is shown
-                ' in _data_3.
-                rstemp.Open("SELECT MAX(rateID) AS id From room_rate", Cnn)
+                ' The identity of the row just inserted above on this connection is read back,
+                ' and it is shown in _data_3.
+                rstemp.Open("SELECT @@IDENTITY AS id", Cnn)
                 _data_3.Text = rstemp("id").Value
             Else
                 _data_0.TabIndex = 0
@@ -40,6 +40,7 @@ Partial Friend Class frmRoomRateData
             Loading = False
         Catch ex As Exception
             WriteLog("There occured some error while Loading data_frmRoomRateData_Load" & Environment.NewLine & ex.Message)
+            MsgBox("There occured some error while loading the rate data." & Environment.NewLine & ex.Message)
         End Try
 	End Sub
     Public Sub LoadCombo()
