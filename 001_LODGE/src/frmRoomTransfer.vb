@@ -210,9 +210,9 @@ Dim StatusV As String
                     cmbsearch.SelectedIndex = 1
                     If cmbsearch.Text = "Room No." Then 
                         Call check_RS()
-                        ' CShort raises an overflow error above 32767, and the Catch below reports
+                        ' CLng raises an error on non-numeric text, and the Catch below reports
                         ' it.
-                        rs.Open("Select * from room_transaction where room_transaction.room_trans_no = " & CShort(arrData(nRow, nCol)),
+                        rs.Open("Select * from room_transaction where room_transaction.room_trans_no = " & CLng(arrData(nRow, nCol)),
                         Cnn)
                         With RsToDataTable(rs, "temp")
                             If .Rows.Count > 0 Then
@@ -225,7 +225,7 @@ Dim StatusV As String
                         ' rs is reopened so that fillt starts from a fresh recordset rather than
                         ' the one passed to RsToDataTable.
                         Call check_RS()
-                        rs.Open("Select * from room_transaction where room_transaction.room_trans_no = " & CShort(arrData(nRow, nCol)),
+                        rs.Open("Select * from room_transaction where room_transaction.room_trans_no = " & CLng(arrData(nRow, nCol)),
                         Cnn)
                         Call fillt()
                     End If
@@ -252,11 +252,13 @@ Dim StatusV As String
                 If cmbsearch.Text = "Room No." Then
                     Combo1.Text = lvtran.SelectedItem.SubItems(3)
                     Call check_RS()
-                    rs.Open("Select * from room_transaction where room_transaction.room_no = '" & Replace(lvtran.SelectedItem.SubItems(3), "'", "''") & "'", Cnn)
-                    RTNo.Text = rs.Fields(0).Value 'Roomtransno
-                    TransDate.Text = rs.Fields(1).Value
-                    lblGNo.Text = rs.Fields(2).Value 'guestid
-                    lblRoomNo.Text = rs.Fields(3).Value 'roomno
+                    rs.Open("Select * from room_transaction where room_transaction.room_trans_no = " & CLng(lvtran.SelectedItem.Text), Cnn)
+                    If Not rs.EOF Then
+                        RTNo.Text = rs.Fields(0).Value 'Roomtransno
+                        TransDate.Text = rs.Fields(1).Value
+                        lblGNo.Text = rs.Fields(2).Value 'guestid
+                        lblRoomNo.Text = rs.Fields(3).Value 'roomno
+                    End If
                     Call fillt()
                 End If
             End If
