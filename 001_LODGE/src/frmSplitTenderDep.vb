@@ -74,8 +74,8 @@ Friend Class frmSplitTenderDep
         rRes = roomRes
         GuestID = Guest
         rNo = RoomNo
-        ' depMode is not set here, so it keeps its prior value (False on a new instance), and
-        ' finishing fills room_res_no.
+        ' Marks a reservation deposit, so finishing fills room_res_no.
+        depMode = False
         check_RS1()
         rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where room_res_no = " & CShort(roomRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(RoomNo, "'", "''") & "'", Cnn)
         If rs1.RecordCount > 0 Then
@@ -317,8 +317,8 @@ Friend Class frmSplitTenderDep
                         " values (" & rRes & ", 0, '" & GuestID & "', '" & Replace(rNo, "'", "''") & "', '" & Today & "', '" & Val(subtotal) & "', " & g_SplitCash & ", " & g_SplitCredit & ", " & g_SplitCheque & ", " & g_SplitDebit & ", " & TransNo & ", " & UserID & ", " & 0 & ", 0, " & GetNewNightAuditID() & ")")
                 End If
                 check_RStemp()
-                ' The receipt uses the highest dep_id in the table, read right after the insert.
-                rstemp.Open("SELECT MAX(dep_id) AS id From deposit", Cnn)
+                ' The receipt uses the identity of the row just inserted above on this connection.
+                rstemp.Open("SELECT @@IDENTITY AS id", Cnn)
                 If PrintReport Then
                     frmDLL.printDeposit(rstemp.Fields("id").Value)
                 End If
