@@ -103,7 +103,7 @@ Friend Class frmConfirmation
 
     Private Sub cmdOut_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOut.Click
         '12Aug2022
-        If lv.ListItems.Count = 0 Then Exit Sub
+        If lv.SelectedItem Is Nothing Then Exit Sub
         ' The split totals are shared and outlive the tender dialog. Clearing them first stops
         ' amounts from an earlier tender counting toward this checkout.
         g_SplitCash = 0
@@ -136,8 +136,7 @@ Friend Class frmConfirmation
         dept = "Banquet"
         nad = "checkout"
         ' Receipt number is month-day, then reservation number, then transaction code. For
-        ' example, "0815" & "42" & "7" gives "0815427". An item must be selected; the count check
-        ' above only proves the list is not empty.
+        ' example, "0815" & "42" & "7" gives "0815427".
         lblORNo.Text = datenow & lv.SelectedItem.Text & Label12.Text
         If MsgBox("Are you sure, you want to Checkout this Customer? If you want to Preview first please click on Preview.", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             frmSplitTenderBanq.ShowDialog(frmMain)
