@@ -249,16 +249,16 @@ Partial Friend Class Reservation_NEW
                     End If
                     txtLN.Text = rs.Fields("last_name").Value
                     txtFN.Text = rs.Fields("first_name").Value
-                    txtMI.Text = rs.Fields("MI").Value
-                    txtAddress.Text = rs.Fields("Address").Value
-                    txtAge.Text = rs.Fields("Age").Value
-                    cmbSex.Text = rs.Fields("Sex").Value
-                    cmbNational.Text = rs.Fields("Nationality").Value
-                    txtTelNo.Text = rs.Fields("tel_no").Value
-                    txtCompany.Text = rs.Fields("company").Value
-                    txtCellNo.Text = rs.Fields("cell_no").Value
-                    txtFaxNo.Text = rs.Fields("fax_no").Value
-                    txtEmail.Text = rs.Fields("email").Value
+                    txtMI.Text = rs.Fields("MI").Value & ""
+                    txtAddress.Text = rs.Fields("Address").Value & ""
+                    txtAge.Text = rs.Fields("Age").Value & ""
+                    cmbSex.Text = rs.Fields("Sex").Value & ""
+                    cmbNational.Text = rs.Fields("Nationality").Value & ""
+                    txtTelNo.Text = rs.Fields("tel_no").Value & ""
+                    txtCompany.Text = rs.Fields("company").Value & ""
+                    txtCellNo.Text = rs.Fields("cell_no").Value & ""
+                    txtFaxNo.Text = rs.Fields("fax_no").Value & ""
+                    txtEmail.Text = rs.Fields("email").Value & ""
                     rs.MoveLast()
                     rs.MoveNext()
                 Else
