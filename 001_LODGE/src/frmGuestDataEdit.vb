@@ -327,16 +327,16 @@ Friend Class frmGuestDataEdit
                 If rs2.RecordCount > 0 Then
                     txtLN.Text = rs2.Fields("last_name").Value
                     txtFN.Text = rs2.Fields("first_name").Value
-                    txtMI.Text = rs2.Fields("MI").Value
-                    txtAddress.Text = rs2.Fields("Address").Value
-                    txtAge.Text = rs2.Fields("Age").Value
-                    Combo2.Text = rs2.Fields("Sex").Value
-                    Combo3.Text = rs2.Fields("Nationality").Value
-                    txtTelNo.Text = rs2.Fields("tel_no").Value
-                    txtCompany.Text = rs2.Fields("company").Value
-                    txtCellNo.Text = rs2.Fields("cell_no").Value
-                    txtFaxNo.Text = rs2.Fields("fax_no").Value
-                    txtEmail.Text = rs2.Fields("email").Value
+                    txtMI.Text = rs2.Fields("MI").Value & ""
+                    txtAddress.Text = rs2.Fields("Address").Value & ""
+                    txtAge.Text = rs2.Fields("Age").Value & ""
+                    Combo2.Text = rs2.Fields("Sex").Value & ""
+                    Combo3.Text = rs2.Fields("Nationality").Value & ""
+                    txtTelNo.Text = rs2.Fields("tel_no").Value & ""
+                    txtCompany.Text = rs2.Fields("company").Value & ""
+                    txtCellNo.Text = rs2.Fields("cell_no").Value & ""
+                    txtFaxNo.Text = rs2.Fields("fax_no").Value & ""
+                    txtEmail.Text = rs2.Fields("email").Value & ""
 
                     ' These saved values are what CheckChanges compares against, so they must be
                     ' taken after the fields are loaded and before the user edits them.
