@@ -266,7 +266,7 @@ RedditMovieError:
 			Do While rs.EOF = False
 				lst = l.ListItems.Add(, , rs.Fields(0))
 				For it = 1 To 9 Step 1
-					lst.SubItems(it) = rs.Fields(it).Value
+					lst.SubItems(it) = IIf(IsDBNull(rs.Fields(it).Value), "", rs.Fields(it).Value)
 				Next
 				rs.MoveNext()
 			Loop
@@ -287,7 +287,7 @@ RedditMovieError:
 		Do While Not (rs.EOF)
 			lst = l.ListItems.Add(, , rs.Fields(0))
 			For it = 1 To 9 Step 1
-				lst.SubItems(it) = rs.Fields(it).Value
+				lst.SubItems(it) = IIf(IsDBNull(rs.Fields(it).Value), "", rs.Fields(it).Value)
 			Next
 			rs.MoveNext()
 		Loop
