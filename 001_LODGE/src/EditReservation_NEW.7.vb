@@ -279,7 +279,7 @@ EH:
                 ' return at least 10 columns.
                 For a = 1 To 9
                     'add each element
-                    lst(a) = rs.Fields(a).Value
+                    lst(a) = IIf(IsDBNull(rs.Fields(a).Value), "", rs.Fields(a).Value)
                 Next a
                 rs.MoveNext()
             End While
@@ -302,7 +302,7 @@ EH:
 
             For a = 1 To 9
                 'add each element
-                lst(a) = rs.Fields(a).Value
+                lst(a) = IIf(IsDBNull(rs.Fields(a).Value), "", rs.Fields(a).Value)
             Next a
             rs.MoveNext()
         End While
