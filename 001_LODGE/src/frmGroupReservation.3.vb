@@ -164,7 +164,7 @@ Partial Friend Class frmGroupReservation
             Do While Not rs.EOF
                 lst = l.ListItems.Add(, , rs.Fields(0))
                 For x = 1 To 9
-                    lst.SubItems(x) = rs.Fields(x).Value
+                    lst.SubItems(x) = IIf(IsDBNull(rs.Fields(x).Value), "", rs.Fields(x).Value)
                 Next
                 rs.MoveNext()
             Loop
