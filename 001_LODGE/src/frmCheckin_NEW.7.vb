@@ -372,7 +372,7 @@ Err_Renamed:
                 lst = l.ListItems.Add(, , rs.Fields(0).Value)
 
                 For i = 1 To 9
-                    lst(i) = rs.Fields(i).Value
+                    lst(i) = IIf(IsDBNull(rs.Fields(i).Value), "", rs.Fields(i).Value)
                 Next
                 rs.MoveNext()
             Loop
@@ -395,7 +395,7 @@ Err_Renamed:
             Dim i As Short
             lst = l.ListItems.Add(, , rs.Fields(0).Value)
             For i = 1 To 9
-                lst(i) = rs.Fields(i).Value
+                lst(i) = IIf(IsDBNull(rs.Fields(i).Value), "", rs.Fields(i).Value)
             Next
             rs.MoveNext()
         Loop
