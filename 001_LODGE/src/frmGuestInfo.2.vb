@@ -28,7 +28,7 @@ Partial Friend Class frmGuestInfo
                 ' Column 0 became the item text above. Columns 1 to 12 go into subitems 1 to 12,
                 ' so the guest query must return at least 13 columns.
                 For it = 1 To 12
-                    lst(it) = rs(it).Value
+                    lst(it) = IIf(IsDBNull(rs(it).Value), "", rs(it).Value)
                 Next
                 rs.MoveNext()
             Loop
@@ -162,7 +162,7 @@ Partial Friend Class frmGuestInfo
                 ' text.
                 lst = .Add(, , rs(0).Value)
                 For it = 1 To 12
-                    lst(it) = rs(it).Value
+                    lst(it) = IIf(IsDBNull(rs(it).Value), "", rs(it).Value)
                 Next
                 rs.MoveNext()
             Loop
