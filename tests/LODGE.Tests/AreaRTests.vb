@@ -657,6 +657,54 @@ Public Class AreaRTests
             f.Close()
         End Try
     End Sub
+
+    ''' <summary>A click on the date of a month view of form f: the date is chosen and the form's handler runs.</summary>
+    Private Shared Sub PickDate(ByVal f As Form, ByVal view As String, ByVal day As Date)
+        Dim v = CType(f.Controls.Find(view, True)(0), AxMSComCtl2.AxMonthView)
+        v.Value = day
+        f.GetType().GetMethod(view & "_DateClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {v, New AxMSComCtl2.DMonthViewEvents_DateClickEvent(day)})
+    End Sub
+
+    <Fact>
+    Public Sub NewAndEditedReservation_RefuseAnArrivalAfterTheCheckoutDate()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            SelectCell("101")
+            Dim f As New Reservation_NEW
+            f.Show()
+            f.txtEndDate.Text = fri.AddDays(2)
+            PickDate(f, "MonthView1", fri.AddDays(3))
+            Assert.True(d.SaidAny("must not be later than checkout date"))
+            Assert.False(f.cmdOut.Enabled)
+            Assert.Equal("", f.datelbl.Text)
+            f.Close()
+            Dim resNo = Booked(fri)
+            d.Said.Clear()
+            Dim e = OpenEdit(Of EditReservation_NEW)(resNo)
+            PickDate(e, "MonthView1", fri.AddDays(3))
+            Assert.True(d.SaidAny("must not be later than checkout date"))
+            Assert.False(e.cmdOut.Enabled)
+            Assert.Equal(fri, CDate(e.datelbl.Text))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditReservation_ListsAndPicksAGuestWithNoMiddleInitialFaxOrEmail()
+        Seed()
+        Cnn.Execute("insert into guest (guest_id, last_name, first_name, address, tel_no) values (2, 'Jones', 'Mary', '2 Hill Road', '456')")
+        Using d As New OBDialogs(DialogResult.No)
+            Dim f = OpenEdit(Of EditReservation_NEW)(Booked(NextFriday()))
+            d.Said.Clear()
+            f.Option2.Checked = True
+            Assert.Equal({"1", "2"}, f.l.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+            DoubleClickRow(f.l, "2")
+            Assert.Empty(d.Said)
+            Assert.Equal("2", f.lblGuestCode.Text)
+            Assert.Equal("2 Hill Road", f.txtAddress.Text)
+            Assert.True(f.txtLN.ReadOnly)
+        End Using
+    End Sub
 End Class
 
 ''' <summary>
