@@ -208,11 +208,11 @@ Partial Friend Class frmCheckin_NEW
                 lst = lvroom.ListItems.Add(, , rs(0))
                 check_RS1()
                 rs1.Open("select * from room_type where typeID = " & rs(1).Value, Cnn)
-                lst.SubItems(1) = rs1(1).Value
-                lst.SubItems(2) = rs1(2).Value
+                lst.SubItems(1) = IIf(IsDBNull(rs1(1).Value), "", rs1(1).Value)
+                lst.SubItems(2) = IIf(IsDBNull(rs1(2).Value), "", rs1(2).Value)
                 ' When the room's third column reads OCCUPIED, column 1 shows OCCUPIED in place of
                 ' the room_type value.
-                If rs(2).Value = "OCCUPIED" Then lst.SubItems(1) = "OCCUPIED"
+                If rs(2).Value & "" = "OCCUPIED" Then lst.SubItems(1) = "OCCUPIED"
                 rs.MoveNext()
             End While
         Catch ex As Exception
