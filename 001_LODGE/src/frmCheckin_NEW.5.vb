@@ -23,7 +23,7 @@ Partial Friend Class frmCheckin_NEW
             If Val(g_SplitCash) + Val(g_SplitDebit) + Val(g_SplitCheque) + Val(g_SplitCredit) <> 0 Then
                 Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,deposit_DeclarationID,deposit_PersonID,room_trans_id," _
                             &
-                            "room_res_id, cash, card, cheque, cdebit, NightAuditID) values (0, " & T & ", '" & SqlText(lblGuestCode.Text) & "', '" & SqlText(lblRoomNo.Text) & "', '" & SqlText(datelbl.Text) & "', '" & SqlText(txtDep.Text) & "', " & ID & ", " & _
+                            "room_res_id, cash, card, cheque, cdebit, NightAuditID) values (0, " & T & ", '" & SqlText(lblGuestCode.Text) & "', '" & SqlText(lblRoomNo.Text) & "', '" & SqlText(datelbl.Text) & "', '" & Val(Replace(txtDep.Text, ",", "")) & "', " & ID & ", " & _
                             UserID & ", " & T & ", 0, " & g_SplitCash & ", " & g_SplitCredit & " , " & g_SplitCheque & " , " & g_SplitDebit & " , " & GetNewNightAuditID & " )")
             End If
             check_RS1()
