@@ -241,9 +241,9 @@ Dim StatusV As String
 
     Private Sub lvtran_DblClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles lvtran.DblClick
         Try
-            ' OrElse keeps CShort from running on a missing selection or empty text. Non-numeric
+            ' OrElse keeps CLng from running on a missing selection or empty text. Non-numeric
             ' text still throws, and the Catch reports it.
-            If lvtran.SelectedItem Is Nothing OrElse lvtran.SelectedItem.Text = "" OrElse CShort(lvtran.SelectedItem.Text) <= 0 Then
+            If lvtran.SelectedItem Is Nothing OrElse lvtran.SelectedItem.Text = "" OrElse CLng(lvtran.SelectedItem.Text) <= 0 Then
                 MsgBox("Select Room to Transfer...", MsgBoxStyle.Information)
             Else
                 ' This also runs cmbsearch_SelectedIndexChanged, which clears lblRoomNo. The
