@@ -188,4 +188,33 @@ Public Class AreaCTests
             Assert.Equal(2, Count("select count(*) from room_transaction_night_audit where room_trans_no = " & transNo))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub WalkIn_StoresADepositOfAThousandOrMoreWhole()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            Dim f = CheckIn(fri, fri.AddDays(2), 2, 0)
+            g_SplitCash = 1500
+            ' As the deposit button shows the tender, with a thousands separator.
+            f.txtDep.Text = FormatNumber(1500, 2)
+            f.cmdSummUpdate.PerformClick()
+            Assert.Equal(1500D, CDec(TestDb.Scalar("select sum(deposit) from deposit where room_trans_no = " & TestDb.Scalar("select max(room_trans_no) from room_transaction"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditStay_StoresADepositOfAThousandOrMoreWhole()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            Dim transNo = Stay(fri)
+            Dim f = OpenEdit(Of frmEditCheckin_NEW)(transNo)
+            f.cmdClose.PerformClick()
+            g_SplitCash = 1500
+            f.txtDep.Text = FormatNumber(1500, 2)
+            f.cmdSummUpdate.PerformClick()
+            Assert.Equal(1500D, CDec(TestDb.Scalar("select sum(deposit) from deposit where room_trans_no = " & transNo)))
+        End Using
+    End Sub
 End Class
