@@ -512,4 +512,31 @@ Public Class AreaOTests
         Assert.Equal("Guest Checkout Today", DirectCast(DirectCast(report, CrystalDecisions.CrystalReports.Engine.ReportDocument).ReportDefinition.Sections("Section1").ReportObjects("txtTitle"), CrystalDecisions.CrystalReports.Engine.TextObject).Text)
     End Sub
 
+    ' O8 on a room that also held an earlier, checked-out stay: the stay double-clicked in the list
+    ' is the one transferred.
+    <Fact>
+    Public Sub Transfer_MovesTheStayDoubleClicked()
+        Start()
+        SeedStay()
+        Exec("update room_transaction set status = 1 where room_trans_no = 1")
+        Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, status) values (2, " & D(Today) & ", 1, '101', " & D(Today.AddDays(2)) & ", 0)")
+        Cell("")
+        LODGE.My.MyProject.Forms.frmRoomTransfer = Nothing
+        Using d As New OBDialogs({OBDialogs.Window(Of LODGE.frmRoomTransfer)(Sub(f)
+                                                                              f.cmbsearch.SelectedIndex = 2
+                                                                              f.Combo1.SelectedItem = f.Combo1.Items.Cast(Of Object).First(Function(x) CStr(x) = "2")
+                                                                              f.lvtran.Items(0).Selected = True
+                                                                              OBDialogs.CallPrivate(f.lvtran, "OnDoubleClick", EventArgs.Empty)
+                                                                              f.lvroom.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "102").Selected = True
+                                                                              OBDialogs.CallPrivate(f.lvroom, "OnDoubleClick", EventArgs.Empty)
+                                                                              f.Command2.PerformClick()
+                                                                          End Sub), OBDialogs.Answer("Yes", "Transfer"), OBDialogs.Answer("OK", "102")})
+            LODGE.My.MyProject.Forms.frmMain.mnutransferC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal("102", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 2"))
+        Assert.Equal("101", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 1"))
+    End Sub
+
 End Class
