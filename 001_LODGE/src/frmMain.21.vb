@@ -81,10 +81,9 @@ Partial Friend Class frmMain
                                                       100)))) & ", " & rs.Fields.Item(
                                        "sTotal").Value & ";")
                 rs.Close()
-            ElseIf rs.RecordCount = 2 Then  ' get to deal with incase the vat charge is 0 and tax is 0
-                ' With two groups, TaxSales sums both totals and Tax keeps the second row's levy,
-                ' which is the higher one because of the ORDER BY. Other group counts insert
-                ' nothing here.
+            Else  ' get to deal with incase the vat charge is 0 and tax is 0
+                ' With two or more groups, TaxSales sums all totals and Tax keeps the last row's
+                ' levy, which is the highest one because of the ORDER BY.
                 TaxSales = 0
                 Tax = 0
                 rowCount = 0
@@ -102,7 +101,7 @@ Partial Friend Class frmMain
                                                       100)))) & ", " &
                                     rs.Fields.Item("sTotal").Value & ";")
                     TaxSales += rs.Fields.Item("sTotal").Value
-                    If rowCount = 1 Then Tax = rs.Fields.Item("room_night_audit_TLevy").Value
+                    If rowCount >= 1 Then Tax = rs.Fields.Item("room_night_audit_TLevy").Value
                     rowCount = rowCount + 1
                     rs.MoveNext()
                 End While
