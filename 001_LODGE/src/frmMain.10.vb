@@ -16,20 +16,19 @@ Partial Friend Class frmMain
 
         check_RS1() 'check if Rs is open
         ' Sum over no deposit rows gives NULL, so IsNull turns it into 0 and a reservation without
-        ' deposits counts as having none. CShort overflows past 32767, and this handler has no
-        ' error trap.
-        rs1.Open(("select IsNull(Sum(deposit),0) as deposit from deposit where room_res_no = " & CShort(arrData(nRow, nCol))), Cnn)
+        ' deposits counts as having none. This handler has no error trap.
+        rs1.Open(("select IsNull(Sum(deposit),0) as deposit from deposit where room_res_no = " & CInt(arrData(nRow, nCol))), Cnn)
 
         ' Cancellation is only allowed when the total deposit is exactly zero.
         If Val(rs1.Fields("deposit").Value) = 0 Then
-            If MsgBox("Are you sure do you want to delete Reservation No. " & CShort(arrData(nRow, nCol)), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+            If MsgBox("Are you sure do you want to delete Reservation No. " & CInt(arrData(nRow, nCol)), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
                 ' The reservation row and its rate, rate builder and night audit rows are all
                 ' removed by the same reservation number.
-                Cnn.Execute("delete from room_reservation where room_res_no = " & CShort(arrData(nRow, nCol)))
-                Cnn.Execute("delete from room_reservation_rate where room_res_no = " & CShort(arrData(nRow, nCol)) & ";")
-                Cnn.Execute("delete from room_reservation_rate_builder where room_res_no = " & CShort(arrData(nRow, nCol)) & ";")
-                Cnn.Execute("delete from room_reservation_night_audit where room_res_no = " & CShort(arrData(nRow, nCol)) & ";")
+                Cnn.Execute("delete from room_reservation where room_res_no = " & CInt(arrData(nRow, nCol)))
+                Cnn.Execute("delete from room_reservation_rate where room_res_no = " & CInt(arrData(nRow, nCol)) & ";")
+                Cnn.Execute("delete from room_reservation_rate_builder where room_res_no = " & CInt(arrData(nRow, nCol)) & ";")
+                Cnn.Execute("delete from room_reservation_night_audit where room_res_no = " & CInt(arrData(nRow, nCol)) & ";")
 
             End If
         Else
@@ -53,7 +52,7 @@ Partial Friend Class frmMain
                 & ", Convert(varchar,room_reservation.date_reserved,103) as date_reserved " _
                 & ",Convert(varchar,room_reservation.lenght_of_stay,103) as lenght_of_stay " _
                 & " from room_reservation inner join guest on guest.guest_id = room_reservation.guest_id " _
-                & "where room_reservation.room_res_no = " & CShort(arrData(nRow, nCol))), Cnn)
+                & "where room_reservation.room_res_no = " & CInt(arrData(nRow, nCol))), Cnn)
 
         Dim GuestName As String = ""
 
@@ -65,13 +64,13 @@ Partial Friend Class frmMain
                                          rs.Fields("date_reserved").Value & " to " & rs.Fields("lenght_of_stay").Value & " ?"
         End If
 
-        If MsgBox("Are you sure you wish to confirm Room Reservation No : " & CShort(arrData(nRow, nCol)) &
+        If MsgBox("Are you sure you wish to confirm Room Reservation No : " & CInt(arrData(nRow, nCol)) &
                   Environment.NewLine & GuestName, MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-            Cnn.Execute("update room_reservation set status = 'Confirmed' where room_res_no = " & CShort(arrData(nRow, nCol)))
-            ' The audit entry uses the raw cell value, not the CShort conversion.
+            Cnn.Execute("update room_reservation set status = 'Confirmed' where room_res_no = " & CInt(arrData(nRow, nCol)))
+            ' The audit entry uses the raw cell value, not the CInt conversion.
             AuditTrack(userLogin & " has  made a confirmation for reservation  No " & arrData(nRow, nCol))
-            MsgBox("Room Reservation No " & CShort(arrData(nRow, nCol)) & " has been confirmed", MsgBoxStyle.Information)
+            MsgBox("Room Reservation No " & CInt(arrData(nRow, nCol)) & " has been confirmed", MsgBoxStyle.Information)
 
             System.Windows.Forms.Application.DoEvents()
             System.Windows.Forms.Application.DoEvents()
@@ -100,7 +99,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         check_RS1()
-        rs1.Open(("select * from room_reservation where room_reservation.room_res_no = " & CShort(arrData(nRow, nCol))), Cnn)
+        rs1.Open(("select * from room_reservation where room_reservation.room_res_no = " & CInt(arrData(nRow, nCol))), Cnn)
         ' The first three columns are read by position, so the room_reservation column order must
         ' match what depA expects.
         frmSplitTenderDep.depA(rs1.Fields(0).Value, rs1.Fields(1).Value, rs1.Fields(2).Value, True)
@@ -114,7 +113,7 @@ ErrorHandler:
 
             check_RS1() 'check if Rs is open
             ' Here the selected cell is read as a transaction number, not a reservation number.
-            rs1.Open(("select * from room_transaction where room_transaction.room_trans_no = " & CShort(arrData(nRow, nCol))), Cnn)
+            rs1.Open(("select * from room_transaction where room_transaction.room_trans_no = " & CInt(arrData(nRow, nCol))), Cnn)
             frmSplitTenderDep.depC(rs1.Fields("room_trans_no").Value, rs1.Fields("guest_id").Value, rs1.Fields("room_no").Value, True)
 
         Catch ex As Exception
