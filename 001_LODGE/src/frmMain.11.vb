@@ -7,8 +7,7 @@ Partial Friend Class frmMain
     Inherits System.Windows.Forms.Form
 #Region "Print Folio"
     ''' <summary>
-    ''' Fills the folio report for reservation resNo and shows it modally. resNo must convert to a
-    ''' 16-bit integer (-32768 to 32767), or CShort throws an overflow error.
+    ''' Fills the folio report for reservation resNo and shows it modally.
     ''' </summary>
     Private Sub GenerateReportRePrint(ByRef resNo As Object)
         Dim FSO As New Scripting.FileSystemObject
@@ -18,7 +17,7 @@ Partial Friend Class frmMain
         Dim file As Object
         Dim tmp As Object
         check_RS()
-        rs.Open("select * from room_transaction where room_trans_no = " & CShort(resNo), Cnn)
+        rs.Open("select * from room_transaction where room_trans_no = " & CInt(resNo), Cnn)
         check_RS1()
         rs1.Open("select * from company", Cnn)
         check_RS2()
@@ -39,7 +38,7 @@ Partial Friend Class frmMain
         cr.lblNameInv.SetText(UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("last_name").Value))
         cr.lblAddInv.SetText(UCase(rs2.Fields("address").Value))
         cr.lblTaxInv.SetText(UCase("TAX No. : " & IIf(IsDBNull(rs2.Fields("tax_no").Value), " ", rs2.Fields("tax_no").Value)))
-        cr.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value) & " " & UCase(rs2.Fields("last_name").Value))
+        cr.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value & "") & " " & UCase(rs2.Fields("last_name").Value))
         '===========================================================================================================================================================
         '===========================================================================================================================================================
         check_RS2()
@@ -49,7 +48,7 @@ Partial Friend Class frmMain
         cr.lblNameInv.SetText(UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("last_name").Value))
         cr.lblAddInv.SetText(UCase(rs2.Fields("address").Value))
         cr.lblTaxInv.SetText(UCase("TAX No. : " & IIf(IsDBNull(rs2.Fields("tax_no").Value), " ", rs2.Fields("tax_no").Value)))
-        cr.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value) & " " & UCase(rs2.Fields("last_name").Value))
+        cr.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value & "") & " " & UCase(rs2.Fields("last_name").Value))
         '===========================================================================================================================================================
         '===========================================================================================================================================================
         cr.lblSDate.SetText(rs.Fields("room_trans_date"))
@@ -67,7 +66,7 @@ Partial Friend Class frmMain
             cr.lblRoomType.SetText("-")
         End If
         check_RStemp()
-        rstemp.Open("SELECT room_transaction_rate.rateWDay1Adult, room_transaction_rate.rateDesc FROM room_transaction INNER JOIN room_transaction_rate ON room_transaction.room_trans_no = room_transaction_rate.room_trans_no WHERE (((room_transaction.room_trans_no)=" & CShort(resNo) & "));", Cnn)
+        rstemp.Open("SELECT room_transaction_rate.rateWDay1Adult, room_transaction_rate.rateDesc FROM room_transaction INNER JOIN room_transaction_rate ON room_transaction.room_trans_no = room_transaction_rate.room_trans_no WHERE (((room_transaction.room_trans_no)=" & CInt(resNo) & "));", Cnn)
         If rstemp.RecordCount <> 0 Then
             cr.lblRate.SetText(rstemp.Fields("rateDesc"))
         Else
@@ -96,12 +95,13 @@ Partial Friend Class frmMain
         If FSO.FileExists(file) Then
             ws = FSO.OpenTextFile(file, Scripting.IOMode.ForReading, True, Scripting.Tristate.TristateFalse)
             tmp = ws.ReadAll
+            ws.Close()
             ' The placeholders #1 to #6 in the template are replaced with company, banking and
             ' amount values.
             tmp = Replace(tmp, "#1", rs1.Fields("Company_DepositPercent").Value & "% ")
             tmp = Replace(tmp, "#2", ": " & rs1.Fields("Company_AccountNumber").Value & " Bank Name: " & rs1.Fields("Company_BankName").Value)
             check_RStemp()
-            rstemp.Open("SELECT SUM(room_transaction_night_audit.room_night_audit_total) as sTotal From room_transaction_night_audit WHERE (((room_transaction_night_audit.room_trans_no)=" & CShort(resNo) & "));", Cnn)
+            rstemp.Open("SELECT SUM(room_transaction_night_audit.room_night_audit_total) as sTotal From room_transaction_night_audit WHERE (((room_transaction_night_audit.room_trans_no)=" & CInt(resNo) & "));", Cnn)
             If rstemp.RecordCount <> 0 Then
                 idleTime = rstemp.Fields("sTotal").Value
             Else
