@@ -484,6 +484,48 @@ Public Class AreaPTests
         Assert.DoesNotContain("Jones", shown)
         Assert.Empty(Messages)
     End Sub
+
+    <Fact>
+    Public Sub OutstandingDepositsListsAReservationWithoutAnyDeposit()
+        SeedReservationsWithDeposits()
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (3, 'Brown', 'Cleo')")
+        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (9, 3, '101', '2026/12/24', '2026/12/25', 'Reserved', 200)")
+        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (9, '101', '2026/12/24', 200)")
+        Dim shown = RunReport("rptcurrentoutstandingprofit")
+
+        Assert.Contains("Brown", shown)
+        Assert.Contains("Smith", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>LoadReports for 2 and 3 November, the loaded nights then at three levy rates: 450 at 0, 450 at 5 and 100 at 10.</summary>
+    Private Shared Sub LoadNightsAtThreeLevies()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        cnnDBreport.Execute("UPDATE aroom_transaction_night_audit SET room_night_audit_TLevy = 5 WHERE NightAuditID = 2")
+        cnnDBreport.Execute("INSERT INTO aroom_transaction_night_audit (room_trans_no, room_trans_date, room_no, rateID, room_night_audit_date, room_night_audit_total, room_night_audit_TLevy, NightAuditID) VALUES (5, '2026/11/02', '101', 1, '2026/11/03', 100, 10, 2)")
+    End Sub
+
+    <Fact>
+    Public Sub NtbReportShowsEveryLevyRateOfTheLoadedNights()
+        LoadNightsAtThreeLevies()
+        Dim shown = RunReport("rptnbtreport")
+
+        Assert.DoesNotContain("There are no records", shown)
+        Assert.Contains("450.00", shown)
+        Assert.Contains("100.00", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub VatReportShowsEveryLevyRateOfTheLoadedNights()
+        LoadNightsAtThreeLevies()
+        Dim shown = RunReport("rptvatreport")
+
+        Assert.DoesNotContain("There are no records", shown)
+        Assert.Contains("450.00", shown)
+        Assert.Contains("100.00", shown)
+        Assert.Empty(Messages)
+    End Sub
 End Class
 
 ''' <summary>
@@ -545,6 +587,16 @@ Public Class AreaPLetterTests
         Assert.Contains("Registration Card", shown)
         Assert.Contains("JOHN SMITH", shown)
         Assert.Contains("The charges for your stay as set out above come to " & FormatCurrency(360, 2), shown)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_OfAGuestWithoutAMiddleInitial_ShowsTheRegistrationCard()
+        Reservation()
+        Cnn.Execute("update guest set mi = NULL where guest_id = 1")
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+
+        Assert.Contains("Registration Card", shown)
+        Assert.Contains("JOHN SMITH", shown)
     End Sub
 
     <Fact>
