@@ -575,6 +575,17 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
+    Public Sub Confirm_AReservationNumberAbove32767()
+        Seed()
+        Cnn.Execute("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (40000, 1, '101', '" & Today & "', '" & Today.AddDays(7) & "', '" & Today.AddDays(8) & "', 'Not Confirmed')")
+        Using d As New OBDialogs(DialogResult.Yes)
+            MainOn(40000).mnuConfirmationRes_Click(Nothing, EventArgs.Empty)
+            Assert.True(d.SaidAny("Room Reservation No 40000 has been confirmed"))
+            Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 40000"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Cancel_DeletesTheReservationWithItsRatesAndNights()
         Seed()
         Dim fri = NextFriday()
