@@ -53,16 +53,16 @@ Friend Class frmRoomCatData
                     Else
                         ' With no rate for this category, a default rate is created, valid from
                         ' today to tomorrow (Today.ToOADate + 1) and usable on all seven days. Its
-                        ' ID is then read back as the highest rateID.
+                        ' ID is then read back from the insert.
                         Cnn.Execute("INSERT INTO room_rate (rateFromDate,rateToDate,rateAvailToUseSun,rateAvailToUseMon,rateAvailToUseTue,rateAvailToUseWed,rateAvailToUseThu,rateAvailToUseFri,rateAvailToUseSat) VALUES ('" & Today & "', '" & System.Date.FromOADate(Today.ToOADate + 1) & "'," & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ")")
                         check_RStemp()
-                        rstemp.Open("SELECT MAX(rateID) AS id From room_rate", Cnn) 'UPDATE Rate ID HERE
+                        rstemp.Open("SELECT @@IDENTITY AS id", Cnn) 'UPDATE Rate ID HERE
                         lngRateID = rstemp.Fields("id").value
                     End If
                 Else
                     Cnn.Execute("INSERT INTO room_rate (rateFromDate,rateToDate,rateAvailToUseSun,rateAvailToUseMon,rateAvailToUseTue,rateAvailToUseWed,rateAvailToUseThu,rateAvailToUseFri,rateAvailToUseSat) VALUES ('" & Today & "', '" & System.Date.FromOADate(Today.ToOADate + 1) & "'," & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ", " & 1 & ")")
                     check_RStemp()
-                    rstemp.Open("SELECT MAX(rateID) AS id From room_rate", Cnn) 'UPDATE Rate ID HERE
+                    rstemp.Open("SELECT @@IDENTITY AS id", Cnn) 'UPDATE Rate ID HERE
                     lngRateID = rstemp.Fields("id").value
                 End If
 
