@@ -853,4 +853,32 @@ Public Class AreaGTests
             Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RoomType_ExitWithoutADescriptionKeepsTheFormAndWhatWasTyped()
+        TestDb.Reset()
+        Using d As New OBDialogs(DialogResult.OK)
+            Dim f As New frmRoomCatData
+            f.blnAdd = True
+            f.Show()
+            f._data_1.Text = "DBL"
+            Click(f.cmdClose)
+            Assert.True(d.SaidAny("Please enter the Type Description"))
+            Assert.False(f.IsDisposed)
+            Assert.Equal("DBL", f._data_1.Text)
+            f.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RoomType_EditWithNoTypesListedOpensNothing()
+        TestDb.Reset()
+        Using d As New OBDialogs(DialogResult.OK)
+            d.On(Of frmRoomCat)(Sub(c)
+                                    Click(c.BtnEdit)
+                                    Click(c.BtnClose)
+                                End Sub)
+            Forms.frmMain.doMenuForms("frmroomcat")
+        End Using
+    End Sub
 End Class

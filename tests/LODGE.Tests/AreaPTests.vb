@@ -526,6 +526,29 @@ Public Class AreaPTests
         Assert.Contains("100.00", shown)
         Assert.Empty(Messages)
     End Sub
+
+    <Fact>
+    Public Sub ReportViewerSaysWhenTheMailIsNotSent()
+        TestDb.Reset()
+        IO.File.WriteAllText("C:\4LODGE\EmailTemplate\StatementEmailTemplate_LODGE.html", "<p>Your statement</p>")
+        ' No mail sink answers on the program's SmtpPort.
+        Dim r = Report("Statement")
+        With Forms().frmReportShow
+            .Text = "CheckOut"
+            .mReport = r
+            .CrViewer1.ReportSource = r
+            .btnEmail.Tag = "Room12"
+            .btnEmail.AccessibleDescription = "guest@example.com"
+            .btnEmail.Visible = True
+        End With
+        WhenShown(Of frmReportShow)(Sub(f)
+                                        f.btnEmail.PerformClick()
+                                        PressEsc(f)
+                                    End Sub)
+        Forms().frmReportShow.ShowDialog()
+
+        Assert.Contains("Email could not be sent to : guest@example.com", Assert.Single(Messages))
+    End Sub
 End Class
 
 ''' <summary>
