@@ -110,7 +110,12 @@ Partial Friend Class frmReports
             MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        GenerateYearlyReport(txtYR.Text)
+        Dim yr As Short
+        If Not Short.TryParse(txtYR.Text, yr) Then
+            MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        GenerateYearlyReport(yr)
     End Sub
 
     Private Sub cmdDaily_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDaily.Click
