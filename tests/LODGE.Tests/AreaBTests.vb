@@ -576,4 +576,19 @@ Public Class AreaBTests
         Assert.Equal(40D, CDec(listed))
     End Sub
 
+    ' A charge posted to the stay elsewhere while the order is being settled is kept: the order adds
+    ' to the stay's charge total as it stands then (150 + 60 + 40).
+    <Fact>
+    Public Sub ExtraCharge_ToRoom_KeepsChargePostedMeanwhile()
+        Start()
+        SeedStay()
+        SeedBanquet()
+        Dim f = ChargesForm(False)
+        TakeItem(f, 0, "2", OBDialogs.Window(Of LODGE.Restaurant2)(Sub(w)
+                                                                      Exec("update room_transaction set total_charges = total_charges + 60 where room_trans_no = 1")
+                                                                      w.Command1.PerformClick()
+                                                                  End Sub))
+        Assert.Equal(250D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+    End Sub
+
 End Class
