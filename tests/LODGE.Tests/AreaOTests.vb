@@ -539,4 +539,50 @@ Public Class AreaOTests
         Assert.Equal("101", TestDb.Scalar("select room_no from room_transaction where room_trans_no = 1"))
     End Sub
 
+    ' O6: the stay's deposit pad left with Exit, then "Deposit" on a reservation: the deposit is the
+    ' reservation's.
+    <Fact>
+    Public Sub Deposit_OnReservationAfterStayPadExited_IsReservations()
+        Start()
+        SeedStay()
+        NoPrinter()
+        Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (5, 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
+        LODGE.My.MyProject.Forms.frmSplitTenderDep = Nothing
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.CallPrivate(p, "picExit_Click", p, EventArgs.Empty)))
+            Cell("1")
+            LODGE.My.MyProject.Forms.frmMain.mnuDepositC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "10000")),
+            OBDialogs.Answer("Yes", "Deposit"),
+            OBDialogs.Answer("OK", "Printer"))
+            Cell("5")
+            LODGE.My.MyProject.Forms.frmMain.mnuDeposit_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(100D, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = 5 and room_trans_no = 0")))
+    End Sub
+
+    ' O9: an amount cleared and left reads 0.00.
+    <Fact>
+    Public Sub Payout_AmountClearedAndLeft_ReadsZero()
+        Start()
+        Dim amount As String = Nothing
+        OBDialogs.FromMenu("frmpayout",
+            OBDialogs.Window(Of LODGE.frmPayout)(Sub(f)
+                                                     Try
+                                                         f.ActiveControl = f.txtAmount
+                                                         f.txtAmount.Text = ""
+                                                         f.ActiveControl = f.txtNarrative
+                                                         amount = f.txtAmount.Text
+                                                     Finally
+                                                         f.cmdExit.PerformClick()
+                                                     End Try
+                                                 End Sub))
+        Assert.Equal("0.00", amount)
+    End Sub
+
 End Class
