@@ -591,4 +591,20 @@ Public Class AreaBTests
         Assert.Equal(250D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
+    ' B10: a quantity of 0 is asked again; cancelled then, nothing is taken.
+    <Fact>
+    Public Sub ExtraCharge_ZeroQuantity_AskedAgain()
+        Start()
+        SeedStay()
+        SeedBanquet()
+        Dim f = ChargesForm(False)
+        f.lv.Items(0).Selected = True
+        Using d As New OBDialogs(OBDialogs.Input("0"), OBDialogs.Input(""))
+            OBDialogs.CallPrivate(f, "lv_DblClick", f.lv, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal(1, CInt(TestDb.Scalar("select count(*) from restaurant_order_details")))
+    End Sub
+
 End Class
