@@ -119,11 +119,11 @@ Partial Friend Class frmCheckout
 
                 If period_of_stay = 0 Then
                     Dim CompOn As Boolean = False
-                    CO_CutOffTime = IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, 0, Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
-                    CO_CutOffTime = CO_CutOffTime & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, 0, Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                    CO_CutOffTime = If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, "0", Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                    CO_CutOffTime = CO_CutOffTime & ":" & If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value) = True, "0", Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
                     CO_CutOffTime &= ":00"
-                    NightAuditTime = IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, 0, Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2))
-                    NightAuditTime = NightAuditTime & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, 0, Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
+                    NightAuditTime = If(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, "0", Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2))
+                    NightAuditTime = NightAuditTime & ":" & If(IsDBNull(rstemp.Fields("Company_NightAudit").Value) = True, "0", Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
                     NightAuditTime &= ":00"
                     ' A null setting becomes "0:0:00", which always selects the branch that lists
                     ' audit rows dated up to today. Otherwise "1100" becomes "11:00:00".
