@@ -137,12 +137,12 @@ Partial Friend Class frmCheckout
                 period_of_stay = CInt(IIf(IsDBNull(rstemp.Fields("Company_CalPeriod").Value), 0, rstemp.Fields("Company_CalPeriod").Value))
                 If period_of_stay = 0 Then
                     blnEntrohr = False
-                    horaminio = IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
-                    horaminio = horaminio & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                    horaminio = If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), "0", Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                    horaminio = horaminio & ":" & If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), "0", Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
                     horaminio = horaminio & ":00"
 
-                    horamaxo = IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2))
-                    horamaxo = horamaxo & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
+                    horamaxo = If(IsDBNull(rstemp.Fields("Company_NightAudit").Value), "0", Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2))
+                    horamaxo = horamaxo & ":" & If(IsDBNull(rstemp.Fields("Company_NightAudit").Value), "0", Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
                     horamaxo = horamaxo & ":00"
 
                     ' A missing cut-off or night-audit time becomes "0:0:00". Either one missing
