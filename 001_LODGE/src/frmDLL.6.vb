@@ -155,12 +155,12 @@ Partial Friend Class frmDLL
                 bln12hrs = False
                 ' Times are stored as text with hours in the first two characters and minutes in
                 ' the last two, e.g. "1100" becomes "11:00:00"; a null value yields "0:0:00".
-                strCutOff = IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
-                strCutOff = strCutOff & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                strCutOff = If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), "0", Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2))
+                strCutOff = strCutOff & ":" & If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), "0", Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
                 strCutOff = strCutOff & ":00"
 
-                strNightAudit = IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2))
-                strNightAudit = strNightAudit & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
+                strNightAudit = If(IsDBNull(rstemp.Fields("Company_NightAudit").Value), "0", Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2))
+                strNightAudit = strNightAudit & ":" & If(IsDBNull(rstemp.Fields("Company_NightAudit").Value), "0", Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
                 strNightAudit = strNightAudit & ":00"
 
                 ' If either time is missing, or the current time falls after the cut-off and
