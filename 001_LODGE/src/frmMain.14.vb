@@ -43,19 +43,19 @@ Partial Friend Class frmMain
 			' characters of the stored value, so "2230" and "22:30" both give 22:30:00 today; a
 			' NULL gives midnight. The date text comes from Today and is parsed back by CDate in
 			' the same culture.
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit").Value), 0, Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & If(IsDBNull(rstemp.Fields("Company_NightAudit").Value), "0", Strings.Left(rstemp.Fields("Company_NightAudit").Value, 2)) & ":" & If(IsDBNull(rstemp.Fields("Company_NightAudit").Value), "0", Strings.Right(rstemp.Fields("Company_NightAudit").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_NightAudit = CDate(strCompany_NightAudit)
 			strCompany_NightAudit = Today
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_NightAudit_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_NightAudit_CutOff").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & If(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), "0", Strings.Left(rstemp.Fields("Company_NightAudit_CutOff").Value, 2)) & ":" & If(IsDBNull(rstemp.Fields("Company_NightAudit_CutOff").Value), "0", Strings.Right(rstemp.Fields("Company_NightAudit_CutOff").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_NightAudit_CutOff = CDate(strCompany_NightAudit)
 			strCompany_NightAudit = Today
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), "0", Strings.Left(rstemp.Fields("Company_CO_CutOff").Value, 2)) & ":" & If(IsDBNull(rstemp.Fields("Company_CO_CutOff").Value), "0", Strings.Right(rstemp.Fields("Company_CO_CutOff").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_CO_CutOff = CDate(strCompany_NightAudit)
 			strCompany_NightAudit = Today
-			strCompany_NightAudit = strCompany_NightAudit & " " & IIf(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), 0, Strings.Left(rstemp.Fields("Company_CI_CutOff").Value, 2)) & ":" & IIf(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), 0, Strings.Right(rstemp.Fields("Company_CI_CutOff").Value, 2))
+			strCompany_NightAudit = strCompany_NightAudit & " " & If(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), "0", Strings.Left(rstemp.Fields("Company_CI_CutOff").Value, 2)) & ":" & If(IsDBNull(rstemp.Fields("Company_CI_CutOff").Value), "0", Strings.Right(rstemp.Fields("Company_CI_CutOff").Value, 2))
 			strCompany_NightAudit = strCompany_NightAudit & ":00"
 			dCompany_CI_CutOff = CDate(strCompany_NightAudit)
 
