@@ -22,8 +22,8 @@ Partial Friend Class frmMain
             If (rstemp.RecordCount > 0) Then
                 ' Builds "HH:MM:00" from the first two and last two characters of
                 ' Company_NightAudit, e.g. "0600" gives "06:00:00". A null value gives "0:0:00".
-                check_arrival = IIf(IsDBNull(rstemp("Company_NightAudit").Value) = True, 0, VB.Left(rstemp("Company_NightAudit").Value, 2))
-                check_arrival = check_arrival & ":" & IIf(IsDBNull(rstemp("Company_NightAudit").Value) = True, 0, VB.Right(rstemp("Company_NightAudit").Value, 2))
+                check_arrival = If(IsDBNull(rstemp("Company_NightAudit").Value) = True, "0", VB.Left(rstemp("Company_NightAudit").Value, 2))
+                check_arrival = check_arrival & ":" & If(IsDBNull(rstemp("Company_NightAudit").Value) = True, "0", VB.Right(rstemp("Company_NightAudit").Value, 2))
                 check_arrival = check_arrival & ":00"
                 ' With Option Strict Off, the string is converted to a time for this comparison.
                 If TimeOfDay < check_arrival Then
