@@ -70,7 +70,7 @@ Partial Friend Class frmMain
             If Ex.Message.Contains("No value given for one or more required parameters.") Then
                 cnnDBreport.Execute("DELETE  FROM Report;")
 
-                cnnDBreport.Execute("INSERT INTO Report ( ReportID, Report_NAStartID, Report_NAStartDate, Report_NAEndID, Report_NAEndDate, Report_Heading ) SELECT 1 AS reportKey, " & gDayEndStart & " AS MaxOfNightAuditID, '" & _DTPicker1_0.Value & "' AS MaxNADate, " & gDayEndEnd & " AS MaxOfNightAuditID1, '" & _DTPicker1_1.Value & "' AS MaxNADate1, '" & Replace(lblDayEnd.Text, "'", "''") & "' AS theHeading FROM [4Lodge].dbo.night_audit as anight_audit1;")
+                cnnDBreport.Execute("INSERT INTO Report ( ReportID, Report_NAStartID, Report_NAStartDate, Report_NAEndID, Report_NAEndDate, Report_Heading ) SELECT 1 AS reportKey, " & gDayEndStart & " AS MaxOfNightAuditID, '" & _DTPicker1_0.Value & "' AS MaxNADate, " & gDayEndEnd & " AS MaxOfNightAuditID1, '" & _DTPicker1_1.Value & "' AS MaxNADate1, '" & Replace(lblDayEnd.Text, "'", "''") & "' AS theHeading;")
             Else
                 MsgBox(Ex.Message)
             End If
