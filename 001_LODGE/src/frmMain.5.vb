@@ -117,7 +117,7 @@ Partial Friend Class frmMain
             fill.CellForeColor = Color.Black
             fill.CellFontBold = True
             Try
-                fill.ColAlignment(c) = MSComCtl2.DataGridAlignmentConstants.dblgCenterTop
+                fill.ColAlignment(0) = MSComCtl2.DataGridAlignmentConstants.dblgCenterTop
             Catch ex As Exception
 
             End Try
