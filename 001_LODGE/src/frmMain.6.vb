@@ -334,6 +334,7 @@ Partial Friend Class frmMain
                         rs1.MoveNext()
                     End While
                 End If
+                rs1.Close()
 
                 check_RS1()
 
@@ -401,11 +402,14 @@ Partial Friend Class frmMain
                         rs1.MoveNext()
                     End While
                 End If
+                rs1.Close()
                 rs.MoveNext()
             End While
             System.GC.Collect()
         Catch ex As Exception
             MsgBox("There occured an error while filling calendar!" & Environment.NewLine & ex.Message)
+        Finally
+            If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         End Try
     End Sub
 
