@@ -367,6 +367,27 @@ Public Class AreaPTests
     End Sub
 
     <Fact>
+    Public Sub AllocationSalesPerformanceReportChargesAThirdAdultTheExtraAdultRule()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        ' A third adult in room 101 (two at most): 50 a night on the extra adult rule.
+        Cnn.Execute("UPDATE room_transaction SET room_adults = 3 WHERE room_trans_no = 5")
+        Cnn.Execute("INSERT INTO room_transaction_rate_builder (room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) VALUES (5, '101', 3, 1, 1, 50, 0, 0, 0)")
+        Forms().frmMain.cmdLoad_Click(Nothing, Nothing)
+        Assert.Contains("900.00", RunReport("rptallocsalesperformance"))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LoadReportsSeedsOneReportRowForSeveralAuditedNights()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        ' As in a report database just restored from its template.
+        cnnDBreport.Execute("DELETE FROM Report")
+        Forms().frmMain.cmdLoad_Click(Nothing, Nothing)
+        Assert.Equal(1, CInt(getRSreport("SELECT COUNT(*) FROM Report").Fields(0).Value))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub RoomSheetShowsTheRooms()
         ReportShows(#11/2/2026#, #11/3/2026#, "rptroomsheets", "My Lodge", "VACANT", "(2 records)")
     End Sub
@@ -620,6 +641,22 @@ Public Class AreaPLetterTests
 
         Assert.Contains("Registration Card", shown)
         Assert.Contains("JOHN SMITH", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_OfReservationNumber40000_MakesTheStay()
+        Reservation()
+        For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_night_audit"}
+            Cnn.Execute("update " & table & " set room_res_no = 40000 where room_res_no = 40")
+        Next
+        LODGE.My.MyProject.Forms.frmMain.Timer1.Enabled = False
+        SelectCell("102", "40000")
+        Using d As New OBDialogs("Are you sure you wish to Check-In=Yes")
+            d.On(Of frmReportShow)(Sub(v) v.cmdClose.PerformClick())
+            LODGE.My.MyProject.Forms.frmMain.mnuConfirmationC_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal("CHECKED-IN", getRS("select status from room_reservation where room_res_no = 40000").Fields(0).Value)
+        Assert.Equal(2, getRS("select room_trans_no from room_transaction_night_audit where room_trans_no = (select room_trans_no from room_transaction where room_res_no = 40000)").RecordCount)
     End Sub
 
     <Fact>

@@ -305,6 +305,19 @@ Public Class AreaSTests
         Assert.Equal(2 + 21, f.fill.ColumnCount)
     End Sub
 
+    <Fact>
+    Public Sub S6_RoomChart_PickingAMonthAndYearShowsThatMonth()
+        LoggedOn()
+        Rooms()
+        Dim f = NewMain()
+        f.Setup()
+        f.Timer1.Enabled = False
+        Assert.Equal(MonthName(Month(Today)), f.ComboMonthSelection.Text)
+        f.ComboYearSelection.SelectedIndex = 2
+        f.ComboMonthSelection.SelectedIndex = 2
+        Assert.Equal(DateSerial(Year(Today) + 1, 3, 1), f.dtStart.Value.Date)
+    End Sub
+
     ' ---- S7 cell menus ---------------------------------------------------------------------------
 
     <Fact>
