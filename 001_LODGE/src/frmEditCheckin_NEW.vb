@@ -65,7 +65,7 @@ Partial Friend Class frmEditCheckin_NEW
     ''' <summary>
     ''' Short holds only -32768 to 32767, and going past either bound raises an OverflowException.
     ''' </summary>
-    Public z As Short, T As Short, G As Short, o As Short
+    Public z As Short, T As Integer, G As Short, o As Short
     ''' <summary>
     ''' In VB.NET the As clause applies to every name in the list, so amount and TotalAmount are
     ''' both Decimal. Neither field is Variant.
