@@ -17,7 +17,7 @@ Partial Friend Class frmEditCheckin_NEW
                 Me.Close()
                 Exit Sub
             End If
-            T = CShort(lblTransCode.Text)
+            T = CInt(lblTransCode.Text)
             Call CreateRD()
             fill()
             FillNationalities(cmbNational)
@@ -62,7 +62,7 @@ Partial Friend Class frmEditCheckin_NEW
     ''' The registration card (sign-in sheet) of stay transNo: e-mailed to the guest when bEmail,
     ''' else shown.
     ''' </summary>
-    Private Sub GenerateReport(ByVal transNo As Short, ByVal bEmail As Boolean)
+    Private Sub GenerateReport(ByVal transNo As Integer, ByVal bEmail As Boolean)
         Try
             RegistrationCard(transNo, bEmail)
         Catch ex As Exception
