@@ -13,7 +13,7 @@ Module modRoomLetters
     ''' Builds the letter of reservation resNo. It reads as a quotation while the reservation holds
     ''' no deposit. bEmail sends it to the invoice party's e-mail address instead of showing it.
     ''' </summary>
-    Public Sub ReservationLetter(ByVal resNo As Short, ByVal bEmail As Boolean)
+    Public Sub ReservationLetter(ByVal resNo As Integer, ByVal bEmail As Boolean)
         Dim r As New cryReservation
         Dim rsRes, rsTemp As ADODB.Recordset
         Dim cDep As Object
@@ -51,7 +51,7 @@ Module modRoomLetters
     ''' Builds the registration card (sign-in sheet) of stay transNo. bEmail sends it to the invoice
     ''' party's e-mail address instead of showing it.
     ''' </summary>
-    Public Sub RegistrationCard(ByVal transNo As Short, ByVal bEmail As Boolean)
+    Public Sub RegistrationCard(ByVal transNo As Integer, ByVal bEmail As Boolean)
         Dim r As New cryRegistration
         Dim rsRes, rsTemp As ADODB.Recordset
 
