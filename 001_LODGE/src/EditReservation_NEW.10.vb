@@ -17,7 +17,7 @@ Partial Friend Class EditReservation_NEW
                 Me.Close()
                 Exit Sub
             End If
-            T = CShort(lblTransCode.Text)
+            T = CInt(lblTransCode.Text)
             Call CreateRD()
             fill()
             FillNationalities(cmbNational)
@@ -53,7 +53,7 @@ Partial Friend Class EditReservation_NEW
     ''' The reservation letter (quotation while no deposit is held) of reservation resNo: e-mailed
     ''' to the guest when bEmail, else shown. Public: the main window calls it too.
     ''' </summary>
-    Public Sub GenerateReport(ByVal resNo As Short, ByVal bEmail As Boolean)
+    Public Sub GenerateReport(ByVal resNo As Integer, ByVal bEmail As Boolean)
         Try
             ReservationLetter(resNo, bEmail)
         Catch ex As Exception
