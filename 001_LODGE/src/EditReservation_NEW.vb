@@ -57,7 +57,7 @@ Partial Friend Class EditReservation_NEW
 	''' </summary>
 	Public f, d, b, way, seed, sw1, eks As Object
 	Public a, c, e, Gg, x As Object
-	Public z, T, G, o As Short
+	Public z, G, o As Short, T As Integer
 	''' <summary>
 	''' Decimal keeps currency amounts exact; Double would pick up binary rounding when rates and
 	''' deposits are added.
