@@ -33,10 +33,10 @@ Partial Friend Class EditReservation_NEW
 
         Dim maxAdult As Short, maxChild As Short
 
-        ' This runs before the Try block. A blank, non-numeric or out-of-range code (a Short holds
-        ' -32768 to 32767) therefore raises an exception that the Catch below never sees. T keys
-        ' every temp-table row this method deletes and writes.
-        T = CType(lblTransCode.Text, Short)
+        ' This runs before the Try block. A blank or non-numeric code therefore raises an
+        ' exception that the Catch below never sees. T keys every temp-table row this method
+        ' deletes and writes.
+        T = CType(lblTransCode.Text, Integer)
         '
         If lblRoomRate.Text = "UNKNOWN" Then
             ' The save is refused while the rate label shows UNKNOWN, before any guest or date
