@@ -169,7 +169,7 @@ Partial Friend Class EditReservation_NEW
             Call check_RStemp()
 
             ' The number comes from RoomResNo when opened from the menu, otherwise from the grid
-            ' cell. CShort throws for values outside the Short range, which lands in the Catch.
+            ' cell. CInt throws for a value that is not a number, which lands in the Catch.
             strSQL = "SELECT room_reservation.room_res_no, room_reservation.status, room_reservation.guest_id, guest.First_name+' '+guest.last_name AS GuestName, " & _
                      " room_reservation.date_reserved, room_reservation.reservation_date, room_reservation.lenght_of_stay, room_reservation.room_no, room_reservation.snotes, " & _
                      " room_reservation.room_adults, room_reservation.room_childs, guest_1.first_name+' '+guest_1.last_name AS GuestInvName, room_reservation.inv_guest_id, " & _
@@ -179,7 +179,7 @@ Partial Friend Class EditReservation_NEW
                      " INNER JOIN guest AS guest_1 ON room_reservation.inv_guest_id = guest_1.guest_id " & _
                      " INNER JOIN room_reservation_rate ON room_reservation.room_res_no = room_reservation_rate.room_res_no " & _
                      " INNER JOIN room_type ON room_reservation_rate.typeID = room_type.typeID " & _
-                     " WHERE room_reservation.room_res_no = " & IIf(blnMenuCall = True, RoomResNo, CShort(arrData(nRow, nCol)))
+                     " WHERE room_reservation.room_res_no = " & IIf(blnMenuCall = True, RoomResNo, CInt(arrData(nRow, nCol)))
 
             rstemp.Open(strSQL, Cnn)
             If rstemp.RecordCount <> 0 Then
@@ -205,7 +205,7 @@ Partial Friend Class EditReservation_NEW
                     ' A second recordset is used because rstemp is still read after this query
                     ' runs. With no deposit rows, the grouped query returns no row, hence the else
                     ' branch. IsNull only covers deposits that are all null.
-                    strSQL = " Select IsNull(Sum(Deposit),0) as Deposit from deposit where room_res_no = " & IIf(blnMenuCall = True, RoomResNo, CShort(arrData(nRow, nCol))) & " group by room_res_no"
+                    strSQL = " Select IsNull(Sum(Deposit),0) as Deposit from deposit where room_res_no = " & IIf(blnMenuCall = True, RoomResNo, CInt(arrData(nRow, nCol))) & " group by room_res_no"
                     rs1.Open(strSQL, Cnn)
                     If rs1.RecordCount <> 0 Then
                         strDeposit = FormatCurrency(rs1.Fields("Deposit").Value, 2)
