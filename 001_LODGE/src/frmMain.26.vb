@@ -63,7 +63,7 @@ Partial Friend Class frmMain
     ''' Re-prints the reservation letter of reservation resNo (cell menu "Re-Print Reservation").
     ''' </summary>
     Private Sub GenerateRePrint(ByRef resNo As Object)
-        EditReservation_NEW.GenerateReport(CShort(resNo), False)
+        EditReservation_NEW.GenerateReport(CInt(resNo), False)
     End Sub
 
 End Class
