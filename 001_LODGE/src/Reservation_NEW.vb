@@ -53,10 +53,10 @@ Partial Friend Class Reservation_NEW
     ''' </summary>
     Public beat, f, d, b, way, seed, sw1, eks, a, c, e, Gg, x As Object
     ''' <summary>
-    ''' All four are Short, limited to -32768 through 32767. VB checks integer overflow, so
+    ''' z, G and o are Short, limited to -32768 through 32767. VB checks integer overflow, so
     ''' arithmetic past that range throws OverflowException instead of wrapping.
     ''' </summary>
-    Public z, T, G, o As Short
+    Public z, G, o As Short, T As Integer
     ''' <summary>
     ''' Dim at class level makes the field Private.
     ''' </summary>
