@@ -81,7 +81,7 @@ Partial Friend Class Reservation_NEW
     ''' The reservation letter (quotation while no deposit is held) of reservation resNo: e-mailed
     ''' to the guest when bEmail, else shown when bShow.
     ''' </summary>
-    Private Sub GenerateReport(ByVal resNo As Short, ByVal bEmail As Boolean, Optional ByVal bShow As Boolean = True)
+    Private Sub GenerateReport(ByVal resNo As Integer, ByVal bEmail As Boolean, Optional ByVal bShow As Boolean = True)
         Try
             If bEmail Or bShow Then ReservationLetter(resNo, bEmail)
         Catch ex As Exception
