@@ -20,8 +20,6 @@ Partial Class Reservation_NEW
             ' nothing else may insert a reservation between these two statements.
             rs.Open("SELECT MAX(room_res_no) AS id From room_reservation", Cnn)
             lblTransCode.Text = rs.Fields("id").Value
-            ' T is Int16, so a reservation number above 32767 raises an overflow that ends up in
-            ' the Catch below.
             T = lblTransCode.Text
             ''''''Room reservation Rates''''''''
             check_RStemp()
