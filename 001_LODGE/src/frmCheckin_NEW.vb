@@ -28,7 +28,7 @@ Partial Friend Class frmCheckin_NEW
 	''' OverflowException.
 	''' </summary>
 	Public z As Short
-	Public T As Short
+	Public T As Integer
 	Public OldCode As Integer
 	Public G As Short
 	Public o As Short
