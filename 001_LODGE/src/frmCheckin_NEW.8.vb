@@ -19,8 +19,6 @@ Partial Friend Class frmCheckin_NEW
             ' inserted between the insert above and this read.
             rs.Open("SELECT MAX(room_trans_no) AS id from room_transaction", Cnn)
             lblTransCode.Text = rs.Fields("id").Value
-            ' T is a Short, so a stay number above 32767 overflows here and ends in the Catch
-            ' block below.
             T = lblTransCode.Text
             check_RStemp()
             strURD = "SELECT room_rate.rateID, room_rate.rateDesc,room_rate.rateFromDate, room_rate.rateToDate, room_rate.rate_ChargeTourLevy " &
