@@ -112,7 +112,7 @@ Partial Friend Class frmCheckin_NEW
     ''' The registration card (sign-in sheet) of stay transNo: e-mailed to the guest when bEmail,
     ''' else shown when bShow.
     ''' </summary>
-    Private Sub GenerateReport(ByVal transNo As Short, ByVal bEmail As Boolean, Optional ByVal bShow As Boolean = True)
+    Private Sub GenerateReport(ByVal transNo As Integer, ByVal bEmail As Boolean, Optional ByVal bShow As Boolean = True)
         Try
             If bEmail Or bShow Then RegistrationCard(transNo, bEmail)
         Catch ex As Exception
