@@ -156,9 +156,8 @@ Friend Class frmConfirmation
                 Try
 
                 ' Values bind to the ? marks by position. Cash goes to cash, credit to card,
-                ' cheque to cheque and debit to cdebit; the account split has no column. The
-                ' reservation number must fit a Short (up to 32767), or CShort throws.
-                CreateSqlCommand("INSERT INTO archive (room_trans_no, guest_id, room_no, checkin_date, checkout_date, total, cash, card, cheque, cdebit, archive_DeclarationID, archive_PersonID, banquet_res_no) VALUES (0, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", GuestNo.Text, RoomNo.Text, CheckinDate.Text, CStr(Today), CDec(Label8.Text), g_SplitCash, g_SplitCredit, g_SplitCheque, g_SplitDebit, ID, UserID, CShort(lv.SelectedItem.Text)).Execute()
+                ' cheque to cheque and debit to cdebit; the account split has no column.
+                CreateSqlCommand("INSERT INTO archive (room_trans_no, guest_id, room_no, checkin_date, checkout_date, total, cash, card, cheque, cdebit, archive_DeclarationID, archive_PersonID, banquet_res_no) VALUES (0, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)", GuestNo.Text, RoomNo.Text, CheckinDate.Text, CStr(Today), CDec(Label8.Text), g_SplitCash, g_SplitCredit, g_SplitCheque, g_SplitDebit, ID, UserID, CInt(lv.SelectedItem.Text)).Execute()
                 check_RStemp()
                 rstemp.Open("select * from payment", Cnn)
                 ' CDbl needs the whole receipt string to be numeric, so trans_code must be digits.
@@ -168,7 +167,7 @@ Friend Class frmConfirmation
 
                 ' Marked paid only after the archive and payment rows are written. The statements
                 ' share one transaction, so no row stays if a later one throws.
-                CreateSqlCommand("update banquet_reservation set paid = 1 where banquet_res_no = ?", CShort(lv.SelectedItem.Text)).Execute()
+                CreateSqlCommand("update banquet_reservation set paid = 1 where banquet_res_no = ?", CInt(lv.SelectedItem.Text)).Execute()
                     Cnn.CommitTrans()
                 Catch
                     Cnn.RollbackTrans()
@@ -176,7 +175,7 @@ Friend Class frmConfirmation
                 End Try
                 bolInv = True
                 ' True prints the invoice; the preview button passes False for the same report.
-                GenerateReport(CShort(lv.SelectedItem.Text), bolInv)
+                GenerateReport(CInt(lv.SelectedItem.Text), bolInv)
                 Me.Close()
             End If
         End If
@@ -196,9 +195,8 @@ Friend Class frmConfirmation
         If strBRN = "" Then
         Else
             Call check_RS()
-            ' CShort(strBRN) throws on text that is not a number, or on values over 32767, before
-            ' any SQL runs.
-            rs.Open("SELECT banquet_reservation.banquet_res_no, banquet_reservation.guest_id, banquet_res_details.banquet_no FROM banquet_reservation INNER JOIN banquet_res_details ON banquet_reservation.banquet_res_no = banquet_res_details.banquet_res_no WHERE (((banquet_reservation.banquet_res_no)=" & CShort(strBRN) & "));", Cnn)
+            ' CInt(strBRN) throws on text that is not a number before any SQL runs.
+            rs.Open("SELECT banquet_reservation.banquet_res_no, banquet_reservation.guest_id, banquet_res_details.banquet_no FROM banquet_reservation INNER JOIN banquet_res_details ON banquet_reservation.banquet_res_no = banquet_res_details.banquet_res_no WHERE (((banquet_reservation.banquet_res_no)=" & CInt(strBRN) & "));", Cnn)
             ' The reservation needs at least one banquet_res_details row, or the join is empty and
             ' reading fields fails. With several detail rows, only the first one's banquet_no is
             ' used. A null guest_id becomes 0.
@@ -242,7 +240,7 @@ Friend Class frmConfirmation
             If strBRN <> "" Then
 
                 ' ReservationStatus is set to "Confirmed" on load.
-                CreateSqlCommand("update banquet_reservation set status = ? where banquet_res_no = ?", ReservationStatus, CShort(strBRN)).Execute()
+                CreateSqlCommand("update banquet_reservation set status = ? where banquet_res_no = ?", ReservationStatus, CInt(strBRN)).Execute()
                 MsgBox("Banquet Reservation No " & strBRN & " has been confirmed", MsgBoxStyle.Information)
                 fillBanquetSHOWALL()
                 strConfirm = "XX"
@@ -260,8 +258,8 @@ Friend Class frmConfirmation
 
                     ' The parent row and its detail rows are removed in two separate statements
                     ' keyed on the same banquet_res_no.
-                    CreateSqlCommand("delete from banquet_reservation where banquet_res_no = ?", CShort(strBRN)).Execute()
-                    CreateSqlCommand("delete from banquet_res_details where banquet_res_no = ?", CShort(strBRN)).Execute()
+                    CreateSqlCommand("delete from banquet_reservation where banquet_res_no = ?", CInt(strBRN)).Execute()
+                    CreateSqlCommand("delete from banquet_res_details where banquet_res_no = ?", CInt(strBRN)).Execute()
                     rs.Requery(1)
                     MsgBox("Expired Banquet Reservation No " & strBRN & " has been deleted", MsgBoxStyle.Information)
                     Text1.Text = ""
@@ -683,9 +681,9 @@ l0:
         Loop
 
         Call check_RS()
-        ' If the scan found no match, strBRN keeps its old value. When that value is "", CShort
+        ' If the scan found no match, strBRN keeps its old value. When that value is "", CInt
         ' throws and On Error skips the details refresh.
-        rs.Open(CreateSqlCommand("select * from banquet_res_details where banquet_res_details.banquet_res_no = ?", CShort(strBRN)))
+        rs.Open(CreateSqlCommand("select * from banquet_res_details where banquet_res_details.banquet_res_no = ?", CInt(strBRN)))
 
         fillBanquetDetails()
 
