@@ -89,7 +89,7 @@ Partial Friend Class frmConfirmation
         If strBRN <> "" Then
             rsDet = New ADODB.Recordset
             rsDet.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-            rsDet.Open(CreateSqlCommand("select * from banquet_res_details where banquet_res_no = ?", CShort(strBRN)))
+            rsDet.Open(CreateSqlCommand("select * from banquet_res_details where banquet_res_no = ?", CInt(strBRN)))
             Do While Not rsDet.EOF
                 lst = brd.ListItems.Add(, , rsDet.Fields("banquet_no").Value & "")
                 lst.SubItems(1) = rsDet.Fields("engineering_no").Value & ""
@@ -102,7 +102,7 @@ Partial Friend Class frmConfirmation
             Loop
             rsDet = New ADODB.Recordset
             rsDet.CursorLocation = ADODB.CursorLocationEnum.adUseClient
-            rsDet.Open(CreateSqlCommand("select IsNull(Sum(deposit),0) as Tdeposit from deposit where banquet_res_no = ?", CShort(strBRN)))
+            rsDet.Open(CreateSqlCommand("select IsNull(Sum(deposit),0) as Tdeposit from deposit where banquet_res_no = ?", CInt(strBRN)))
             deposit = rsDet.Fields("Tdeposit").Value
         End If
         Label8.Text = Format(total, "0.00")
@@ -114,7 +114,7 @@ Partial Friend Class frmConfirmation
     ''' The banquet bill of reservation resNo through cryBillingBanquet: the tax invoice after
     ''' checkout (bInv) or the pro-forma invoice, shown in the report viewer.
     ''' </summary>
-    Private Sub GenerateReport(ByVal resNo As Short, ByVal bInv As Boolean)
+    Private Sub GenerateReport(ByVal resNo As Integer, ByVal bInv As Boolean)
         Dim Report As New cryBillingBanquet
         Dim rsRes, rsComp, rsTemp As ADODB.Recordset
         Dim total, deposit As Decimal
