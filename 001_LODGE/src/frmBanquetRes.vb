@@ -57,7 +57,7 @@ Partial Friend Class frmBanquetRes
     ''' </summary>
     Public showOnly As Boolean = False
     Public ResId As Integer = 0
-    Public brn As Short
+    Public brn As Integer
     Public amount As Decimal
     Public TotalAmount As Decimal
     Private TimeStart As Date
