@@ -5,7 +5,7 @@ Partial Friend Class frmBanquetRes
     ''' Builds the booking confirmation from the form's current values and the company row, then
     ''' shows it modally. It is not saved or printed here.
     ''' </summary>
-    Private Sub GenerateReport(ByRef resNo As Short)
+    Private Sub GenerateReport(ByRef resNo As Integer)
         Dim FSO As Scripting.FileSystemObject
         Dim total As String
         Dim f As Object
