@@ -111,9 +111,8 @@ Partial Friend Class frmGuestInfo
 	Dim rNo As Object
 	Dim localTypeR As String
 	''' <summary>
-	''' Short holds -32768 to 32767. Assigning a larger number, such as 40000, throws an
-	''' OverflowException instead of wrapping.
+	''' The stay or reservation number shown: an Integer, as room_trans_no and room_res_no are.
 	''' </summary>
-	Dim localroomRes As Short
+	Dim localroomRes As Integer
 
 End Class
