@@ -8,7 +8,7 @@ Partial Friend Class frmGuestInfo
     ''' room_transaction by room_trans_no. Any other value changes no label. roomRes is only read
     ''' here, never written back.
     ''' </summary>
-    Sub depA(ByRef roomRes As Short, ByRef sType As String)
+    Sub depA(ByRef roomRes As Integer, ByRef sType As String)
         ' The labels are blanked first, so a failing line such as a missing column, a null date
         ' or a closed connection leaves no text from an earlier stay. The handler reports the
         ' error and stops loading.
