@@ -128,7 +128,7 @@ ErrorHandler:
     Public Sub mnuGuestInfoC_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGuestInfoC.Click
         On Error GoTo ErrorHandler
 
-        frmGuestInfo.depA(CShort(arrData(nRow, nCol)), "C")
+        frmGuestInfo.depA(CInt(arrData(nRow, nCol)), "C")
         frmGuestInfo.ShowDialog()
         Exit Sub
 ErrorHandler:
@@ -138,7 +138,7 @@ ErrorHandler:
     Public Sub mnuGuestInfoR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGuestInfoR.Click
         On Error GoTo ErrorHandler
 
-        frmGuestInfo.depA(CShort(arrData(nRow, nCol)), "R")
+        frmGuestInfo.depA(CInt(arrData(nRow, nCol)), "R")
         frmGuestInfo.ShowDialog()
         Exit Sub
 ErrorHandler:
