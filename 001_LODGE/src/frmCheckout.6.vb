@@ -25,14 +25,12 @@ Partial Friend Class frmCheckout
                 If rstemp.Fields("CustomerID").Value <> 0 And rstemp.Fields("CustomerLinked").Value = True Then
                     GenerateBILLPOSD(rstemp.Fields("CustomerID").Value, False)
                 Else
-                    ' Transaction numbers above 32767 fail the CShort conversion and end in the
-                    ' error message.
-                    Call frmDLL.GenerateBILL_A4(CShort(CInt(Me.RTNo.Text)), bolInv, False)
+                    Call frmDLL.GenerateBILL_A4(CInt(Me.RTNo.Text), bolInv, False)
                 End If
             Else
                 ' If the pricing connection does not open, the A4 bill is printed without checking
                 ' the room.
-                frmDLL.GenerateBILL_A4(CShort(CInt(Me.RTNo.Text)), bolInv, False)
+                frmDLL.GenerateBILL_A4(CInt(Me.RTNo.Text), bolInv, False)
             End If
 
         Catch e As Exception
