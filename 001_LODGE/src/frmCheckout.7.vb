@@ -355,10 +355,10 @@ Partial Friend Class frmCheckout
     ''' </summary>
     Private Sub BillStay()
         If splitCO Then
-            frmDLL.GenerateBILL_A4_splitCOAccom(CShort(RTNo.Text), bolInv)
-            frmDLL.GenerateBILL_A4_splitCOExtra(CShort(RTNo.Text), bolInv)
+            frmDLL.GenerateBILL_A4_splitCOAccom(CInt(RTNo.Text), bolInv)
+            frmDLL.GenerateBILL_A4_splitCOExtra(CInt(RTNo.Text), bolInv)
         Else
-            frmDLL.GenerateBILL(CShort(RTNo.Text), bolInv)
+            frmDLL.GenerateBILL(CInt(RTNo.Text), bolInv)
         End If
     End Sub
 
