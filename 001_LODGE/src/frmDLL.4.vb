@@ -8,7 +8,7 @@ Partial Friend Class frmDLL
     ''' title; otherwise the slip is titled "PRO-FORMA INVOICE". Without a slip printer it hands
     ''' off to GenerateBILL_A4 or GenerateBILL_Text.
     ''' </summary>
-    Public Sub GenerateBILL(ByRef rtn As Short, ByRef bolInv As Boolean)
+    Public Sub GenerateBILL(ByRef rtn As Integer, ByRef bolInv As Boolean)
         Dim fs As Scripting.FileSystemObject
         fs = New Scripting.FileSystemObject
 
@@ -199,7 +199,7 @@ next_line:
         check_RS()
         ' The inner join with restaurantorder limits the list to charges tied to a restaurant
         ' order. Style 102 gives yyyy.mm.dd, and the replace turns it into yyyy/mm/dd. rtn is
-        ' a Short, so only a number can be spliced into the query.
+        ' an Integer, so only a number can be spliced into the query.
         rs.Open("SELECT archive.guest_id, archive.room_no, archive.checkout_date, charges.trans_no, archive.total, transaction_type.description, archive.room_trans_no, charges.amount, " & _
             "replace(convert(NVARCHAR, charges.charge_date, 102), '.', '/') as charge_date " & _
             "FROM restaurantorder INNER JOIN " & _
