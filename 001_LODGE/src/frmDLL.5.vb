@@ -10,7 +10,7 @@ Partial Friend Class frmDLL
     ''' Builds and shows the checkout invoice. bolInv picks the title: tax invoice when True,
     ''' pro-forma otherwise. rtn selects the room transaction whose invoiced party is printed.
     ''' </summary>
-    Public Sub GenerateBILL_A4_splitCOAccom(ByRef rtn As Short, ByRef bolInv As Boolean)
+    Public Sub GenerateBILL_A4_splitCOAccom(ByRef rtn As Integer, ByRef bolInv As Boolean)
         Dim bolNightGo As Boolean
         Dim cutofftime, NightAud As String
         Dim fso As New Scripting.FileSystemObject
