@@ -10,7 +10,7 @@ Partial Friend Class frmDLL
 		''' Fills the extra-charges invoice for room transaction rtn and shows it for preview;
 		''' bolInv picks the tax invoice heading when True and the pro-forma heading otherwise.
 		''' </summary>
-		Public Sub GenerateBILL_A4_splitCOExtra(ByRef rtn As Short, ByRef bolInv As Boolean)
+		Public Sub GenerateBILL_A4_splitCOExtra(ByRef rtn As Integer, ByRef bolInv As Boolean)
 
         'this sub is for extra charges - transaction no
         Dim bln12hrs As Boolean
