@@ -19,7 +19,7 @@ Partial Friend Class frmDLL
 	''' Prints the checkout bill on the slip printer named by printerPOS, in 40 columns. It hands
 	''' off to GenerateBILL_A4 when rc is 0 or 2, or when bit 1 of A4type is clear.
 	''' </summary>
-	Private Sub GenerateBILL_Text(ByRef rtn As Short, ByRef bolInv As Boolean)
+	Private Sub GenerateBILL_Text(ByRef rtn As Integer, ByRef bolInv As Boolean)
         On Error GoTo ErrorHandler
 
         Dim c As Short
