@@ -217,4 +217,21 @@ Public Class AreaCTests
             Assert.Equal(1500D, CDec(TestDb.Scalar("select sum(deposit) from deposit where room_trans_no = " & transNo)))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EditStay_NumberedAbove32767_IsSaved()
+        Seed()
+        Dim fri = NextFriday()
+        Cnn.Execute("alter table room_transaction auto_increment = 40000")
+        Using d As New OBDialogs(DialogResult.No)
+            Dim transNo = Stay(fri)
+            Assert.Equal(40000, transNo)
+            Dim f = OpenEdit(Of frmEditCheckin_NEW)(transNo)
+            f.txtEndDate.Text = fri.AddDays(3)
+            f.cmdClose.PerformClick()
+            f.cmdSummUpdate.PerformClick()
+            Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & transNo)))
+            Assert.Equal(3, Count("select count(*) from room_transaction_night_audit where room_trans_no = " & transNo))
+        End Using
+    End Sub
 End Class
