@@ -188,7 +188,7 @@ Friend Class frmRestaurant
         If nRow = 0 Then Exit Sub
         If arrData(nRow, nCol) = "" Or Not IsNumeric(arrData(nRow, nCol)) Then Exit Sub
         check_RStemp()
-        rstemp.Open("select * from room_transaction where room_trans_no = " & CShort(arrData(nRow, nCol)) & " order by room_trans_no asc", Cnn)
+        rstemp.Open("select * from room_transaction where room_trans_no = " & CInt(arrData(nRow, nCol)) & " order by room_trans_no asc", Cnn)
         If rstemp.RecordCount > 0 Then
             lblRTN.Text = rstemp.Fields("room_trans_no").Value
             Label11.Text = rstemp.Fields("guest_id").Value
