@@ -217,7 +217,7 @@ Partial Friend Class frmViewArchive
 
                     ''regcard rpt
                     System.Windows.Forms.Application.DoEvents()
-                    GenerateRePrint(Convert.ToInt16(Val(ll.SelectedItem.Text)))
+                    GenerateRePrint(Convert.ToInt32(Val(ll.SelectedItem.Text)))
                     System.Windows.Forms.Application.DoEvents()
                     Exit Sub
                 End If

@@ -19,9 +19,8 @@ Partial Friend Class frmViewArchive
         Dim tDeposit As Short
 
         check_RS()
-        ' CShort limits reservation numbers to the Short range; a non-numeric or larger value
-        ' throws before any query runs.
-        rs.Open("select * from room_reservation where room_res_no = " & CShort(resNo), Cnn)
+        ' A non-numeric reservation number throws before any query runs.
+        rs.Open("select * from room_reservation where room_res_no = " & CInt(resNo), Cnn)
 
         check_RS1()
         rs1.Open("select * from company", Cnn)
@@ -70,7 +69,7 @@ Partial Friend Class frmViewArchive
         End If
 
         check_RStemp()
-        rstemp.Open("SELECT room_reservation_rate.rateDesc FROM room_reservation INNER JOIN room_reservation_rate ON room_reservation.room_res_no = room_reservation_rate.room_res_no WHERE (((room_reservation.room_res_no)=" & CShort(resNo) & "));", Cnn)
+        rstemp.Open("SELECT room_reservation_rate.rateDesc FROM room_reservation INNER JOIN room_reservation_rate ON room_reservation.room_res_no = room_reservation_rate.room_res_no WHERE (((room_reservation.room_res_no)=" & CInt(resNo) & "));", Cnn)
         If rstemp.RecordCount <> 0 Then
             r.lblRate.SetText(rstemp.Fields("rateDesc"))
         Else
@@ -113,7 +112,7 @@ Partial Friend Class frmViewArchive
             mBody = Replace(mBody, "#1", rs1.Fields("Company_DepositPercent").Value & "% ")
             mBody = Replace(mBody, "#2", ": " & rs1.Fields("Company_AccountNumber").Value & " Bank Name: " & rs1.Fields("Company_BankName").Value)
             check_RStemp()
-            rstemp.Open("SELECT SUM(room_reservation_night_audit.room_night_audit_total) as sTotal From room_reservation_night_audit WHERE (((room_reservation_night_audit.room_res_no)=" & CShort(resNo) & "));", Cnn)
+            rstemp.Open("SELECT SUM(room_reservation_night_audit.room_night_audit_total) as sTotal From room_reservation_night_audit WHERE (((room_reservation_night_audit.room_res_no)=" & CInt(resNo) & "));", Cnn)
             If rstemp.RecordCount <> 0 Then
                 cDep = rstemp.Fields("sTotal").Value
             Else
