@@ -180,7 +180,7 @@ Public Class AreaPTests
         Assert.Equal(140D, CDec(rs.Fields("Declaration_ChequeServer").Value))
         Assert.Equal(3, CInt(rs.Fields("Declaration_ChequeCount").Value))
         Assert.Equal(20D, CDec(rs.Fields("Declaration_PayoutServer").Value))
-        ' The night audit's own check for today's cash-ups (frmMain.25.vb) finds it.
+        ' The night audit's own check for today's cash-ups (frmMain.NightAuditRun.vb) finds it.
         Dim strSql = "SELECT Declaration.DeclarationID, user_login.user_name, Sum(Declaration.Declaration_Cash) AS SumOfDeclaration_Cash FROM Declaration INNER JOIN user_login ON Declaration.Declaration_PersonID = user_login.user_id WHERE (((Declaration.Declaration_Date) Between '" & Today() & " 00:00:00' And '" & Today() & " 23:59:59')) GROUP BY user_login.user_name, Declaration.DeclarationID;"
         Assert.Equal(1, getRS(strSql).RecordCount)
         Assert.Empty(Messages)
