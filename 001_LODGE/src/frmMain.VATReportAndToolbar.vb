@@ -103,7 +103,7 @@ Partial Friend Class frmMain
     End Sub
 
     Private Sub TSBtnExit_Click(sender As Object, e As EventArgs)
-        Dim Type_Renamed As Object
+        Dim terminal As Object
         Dim MyApp As String
 
         ' The logoff is recorded before End, because End stops the program at once.
@@ -114,16 +114,16 @@ Partial Friend Class frmMain
             MyApp = GetComputerNameAPI()
             ' The terminal row is looked up first by computer name and then by IP address, and any
             ' row found by either has POS_RefID reset to 0.
-            Type_Renamed = getRSL("SELECT * FROM terminals WHERE POS_IPAddress = '" & Replace(MyApp, "'", "''") & "';")
-            If Type_Renamed.RecordCount Then
-                Cnn.Execute("UPDATE terminals SET terminals.POS_RefID = 0 WHERE terminals.POS_CID=" & Type_Renamed("POS_CID") & ";")
+            terminal = getRSL("SELECT * FROM terminals WHERE POS_IPAddress = '" & Replace(MyApp, "'", "''") & "';")
+            If terminal.RecordCount Then
+                Cnn.Execute("UPDATE terminals SET terminals.POS_RefID = 0 WHERE terminals.POS_CID=" & terminal("POS_CID") & ";")
             End If
 
             MyApp = GetIPAddress()
             If MyApp <> "" Then
-                Type_Renamed = getRSL("SELECT * FROM terminals WHERE POS_IPAddress = '" & Replace(MyApp, "'", "''") & "';")
-                If Type_Renamed.RecordCount Then
-                    Cnn.Execute("UPDATE terminals SET terminals.POS_RefID = 0 WHERE terminals.POS_CID=" & Type_Renamed("POS_CID") & ";")
+                terminal = getRSL("SELECT * FROM terminals WHERE POS_IPAddress = '" & Replace(MyApp, "'", "''") & "';")
+                If terminal.RecordCount Then
+                    Cnn.Execute("UPDATE terminals SET terminals.POS_RefID = 0 WHERE terminals.POS_CID=" & terminal("POS_CID") & ";")
                 End If
             End If
         End If
