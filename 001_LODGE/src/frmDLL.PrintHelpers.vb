@@ -72,7 +72,7 @@ Partial Friend Class frmDLL
     ''' across the width less gRight. It adds a 90-unit gap above the heading and another above the
     ''' underline.
     ''' </summary>
-    Private Sub printMainHeading(ByRef name_Renamed As String, Optional ByRef smallname As String = "")
+    Private Sub printMainHeading(ByRef headingText As String, Optional ByRef smallname As String = "")
         ' As in printCompanyName, a failing late-bound call is skipped rather than ending the
         ' heading part-way.
         On Error Resume Next
@@ -93,7 +93,7 @@ Partial Friend Class frmDLL
             gObject.FontSize = gFontSize + 2
         End If
         'UPGRADE_WARNING: Couldn't resolve default property of object lSave. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-        Dim lSave As Object = name_Renamed
+        Dim lSave As Object = headingText
         'UPGRADE_WARNING: Couldn't resolve default property of object gObject.PSet. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         gObject.PSet(((3600 - gRight) - gObject.TextWidth(lSave)) / 2, gObject.CurrentY)
 		'UPGRADE_WARNING: Couldn't resolve default property of object gObject.ForeColor. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
@@ -171,7 +171,7 @@ cont:
     ''' Prints "heading :" at the left and the value at x 1800 on the same line. It has no error
     ''' trap, so a failing call on gObject raises to the caller.
     ''' </summary>
-    Private Sub printValueLeft(ByVal heading As String, ByVal name_Renamed As String)
+    Private Sub printValueLeft(ByVal heading As String, ByVal valueText As String)
         'UPGRADE_WARNING: Couldn't resolve default property of object x. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         Dim x As Object = gObject.CurrentY
         ' Only the heading is bold, and only in graphics mode.
@@ -195,7 +195,7 @@ cont:
         End If
         ' Print moved CurrentY down a line, so PSet returns to the saved y at x 1800. A heading
         ' wider than 1800 units is overprinted by the value.
-        lsave = name_Renamed
+        lsave = valueText
         'UPGRADE_WARNING: Couldn't resolve default property of object gObject.PSet. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         gObject.PSet(1800, x)
 		'UPGRADE_WARNING: Couldn't resolve default property of object gObject.ForeColor. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
