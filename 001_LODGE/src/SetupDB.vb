@@ -28,7 +28,7 @@ Friend Class SetupDB
         cmbReceiptPrinter.Items.Clear()
         cmbA4Printer.Items.Clear()
 
-        ' Index 0 is the fallback that reset_Renamed selects when the stored printer name matches
+        ' Index 0 is the fallback that LoadSettings selects when the stored printer name matches
         ' none of the installed printers.
         cmbReceiptPrinter.Items.Add("[Not Installed]")
         cmbA4Printer.Items.Add("[Not Installed]")
@@ -38,7 +38,7 @@ Friend Class SetupDB
             cmbA4Printer.Items.Add(p.DeviceName)
         Next
 
-        reset_Renamed()
+        LoadSettings()
     End Sub
 
     ''' <summary>
@@ -48,7 +48,7 @@ Friend Class SetupDB
     Private Sub BtnUpdate_Click(ByVal sender As Object, ByVal e1 As System.EventArgs) Handles BtnExit.Click, BtnUpdate.Click
         Select Case sender.Tag
             Case "Cancel"
-                reset_Renamed()
+                LoadSettings()
                 Me.Dispose()
             Case "Update"
                 ' cmdExit_Click disposes the form first; updateBackUpPath reads only the
@@ -152,7 +152,7 @@ Friend Class SetupDB
         If chkPrinter(3).CheckState Then b = b + 8
 
         regData = RegOpenKeyEx(HKEY_LOCAL_MACHINE, regSection, 0, 63, regKey)
-        ' The integer is stored as a string under "A4type", and reset_Renamed reads it back with
+        ' The integer is stored as a string under "A4type", and LoadSettings reads it back with
         ' CInt.
         SetValueEx(regKey, "A4type", REG_SZ, b)
         RegCloseKey(regKey)
@@ -182,7 +182,7 @@ Friend Class SetupDB
 
     End Sub
 
-    Private Sub reset_Renamed()
+    Private Sub LoadSettings()
 
         ' A missing key or value leaves defolt as "", so each setting below falls back to its
         ' default.

@@ -311,7 +311,7 @@ set_Parameters_Error:
 	End Sub
 	
 	Private Sub cmdUndo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUndo.Click
-		reset_Renamed()
+		LoadSettings()
 	End Sub
 	
 	Private Sub Command1_Click()

@@ -21,7 +21,7 @@ Partial Friend Class frmConfigure
             cmbReceiptPrinter.Items.Add((POS.DeviceName))
             cmbA4Printer.Items.Add((POS.DeviceName))
         Next POS
-        reset_Renamed()
+        LoadSettings()
     End Sub
 
     Private Sub parameters_Default_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles parameters_Default.Click

@@ -16,7 +16,7 @@ Partial Friend Class frmConfigure
     ''' HKLM\Software\4POS and the rest from Software\4POS\pos. A missing or empty value falls back
     ''' to the default written beside each read.
     ''' </summary>
-    Private Sub reset_Renamed()
+    Private Sub LoadSettings()
         ' Any failing statement is skipped. A non-numeric registry value or an out-of-range index
         ' leaves that control as it was, and loading goes on with the next setting.
         On Error Resume Next
