@@ -47,7 +47,6 @@ Public Class CachedcryAccAllocPerformance
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing supplies no custom key, so the cache falls back to its default key.
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

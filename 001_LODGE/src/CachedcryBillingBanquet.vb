@@ -47,7 +47,6 @@ Public Class CachedcryBillingBanquet
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing means no custom key, so the cache uses its own default key.
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

@@ -46,7 +46,6 @@ Public Class CachedcryBillingDB
 
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
         ' Nothing means no custom key, so the cache uses its default key.
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
 End Class

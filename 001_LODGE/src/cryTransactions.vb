@@ -160,9 +160,7 @@ Public Class CachedcryTransactions
     ''' This always returns Nothing, so no per-request cache key is supplied.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
-        Dim key As String = Nothing
-
-        Return key
+        Return Nothing
     End Function
 
 End Class
