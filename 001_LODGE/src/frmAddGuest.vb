@@ -326,11 +326,11 @@ Friend Class frmAddGuest
                         End If
                         System.IO.File.Copy(strServerPath & "4LODGESQLEXEUpgrades.exe", "C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe", True)
                     End If
-                    MsgBox("New 4LODGE version found on your server. 4v will now upgrade. " & Environment.NewLine & "Please wait a sec...", 64, "4LODGE Version Update")
-                    Shell("C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe", 1)
+                    MsgBox("New 4LODGE version found on your server. 4v will now upgrade. " & Environment.NewLine & "Please wait a sec...", MsgBoxStyle.Information, "4LODGE Version Update")
+                    Shell("C:\4LODGEUpgrade\4LODGESQLEXEUpgrades.exe", AppWinStyle.NormalFocus)
                     End
                 Else
-                    MsgBox("An upgrade is required, but the upgrade utility can not be located!" & vbNewLine & vbNewLine & "Please contact a 4POS representative to assist you in resolving this problem.", 16, "UPGRADE")
+                    MsgBox("An upgrade is required, but the upgrade utility can not be located!" & vbNewLine & vbNewLine & "Please contact a 4POS representative to assist you in resolving this problem.", MsgBoxStyle.Critical, "UPGRADE")
                 End If
             End If
         Catch ex As Exception
@@ -418,7 +418,7 @@ Friend Class frmAddGuest
                     End
                 Else
                     If AddDSN("4Lodge", "4Lodge Database", Server1, UserID, Password) = True Then
-                        MsgBox("The new data source has just been configured into the application suite." & vbNewLine + vbNewLine + "Please restart this application", 64, "DATA SOURCE")
+                        MsgBox("The new data source has just been configured into the application suite." & vbNewLine + vbNewLine + "Please restart this application", MsgBoxStyle.Information, "DATA SOURCE")
                     End If
                     End
                 End If
