@@ -180,7 +180,7 @@ Public Class AreaPTests
         Assert.Equal(140D, CDec(rs.Fields("Declaration_ChequeServer").Value))
         Assert.Equal(3, CInt(rs.Fields("Declaration_ChequeCount").Value))
         Assert.Equal(20D, CDec(rs.Fields("Declaration_PayoutServer").Value))
-        ' The night audit's own check for today's cash-ups (frmMain.25.vb) finds it.
+        ' The night audit's own check for today's cash-ups (frmMain.NightAuditRun.vb) finds it.
         Dim strSql = "SELECT Declaration.DeclarationID, user_login.user_name, Sum(Declaration.Declaration_Cash) AS SumOfDeclaration_Cash FROM Declaration INNER JOIN user_login ON Declaration.Declaration_PersonID = user_login.user_id WHERE (((Declaration.Declaration_Date) Between '" & Today() & " 00:00:00' And '" & Today() & " 23:59:59')) GROUP BY user_login.user_name, Declaration.DeclarationID;"
         Assert.Equal(1, getRS(strSql).RecordCount)
         Assert.Empty(Messages)
@@ -367,6 +367,27 @@ Public Class AreaPTests
     End Sub
 
     <Fact>
+    Public Sub AllocationSalesPerformanceReportChargesAThirdAdultTheExtraAdultRule()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        ' A third adult in room 101 (two at most): 50 a night on the extra adult rule.
+        Cnn.Execute("UPDATE room_transaction SET room_adults = 3 WHERE room_trans_no = 5")
+        Cnn.Execute("INSERT INTO room_transaction_rate_builder (room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) VALUES (5, '101', 3, 1, 1, 50, 0, 0, 0)")
+        Forms().frmMain.cmdLoad_Click(Nothing, Nothing)
+        Assert.Contains("900.00", RunReport("rptallocsalesperformance"))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub LoadReportsSeedsOneReportRowForSeveralAuditedNights()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        ' As in a report database just restored from its template.
+        cnnDBreport.Execute("DELETE FROM Report")
+        Forms().frmMain.cmdLoad_Click(Nothing, Nothing)
+        Assert.Equal(1, CInt(getRSreport("SELECT COUNT(*) FROM Report").Fields(0).Value))
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub RoomSheetShowsTheRooms()
         ReportShows(#11/2/2026#, #11/3/2026#, "rptroomsheets", "My Lodge", "VACANT", "(2 records)")
     End Sub
@@ -484,6 +505,71 @@ Public Class AreaPTests
         Assert.DoesNotContain("Jones", shown)
         Assert.Empty(Messages)
     End Sub
+
+    <Fact>
+    Public Sub OutstandingDepositsListsAReservationWithoutAnyDeposit()
+        SeedReservationsWithDeposits()
+        Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (3, 'Brown', 'Cleo')")
+        Cnn.Execute("INSERT INTO room_reservation (room_res_no, guest_id, room_no, date_reserved, lenght_of_stay, status, rate_new) VALUES (9, 3, '101', '2026/12/24', '2026/12/25', 'Reserved', 200)")
+        Cnn.Execute("INSERT INTO room_reservation_night_audit (room_res_no, room_no, room_night_audit_date, room_night_audit_total) VALUES (9, '101', '2026/12/24', 200)")
+        Dim shown = RunReport("rptcurrentoutstandingprofit")
+
+        Assert.Contains("Brown", shown)
+        Assert.Contains("Smith", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    ''' <summary>LoadReports for 2 and 3 November, the loaded nights then at three levy rates: 450 at 0, 450 at 5 and 100 at 10.</summary>
+    Private Shared Sub LoadNightsAtThreeLevies()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        cnnDBreport.Execute("UPDATE aroom_transaction_night_audit SET room_night_audit_TLevy = 5 WHERE NightAuditID = 2")
+        cnnDBreport.Execute("INSERT INTO aroom_transaction_night_audit (room_trans_no, room_trans_date, room_no, rateID, room_night_audit_date, room_night_audit_total, room_night_audit_TLevy, NightAuditID) VALUES (5, '2026/11/02', '101', 1, '2026/11/03', 100, 10, 2)")
+    End Sub
+
+    <Fact>
+    Public Sub NtbReportShowsEveryLevyRateOfTheLoadedNights()
+        LoadNightsAtThreeLevies()
+        Dim shown = RunReport("rptnbtreport")
+
+        Assert.DoesNotContain("There are no records", shown)
+        Assert.Contains("450.00", shown)
+        Assert.Contains("100.00", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub VatReportShowsEveryLevyRateOfTheLoadedNights()
+        LoadNightsAtThreeLevies()
+        Dim shown = RunReport("rptvatreport")
+
+        Assert.DoesNotContain("There are no records", shown)
+        Assert.Contains("450.00", shown)
+        Assert.Contains("100.00", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub ReportViewerSaysWhenTheMailIsNotSent()
+        TestDb.Reset()
+        IO.File.WriteAllText("C:\4LODGE\EmailTemplate\StatementEmailTemplate_LODGE.html", "<p>Your statement</p>")
+        ' No mail sink answers on the program's SmtpPort.
+        Dim r = Report("Statement")
+        With Forms().frmReportShow
+            .Text = "CheckOut"
+            .mReport = r
+            .CrViewer1.ReportSource = r
+            .btnEmail.Tag = "Room12"
+            .btnEmail.AccessibleDescription = "guest@example.com"
+            .btnEmail.Visible = True
+        End With
+        WhenShown(Of frmReportShow)(Sub(f)
+                                        f.btnEmail.PerformClick()
+                                        PressEsc(f)
+                                    End Sub)
+        Forms().frmReportShow.ShowDialog()
+
+        Assert.Contains("Email could not be sent to : guest@example.com", Assert.Single(Messages))
+    End Sub
 End Class
 
 ''' <summary>
@@ -545,6 +631,32 @@ Public Class AreaPLetterTests
         Assert.Contains("Registration Card", shown)
         Assert.Contains("JOHN SMITH", shown)
         Assert.Contains("The charges for your stay as set out above come to " & FormatCurrency(360, 2), shown)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_OfAGuestWithoutAMiddleInitial_ShowsTheRegistrationCard()
+        Reservation()
+        Cnn.Execute("update guest set mi = NULL where guest_id = 1")
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+
+        Assert.Contains("Registration Card", shown)
+        Assert.Contains("JOHN SMITH", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_OfReservationNumber40000_MakesTheStay()
+        Reservation()
+        For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_night_audit"}
+            Cnn.Execute("update " & table & " set room_res_no = 40000 where room_res_no = 40")
+        Next
+        LODGE.My.MyProject.Forms.frmMain.Timer1.Enabled = False
+        SelectCell("102", "40000")
+        Using d As New OBDialogs("Are you sure you wish to Check-In=Yes")
+            d.On(Of frmReportShow)(Sub(v) v.cmdClose.PerformClick())
+            LODGE.My.MyProject.Forms.frmMain.mnuConfirmationC_Click(Nothing, EventArgs.Empty)
+        End Using
+        Assert.Equal("CHECKED-IN", getRS("select status from room_reservation where room_res_no = 40000").Fields(0).Value)
+        Assert.Equal(2, getRS("select room_trans_no from room_transaction_night_audit where room_trans_no = (select room_trans_no from room_transaction where room_res_no = 40000)").RecordCount)
     End Sub
 
     <Fact>
