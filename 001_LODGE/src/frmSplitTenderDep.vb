@@ -56,8 +56,9 @@ Friend Class frmSplitTenderDep
         ' Marks a stay deposit, so finishing fills room_trans_no and writes 0 to room_res_no.
         depMode = True
         check_RS1()
-        ' CShort throws on a non-numeric value or one above 32767, before the dialog opens.
-        rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where room_trans_no = " & CShort(roomRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(RoomNo, "'", "''") & "'", Cnn)
+        ' CInt and CShort throw on a non-numeric value, CShort also on a guest id above 32767,
+        ' before the dialog opens.
+        rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where room_trans_no = " & CInt(roomRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(RoomNo, "'", "''") & "'", Cnn)
         If rs1.RecordCount > 0 Then
             ' The Received label shows the deposit already held. IsNull makes it 0.00 when no
             ' deposit row matches.
@@ -77,7 +78,7 @@ Friend Class frmSplitTenderDep
         ' Marks a reservation deposit, so finishing fills room_res_no.
         depMode = False
         check_RS1()
-        rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where room_res_no = " & CShort(roomRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(RoomNo, "'", "''") & "'", Cnn)
+        rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where room_res_no = " & CInt(roomRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(RoomNo, "'", "''") & "'", Cnn)
         If rs1.RecordCount > 0 Then
             lblChange.Text = FormatNumber(rs1.Fields("Tdeposit").Value, 2)
             ShowDialog()
@@ -99,7 +100,7 @@ Friend Class frmSplitTenderDep
         ' deposit row and prints nothing.
         pyEmptyDeposit = True
         check_RS1()
-        rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where banquet_res_no = " & CShort(BanqRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(BanqNo, "'", "''") & "'", Cnn)
+        rs1.Open("select IsNull(SUM(deposit),0) as Tdeposit from deposit where banquet_res_no = " & CInt(BanqRes) & " and guest_id = " & CShort(Guest) & " and room_no = '" & Replace(BanqNo, "'", "''") & "'", Cnn)
         If rs1.RecordCount > 0 Then
             lblChange.Text = FormatNumber(rs1.Fields("Tdeposit").Value, 2)
             ShowDialog()
