@@ -169,9 +169,7 @@ Namespace Global.Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
                 Directory.CreateDirectory(dir)
                 IO.File.WriteAllText(NewFileName(dir, ".txt"), LayOut(), New UTF8Encoding(False))
             End If
-            page.Clear()
-            CurrentX = 0
-            CurrentY = 0
+            KillDoc()
         End Sub
 
         ' Ends the document unprinted: the page is dropped.
