@@ -65,6 +65,28 @@ Public Class AreaCTests
     End Sub
 
     <Fact>
+    Public Sub WalkIn_LeavesTheRatesOfAnotherWalkInBeingMade_SoItsNightsAreNotDoubled()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            ' A walk-in into room 102 is opened before room 101 is checked in, and made after it.
+            SelectCell("102")
+            Dim other As New frmCheckin_NEW
+            other.Show()
+            Stay(fri)
+            other.lblGuestCode.Text = "1"
+            other.datelbl.Text = fri
+            other.txtEndDate.Text = fri.AddDays(2)
+            other.lblNights.Text = 2
+            other.txtAdults.Value = 2
+            other.cmdClose.PerformClick()
+            Dim transNo = other.lblTransCode.Text
+            Assert.Equal(8, Count("select count(*) from room_transaction_rate_builder where room_trans_no = " & transNo))
+            Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub WalkIn_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
         Seed()
         Dim fri = NextFriday()
