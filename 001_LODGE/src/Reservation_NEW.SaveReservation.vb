@@ -227,7 +227,7 @@ Partial Friend Class Reservation_NEW
 							
 							Cnn.Execute(SQL)
 							
-							SQL = "insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " "
+							SQL = "insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where room_res_no = " & T & " AND (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " "
 							Cnn.Execute(SQL)
 						End If
 						
@@ -400,7 +400,7 @@ Partial Friend Class Reservation_NEW
 								
 								
 								
-								Cnn.Execute("insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " ")
+								Cnn.Execute("insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where room_res_no = " & T & " AND (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " ")
 							End If
 							
 							RoomRateTotal = 0
@@ -560,7 +560,7 @@ Partial Friend Class Reservation_NEW
 									
 									Cnn.Execute("insert into room_reservation_rate (room_res_no,room_no,rateID,typeID,rateCode,rateFromDate,rateToDate,rateDesc,rateAvailToUseSun,rateAvailToUseMon,rateAvailToUseTue,rateAvailToUseWed,rateAvailToUseThu,rateAvailToUseFri,rateAvailToUseSat,rateChargeType,rateTaxable,rateShowOnRegCard,rateChildNotChargable,rateWDay1Adult,rateWDay2Adult,rateWDay3Adult,rateWDay4Adult,rateWDayExtraAdult,rateWDayExtraChild,rateWEnd1Adult,rateWEnd2Adult,rateWEnd3Adult,rateWEnd4Adult,rateWEndExtraAdult,rateWEndExtraChild,rateDiscountType,rateDiscountPerAmount,rateDiscountStartDay,rate_disabled,rate_ChargeTourLevy)  " & "Select room_res_no,room_no,rateID,typeID,rateCode,rateFromDate,rateToDate,rateDesc,rateAvailToUseSun,rateAvailToUseMon,rateAvailToUseTue,rateAvailToUseWed,rateAvailToUseThu,rateAvailToUseFri,rateAvailToUseSat,rateChargeType,rateTaxable,rateShowOnRegCard,rateChildNotChargable,rateWDay1Adult,rateWDay2Adult,rateWDay3Adult,rateWDay4Adult,rateWDayExtraAdult,rateWDayExtraChild,rateWEnd1Adult,rateWEnd2Adult,rateWEnd3Adult,rateWEnd4Adult,rateWEndExtraAdult,rateWEndExtraChild,rateDiscountType,rateDiscountPerAmount,rateDiscountStartDay,rate_disabled,rate_ChargeTourLevy " & "FROM room_reservation_rate_tran " & "Where room_res_no = " & T & " AND room_no = '" & lblRoomNo.Text & "' ")
 									
-									Cnn.Execute("insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " ")
+									Cnn.Execute("insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where room_res_no = " & T & " AND (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " ")
 								End If
 								
 								If Not blnIsRoomWiseRate Then

@@ -161,6 +161,21 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
+    Public Sub NewReservation_TakesNoRatesOfAnotherReservationBeingMade()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            ' A reservation of room 102 is opened before room 101 is reserved.
+            SelectCell("102")
+            Dim other As New Reservation_NEW
+            other.Show()
+            Reserve(fri, fri.AddDays(2), 2, 0).cmdSummUpdate.PerformClick()
+            Assert.Equal(0, Count("select count(*) from room_reservation_rate_builder where room_res_no = " & other.lblTransCode.Text))
+            Assert.Equal(8, Count("select count(*) from room_reservation_rate_builder"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewReservation_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
         Seed()
         Dim fri = NextFriday()
