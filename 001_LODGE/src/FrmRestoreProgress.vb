@@ -122,7 +122,10 @@ Public Class FrmRestoreProgress
                 IsDBRestoreSuccess = False
                 WriteLog("Restore failed for DB: " & RestoreDBName & ", RestoreBAKFileName-" & RestoreBAKFileName & ", DatabasePath-" & databasePath & vbTab & ex.Message & SqlComm.CommandText)
                 MsgBox("Restore failed for DB: " & RestoreDBName & ", RestoreBAKFileName-" & RestoreBAKFileName & ", DatabasePath-" & databasePath & vbTab & ex.Message & SqlComm.CommandText)
-                End
+                SqlComm.CommandText = "IF EXISTS (SELECT name FROM master.dbo.sysdatabases WHERE name = N'" & RestoreDBName & "') alter database [" & RestoreDBName & "] set multi_user"
+                SqlComm.ExecuteNonQuery()
+            Finally
+                SqlCon.Dispose()
             End Try
         Else
             IsDBRestoreSuccess = False
