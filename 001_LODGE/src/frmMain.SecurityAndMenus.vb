@@ -226,7 +226,7 @@ Partial Friend Class frmMain
 		check_RS()
 		'--- Open the Recordset
 		rs.Open("exec restPer '" & startDate & "','" & finishdate & "'", Cnn, ADODB.CursorTypeEnum.adOpenUnspecified, ADODB.LockTypeEnum.adLockUnspecified)
-		Dim Rpt_Genetarion As Object
+		Dim Rpt_Genetarion As Object = New rptCollection("Restaurant Periodic Collection", "lblComp,lblStart,lblFinish")
 		With Rpt_Genetarion
             .DataSource = rs
 

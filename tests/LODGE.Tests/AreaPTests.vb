@@ -507,6 +507,26 @@ Public Class AreaPTests
     End Sub
 
     <Fact>
+    Public Sub ExtraChargesReportFromTheMenuShowsTheRestaurantOrdersOfTheLoadedPeriod()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Cnn.Execute("INSERT INTO food (food_no, description, price) VALUES (1, 'Club sandwich', 45)")
+        Cnn.Execute("INSERT INTO restaurantorder (restaurant_trans_no, room_trans_no, trans_date, total) VALUES (1, 5, '2026/11/02', 90)")
+        Cnn.Execute("INSERT INTO restaurant_order_details (restaurant_trans_no, food_no, quantity, amount) VALUES (1, 1, 2, 90)")
+        Dim shown As String = Nothing
+        WhenShown(Of rptCollection)(Sub(r)
+                                        shown = ReportWindowText(r)
+                                        r.Close()
+                                    End Sub)
+        Forms().frmMain.mnuRptExtraCharges_Click(Nothing, Nothing)
+
+        Assert.NotNull(shown)
+        Assert.Contains("My Lodge", shown)
+        Assert.Contains("Club sandwich", shown)
+        Assert.Contains("90", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub OutstandingDepositsListsAReservationWithoutAnyDeposit()
         SeedReservationsWithDeposits()
         Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (3, 'Brown', 'Cleo')")
