@@ -21,7 +21,7 @@ Partial Friend Class frmMain
         Dim fldr As Object
         fs = New Scripting.FileSystemObject
         Dim days As Short, pp As Short
-        Dim rpt2 As Object
+        Dim rpt2 As Object = New cryReservation
         Dim FILE_NAME, TextLines, mysum As Object
 
 
