@@ -26,7 +26,7 @@ Partial Friend Class frmMain
 
 
         Call check_RS()
-        rs.Open("select * from room_reservation where room_reservation.room_res_no = " & CShort(resNo), Cnn)
+        rs.Open("select * from room_reservation where room_reservation.room_res_no = " & CInt(resNo), Cnn)
         Call check_RS1()
         rs1.Open("select * from company", Cnn)
         Call check_RS2()
@@ -52,7 +52,7 @@ Partial Friend Class frmMain
         ' turns a Null room_no into an empty string.
         rstemp.Open("select room_type.type, room_type.typeID, room.typeID from room_type, room where room_type.typeID = room.typeID and room.room_no = '" & Replace(rs.Fields("room_no").Value & "", "'", "''") & "'", Cnn)
         If rstemp.RecordCount > 0 Then
-            rpt2.lblRoomType.SetText(rstemp.Fields("typeCode"))
+            rpt2.lblRoomType.SetText(rstemp.Fields("type"))
         Else
             rpt2.lblRoomType.SetText("-")
         End If
