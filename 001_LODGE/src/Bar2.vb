@@ -37,7 +37,7 @@ Friend Class Bar2
 	Private Sub cboRoomNo_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRoomNo.SelectedIndexChanged
 		
 		Call check_RS()
-		rs.Open("select * from room_transaction where room_no = '" & Replace(cboRoomNo.Text, "'", "''") & "'", Cnn)
+		rs.Open("select * from room_transaction where status<>1 and room_no = '" & Replace(cboRoomNo.Text, "'", "''") & "'", Cnn)
 		tot.Text = rs.Fields(5).Value
 		totcharj = rs.Fields(5).Value + lblTP.Text
 		totalcharj.Text = totcharj
@@ -47,7 +47,7 @@ Friend Class Bar2
 	Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
 		
 		Call check_RS()
-		rs.Open("select * from room_transaction where room_no = '" & Replace(Combo1.Text, "'", "''") & "'", Cnn)
+		rs.Open("select * from room_transaction where status<>1 and room_no = '" & Replace(Combo1.Text, "'", "''") & "'", Cnn)
 		tot.Text = rs.Fields(5).Value
 		totcharj = rs.Fields(5).Value + lblTP.Text
 		totalcharj.Text = totcharj
@@ -71,7 +71,7 @@ Friend Class Bar2
                 Cnn.Execute("INSERT INTO charges (charge_no, room_trans_no, trans_code, trans_no, amount, charge_date) VALUES (" & c & ", '" & lblGNo.Text & "', '" & Label12.Text & "', '" & Label11.Text & "', '" & lblTP.Text & "', '" & lbldate.Text & "')")
                 Call check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
-                Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where room_no = '" & Replace(Combo1.Text, "'", "''") & "'")
+                Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where status<>1 and room_no = '" & Replace(Combo1.Text, "'", "''") & "'")
             End If
             Close()
             frmBar.Close()
@@ -85,7 +85,7 @@ Friend Class Bar2
                 Cnn.Execute("INSERT INTO charges (charge_no, room_trans_no, trans_code, trans_no, reference_name, amount, charge_date) VALUES (" & c & ", '" & lblGNo.Text & "', '" & Label12.Text & "', '" & Label11.Text & "' , '" & Replace(txtName.Text, "'", "''") & "', '" & lblTP.Text & "', '" & lbldate.Text & "')")
                 Call check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
-                Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where room_no = '" & Replace(cboRoomNo.Text, "'", "''") & "'")
+                Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where status<>1 and room_no = '" & Replace(cboRoomNo.Text, "'", "''") & "'")
                 Close()
                 frmBar.Close()
             End If
@@ -187,7 +187,7 @@ Friend Class Bar2
 			Frame1.Visible = False
 			Dim chk As Object = True
 			Call check_RS1()
-			rs1.Open("select * from room_transaction where guest_id = " & txtGID.Text, Cnn)
+			rs1.Open("select * from room_transaction where guest_id = " & txtGID.Text & " and status<>1", Cnn)
 			Do Until rs1.EOF
 				Combo1.Items.Add(rs1.Fields(3).Value)
 				Combo1.Text = rs1.Fields(3).Value
@@ -196,7 +196,7 @@ Friend Class Bar2
 			cboRoomNo.Items.Clear()
 			Command1.Enabled = True
 			Call check_RS()
-			rs.Open("select * from room_transaction where room_no = '" & Replace(Combo1.Text, "'", "''") & "'", Cnn)
+			rs.Open("select * from room_transaction where status<>1 and room_no = '" & Replace(Combo1.Text, "'", "''") & "'", Cnn)
 			tot.Text = rs.Fields(5).Value
 			totcharj = rs.Fields(5).Value + lblTP.Text
 			totalcharj.Text = totcharj
@@ -211,7 +211,7 @@ Friend Class Bar2
 			Frame1.Visible = False
 			Frame4.Visible = False
 			Call check_RS1()
-			rs1.Open("select * from room_transaction", Cnn)
+			rs1.Open("select * from room_transaction where status<>1", Cnn)
 			Do Until rs1.EOF
 				cboRoomNo.Items.Add(rs1.Fields(3).Value)
 				rs1.MoveNext()

@@ -51,7 +51,7 @@ Friend Class Pool2
 
     Private Sub cboRoomNo_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRoomNo.SelectedIndexChanged
         check_RS()
-        rs.Open("select * from room_transaction where room_no = " & SqlText(cboRoomNo.Text), Cnn)
+        rs.Open("select * from room_transaction where status<>1 and room_no = " & SqlText(cboRoomNo.Text), Cnn)
 
         tot.Text = rs.Fields(5).Value
         ' The room's charges so far plus this tab: a field value of 1200 plus "350" gives 1550.
@@ -65,7 +65,7 @@ Friend Class Pool2
 
     Private Sub Combo1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combo1.SelectedIndexChanged
         check_RS()
-        rs.Open("select * from room_transaction where room_no = " & SqlText(Combo1.Text), Cnn)
+        rs.Open("select * from room_transaction where status<>1 and room_no = " & SqlText(Combo1.Text), Cnn)
         tot.Text = rs.Fields(5).Value
         totcharj = rs.Fields(5).Value + lblTP.Text
         totalcharj.Text = CStr(totcharj)
@@ -96,7 +96,7 @@ Friend Class Pool2
                 Cnn.Execute("INSERT INTO charges (charge_no, room_trans_no, trans_code, trans_no, amount, charge_date) VALUES (" & c & ", " & SqlText(lblGNo.Text) & ", " & SqlText(Label12.Text) & ", " & SqlText(Label11.Text) & ", " & SqlText(lblTP.Text) & ", " & SqlText(lbldate.Text) & ")")
                 check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
-                Cnn.Execute("update room_transaction set total_charges = " & SqlNumber(totalcharj.Text) & " where room_no = " & SqlText(Combo1.Text))
+                Cnn.Execute("update room_transaction set total_charges = " & SqlNumber(totalcharj.Text) & " where status<>1 and room_no = " & SqlText(Combo1.Text))
             End If
 
             Me.Close()
@@ -114,7 +114,7 @@ Friend Class Pool2
 
                 check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
-                Cnn.Execute("update room_transaction set total_charges = " & SqlNumber(totalcharj.Text) & " where room_no = " & SqlText(cboRoomNo.Text))
+                Cnn.Execute("update room_transaction set total_charges = " & SqlNumber(totalcharj.Text) & " where status<>1 and room_no = " & SqlText(cboRoomNo.Text))
 
                 Me.Close()
 
@@ -277,7 +277,7 @@ Friend Class Pool2
             Frame4.Visible = True
             Frame1.Visible = False
             check_RS1()
-            rs1.Open("select * from room_transaction where guest_id = " & SqlNumber(txtGID.Text), Cnn)
+            rs1.Open("select * from room_transaction where guest_id = " & SqlNumber(txtGID.Text) & " and status<>1", Cnn)
             Do Until rs1.EOF
                 Combo1.Items.Add(rs1.Fields(3).Value)
                 Combo1.Text = rs1.Fields(3).Value
@@ -288,7 +288,7 @@ Friend Class Pool2
 
             Command1.Enabled = True
             check_RS()
-            rs.Open("select * from room_transaction where room_no = " & SqlText(Combo1.Text), Cnn)
+            rs.Open("select * from room_transaction where status<>1 and room_no = " & SqlText(Combo1.Text), Cnn)
             tot.Text = rs.Fields(5).Value
             totcharj = rs.Fields(5).Value + lblTP.Text
             totalcharj.Text = CStr(totcharj)
@@ -307,7 +307,7 @@ Friend Class Pool2
             Frame4.Visible = False
 
             check_RS1()
-            rs1.Open("select * from room_transaction", Cnn)
+            rs1.Open("select * from room_transaction where status<>1", Cnn)
             Do Until rs1.EOF
                 cboRoomNo.Items.Add(rs1.Fields(3).Value)
                 rs1.MoveNext()

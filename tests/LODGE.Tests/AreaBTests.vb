@@ -505,6 +505,32 @@ Public Class AreaBTests
         Assert.Equal(200.5D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
+    ' A room that had an earlier stay, now checked out: the bar order lands on the stay in the house
+    ' (150 + 50.50) and the checked-out stay keeps its total.
+    <Fact>
+    Public Sub BarOrder_ChargedToRoom_LeavesCheckedOutStay()
+        Start()
+        SeedStay()
+        Exec("update room_transaction set room_trans_no = 2 where room_trans_no = 1")
+        Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, total_charges, status) values (1, " & D(Today.AddDays(-9)) & ", 1, '101', " & D(Today.AddDays(-7)) & ", 60, 1)")
+        Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25.25, 12)")
+        OBDialogs.FromMenu("frmbar",
+            OBDialogs.Window(Of LODGE.frmBar)(Sub(f)
+                                                  f.l.Items(0).Selected = True
+                                                  OBDialogs.CallPrivate(f.l, "OnClick", EventArgs.Empty)
+                                                  f.lv.Items(0).Selected = True
+                                                  OBDialogs.CallPrivate(f.lv, "OnDoubleClick", EventArgs.Empty)
+                                                  f.Command1.PerformClick()
+                                              End Sub),
+            OBDialogs.Input("2"),
+            OBDialogs.Window(Of LODGE.Bar2)(Sub(w)
+                                                w.Option2.Checked = True
+                                                w.Command1.PerformClick()
+                                            End Sub))
+        Assert.Equal(200.5D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 2")))
+        Assert.Equal(60D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
+    End Sub
+
     ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment.
     <Fact>
     Public Sub PoolOrder_PaidCash()
@@ -522,6 +548,31 @@ Public Class AreaBTests
             OBDialogs.Window(Of LODGE.Pool2)(Sub(w) w.Command1.PerformClick()))
         Assert.Equal(70D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
         Assert.Equal(70D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
+    End Sub
+
+    ' The same for a pool order charged to the room (150 + 70).
+    <Fact>
+    Public Sub PoolOrder_ChargedToRoom_LeavesCheckedOutStay()
+        Start()
+        SeedStay()
+        Exec("update room_transaction set room_trans_no = 2 where room_trans_no = 1")
+        Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, total_charges, status) values (1, " & D(Today.AddDays(-9)) & ", 1, '101', " & D(Today.AddDays(-7)) & ", 60, 1)")
+        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        OBDialogs.FromMenu("frmpool",
+            OBDialogs.Window(Of LODGE.frmPool)(Sub(f)
+                                                   f.l.Items(0).Selected = True
+                                                   OBDialogs.CallPrivate(f.l, "OnClick", EventArgs.Empty)
+                                                   f.lv.Items(0).Selected = True
+                                                   OBDialogs.CallPrivate(f.lv, "OnDoubleClick", EventArgs.Empty)
+                                                   f.Command1.PerformClick()
+                                               End Sub),
+            OBDialogs.Input("2"),
+            OBDialogs.Window(Of LODGE.Pool2)(Sub(w)
+                                                 w.Option2.Checked = True
+                                                 w.Command1.PerformClick()
+                                             End Sub))
+        Assert.Equal(220D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 2")))
+        Assert.Equal(60D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
     ' B13: Update > Extra Charges, Liquor tab: a liquor item added is saved with its stock, prices,
