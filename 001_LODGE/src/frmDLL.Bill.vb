@@ -21,6 +21,7 @@ Partial Friend Class frmDLL
         Dim x As Object, y As Object, d As Object, l As Object
         Dim o As Object
         Dim bolPrint As Boolean
+        Dim bolRetried As Boolean
 
         Dim printer_flag As Short
 
@@ -123,8 +124,8 @@ Partial Friend Class frmDLL
 
         check_RS1()
         rs1.Open("exec qryComp", Cnn)
-' The error handler resumes here with lHeight reset to 0, so printing restarts from the company
-' name.
+' The error handler resumes here once with lHeight reset to 0, so printing restarts from the
+' company name.
 next_line:
         printCompanyName(rs1.Fields("Company_Name").Value, lHeight)
 
@@ -446,11 +447,14 @@ next_line:
 
 err_:
         ' Error 5 resumes at the next statement, so only the failing step is skipped. Any
-        ' other error shows its number and text, then reprints from the company name onward.
+        ' other error shows its number and text, then reprints once from the company name onward;
+        ' an error again in the reprint ends the bill after its message.
         If Err.Number = 5 Then
             Resume Next
         Else
             MsgBox(Err.Number & Err.Description)
+            If bolRetried Then Exit Sub
+            bolRetried = True
             lHeight = 0
             Resume next_line
         End If

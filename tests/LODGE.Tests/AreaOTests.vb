@@ -339,6 +339,51 @@ Public Class AreaOTests
         NoPrinter()
     End Sub
 
+    ' A graphics slip that fails on every pass (a charges total that is not a number): its error is
+    ' shown, the reprint's error too, and the bill ends; the check-out goes on and closes.
+    <Fact>
+    Public Sub Slip_FailingEveryPass_Ends()
+        Start()
+        SeedStay()
+        SlipPrinter()
+        Dim key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\4Lodge\server")
+        key.SetValue("printerPOSgraphics", "1")
+        Cell("1")
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim form As LODGE.frmCheckout = Nothing
+        ' The test's guard only: a bill that never ends gets a number after a while, so that it ends.
+        Dim guard As New Timer With {.Interval = 20000}
+        AddHandler guard.Tick, Sub()
+                                   guard.Stop()
+                                   form.Label4.Text = "150.00"
+                               End Sub
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                       form = c
+                                                       c.Label4.Text = ""
+                                                       guard.Start()
+                                                       c.cmdSummUpdate.PerformClick()
+                                                   End Sub),
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "95000")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Answer("OK", "Conversion"),
+            OBDialogs.Answer("OK", "Conversion"))
+            Try
+                LODGE.My.MyProject.Forms.frmMain.mnuoutC_Click(Nothing, EventArgs.Empty)
+                d.WaitAll()
+            Finally
+                guard.Dispose()
+                key.DeleteValue("printerPOSgraphics", False)
+                key.Close()
+                NoPrinter()
+            End Try
+            Assert.Equal(0, d.Left)
+            d.AssertNone()
+        End Using
+        Assert.True(form.IsDisposed)
+    End Sub
+
     ' O6: "Deposit" on the stay's cell: the deposit is written with its tenders and its slip printed.
     <Fact>
     Public Sub Deposit_OnStay_WrittenAndPrinted()
