@@ -203,7 +203,7 @@ Partial Friend Class frmViewArchive
                 MsgBox("Checkout Date in transaction Updated!", MsgBoxStyle.Information)
                 ronald = "pangit"
                 Application.DoEvents()
-                RegistrationCard(CShort(Val(l.SelectedItem.Text)), False)
+                RegistrationCard(CInt(Val(l.SelectedItem.Text)), False)
                 Application.DoEvents()
             End If
         End If
