@@ -68,12 +68,11 @@ Partial Friend Class frmMain
         check_RStemp()
         rstemp.Open("SELECT room_transaction_rate.rateWDay1Adult, room_transaction_rate.rateDesc FROM room_transaction INNER JOIN room_transaction_rate ON room_transaction.room_trans_no = room_transaction_rate.room_trans_no WHERE (((room_transaction.room_trans_no)=" & CInt(resNo) & "));", Cnn)
         If rstemp.RecordCount <> 0 Then
-            cr.lblRate.SetText(rstemp.Fields("rateDesc"))
+            cr.lblRate.SetText(rstemp.Fields("rateDesc").Value & "  @  " & FormatCurrency(rstemp.Fields("rateWDay1Adult").Value, 2))
         Else
             cr.lblRate.SetText("UNKNOWN")
         End If
         cr.txtAC.SetText(rs.Fields("room_adults").Value & "/" & rs.Fields("room_childs").Value)
-        cr.lblRate.SetText(FormatCurrency(rstemp.Fields("rateWDay1Adult").Value, 2))
         check_RStemp()
         rstemp.Open("select * from deposit where room_trans_no = " & rs.Fields("room_trans_no").Value & " and guest_id = " & rs.Fields("guest_id").Value & " and room_no = '" & Replace(rs.Fields("room_no").Value & "", "'", "''") & "'", Cnn)
         If rstemp.RecordCount > 0 Then

@@ -664,6 +664,18 @@ Public Class AreaPLetterTests
     End Sub
 
     <Fact>
+    Public Sub CheckIn_ShowsTheStaysRateOnTheRegistrationCard_OrUnknownWithoutOne()
+        Reservation()
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+        Assert.Contains("Standard  @  " & FormatCurrency(Day1, 2), shown)
+
+        Reservation()
+        Cnn.Execute("delete from room_reservation_rate where room_res_no = 40")
+        shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+        Assert.Contains("UNKNOWN", shown)
+    End Sub
+
+    <Fact>
     Public Sub CheckIn_OfReservationNumber40000_MakesTheStay()
         Reservation()
         For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_night_audit"}
