@@ -10,7 +10,7 @@ Partial Friend Class frmMain
     Public WithEvents mnutransfer As System.Windows.Forms.ToolStripMenuItem
 
     Private Sub GenerateVATReport(ByRef startDate As Date, ByRef finishdate As Date)
-        Dim frmSweepCR As Object
+        Dim frmSweepCR As Object = New rptCollection("VAT Report", "lblComp,lblStart,lblFinish,lblSI,lblSE,lblSET,lblT")
         Call check_RS()
         rs.Open("exec qryComp", Cnn, -1, -1)
         Dim Comp As String = rs.Fields("Company_Name").Value

@@ -527,6 +527,25 @@ Public Class AreaPTests
     End Sub
 
     <Fact>
+    Public Sub VatReportOfTheMainWindowShowsThePaymentsOfThePeriodWithTheirVat()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown As String = Nothing
+        WhenShown(Of rptCollection)(Sub(r)
+                                        shown = ReportWindowText(r)
+                                        r.Close()
+                                    End Sub)
+        GetType(frmMain).GetMethod("GenerateVATReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms().frmMain, New Object() {#11/2/2026#, #11/3/2026#})
+
+        ' The payments of 120 and 80: 200 at the company's 15% is a VAT of 30 on 170.
+        Assert.NotNull(shown)
+        Assert.Contains("VAT Report", shown)
+        Assert.Contains("My Lodge", shown)
+        Assert.Contains(FormatCurrency(30, 2), shown)
+        Assert.Contains(FormatCurrency(170, 2), shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
     Public Sub OutstandingDepositsListsAReservationWithoutAnyDeposit()
         SeedReservationsWithDeposits()
         Cnn.Execute("INSERT INTO guest (guest_id, last_name, first_name) VALUES (3, 'Brown', 'Cleo')")
