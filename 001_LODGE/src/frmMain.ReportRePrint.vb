@@ -77,7 +77,7 @@ Partial Friend Class frmMain
         rstemp.Open("select * from deposit where room_trans_no = " & rs.Fields("room_trans_no").Value & " and guest_id = " & rs.Fields("guest_id").Value & " and room_no = '" & Replace(rs.Fields("room_no").Value & "", "'", "''") & "'", Cnn)
         If rstemp.RecordCount > 0 Then
             cr.lbldep.SetText(IIf(IsDBNull(rstemp.Fields("deposit").Value), "0.00", FormatCurrency(rstemp.Fields("deposit").Value, 2)))
-            Dim dep As Int16 = IIf(IsDBNull(rstemp.Fields("deposit").Value), 0, rstemp.Fields("deposit").Value)
+            Dim dep As Decimal = IIf(IsDBNull(rstemp.Fields("deposit").Value), 0, rstemp.Fields("deposit").Value)
         Else
             cr.lbldep.SetText("0.00")
         End If

@@ -695,6 +695,15 @@ Public Class AreaPLetterTests
     End Sub
 
     <Fact>
+    Public Sub CheckIn_OfAReservationWithADepositOf40000_ShowsItOnTheRegistrationCard()
+        Reservation()
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+
+        Assert.Contains(FormatCurrency(40000, 2), shown)
+    End Sub
+
+    <Fact>
     Public Sub CheckIn_OfReservationNumber40000_MakesTheStay()
         Reservation()
         For Each table In {"room_reservation", "room_reservation_rate", "room_reservation_night_audit"}
