@@ -6,9 +6,7 @@ Partial Friend Class frmMain
 	Private Sub GenerateReport()
 		
 		Call check_RS
-		' The selected grid cell is converted to Short, so a reservation number outside -32768 to
-		' 32767 raises an overflow before the query runs.
-		rs.Open("select * from room_reservation where room_reservation.room_res_no = " & CStr(CShort(arrData(nRow, nCol))), Cnn)
+		rs.Open("select * from room_reservation where room_reservation.room_res_no = " & CStr(CInt(arrData(nRow, nCol))), Cnn)
 		
 		Call check_RS1
 		' Only the first company row is read for every company field below.
@@ -24,7 +22,7 @@ Partial Friend Class frmMain
 		Dim myStr As String
 		Dim nDays As Short
 		Dim nAmount As Object
-		Dim a As Object 'DataReport
+		Dim a As Object = New rptCollection("Reservation Confirmation", "lbld,lblComp,lblAddPh,lblAddPo,lblTel,lblFax,lblName,lblAdd,lblDear,lblSDate,lblEDate,lblResNo,lblRoomNo,lblLOS,lblChIn,lblChOut,lblTDate,lblBy,lblBody") 'DataReport
 		
 		a.DataSource = rs
 		

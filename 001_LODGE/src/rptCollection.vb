@@ -1,9 +1,10 @@
 Option Strict Off
 Option Explicit On
 ' Stands in for the VB6 DataReport designers of the legacy Reports window (frmReports: the daily, weekly,
-' monthly, yearly and periodic collections of rooms, restaurant, bar and pool, and its VAT report), which are not
-' in the tree: a report window titled after its collection, holding the labels the window fills by name
-' (Section4 the heading, Section5 the totals) above the rows of the recordset the window gives it.
+' monthly, yearly and periodic collections of rooms, restaurant, bar and pool, and its VAT report) and of the main
+' window's reservation confirmation, which are not in the tree: a report window titled after its collection,
+' holding the labels the window fills by name (Section4 the heading, Section5 the totals) above the rows of the
+' recordset the window gives it.
 Friend Class rptCollection
 	Inherits MSDataReportLib.DataReport
 

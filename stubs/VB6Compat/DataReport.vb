@@ -1,6 +1,7 @@
 ' Stand-in for MSDataReportLib (the VB6 DataReport library, not available here), as frmReports drives it:
 ' a report window over a recordset (DataSource), its sections by name with their controls counted from 1, the
-' report labels (RptLabel) whose Caption the form sets, Refresh and a modal Show.
+' report labels (RptLabel) whose Caption the form sets, Refresh and a modal Show (which reads the report first when
+' nothing has refreshed it, as a DataReport's Show does).
 Namespace Global.MSDataReportLib
 
     Public Class RptLabel
@@ -66,6 +67,7 @@ Namespace Global.MSDataReportLib
         Public ReadOnly Sections As New Sections
         Private ReadOnly labels As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
         Private ReadOnly grid As New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False}
+        Private refreshed As Boolean
 
         Public Sub New()
             Controls.Add(grid)
@@ -74,6 +76,7 @@ Namespace Global.MSDataReportLib
 
         ' Reads the labels' captions and the recordset's rows into the window.
         Public Overrides Sub Refresh()
+            refreshed = True
             labels.Controls.Clear()
             For Each sec As Section In Sections.list
                 For c As Integer = 1 To sec.Controls.Count
@@ -99,6 +102,7 @@ Namespace Global.MSDataReportLib
         End Sub
 
         Public Overloads Sub Show(ByVal Modal As Integer)
+            If Not refreshed Then Refresh()
             If Modal = 1 Then ShowDialog() Else Show()
         End Sub
     End Class

@@ -683,6 +683,28 @@ Public Class AreaPLetterTests
     End Sub
 
     <Fact>
+    Public Sub ReservationConfirmation_OfTheChartCellShowsTheGuestAndTheLetterBody()
+        Reservation()
+        Dim shown As String = Nothing
+        Dim template = Application.StartupPath & "\4LODGE.txt"
+        IO.File.Copy(IO.Path.Combine(TestDb.Root, "001_LODGE", "src", "4LODGE.txt"), template, True)
+        Try
+            Using d As New OBDialogs()
+                d.On(Of rptCollection)(Sub(r)
+                                           shown = String.Join(vbLf, r.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).Select(Function(x) x.Text))
+                                           r.Close()
+                                       End Sub)
+                GetType(frmMain).GetMethod("GenerateReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(CellOf40(), Nothing)
+            End Using
+        Finally
+            IO.File.Delete(template)
+        End Try
+
+        Assert.Contains("MR JOHN SMITH", shown)
+        Assert.Contains("Thank you for choosing us for your stay.", shown)
+    End Sub
+
+    <Fact>
     Public Sub CheckIn_ShowsTheStaysRateOnTheRegistrationCard_OrUnknownWithoutOne()
         Reservation()
         Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
