@@ -117,6 +117,11 @@ Partial Friend Class frmCheckin_NEW
                     End If
 nextcheck:
                 Next daystay
+                ' A booking that begins before the stay and ends on or after its departure meets none of its dates.
+                If CDate(datelbl.Text) > rstemp.Fields("date_reserved").Value And CDate(txtEndDate.Text) <= rstemp.Fields("lenght_of_stay").Value Then
+                    MsgBox("Conflict Detected, Please check Reservation Date or Duration of Stay already been used for Room No " & rstemp.Fields("room_no").Value, MsgBoxStyle.Information, "Conflict Detected")
+                    Exit Sub
+                End If
                 rstemp.MoveNext()
             Loop
             '******************STEP 3 closing  chk for condition previous bookings corresponds to dates ******************

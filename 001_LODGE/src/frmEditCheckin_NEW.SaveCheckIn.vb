@@ -122,6 +122,11 @@ Partial Friend Class frmEditCheckin_NEW
                             End If
                         End If
                     Next
+                    ' A booking that begins before the stay and ends on or after its departure meets none of its dates.
+                    If CDate(datelbl.Text) > rstemp.Fields("date_reserved").Value And CDate(txtEndDate.Text) <= rstemp.Fields("lenght_of_stay").Value Then
+                        MsgBox("Conflict Detected, Please check Reservation Date or Duration of Stay already been used for Room No " & rstemp.Fields("room_no").Value, MsgBoxStyle.Information, "Conflict Detected")
+                        Exit Sub
+                    End If
                     rstemp.MoveNext()
                 End While
 

@@ -127,6 +127,27 @@ Public Class AreaCTests
     End Sub
 
     <Fact>
+    Public Sub WalkInAndEditStay_AreRefusedInsideALongerReservationOfTheRoom()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            ' Reservations that begin the night before the stay and end on or after its departure.
+            Cnn.Execute("insert into room_reservation (guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (1, '102', '" & Today & "', '" & fri.AddDays(-1) & "', '" & fri.AddDays(2) & "', 'Confirmed')")
+            CheckIn(fri, fri.AddDays(2), 2, 0, "102")
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(0, Count("select count(*) from room_transaction_night_audit"))
+            Dim transNo = Stay(fri)
+            Cnn.Execute("insert into room_reservation (guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (1, '101', '" & Today & "', '" & fri.AddDays(-1) & "', '" & fri.AddDays(4) & "', 'Confirmed')")
+            Dim f = OpenEdit(Of frmEditCheckin_NEW)(transNo)
+            d.Said.Clear()
+            f.txtEndDate.Text = fri.AddDays(3)
+            f.cmdClose.PerformClick()
+            Assert.True(d.SaidAny("Conflict Detected"))
+            Assert.Equal(fri.AddDays(2), CDate(TestDb.Scalar("select lenght_of_stay from room_transaction where room_trans_no = " & transNo)))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EditStay_MovesItToAnotherRoom_CopiesTheEditedRatesBack_AndFreesTheOldRoom()
         Seed()
         Dim fri = NextFriday()
