@@ -16,9 +16,8 @@ Partial Class Reservation_NEW
             cnn.Execute(Str)
 
             check_RS()
-            ' The highest reservation number is taken to be the row inserted just above, so
-            ' nothing else may insert a reservation between these two statements.
-            rs.Open("SELECT MAX(room_res_no) AS id From room_reservation", Cnn)
+            ' The identity of the row inserted just above on this connection.
+            rs.Open("SELECT @@IDENTITY AS id", Cnn)
             lblTransCode.Text = rs.Fields("id").Value
             T = lblTransCode.Text
             ''''''Room reservation Rates''''''''

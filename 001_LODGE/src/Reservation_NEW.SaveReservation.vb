@@ -160,10 +160,8 @@ Partial Friend Class Reservation_NEW
 					DtLoop = CDate(DtLoop).AddDays(1)
 				Next S
 				check_RStemp()
-				rstemp.Open("select isnull(Max(room_res_no),0) as NextRoomResNo from room_reservation", Cnn)
-				If rstemp.RecordCount <> 0 Then
-					T = rstemp.Fields("NextRoomResNo").Value
-				End If
+				' The reservation's own row, which CreateRD made for this form.
+				T = lblTransCode.Text
 				Dim Z As String
 				lblTransCode.Text = T
 				Z = "Transaction No." & T

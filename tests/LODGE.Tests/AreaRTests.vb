@@ -176,6 +176,32 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
+    Public Sub NewReservation_SavesItsOwnRow_NotThatOfAReservationOpenedAfterIt()
+        Seed()
+        Dim fri = NextFriday()
+        Using d As New OBDialogs(DialogResult.No)
+            ' Room 101 is being reserved when a reservation of room 102 is opened (as at another workstation).
+            SelectCell("101")
+            Dim f As New Reservation_NEW
+            f.Show()
+            SelectCell("102")
+            Dim other As New Reservation_NEW
+            other.Show()
+            Dim resNo = f.lblTransCode.Text
+            f.lblGuestCode.Text = "1"
+            f.datelbl.Text = fri
+            f.txtEndDate.Text = fri.AddDays(2)
+            f.lblNights.Text = 2
+            f.txtAdults.Value = 2
+            f.cmdClose.PerformClick()
+            f.cmdSummUpdate.PerformClick()
+            Assert.Equal("101", TestDb.Scalar("select room_no from room_reservation where room_res_no = " & resNo))
+            Assert.Equal(2, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
+            Assert.Equal(0, Count("select count(*) from room_reservation where room_no is not null and room_res_no = " & other.lblTransCode.Text))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewReservation_ChargesAdultsAboveTheRoomAndChildrenAboveTheFreeOne()
         Seed()
         Dim fri = NextFriday()
