@@ -15,9 +15,8 @@ Partial Friend Class frmCheckin_NEW
 
             Cnn.Execute(strURD)
             check_RS()
-            ' The newest room_trans_no is taken as this stay's number, so no other stay may be
-            ' inserted between the insert above and this read.
-            rs.Open("SELECT MAX(room_trans_no) AS id from room_transaction", Cnn)
+            ' The identity of the row inserted just above on this connection.
+            rs.Open("SELECT @@IDENTITY AS id", Cnn)
             lblTransCode.Text = rs.Fields("id").Value
             T = lblTransCode.Text
             check_RStemp()
