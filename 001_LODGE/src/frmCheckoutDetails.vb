@@ -95,9 +95,10 @@ Friend Class frmCheckoutDetails
             check_RS1()
             rs1.Open("Select * from Room_transaction where status<>1 and room_no='" & Replace(CStr(row.Cells(0).Value), "'", "''") & "'", Cnn)
             ' A Tag of 0 means no open transaction, so Checkout answers "CheckedOut already!". A
-            ' swallowed error leaves the Tag empty, which has the same result.
+            ' swallowed error leaves the Tag empty, which has the same result. Otherwise the Tag is
+            ' the stay of the row, which fillR is adding from rs.
             If (rs1.RecordCount <> 0) Then
-                row.Cells(0).Tag = rs1.Fields("room_trans_no").Value
+                row.Cells(0).Tag = rs.Fields("room_trans_no").Value
             Else
                 row.Cells(0).Tag = 0
             End If

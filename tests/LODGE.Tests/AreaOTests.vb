@@ -534,6 +534,31 @@ Public Class AreaOTests
         Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
     End Sub
 
+    ' O10 on a room with two overdue stays: "Checkout" on the later row opens check-out on that row's stay.
+    <Fact>
+    Public Sub OverdueList_OfARoomWithTwoStays_ChecksOutTheRowsStay()
+        Start()
+        SeedStay()
+        Exec("update room_transaction set lenght_of_stay = " & D(Today.AddDays(-1)) & " where room_trans_no = 1")
+        Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, status) values (2, " & D(Today.AddDays(-5)) & ", 1, '101', " & D(Today.AddDays(-3)) & ", 0)")
+        LODGE.My.MyProject.Forms.frmCheckoutDetails = Nothing
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim l = LODGE.My.MyProject.Forms.frmCheckoutDetails
+        l.Show()
+        Dim shown As String = Nothing
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                                          shown = c.RTNo.Text
+                                                                          c.Dispose()
+                                                                      End Sub))
+            l.GvSearchResult.CurrentCell = l.GvSearchResult.Rows.Cast(Of DataGridViewRow).First(Function(r) CDate(r.Cells(4).Value) = Today.AddDays(-3)).Cells(0)
+            l.cmdCheckout.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        l.Dispose()
+        Assert.Equal("2", shown)
+    End Sub
+
     ' O11: the "expected in/out guests" menu action: expected departures between two dates are
     ' reported, one line a stay.
     <Fact>
