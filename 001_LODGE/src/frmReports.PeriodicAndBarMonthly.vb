@@ -104,16 +104,20 @@ Partial Friend Class frmReports
     End Sub
 
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command3.Click
-        ' Only emptiness is checked; a year that is not a whole number in Short range makes CShort
-        ' throw.
         If Combo1.Text = "" Or Text2.Text = "" Then
             MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
 
             Exit Sub
         End If
+        ' Text that is not a whole number in Short range is refused before the report runs.
+        Dim yr As Short
+        If Not Short.TryParse(Text2.Text, yr) Then
+            MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
         ' The month is the list position plus one: index 0 gives 1. Text typed into the box that
         ' matches no item leaves SelectedIndex at -1, which gives 0.
-        GenerateRestaurantMonthly(CShort(Combo1.SelectedIndex + 1), CShort(Text2.Text))
+        GenerateRestaurantMonthly(CShort(Combo1.SelectedIndex + 1), yr)
     End Sub
 
     Private Sub Command5_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command5.Click
@@ -123,8 +127,13 @@ Partial Friend Class frmReports
 
             Exit Sub
         End If
+        Dim yr As Short
+        If Not Short.TryParse(Text4.Text, yr) Then
+            MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
 
-        GenerateBarMonthly(CShort(Combo2.SelectedIndex + 1), CShort(Text4.Text))
+        GenerateBarMonthly(CShort(Combo2.SelectedIndex + 1), yr)
     End Sub
     Public Sub GenerateBarMonthly(ByRef themonth As Short, ByRef TheYear As Short)
         Dim MyControl, Section4 As Object
@@ -170,7 +179,12 @@ Partial Friend Class frmReports
             MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
             Exit Sub
         End If
-        GeneratePoolMonthly(CShort(Combo3.SelectedIndex + 1), CShort(Text5.Text))
+        Dim yr As Short
+        If Not Short.TryParse(Text5.Text, yr) Then
+            MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+            Exit Sub
+        End If
+        GeneratePoolMonthly(CShort(Combo3.SelectedIndex + 1), yr)
 
     End Sub
 End Class

@@ -65,13 +65,17 @@ Partial Friend Class frmReports
 	End Sub
 	
 	Private Sub Command8_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command8.Click
-		' Only an empty field is rejected here. CShort throws on text that is not a number or that
-		' lies outside -32768 to 32767.
 		If Text7.Text = "" Then
 			MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
 			Exit Sub
 		End If
-		Call GeneratePoolYearly(CShort(Text7.Text))
+		' Text that is not a whole number in Short range is refused before the report runs.
+		Dim yr As Short
+		If Not Short.TryParse(Text7.Text, yr) Then
+			MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+			Exit Sub
+		End If
+		Call GeneratePoolYearly(yr)
 	End Sub
 	
 	''' <summary>
@@ -121,7 +125,12 @@ Partial Friend Class frmReports
 			MsgBox("Missing fields, please enter below.", MsgBoxStyle.Critical)
 			Exit Sub
 		End If
-		Call GenerateBarYearly(CShort(Text8.Text))
+		Dim yr As Short
+		If Not Short.TryParse(Text8.Text, yr) Then
+			MsgBox("Please enter a valid year.", MsgBoxStyle.Critical)
+			Exit Sub
+		End If
+		Call GenerateBarYearly(yr)
 	End Sub
 	
 	''' <summary>

@@ -494,6 +494,21 @@ Public Class AreaPTests
     End Sub
 
     <Fact>
+    Public Sub LegacyOutletReportsRefuseAMistypedYear()
+        Dim f = Forms().frmReports
+        f.Combo1.SelectedIndex = 10 : f.Text2.Text = "2O26"
+        f.Combo2.SelectedIndex = 10 : f.Text4.Text = "2O26"
+        f.Combo3.SelectedIndex = 10 : f.Text5.Text = "2O26"
+        f.Text7.Text = "2O26" : f.Text8.Text = "2O26"
+        For Each handler In {"Command3_Click", "Command5_Click", "Command6_Click", "Command8_Click", "Command9_Click"}
+            Click(f, handler)
+        Next
+
+        ' The restaurant, bar and pool monthly and the pool and bar yearly reports each say so, as the others do.
+        Assert.Equal(Enumerable.Repeat("Please enter a valid year.", 5), Messages)
+    End Sub
+
+    <Fact>
     Public Sub LegacyOutstandingDepositsReportRunsOnTheServer()
         SeedReservationsWithDeposits()
         Dim shown = LegacyReport(Sub(f) Click(f, "cmdOSD_Click"))
