@@ -43,9 +43,9 @@ Friend Class frmDep
 		
 		dID = GetDecID
 		
-		' CShort throws on non-numeric text or amounts above 32767. An amount of zero or less
-		' saves nothing, but the form still closes below.
-		If CShort(data(1).Text) > 0 Then
+		' CDec throws on non-numeric text. An amount of zero or less saves nothing, but the form
+		' still closes below.
+		If CDec(data(1).Text) > 0 Then
 			If Not editB Then
 				' The deposit is written before the confirm prompt, so answering No keeps the
 				' deposit and leaves the status unchanged.
@@ -105,7 +105,7 @@ Friend Class frmDep
 				dID = GetDecID
 				
 				
-				If CShort(data(1).Text) > 0 Then
+				If CDec(data(1).Text) > 0 Then
 					If Not editB Then
 						Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,deposit_DeclarationID) values (" & CStr(CShort(rRes)) & ", 0, '" & SqlText(GuestID) & "', '" & SqlText(rNo) & "', '" & SqlText(frmConfirmation.Label2.Text) & "', '" & SqlText(data(1).Text) & "', " & dID & ")")
 					Else
