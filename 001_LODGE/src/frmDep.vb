@@ -49,17 +49,17 @@ Friend Class frmDep
 			If Not editB Then
 				' The deposit is written before the confirm prompt, so answering No keeps the
 				' deposit and leaves the status unchanged.
-				Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,deposit_DeclarationID) values (" & CStr(CShort(rRes)) & ", 0, '" & SqlText(GuestID) & "', '" & SqlText(rNo) & "', '" & SqlText(frmConfirmation.Label2.Text) & "', '" & SqlText(data(1).Text) & "', " & dID & ")")
+				Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,deposit_DeclarationID) values (" & CStr(CInt(rRes)) & ", 0, '" & SqlText(GuestID) & "', '" & SqlText(rNo) & "', '" & SqlText(frmConfirmation.Label2.Text) & "', '" & SqlText(data(1).Text) & "', " & dID & ")")
 			Else
-				Cnn.Execute("update deposit set deposit = '" & SqlText(data(1).Text) & "', date_reserved = '" & SqlText(frmConfirmation.Label2.Text) & "' where room_res_no = " & CStr(CShort(rRes)) & " and guest_id = " & CStr(CShort(GuestID)) & " and room_no = '" & SqlText(rNo) & "'")
+				Cnn.Execute("update deposit set deposit = '" & SqlText(data(1).Text) & "', date_reserved = '" & SqlText(frmConfirmation.Label2.Text) & "' where room_res_no = " & CStr(CInt(rRes)) & " and guest_id = " & CStr(CShort(GuestID)) & " and room_no = '" & SqlText(rNo) & "'")
 			End If
 			' The split tendered in depA goes with the deposit, as the other deposit tenders write it.
-			frmConfirmation.CreateSqlCommand("update deposit set cash = ?, card = ?, cheque = ?, cdebit = ? where room_res_no = ? and guest_id = ? and room_no = ?", g_SplitCash, g_SplitCredit, g_SplitCheque, g_SplitDebit, CShort(rRes), CShort(GuestID), rNo).Execute()
+			frmConfirmation.CreateSqlCommand("update deposit set cash = ?, card = ?, cheque = ?, cdebit = ? where room_res_no = ? and guest_id = ? and room_no = ?", g_SplitCash, g_SplitCredit, g_SplitCheque, g_SplitDebit, CInt(rRes), CShort(GuestID), rNo).Execute()
 			
 			' change the reservation status from UnConfirmed to Confirmed
-			If MsgBox("Are you sure, you want to confirm Room Reservation No " & CStr(CShort(rRes)) & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-				Cnn.Execute("update room_reservation set status = 'Confirmed' where room_res_no = " & CStr(CShort(rRes)))
-				MsgBox("Room Reservation No " & CStr(CShort(rRes)) & " has been confirmed", MsgBoxStyle.Information)
+			If MsgBox("Are you sure, you want to confirm Room Reservation No " & CStr(CInt(rRes)) & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+				Cnn.Execute("update room_reservation set status = 'Confirmed' where room_res_no = " & CStr(CInt(rRes)))
+				MsgBox("Room Reservation No " & CStr(CInt(rRes)) & " has been confirmed", MsgBoxStyle.Information)
 			End If
 		End If
 		Me.Close()
@@ -107,15 +107,15 @@ Friend Class frmDep
 				
 				If CDec(data(1).Text) > 0 Then
 					If Not editB Then
-						Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,deposit_DeclarationID) values (" & CStr(CShort(rRes)) & ", 0, '" & SqlText(GuestID) & "', '" & SqlText(rNo) & "', '" & SqlText(frmConfirmation.Label2.Text) & "', '" & SqlText(data(1).Text) & "', " & dID & ")")
+						Cnn.Execute("insert into deposit (room_res_no,room_trans_no,guest_id,room_no,date_reserved,deposit,deposit_DeclarationID) values (" & CStr(CInt(rRes)) & ", 0, '" & SqlText(GuestID) & "', '" & SqlText(rNo) & "', '" & SqlText(frmConfirmation.Label2.Text) & "', '" & SqlText(data(1).Text) & "', " & dID & ")")
 					Else
-						Cnn.Execute("update deposit set deposit = '" & SqlText(data(1).Text) & "', date_reserved = '" & SqlText(frmConfirmation.Label2.Text) & "' where room_res_no = " & CStr(CShort(rRes)) & " and guest_id = " & CStr(CShort(GuestID)) & " and room_no = '" & SqlText(rNo) & "'")
+						Cnn.Execute("update deposit set deposit = '" & SqlText(data(1).Text) & "', date_reserved = '" & SqlText(frmConfirmation.Label2.Text) & "' where room_res_no = " & CStr(CInt(rRes)) & " and guest_id = " & CStr(CShort(GuestID)) & " and room_no = '" & SqlText(rNo) & "'")
 					End If
 					
 					' change the reservation status from UnConfirmed to Confirmed
-					If MsgBox("Are you sure, you want to confirm Room Reservation No " & CStr(CShort(rRes)) & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-						Cnn.Execute("update room_reservation set status = 'Confirmed' where room_res_no = " & CStr(CShort(rRes)))
-						MsgBox("Room Reservation No " & CStr(CShort(rRes)) & " has been confirmed", MsgBoxStyle.Information)
+					If MsgBox("Are you sure, you want to confirm Room Reservation No " & CStr(CInt(rRes)) & " ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+						Cnn.Execute("update room_reservation set status = 'Confirmed' where room_res_no = " & CStr(CInt(rRes)))
+						MsgBox("Room Reservation No " & CStr(CInt(rRes)) & " has been confirmed", MsgBoxStyle.Information)
 					End If
 				End If
 				Me.Close()
@@ -140,7 +140,7 @@ ErrorHandler:
 		pyEmptyDeposit = True
 		check_RS1()
 		' Same key as the update's where clause, so edit mode always targets the row found here.
-		rs1.Open("select * from deposit where room_res_no = " & CStr(CShort(roomRes)) & " and guest_id = " & CStr(CShort(Guest)) & " and room_no = '" & SqlText(RoomNo) & "'", Cnn)
+		rs1.Open("select * from deposit where room_res_no = " & CStr(CInt(roomRes)) & " and guest_id = " & CStr(CShort(Guest)) & " and room_no = '" & SqlText(RoomNo) & "'", Cnn)
 		If rs1.RecordCount > 0 Then
 			editB = True
 			' The stored deposit is offered as the amount due in the split dialog.

@@ -440,27 +440,30 @@ Public Class AreaOTests
         OBDialogs.FromMenu("frmcashup", OBDialogs.Window(Of LODGE.frmCashup)(Sub(c) c.Close()))
     End Sub
 
-    ' O7: a reservation deposit of 40,000.00 is saved and the reservation confirmed.
-    <Fact>
-    Public Sub DepositUpdate_LargeAmount_Saved()
+    ' O7: a deposit of 40,000.00 on reservation 5, and one of 125.00 on reservation 40000, are
+    ' saved and the reservation confirmed.
+    <Theory>
+    <InlineData(5, "4000000", 40000)>
+    <InlineData(40000, "12500", 125)>
+    Public Sub DepositUpdate_LargeAmountOrNumber_Saved(ByVal resNo As Integer, ByVal cents As String, ByVal amount As Decimal)
         Start()
         SeedStay()
-        Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (5, 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
+        Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (" & resNo & ", 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
         OBDialogs.FromMenu("frmconfirmation",
             OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(c)
                                                            c.SSTab1.SelectedIndex = 1
-                                                           c.ll.Items.Cast(Of ListViewItem).First(Function(x) x.Text = "5").Selected = True
+                                                           c.ll.Items.Cast(Of ListViewItem).First(Function(x) x.Text = CStr(resNo)).Selected = True
                                                            c.Command12.PerformClick()
                                                            c.Enabled = True
                                                            c.Close()
                                                        End Sub),
-            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, "4000000")),
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, cents)),
             OBDialogs.Answer("Yes", "Deposit"),
             OBDialogs.Window(Of LODGE.frmDep)(Sub(p) p.cmdClose.PerformClick()),
             OBDialogs.Answer("Yes", "confirm"),
             OBDialogs.Answer("OK", "confirmed"))
-        Assert.Equal(40000D, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = 5")))
-        Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
+        Assert.Equal(amount, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = " & resNo)))
+        Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
     End Sub
 
     ' O8: "Transfer" on the stay's cell, the stay found by its number and the vacant room double-
