@@ -58,7 +58,7 @@ err_Renamed:
         check_RS2()
         ' Only liquor rows whose ROP is at least quantity are listed.
         rs2.Open("select * from liquor where ROP >=  quantity order by liquor_no", Cnn)
-        Dim lsd As Object
+        Dim lsd As Object = lvD
         lsd.ListItems.Clear()
         Do While rs2.EOF = False
             lst = lsd.ListItems.Add(, , rs2(0))

@@ -342,6 +342,24 @@ Public Class AreaGTests
         End Using
     End Sub
 
+    ' Update > Extra Charges, Liquor tab: the re-order list shows only the liquor at or below its
+    ' re-order point.
+    <Fact>
+    Public Sub LiquorReorderList_ShowsTheItemsAtTheirReorderPoint()
+        TestDb.Reset()
+        Cnn.Execute("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP, expiry_date) values (1, 'Gin', 24, 80, 120, 6, '2027/06/01'), (2, 'Rum', 3, 70, 100, 4, '2027/06/01')")
+        Dim listed As String = Nothing
+        Using d As New OBDialogs(DialogResult.OK)
+            d.On(Of frmOthers2)(Sub(f)
+                                    f.fillrop()
+                                    listed = f.lvD.ListItems.Count & ":" & f.lvD.ListItems(1).SubItems(1)
+                                    Click(f.Command1)
+                                End Sub)
+            Forms.frmMain.doMenuForms("frmothers2")
+        End Using
+        Assert.Equal("1:Rum", listed)
+    End Sub
+
     ' ---- G6/G7 users and permissions --------------------------------------------------------
 
     ''' <summary>The user editor opened by "New" on the user list, filled in.</summary>
