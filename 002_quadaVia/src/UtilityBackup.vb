@@ -123,7 +123,7 @@ Partial Module UtilityBackup
                         mcommand.ExecuteNonQuery()
                         ' When the .bak is not in SQLData but is in C:\temp4LODGE\Bak, it is
                         ' copied in and the loop runs again so the restore branch finds it. With
-                        ' neither file present, nothing is restored.
+                        ' neither file present, or when the copy fails, nothing is restored.
                         Do While True
                             If mSqlConn.State <> ConnectionState.Open Then
                                 mSqlConn = New SqlConnection(mSqlConnStr)
@@ -152,7 +152,9 @@ Partial Module UtilityBackup
 
                                 Exit Do
                             ElseIf File.Exists("C:\temp4LODGE\Bak\" & DBF & ".bak") Then
+                                Err.Clear()
                                 File.Copy("C:\temp4LODGE\Bak\" & DBF & ".bak", "C:\ELVERIOServer\SQLData\" & DBF & ".bak", True)
+                                If Err.Number <> 0 Then Exit Do
                             Else
                                 Exit Do
                             End If
