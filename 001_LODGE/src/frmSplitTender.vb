@@ -188,6 +188,8 @@ Partial Friend Class frmSplitTender
         Catch ex As Exception
             MsgBox("There occured some error !. " & ex.Message)
             WriteLog("There occured some error in FrmSplitTender->cmdProcessCustomerTransaction " & Environment.NewLine & ex.Message)
+            g_SplitAccount = 0
+            pyAccountSplit = False
         End Try
     End Sub
 
@@ -388,13 +390,15 @@ Partial Friend Class frmSplitTender
             s_output = CDec(lblCash.Text) + CDec(lblCheque.Text) + CDec(lblCredit.Text) + CDec(lblDebit.Text) + g_SplitAccount
 
             ' An account sale skips the under-tender check and posts the whole due to the customer
-            ' before the globals are set.
+            ' before the globals are set. Refusing it, or a posting that fails, drops the account
+            ' tender and leaves the pad open, so the caller posts no account sale.
             If (pyAccountSplit) Then
                 MsgStr = "Are you sure you wish to complete Account Sale?"
 
-                If MsgBox(MsgStr, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Amount Tendering!") = MsgBoxResult.No Then Exit Sub
+                If MsgBox(MsgStr, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Amount Tendering!") = MsgBoxResult.No Then g_SplitAccount = 0 : pyAccountSplit = False : Exit Sub
 
                 cmdProcessCustomerTransaction(iCustID, 4)
+                If Not pyAccountSplit Then Exit Sub
             Else
                 If s_output < CDec(lblDue.Text) Then
                     MsgBox("Tender amount is less than total dues.", MsgBoxStyle.Critical, "Wrong Amount Tendered!")

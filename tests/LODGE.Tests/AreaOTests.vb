@@ -255,6 +255,38 @@ Public Class AreaOTests
         Assert.Equal(950D, CDec(PricingScalar("select Customer_Current from Customer where CustomerID = 1")))
     End Sub
 
+    ' O2: an account sale that is refused, or whose posting fails (a POS database without its company
+    ' row), leaves the pad open; left with Exit, the check-out posts nothing.
+    <Fact>
+    Public Sub Tender_OnAccount_RefusedOrFailed_ChecksOutNothing()
+        Start()
+        SeedStay()
+        Dim refused = {OBDialogs.Answer("No", "Account Sale")}
+        Dim failed = {OBDialogs.Answer("Yes", "Account Sale"), OBDialogs.Answer("OK", "error")}
+        For Each answers In {refused, failed}
+            If answers Is failed Then LODGE.cnnDBPricing.Execute("delete from Company")
+            Dim f = CheckoutForm()
+            Dim steps As New List(Of Func(Of Form, Boolean)) From {
+                OBDialogs.Answer("OK", "Checkout"),
+                OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p)
+                                                              p.cmdAccount.PerformClick()
+                                                              p.cmdExit.PerformClick()
+                                                          End Sub),
+                OBDialogs.Window(Of LODGE.frmCustomerList)(Sub(c)
+                                                               c.lvCustomer.Items(0).Selected = True
+                                                               c.cmdSelect.PerformClick()
+                                                           End Sub)}
+            steps.AddRange(answers)
+            Using d As New OBDialogs(steps.ToArray())
+                f.cmdSummUpdate.PerformClick()
+                d.WaitAll()
+                d.AssertNone()
+            End Using
+            Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from payment")))
+            Assert.Equal(0, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+        Next
+    End Sub
+
     ' O3: split check-out: the accommodation (less the deposit) and the extras are tendered apart and
     ' get an invoice each; the payment holds both tenders.
     <Fact>
