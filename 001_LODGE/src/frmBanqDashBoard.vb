@@ -132,7 +132,8 @@ Public Class frmBanqDashBoard
 
     Private Sub Grd1_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles Grd1.CellDoubleClick
         If Grd1.CurrentCell Is Nothing Then Exit Sub
-        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
+        ' The first column holds the day or the time slot, never a reservation.
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 1 Then Exit Sub
         Dim intRow As Integer = e.RowIndex
         Dim intCol As Integer = e.ColumnIndex
         If Convert.ToString(Grd1.Rows(intRow).Cells(intCol).Tag) <> "" Then

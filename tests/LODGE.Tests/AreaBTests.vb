@@ -287,6 +287,21 @@ Public Class AreaBTests
         Assert.Equal({"11 AM - 12 PM: 1 - Beta Club", "11 PM - 12 AM: 2 - Late Club"}, rows.ToArray())
     End Sub
 
+    ' B3, day view: a time label double-clicked opens no booking (its slot's hour is no booking number).
+    <Fact>
+    Public Sub Dashboard_DayView_TimeLabelOpensNothing()
+        Start()
+        SeedBanquet()
+        SeedBooking(Today.AddDays(20), 11)
+        OBDialogs.FromMenu("frmbanqdashboard", OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+                                                                                  f.cmbType.SelectedIndex = 1
+                                                                                  f.btnShow.PerformClick()
+                                                                                  f.Grd1.CurrentCell = f.Grd1.Rows(10).Cells(0)
+                                                                                  OBDialogs.CallPrivate(f, "Grd1_CellDoubleClick", f.Grd1, New DataGridViewCellEventArgs(0, 10))
+                                                                                  f.btnExit.PerformClick()
+                                                                              End Sub))
+    End Sub
+
     ' B4: Banqueting > Banquet Confirmation: a booking picked from the list and confirmed is Confirmed.
     <Fact>
     Public Sub Confirmation_ConfirmsPickedBooking()
