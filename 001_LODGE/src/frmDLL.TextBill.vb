@@ -54,6 +54,7 @@ Partial Friend Class frmDLL
         Dim fontName As Object
 
         Dim LNewx, LNewY As Object
+        Dim bolRetried As Boolean
 
 
         maxLine = 45
@@ -157,8 +158,8 @@ Partial Friend Class frmDLL
         rs1.Open("exec qryComp", Cnn)
 
 
-' The error handler jumps back here with pheight 0, so the header is printed again without a logo
-' gap.
+' The error handler resumes here once, with the page dropped and pheight 0, so the bill is printed
+' again from the header without a logo gap.
 SkipPrinterLogo:
         ' Centres in 40 columns. Example: a 20-character name gets (40 - 20) / 2 = 10 leading
         ' spaces.
@@ -413,13 +414,17 @@ SkipPrinterLogo:
         Exit Sub
 
 ErrorHandler:
-        ' Error 5 skips only the failing statement. Any other error shows a message and restarts
-        ' from the header, so lines printed before the error are printed again.
+        ' Error 5 skips only the failing statement. Any other error shows a message, drops the lines
+        ' printed so far and reprints once from the header; an error again in the reprint ends the
+        ' bill after its message.
         If Err.Number = 5 Then 'fopen
             Resume Next
         End If
         MsgBox(Err.Number & Err.Description)
+        gObject.KillDoc()
+        If bolRetried Then Exit Sub
+        bolRetried = True
         pheight = 0
-        GoTo SkipPrinterLogo
+        Resume SkipPrinterLogo
     End Sub
 End Class

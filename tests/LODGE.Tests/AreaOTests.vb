@@ -416,6 +416,39 @@ Public Class AreaOTests
         Assert.True(form.IsDisposed)
     End Sub
 
+    ' A text slip that fails once (a charges total that is not a number, a number again by the time its
+    ' error is answered) is printed once, from its header, without the lines of the failed pass.
+    <Fact>
+    Public Sub TextSlip_FailingOnce_PrintedOnce()
+        Start()
+        SeedStay()
+        Dim dir = SlipPrinter()
+        Cell("1")
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim form As LODGE.frmCheckout = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                       form = c
+                                                       c.Label4.Text = ""
+                                                       c.cmdSummUpdate.PerformClick()
+                                                   End Sub),
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "95000")),
+            OBDialogs.Answer("Yes", "continue"),
+            Function(f)
+                If Not (OBDialogs.Text(f) & "").Contains("Conversion") Then Return False
+                form.Label4.Text = "150.00"
+                Return OBDialogs.Answer("OK")(f)
+            End Function)
+            LODGE.My.MyProject.Forms.frmMain.mnuoutC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Dim slip = File.ReadAllText(Directory.GetFiles(dir).Single())
+        NoPrinter()
+        Assert.Equal(1, slip.Split({"TAX INVOICE"}, StringSplitOptions.None).Length - 1)
+    End Sub
+
     ' O6: "Deposit" on the stay's cell: the deposit is written with its tenders and its slip printed.
     <Fact>
     Public Sub Deposit_OnStay_WrittenAndPrinted()
