@@ -255,6 +255,38 @@ Public Class AreaOTests
         Assert.Equal(950D, CDec(PricingScalar("select Customer_Current from Customer where CustomerID = 1")))
     End Sub
 
+    ' O2: an account sale that is refused, or whose posting fails (a POS database without its company
+    ' row), leaves the pad open; left with Exit, the check-out posts nothing.
+    <Fact>
+    Public Sub Tender_OnAccount_RefusedOrFailed_ChecksOutNothing()
+        Start()
+        SeedStay()
+        Dim refused = {OBDialogs.Answer("No", "Account Sale")}
+        Dim failed = {OBDialogs.Answer("Yes", "Account Sale"), OBDialogs.Answer("OK", "error")}
+        For Each answers In {refused, failed}
+            If answers Is failed Then LODGE.cnnDBPricing.Execute("delete from Company")
+            Dim f = CheckoutForm()
+            Dim steps As New List(Of Func(Of Form, Boolean)) From {
+                OBDialogs.Answer("OK", "Checkout"),
+                OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p)
+                                                              p.cmdAccount.PerformClick()
+                                                              p.cmdExit.PerformClick()
+                                                          End Sub),
+                OBDialogs.Window(Of LODGE.frmCustomerList)(Sub(c)
+                                                               c.lvCustomer.Items(0).Selected = True
+                                                               c.cmdSelect.PerformClick()
+                                                           End Sub)}
+            steps.AddRange(answers)
+            Using d As New OBDialogs(steps.ToArray())
+                f.cmdSummUpdate.PerformClick()
+                d.WaitAll()
+                d.AssertNone()
+            End Using
+            Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from payment")))
+            Assert.Equal(0, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+        Next
+    End Sub
+
     ' O3: split check-out: the accommodation (less the deposit) and the extras are tendered apart and
     ' get an invoice each; the payment holds both tenders.
     <Fact>
@@ -384,6 +416,39 @@ Public Class AreaOTests
         Assert.True(form.IsDisposed)
     End Sub
 
+    ' A text slip that fails once (a charges total that is not a number, a number again by the time its
+    ' error is answered) is printed once, from its header, without the lines of the failed pass.
+    <Fact>
+    Public Sub TextSlip_FailingOnce_PrintedOnce()
+        Start()
+        SeedStay()
+        Dim dir = SlipPrinter()
+        Cell("1")
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim form As LODGE.frmCheckout = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                       form = c
+                                                       c.Label4.Text = ""
+                                                       c.cmdSummUpdate.PerformClick()
+                                                   End Sub),
+            OBDialogs.Answer("OK", "Checkout"),
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p) OBDialogs.Tender(p, "95000")),
+            OBDialogs.Answer("Yes", "continue"),
+            Function(f)
+                If Not (OBDialogs.Text(f) & "").Contains("Conversion") Then Return False
+                form.Label4.Text = "150.00"
+                Return OBDialogs.Answer("OK")(f)
+            End Function)
+            LODGE.My.MyProject.Forms.frmMain.mnuoutC_Click(Nothing, EventArgs.Empty)
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Dim slip = File.ReadAllText(Directory.GetFiles(dir).Single())
+        NoPrinter()
+        Assert.Equal(1, slip.Split({"TAX INVOICE"}, StringSplitOptions.None).Length - 1)
+    End Sub
+
     ' O6: "Deposit" on the stay's cell: the deposit is written with its tenders and its slip printed.
     <Fact>
     Public Sub Deposit_OnStay_WrittenAndPrinted()
@@ -438,6 +503,32 @@ Public Class AreaOTests
         Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = 5"))
         LODGE.My.MyProject.Forms.frmCashup = Nothing
         OBDialogs.FromMenu("frmcashup", OBDialogs.Window(Of LODGE.frmCashup)(Sub(c) c.Close()))
+    End Sub
+
+    ' O7: a deposit of 40,000.00 on reservation 5, and one of 125.00 on reservation 40000, are
+    ' saved and the reservation confirmed.
+    <Theory>
+    <InlineData(5, "4000000", 40000)>
+    <InlineData(40000, "12500", 125)>
+    Public Sub DepositUpdate_LargeAmountOrNumber_Saved(ByVal resNo As Integer, ByVal cents As String, ByVal amount As Decimal)
+        Start()
+        SeedStay()
+        Exec("insert into room_reservation (room_res_no, guest_id, room_no, reservation_date, date_reserved, lenght_of_stay, status) values (" & resNo & ", 1, '102', " & D(Today) & ", " & D(Today.AddDays(3)) & ", " & D(Today.AddDays(5)) & ", 'Not Confirmed')")
+        OBDialogs.FromMenu("frmconfirmation",
+            OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(c)
+                                                           c.SSTab1.SelectedIndex = 1
+                                                           c.ll.Items.Cast(Of ListViewItem).First(Function(x) x.Text = CStr(resNo)).Selected = True
+                                                           c.Command12.PerformClick()
+                                                           c.Enabled = True
+                                                           c.Close()
+                                                       End Sub),
+            OBDialogs.Window(Of LODGE.frmSplitTenderDep)(Sub(p) OBDialogs.Tender(p, cents)),
+            OBDialogs.Answer("Yes", "Deposit"),
+            OBDialogs.Window(Of LODGE.frmDep)(Sub(p) p.cmdClose.PerformClick()),
+            OBDialogs.Answer("Yes", "confirm"),
+            OBDialogs.Answer("OK", "confirmed"))
+        Assert.Equal(amount, CDec(TestDb.Scalar("select deposit from deposit where room_res_no = " & resNo)))
+        Assert.Equal("Confirmed", TestDb.Scalar("select status from room_reservation where room_res_no = " & resNo))
     End Sub
 
     ' O8: "Transfer" on the stay's cell, the stay found by its number and the vacant room double-
@@ -532,6 +623,31 @@ Public Class AreaOTests
             OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.Dispose()),
             OBDialogs.Window(Of LODGE.frmCashup)(Sub(c) c.Close()))
         Assert.Equal(1, CInt(TestDb.Scalar("select status from room_transaction where room_trans_no = 1")))
+    End Sub
+
+    ' O10 on a room with two overdue stays: "Checkout" on the later row opens check-out on that row's stay.
+    <Fact>
+    Public Sub OverdueList_OfARoomWithTwoStays_ChecksOutTheRowsStay()
+        Start()
+        SeedStay()
+        Exec("update room_transaction set lenght_of_stay = " & D(Today.AddDays(-1)) & " where room_trans_no = 1")
+        Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, status) values (2, " & D(Today.AddDays(-5)) & ", 1, '101', " & D(Today.AddDays(-3)) & ", 0)")
+        LODGE.My.MyProject.Forms.frmCheckoutDetails = Nothing
+        LODGE.My.MyProject.Forms.frmCheckout = Nothing
+        Dim l = LODGE.My.MyProject.Forms.frmCheckoutDetails
+        l.Show()
+        Dim shown As String = Nothing
+        Using d As New OBDialogs(OBDialogs.Window(Of LODGE.frmCheckout)(Sub(c)
+                                                                          shown = c.RTNo.Text
+                                                                          c.Dispose()
+                                                                      End Sub))
+            l.GvSearchResult.CurrentCell = l.GvSearchResult.Rows.Cast(Of DataGridViewRow).First(Function(r) CDate(r.Cells(4).Value) = Today.AddDays(-3)).Cells(0)
+            l.cmdCheckout.PerformClick()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        l.Dispose()
+        Assert.Equal("2", shown)
     End Sub
 
     ' O11: the "expected in/out guests" menu action: expected departures between two dates are

@@ -494,6 +494,21 @@ Public Class AreaPTests
     End Sub
 
     <Fact>
+    Public Sub LegacyOutletReportsRefuseAMistypedYear()
+        Dim f = Forms().frmReports
+        f.Combo1.SelectedIndex = 10 : f.Text2.Text = "2O26"
+        f.Combo2.SelectedIndex = 10 : f.Text4.Text = "2O26"
+        f.Combo3.SelectedIndex = 10 : f.Text5.Text = "2O26"
+        f.Text7.Text = "2O26" : f.Text8.Text = "2O26"
+        For Each handler In {"Command3_Click", "Command5_Click", "Command6_Click", "Command8_Click", "Command9_Click"}
+            Click(f, handler)
+        Next
+
+        ' The restaurant, bar and pool monthly and the pool and bar yearly reports each say so, as the others do.
+        Assert.Equal(Enumerable.Repeat("Please enter a valid year.", 5), Messages)
+    End Sub
+
+    <Fact>
     Public Sub LegacyOutstandingDepositsReportRunsOnTheServer()
         SeedReservationsWithDeposits()
         Dim shown = LegacyReport(Sub(f) Click(f, "cmdOSD_Click"))
@@ -523,6 +538,25 @@ Public Class AreaPTests
         Assert.Contains("My Lodge", shown)
         Assert.Contains("Club sandwich", shown)
         Assert.Contains("90", shown)
+        Assert.Empty(Messages)
+    End Sub
+
+    <Fact>
+    Public Sub VatReportOfTheMainWindowShowsThePaymentsOfThePeriodWithTheirVat()
+        LoadReports(#11/2/2026#, #11/3/2026#)
+        Dim shown As String = Nothing
+        WhenShown(Of rptCollection)(Sub(r)
+                                        shown = ReportWindowText(r)
+                                        r.Close()
+                                    End Sub)
+        GetType(frmMain).GetMethod("GenerateVATReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms().frmMain, New Object() {#11/2/2026#, #11/3/2026#})
+
+        ' The payments of 120 and 80: 200 at the company's 15% is a VAT of 30 on 170.
+        Assert.NotNull(shown)
+        Assert.Contains("VAT Report", shown)
+        Assert.Contains("My Lodge", shown)
+        Assert.Contains(FormatCurrency(30, 2), shown)
+        Assert.Contains(FormatCurrency(170, 2), shown)
         Assert.Empty(Messages)
     End Sub
 
@@ -661,6 +695,49 @@ Public Class AreaPLetterTests
 
         Assert.Contains("Registration Card", shown)
         Assert.Contains("JOHN SMITH", shown)
+    End Sub
+
+    <Fact>
+    Public Sub ReservationConfirmation_OfTheChartCellShowsTheGuestAndTheLetterBody()
+        Reservation()
+        Dim shown As String = Nothing
+        Dim template = Application.StartupPath & "\4LODGE.txt"
+        IO.File.Copy(IO.Path.Combine(TestDb.Root, "001_LODGE", "src", "4LODGE.txt"), template, True)
+        Try
+            Using d As New OBDialogs()
+                d.On(Of rptCollection)(Sub(r)
+                                           shown = String.Join(vbLf, r.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).Select(Function(x) x.Text))
+                                           r.Close()
+                                       End Sub)
+                GetType(frmMain).GetMethod("GenerateReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(CellOf40(), Nothing)
+            End Using
+        Finally
+            IO.File.Delete(template)
+        End Try
+
+        Assert.Contains("MR JOHN SMITH", shown)
+        Assert.Contains("Thank you for choosing us for your stay.", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_ShowsTheStaysRateOnTheRegistrationCard_OrUnknownWithoutOne()
+        Reservation()
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+        Assert.Contains("Standard  @  " & FormatCurrency(Day1, 2), shown)
+
+        Reservation()
+        Cnn.Execute("delete from room_reservation_rate where room_res_no = 40")
+        shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+        Assert.Contains("UNKNOWN", shown)
+    End Sub
+
+    <Fact>
+    Public Sub CheckIn_OfAReservationWithADepositOf40000_ShowsItOnTheRegistrationCard()
+        Reservation()
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
+        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
+
+        Assert.Contains(FormatCurrency(40000, 2), shown)
     End Sub
 
     <Fact>
