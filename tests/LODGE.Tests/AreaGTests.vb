@@ -847,8 +847,8 @@ Public Class AreaGTests
         Seed()
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri.AddDays(-3), fri)
-        ' The stay's number is not its reservation's.
-        Dim transNo = resNo + 10
+        ' The stay's number is not its reservation's, and lies above 32767.
+        Dim transNo = resNo + 40000
         Cnn.Execute("update room_reservation set status = 'CHECKED-IN' where room_res_no = " & resNo)
         Cnn.Execute("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, room_adults, room_childs, room_res_no) values (" & transNo & ", '" & fri.AddDays(-3) & "', 1, '101', '" & fri & "', 2, 0, " & resNo & ")")
         Cnn.Execute("insert into archive (room_trans_no, guest_id, room_no, checkout_date) values (" & transNo & ", 1, '101', '" & fri & "')")
@@ -869,27 +869,6 @@ Public Class AreaGTests
             Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select checkout_date from archive where room_trans_no = " & transNo)))
             ' The added night is the Friday: the weekday price of two adults.
             Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub CheckoutDate_ExtendingAStayNumberedAbove32767ShowsTheStaysCard()
-        Seed()
-        Dim fri = NextFriday()
-        Dim resNo = Reservation(fri.AddDays(-3), fri)
-        Cnn.Execute("update room_reservation set status = 'CHECKED-IN' where room_res_no = " & resNo)
-        Cnn.Execute("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, room_adults, room_childs, room_res_no) values (40000, '" & fri.AddDays(-3) & "', 1, '101', '" & fri & "', 2, 0, " & resNo & ")")
-        Cnn.Execute("insert into archive (room_trans_no, guest_id, room_no, checkout_date) values (40000, 1, '101', '" & fri & "')")
-        Using d As New OBDialogs(DialogResult.OK)
-            d.On(Of frmViewArchive)(Sub(f)
-                                        ClickRow(f.l, "40000")
-                                        f.DTPicker1.Value = fri.AddDays(1)
-                                        Click(f.Command1)
-                                        Click(f.Command4)
-                                    End Sub)
-            Forms.frmMain.doMenuForms("frmviewarchive")
-            Assert.True(d.SaidAny("Checkout Date in transaction Updated!"))
-            Assert.Equal("40000", CType(d.Reports.Single(), cryRegistration).lblResNo.Text)
         End Using
     End Sub
 

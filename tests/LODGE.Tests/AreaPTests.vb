@@ -720,23 +720,16 @@ Public Class AreaPLetterTests
     End Sub
 
     <Fact>
-    Public Sub CheckIn_ShowsTheStaysRateOnTheRegistrationCard_OrUnknownWithoutOne()
+    Public Sub CheckIn_ShowsTheStaysRateAndDepositOnTheRegistrationCard_OrUnknownWithoutARate()
         Reservation()
         Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
         Assert.Contains("Standard  @  " & FormatCurrency(Day1, 2), shown)
 
         Reservation()
         Cnn.Execute("delete from room_reservation_rate where room_res_no = 40")
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
         shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
         Assert.Contains("UNKNOWN", shown)
-    End Sub
-
-    <Fact>
-    Public Sub CheckIn_OfAReservationWithADepositOf40000_ShowsItOnTheRegistrationCard()
-        Reservation()
-        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
-        Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
-
         Assert.Contains(FormatCurrency(40000, 2), shown)
     End Sub
 

@@ -161,22 +161,7 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
-    Public Sub NewReservation_TakesNoRatesOfAnotherReservationBeingMade()
-        Seed()
-        Dim fri = NextFriday()
-        Using d As New OBDialogs(DialogResult.No)
-            ' A reservation of room 102 is opened before room 101 is reserved.
-            SelectCell("102")
-            Dim other As New Reservation_NEW
-            other.Show()
-            Reserve(fri, fri.AddDays(2), 2, 0).cmdSummUpdate.PerformClick()
-            Assert.Equal(0, Count("select count(*) from room_reservation_rate_builder where room_res_no = " & other.lblTransCode.Text))
-            Assert.Equal(8, Count("select count(*) from room_reservation_rate_builder"))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub NewReservation_SavesItsOwnRow_NotThatOfAReservationOpenedAfterIt()
+    Public Sub NewReservation_SavesItsOwnRowAndRates_NotThoseOfAReservationOpenedAfterIt()
         Seed()
         Dim fri = NextFriday()
         Using d As New OBDialogs(DialogResult.No)
@@ -198,6 +183,8 @@ Public Class AreaRTests
             Assert.Equal("101", TestDb.Scalar("select room_no from room_reservation where room_res_no = " & resNo))
             Assert.Equal(2, Count("select count(*) from room_reservation_night_audit where room_res_no = " & resNo))
             Assert.Equal(0, Count("select count(*) from room_reservation where room_no is not null and room_res_no = " & other.lblTransCode.Text))
+            Assert.Equal(0, Count("select count(*) from room_reservation_rate_builder where room_res_no = " & other.lblTransCode.Text))
+            Assert.Equal(8, Count("select count(*) from room_reservation_rate_builder"))
         End Using
     End Sub
 
