@@ -29,9 +29,9 @@ Partial Friend Class frmMain
         Else
             Grand = 0
         End If
-        ' Worked example: a Grand of 1000 at Company_TaxPer 15 gives a VAT of 150. A zero or
-        ' negative Grand gives a VAT of 0.
-        Dim VAT As Decimal = (IIf(Grand <= 0, 0, Grand) * rs.Fields("Company_TaxPer").Value) / 100
+        ' The payments include VAT, which is taken out of them: a Grand of 1150 at Company_TaxPer
+        ' 15 gives a VAT of 150. A zero or negative Grand gives a VAT of 0.
+        Dim VAT As Decimal = (IIf(Grand <= 0, 0, Grand) * rs.Fields("Company_TaxPer").Value) / (100 + rs.Fields("Company_TaxPer").Value)
         ' This reopens rs for the weekly rows, so the company name and tax rate must be read above
         ' this point.
         Call check_RS()
@@ -49,8 +49,8 @@ Partial Friend Class frmMain
                             .Item(I).Caption = finishdate
                         End If
                         If .Item(I).name = "lblSI" Then .Item(I).Caption = FormatCurrency(Grand, 2)
-                        ' Sales excluding VAT are Grand minus VAT; the 1000 at 15% example shows
-                        ' 850.
+                        ' Sales excluding VAT are Grand minus VAT; the 1150 at 15% example shows
+                        ' 1000.
                         If .Item(I).name = "lblSE" Then .Item(I).Caption = FormatCurrency(Grand - VAT, 2)
                         If .Item(I).name = "lblSET" Then .Item(I).Caption = FormatCurrency(Grand - VAT, 2)
                         If .Item(I).name = "lblT" Then .Item(I).Caption = FormatCurrency(VAT, 2)

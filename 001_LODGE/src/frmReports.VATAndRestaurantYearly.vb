@@ -43,9 +43,9 @@ Partial Friend Class frmReports
             Total = 0
         End If
         rstemp.Close()
-        ' Company_TaxPer is a percentage, and negative totals give no VAT. With a total of 1200
-        ' and a rate of 20, VAT is 240.
-        vat = IIf(Total <= 0, 0, Total) * rs.Fields("Company_TaxPer").Value / 100
+        ' Company_TaxPer is a percentage included in the total, and negative totals give no VAT.
+        ' With a total of 1200 and a rate of 20, VAT is 200.
+        vat = IIf(Total <= 0, 0, Total) * rs.Fields("Company_TaxPer").Value / (100 + rs.Fields("Company_TaxPer").Value)
 
         ' This reopens rs for the report rows, so the company name and tax rate must be read
         ' before this point.
@@ -73,8 +73,8 @@ Partial Friend Class frmReports
                             .Item(i).Caption = FormatCurrency(Total, 2)
                         End If
                         If .Item(i).name = "lblSE" Then
-                            ' lblSE and lblSET both show the total less VAT. With 1200 and 240,
-                            ' both show 960.
+                            ' lblSE and lblSET both show the total less VAT. With 1200 and 200,
+                            ' both show 1000.
                             .Item(i).Caption = FormatCurrency(Total - vat, 2)
                         End If
                         If .Item(i).name = "lblSET" Then

@@ -550,13 +550,20 @@ Public Class AreaPTests
                                         r.Close()
                                     End Sub)
         GetType(frmMain).GetMethod("GenerateVATReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms().frmMain, New Object() {#11/2/2026#, #11/3/2026#})
+        Dim legacy = LegacyReport(Sub(f)
+                                      f.dtVATS.Value = #11/2/2026# : f.dtVATE.Value = #11/3/2026#
+                                      Click(f, "cmdVATReport_Click")
+                                  End Sub)
 
-        ' The payments of 120 and 80: 200 at the company's 15% is a VAT of 30 on 170.
-        Assert.NotNull(shown)
-        Assert.Contains("VAT Report", shown)
-        Assert.Contains("My Lodge", shown)
-        Assert.Contains(FormatCurrency(30, 2), shown)
-        Assert.Contains(FormatCurrency(170, 2), shown)
+        ' The payments of 120 and 80, VAT included: 200 at the company's 15% holds a VAT of 26.09 on 173.91, in the
+        ' main window's report and in the legacy Reports window's.
+        For Each seen In {shown, legacy}
+            Assert.NotNull(seen)
+            Assert.Contains("VAT Report", seen)
+            Assert.Contains("My Lodge", seen)
+            Assert.Contains(FormatCurrency(26.09, 2), seen)
+            Assert.Contains(FormatCurrency(173.91, 2), seen)
+        Next
         Assert.Empty(Messages)
     End Sub
 
