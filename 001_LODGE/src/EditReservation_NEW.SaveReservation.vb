@@ -71,7 +71,7 @@ Partial Friend Class EditReservation_NEW
         End If
         '
 
-        If datelbl.Text = CDate(txtEndDate.Text) Then
+        If txtEndDate.Text <> "" AndAlso datelbl.Text = CDate(txtEndDate.Text) Then
             MsgBox("Check-In date and Check-Out date can not be same.", MsgBoxStyle.Information)
             txtEndDate.Focus()
             Exit Sub

@@ -729,6 +729,19 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
+    Public Sub EditReservation_WithTheCheckoutClearedByAnEarlierDate_AsksForTheCheckoutDateAtNext()
+        Seed()
+        Using d As New OBDialogs(DialogResult.No)
+            Dim fri = NextFriday()
+            Dim e = OpenEdit(Of EditReservation_NEW)(Booked(fri))
+            PickDate(e, "MonthView2", fri.AddDays(-1))
+            Assert.Equal("", e.txtEndDate.Text)
+            e.cmdClose.PerformClick()
+            Assert.True(d.SaidAny("Please enter the Checkout Date..."))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EditReservation_ListsAndPicksAGuestWithNoMiddleInitialFaxOrEmail()
         Seed()
         Cnn.Execute("insert into guest (guest_id, last_name, first_name, address, tel_no) values (2, 'Jones', 'Mary', '2 Hill Road', '456')")
