@@ -100,9 +100,9 @@ Partial Friend Class frmMain
                     Exit Sub
                 End Try
                 check_RStemp()
-                rstemp.Open("SELECT * From night_audit;", Cnn)
-                ' Only when night_audit holds a single row are the open date's postings marked
-                ' with that row's ID.
+                rstemp.Open("SELECT TOP 1 * From night_audit order by night_audit_Date DESC;", Cnn)
+                ' The open date's postings are marked with the open date's own row ID, the newest
+                ' row, as S1 above.
                 If rstemp.RecordCount = 1 Then
                     Cnn.Execute("update room_transaction_night_audit set room_night_audit_done=1, NightAuditID=" & rstemp.Fields("night_auditID").Value & " where room_night_audit_date = '" & S1 & "'")
                 End If

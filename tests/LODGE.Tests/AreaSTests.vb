@@ -434,6 +434,21 @@ Public Class AreaSTests
     End Sub
 
     <Fact>
+    Public Sub S9_NightAudit_OneDayBehind_AfterEarlierAudits_MarksTheOpenDaysPostingsWithItsID()
+        LoggedOn()
+        BackupUtility()
+        Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-2) & "'")
+        Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" & Today.AddDays(-1) & "', 1)")
+        Cnn.Execute("insert into Declaration (Declaration_Date, Declaration_PersonID, Declaration_Cash) values ('" & Now & "', 2, 100)")
+        Dim openID = Count("select max(night_auditID) from night_audit")
+        Posting(Today.AddDays(-1))
+        Using d As New OBDialogs("completed=OK")
+            Run(NewMain(), "NightAuditRun", True)
+        End Using
+        Assert.Equal(1, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and NightAuditID = " & openID))
+    End Sub
+
+    <Fact>
     Public Sub S9_NightAudit_SameDay_MarksTodaysPostingsWithTheOpenAuditsID()
         LoggedOn()
         BackupUtility()
