@@ -379,7 +379,7 @@ Partial Module UtilityBackup
             Dim exePath As String = System.AppDomain.CurrentDomain.BaseDirectory()
             For Each Drive As System.IO.DriveInfo In My.Computer.FileSystem.Drives
                 If Drive.DriveType = System.IO.DriveType.Removable Then
-                    If (Drive.IsReady And Drive.AvailableFreeSpace <> 0 And System.IO.Directory.GetDirectoryRoot(exePath) = Drive.RootDirectory.Name) Then
+                    If (Drive.IsReady AndAlso Drive.AvailableFreeSpace <> 0 AndAlso System.IO.Directory.GetDirectoryRoot(exePath) = Drive.RootDirectory.Name) Then
                         RemovableDirInfo = Drive
                         Return True
                     End If
