@@ -85,6 +85,9 @@ Public Class FrmChangeCompanyName
                         MsgBox("4LODGE cloud system is unable to send verification mail, please try again!")
                         WriteLog("Company Name change- cloud request failed...")
                     End If
+                Else
+                    frmCompany.cmdChangeCompanyName.Enabled = True
+                    MsgBox("Please check your internet connection!")
                 End If
             End If
             ' Exceptions skip this line, so after an error the form stays open.

@@ -569,7 +569,7 @@ Public Class AreaGTests
     End Sub
 
     <Fact>
-    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameGoesToTheLicenceServiceWhichRefusesIt()
+    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameGoesToTheLicenceServiceWhichRefusesIt_OrWithNoConnectionSaysSo()
         TestDb.Reset()
         ' As the start-up splash does before the main window.
         LicenseMgmt.ConfigureLicenseClient()
@@ -592,10 +592,20 @@ Public Class AreaGTests
                                               Assert.False(f.IsDisposed)
                                               Assert.Equal(before + 1, d.Said.Count)
                                               Assert.False(d.SaidAny("Conversion from type"))
-                                              Click(f.cmdCancel)
+                                              ' With no connection to the licence host the user is told so and
+                                              ' the button is left for another try.
+                                              Dim host = LicenseMgmt.serviceHostAddress
+                                              LicenseMgmt.serviceHostAddress = "licence.invalid"
+                                              Try
+                                                  Click(f.cmdOK)
+                                              Finally
+                                                  LicenseMgmt.serviceHostAddress = host
+                                              End Try
+                                              Assert.True(d.SaidAny("Please check your internet connection!"))
                                           End Sub)
             d.On(Of frmCompany)(Sub(c)
                                     Click(c.cmdChangeCompanyName)
+                                    Assert.True(c.cmdChangeCompanyName.Enabled)
                                     Click(c.cmdExit)
                                 End Sub)
             Forms.frmMain.doMenuForms("frmcompany")
