@@ -102,7 +102,7 @@ Partial Friend Class frmMain
             check_RStemp()
             rstemp.Open("SELECT SUM(room_transaction_night_audit.room_night_audit_total) as sTotal From room_transaction_night_audit WHERE (((room_transaction_night_audit.room_trans_no)=" & CInt(resNo) & "));", Cnn)
             If rstemp.RecordCount <> 0 Then
-                idleTime = rstemp.Fields("sTotal").Value
+                idleTime = IIf(IsDBNull(rstemp.Fields("sTotal").Value), 0, rstemp.Fields("sTotal").Value)
             Else
                 idleTime = 0
             End If
