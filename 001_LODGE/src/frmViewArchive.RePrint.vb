@@ -114,7 +114,7 @@ Partial Friend Class frmViewArchive
             check_RStemp()
             rstemp.Open("SELECT SUM(room_reservation_night_audit.room_night_audit_total) as sTotal From room_reservation_night_audit WHERE (((room_reservation_night_audit.room_res_no)=" & CInt(resNo) & "));", Cnn)
             If rstemp.RecordCount <> 0 Then
-                cDep = rstemp.Fields("sTotal").Value
+                cDep = Microsoft.VisualBasic.IIf(IsDBNull(rstemp.Fields("sTotal").Value) = True, 0, rstemp.Fields("sTotal").Value)
             Else
                 cDep = 0
             End If

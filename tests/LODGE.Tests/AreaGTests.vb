@@ -813,7 +813,6 @@ Public Class AreaGTests
                                         Click(f.Command4)
                                     End Sub)
             Forms.frmMain.doMenuForms("frmviewarchive")
-            IO.File.Delete(template)
             Assert.True(d.SaidAny("Checkout Date in reservation Updated!"))
             ' The letter is reprinted, the deposit due the company's deposit days from today.
             Assert.Contains(", by " & Today.AddDays(10) & ".", CType(d.Reports.Single(), cryReservation).lblBody.Text)
@@ -821,6 +820,21 @@ Public Class AreaGTests
             ' The added night is the Sunday: the weekend price of two adults.
             Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))
             Assert.Equal(RateID, Count("select rateID from room_reservation_rate where room_res_no = " & resNo))
+        End Using
+
+        ' With no night priced and no rate for the night added, the letter is reprinted with a total of 0.00.
+        Cnn.Execute("delete from room_reservation_night_audit")
+        Cnn.Execute("delete from room_rate")
+        Using d As New OBDialogs(DialogResult.OK)
+            Dim f As New frmViewArchive
+            f.Show()
+            f.SSTab1.SelectedIndex = 0
+            ClickRow(f.ll, CStr(resNo))
+            f.DTPicker2.Value = fri.AddDays(4)
+            Click(f.Command3)
+            f.Dispose()
+            IO.File.Delete(template)
+            Assert.Contains("the total amount of " & FormatCurrency(0, 2), CType(d.Reports.Single(), cryReservation).lblBody.Text)
         End Using
     End Sub
 
