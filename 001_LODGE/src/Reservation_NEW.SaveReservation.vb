@@ -561,8 +561,8 @@ Partial Friend Class Reservation_NEW
 									Cnn.Execute("insert into room_reservation_rate_builder (room_res_no,room_no,rateBuilderID,rateBuilderRateID,rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults) select room_res_no,room_no,rateBuilderID,rateBuilderRateID," & "rateBuilderAllocatedAccID,rateBuilderAllocatedAccPrice,rateBuilderWType,rateBuilderAType,rateBuilderAdults " & "From room_reservation_rate_builder_tran Where room_res_no = " & T & " AND (room_reservation_rate_builder_tran.rateBuilderRateID)=" & rstemp.Fields("rateID").Value & " ")
 								End If
 								
+								RoomRateTotal = 0
 								If Not blnIsRoomWiseRate Then
-									RoomRateTotal = 0
 									If Weekday(DtLoop, FirstDayOfWeek.Sunday) = Microsoft.VisualBasic.FirstDayOfWeek.Saturday Or Weekday(DtLoop, FirstDayOfWeek.Sunday) = Microsoft.VisualBasic.FirstDayOfWeek.Sunday Then
 										
 										check_RS2()
@@ -692,17 +692,17 @@ Partial Friend Class Reservation_NEW
 										End If
 										
 									End If
-									Cnn.Execute("insert into room_reservation_night_audit (room_res_no,reservation_date,room_no,rateID,room_night_audit_date,room_night_audit_total,room_night_audit_TLevy) values (" & T & ", '" & datelbl.Text & "', '" & lblRoomNo.Text & "', " & rstemp.Fields("rateID").Value & ", '" & DtLoop & "', " & RoomRateTotal & ", " & rstemp.Fields("rate_ChargeTourLevy").Value & ")")
-									
-									lst = lstDaily.ListItems.Add(, , datelbl.Text)
-									lst.SubItems(1) = lblRoomNo.Text
-									lst.SubItems(2) = rstemp.Fields("rateDesc").Value
-									lst.SubItems(3) = DtLoop & "        " & dayName(Weekday(DtLoop, FirstDayOfWeek.Sunday))
-									lst.SubItems(4) = FormatNumber(RoomRateTotal, 2)
-									FinalRateTotal = FinalRateTotal + RoomRateTotal
 								Else
 									RoomRateTotal = RoomRateTotal + dblRateAddNewAdultsFull
 								End If
+								Cnn.Execute("insert into room_reservation_night_audit (room_res_no,reservation_date,room_no,rateID,room_night_audit_date,room_night_audit_total,room_night_audit_TLevy) values (" & T & ", '" & datelbl.Text & "', '" & lblRoomNo.Text & "', " & rstemp.Fields("rateID").Value & ", '" & DtLoop & "', " & RoomRateTotal & ", " & rstemp.Fields("rate_ChargeTourLevy").Value & ")")
+								
+								lst = lstDaily.ListItems.Add(, , datelbl.Text)
+								lst.SubItems(1) = lblRoomNo.Text
+								lst.SubItems(2) = rstemp.Fields("rateDesc").Value
+								lst.SubItems(3) = DtLoop & "        " & dayName(Weekday(DtLoop, FirstDayOfWeek.Sunday))
+								lst.SubItems(4) = FormatNumber(RoomRateTotal, 2)
+								FinalRateTotal = FinalRateTotal + RoomRateTotal
 							End If
 						End If
 					End If

@@ -201,6 +201,20 @@ Public Class AreaRTests
     End Sub
 
     <Fact>
+    Public Sub NewReservation_AtARoomWiseRate_PricesTheNightPastItsEndAtTheRoomPrice()
+        Dim fri = NextFriday()
+        ' The room-wise default rate ends on the Friday; the Saturday lies only in another rate, not a default one.
+        Seed(fri)
+        Cnn.Execute("update room_rate set IsRoomWiseRate = 1")
+        Cnn.Execute("insert into room_rate (typeID, rateCode, rateFromDate, rateToDate, rateDesc, rateChildNotChargable, rateWDay1Adult, rateWEnd1Adult, rate_ChargeTourLevy, rateDefault) select typeID, 'LTR', '" & fri.AddDays(1) & "', '" & fri.AddDays(30) & "', 'Later', 1, 60, 90, 0, 0 from room_type")
+        Using d As New OBDialogs(DialogResult.No)
+            Dim f = Reserve(fri, fri.AddDays(2), 2, 0)
+            Assert.Equal(Day1, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & f.lblTransCode.Text & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+            Assert.Equal(FormatNumber(2 * Day1, 2), f.lblTotal.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub NewReservation_OpensOnTheCellsRoomWithTheDefaultRate_AndUndoRemovesOnlyItsOwnRow()
         Seed()
         Dim fri = NextFriday()
