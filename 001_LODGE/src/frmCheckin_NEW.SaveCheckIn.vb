@@ -219,13 +219,13 @@ nextcheck:
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
                                     If rs2.RecordCount > 0 Then
-                                        ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                        ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                     End If
                                 Next adult
                                 check_RS2()
                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                 If rs2.RecordCount > 0 Then
-                                    ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * rs2.Fields("Ttotal").Value
+                                    ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                 End If
 
                                 check_RS2()
@@ -238,7 +238,7 @@ nextcheck:
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 End If
@@ -248,7 +248,7 @@ nextcheck:
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
 
                                     If rs2.RecordCount > 0 Then
-                                        ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                        ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                     End If
                                 Next adult
 
@@ -263,7 +263,7 @@ nextcheck:
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 End If
@@ -283,7 +283,7 @@ nextcheck:
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 Next adult
@@ -292,7 +292,7 @@ nextcheck:
                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                 If rs2.RecordCount > 0 Then
-                                    ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * rs2.Fields("Ttotal").Value
+                                    ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                 End If
 
                                 check_RS2()
@@ -306,7 +306,7 @@ nextcheck:
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 End If
@@ -330,7 +330,7 @@ nextcheck:
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 End If
@@ -382,13 +382,13 @@ nextcheck:
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     Next adult
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                     If rs2.RecordCount > 0 Then
-                                        ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * rs2.Fields("Ttotal").Value
+                                        ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                     End If
 
                                     check_RS2()
@@ -401,7 +401,7 @@ nextcheck:
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 Else
@@ -443,13 +443,13 @@ nextcheck:
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     Next adult
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                     If rs2.RecordCount > 0 Then
-                                        ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * rs2.Fields("Ttotal").Value
+                                        ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                     End If
 
                                     check_RS2()
@@ -462,7 +462,7 @@ nextcheck:
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     End If
                                 Else
@@ -485,7 +485,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         End If
                                     End If
@@ -536,13 +536,13 @@ nextcheck:
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next adult
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                         check_RS2()
                                         rs2.Open("select rateChildNotChargable from room_transaction_rate where rateID = " & rstemp.Fields("rateID").Value & " AND room_no='" & lblRoomNo.Text & "' AND room_trans_no = " & T, Cnn)
@@ -555,7 +555,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         End If
                                     Else
@@ -564,7 +564,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next adult
 
@@ -580,7 +580,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         End If
                                     End If
@@ -598,13 +598,13 @@ nextcheck:
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next adult
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount > 0 Then
-                                            ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * rs2.Fields("Ttotal").Value
+                                            ltotal = ltotal + (CDbl(txtAdults.Text) - iMaxAllow) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                         check_RS2()
                                         rs2.Open("select rateChildNotChargable from room_transaction_rate where rateID = " & rstemp.Fields("rateID").Value & " AND room_no='" & lblRoomNo.Text & "' AND room_trans_no = " & T, Cnn)
@@ -616,7 +616,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         End If
                                     Else
@@ -625,7 +625,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & adult & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next adult
                                         check_RS2()
@@ -640,7 +640,7 @@ nextcheck:
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
 
                                             If rs2.RecordCount > 0 Then
-                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * rs2.Fields("Ttotal").Value
+                                                ltotal = ltotal + (CDbl(txtChilds.Text) - child) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         End If
                                     End If

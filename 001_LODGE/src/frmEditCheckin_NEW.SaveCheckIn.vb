@@ -248,13 +248,13 @@ Partial Friend Class frmEditCheckin_NEW
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                            tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     Next
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                     If rs2.RecordCount <> 0 Then
-                                        tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * rs2.Fields("Ttotal").Value)
+                                        tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                     End If
 
                                     check_RS2()
@@ -266,7 +266,7 @@ Partial Friend Class frmEditCheckin_NEW
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                         End If
                                     End If
                                 Else
@@ -274,7 +274,7 @@ Partial Friend Class frmEditCheckin_NEW
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                            tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     Next
 
@@ -286,7 +286,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
                                         End If
                                     End If
@@ -305,13 +305,13 @@ Partial Friend Class frmEditCheckin_NEW
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                            tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     Next
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                     If rs2.RecordCount <> 0 Then
-                                        tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * rs2.Fields("Ttotal").Value)
+                                        tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                     End If
 
                                     check_RS2()
@@ -323,7 +323,7 @@ Partial Friend Class frmEditCheckin_NEW
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                         End If
                                     End If
                                 Else
@@ -331,7 +331,7 @@ Partial Friend Class frmEditCheckin_NEW
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                            tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                         End If
                                     Next
 
@@ -343,7 +343,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T & " AND room_no ='" & lblRoomNo.Text & "'", Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
                                         End If
                                     End If
@@ -401,13 +401,13 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * rs2.Fields("Ttotal").Value)
+                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                         End If
 
                                         check_RS2()
@@ -419,7 +419,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
                                         End If
                                     Else
@@ -427,7 +427,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next
                                         check_RS2()
@@ -439,7 +439,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
                                         End If
                                     End If
@@ -457,14 +457,14 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next
 
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                         If rs2.RecordCount <> 0 Then
-                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * rs2.Fields("Ttotal").Value)
+                                            tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                         End If
 
                                         check_RS2()
@@ -476,7 +476,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
                                         End If
 
@@ -485,7 +485,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                             End If
                                         Next
 
@@ -498,7 +498,7 @@ Partial Friend Class frmEditCheckin_NEW
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
                                         End If
                                     End If
@@ -549,13 +549,13 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_Temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                    tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                                 End If
                                             Next
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
 
                                             check_RS2()
@@ -567,7 +567,7 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                                 End If
                                             End If
                                         Else
@@ -575,7 +575,7 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                    tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                                 End If
                                             Next
                                             check_RS2()
@@ -587,7 +587,7 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                                 End If
                                             End If
                                         End If
@@ -605,14 +605,14 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                    tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                                 End If
                                             Next
 
                                             check_RS2()
                                             rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                             If rs2.RecordCount <> 0 Then
-                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * rs2.Fields("Ttotal").Value)
+                                                tmpRoomCharge = tmpRoomCharge + ((CDbl(txtAdults.Text) - rs_MaxAdult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                             End If
 
                                             check_RS2()
@@ -624,7 +624,7 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                                 End If
                                             End If
 
@@ -633,7 +633,7 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & i & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + rs2.Fields("Ttotal").Value
+                                                    tmpRoomCharge = tmpRoomCharge + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                                 End If
                                             Next
 
@@ -646,7 +646,7 @@ Partial Friend Class frmEditCheckin_NEW
                                                 check_RS2()
                                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder_temp where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & T, Cnn)
                                                 If rs2.RecordCount <> 0 Then
-                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * rs2.Fields("Ttotal").Value)
+                                                    tmpRoomCharge = tmpRoomCharge + ((CDbl(txtChilds.Text) - rs_MaxChild) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                                 End If
                                             End If
                                         End If

@@ -95,6 +95,12 @@ Public Class AreaCTests
             Dim transNo = TestDb.Scalar("select max(room_trans_no) from room_transaction")
             Assert.Equal(Day1 + Day2 + DayExtra + DayChild, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
             Assert.Equal(End1 + End2 + EndExtra + EndChild, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
+
+            ' Five adults in a room for five: the rate prices four places, as the rate form makes it, and the fifth adult nothing.
+            Cnn.Execute("update room set maxAdult = 5 where room_no = '102'")
+            Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
+            transNo = CheckIn(fri, fri.AddDays(2), 5, 0, "102").lblTransCode.Text
+            Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
         End Using
     End Sub
 
@@ -179,6 +185,12 @@ Public Class AreaCTests
         End Using
         Assert.True(FromCell(Of frmEditCheckin_NEW)(CStr(transNo), "mnuEditCheckIn_Click", Sub(f) f.txtEndDate.Text = fri.AddDays(3)))
         Assert.Equal(3, Count("select count(*) from room_transaction_night_audit where room_trans_no = " & transNo))
+
+        ' Five adults in a room for five: the stay's rate prices four places, as the rate form makes it, and the fifth adult nothing.
+        Cnn.Execute("update room set maxAdult = 5 where room_no = '101'")
+        Cnn.Execute("insert into room_transaction_rate_builder (room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from room_transaction_rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
+        Assert.True(FromCell(Of frmEditCheckin_NEW)(CStr(transNo), "mnuEditCheckIn_Click", Sub(f) f.txtAdults.Value = 5))
+        Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
     End Sub
 
     <Fact>
