@@ -16,7 +16,7 @@ Partial Friend Class frmViewArchive
         Dim f As Object
         Dim mBody
         Dim cDep
-        Dim tDeposit As Short
+        Dim tDeposit As Decimal
 
         check_RS()
         ' A non-numeric reservation number throws before any query runs.
