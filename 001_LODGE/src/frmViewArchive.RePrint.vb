@@ -39,7 +39,7 @@ Partial Friend Class frmViewArchive
         r.lblNameInv.SetText(UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("last_name").Value))
         r.lblAddInv.SetText(UCase(rs2.Fields("address").Value))
         r.lblTaxInv.SetText(UCase("TAX No. : " & Microsoft.VisualBasic.IIf(IsDBNull(rs2.Fields("tax_no").Value) = True, " ", rs2.Fields("tax_no").Value)))
-        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value) & " " & UCase(rs2.Fields("last_name").Value))
+        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value & "") & " " & UCase(rs2.Fields("last_name").Value))
 
         ' Reopens the guest recordset for the invoice party, falling back to the booking guest
         ' when inv_guest_id is null; the invoice and greeting labels set above are replaced, while
@@ -50,7 +50,7 @@ Partial Friend Class frmViewArchive
         r.lblAddInv.SetText(UCase(rs2.Fields("address").Value))
         r.lblTaxInv.SetText(UCase("TAX No. : " & Microsoft.VisualBasic.IIf(IsDBNull(rs2.Fields("tax_no").Value) = True, " ", rs2.Fields("tax_no").Value)))
 
-        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value) & " " & UCase(rs2.Fields("last_name").Value))
+        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value & "") & " " & UCase(rs2.Fields("last_name").Value))
 
 
         r.lblSDate.SetText(rs.Fields("date_reserved"))

@@ -800,7 +800,9 @@ Public Class AreaGTests
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri, fri.AddDays(2))
         Cnn.Execute("update company set Company_DepositDays = 10")
+        ' A deposit of 40000, a guest without a middle initial.
         Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (" & resNo & ", 1, '101', '" & Today & "', 40000, 40000)")
+        Cnn.Execute("update guest set mi = NULL")
         ' The letter's body beside the program, so that the reprint fills it.
         Dim template = Application.StartupPath & "\4LODGE.txt"
         IO.File.Copy(IO.Path.Combine(TestDb.Root, "001_LODGE", "src", "4LODGE.txt"), template, True)
