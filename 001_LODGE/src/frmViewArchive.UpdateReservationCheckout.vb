@@ -131,11 +131,11 @@ Partial Friend Class frmViewArchive
                                     For i = 1 To dmaxAdult Step 1
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(1) & " AND rateBuilderAType = " & CStr(0) & " AND rateBuilderAdults = " & i & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + rs2("Ttotal").Value
+                                        Ttotal = Ttotal + IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     Next
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(1) & " AND rateBuilderAType = " & CStr(0) & " AND rateBuilderAdults = " & CStr(0) & " AND room_res_no = " & RRno, Cnn)
-                                    Ttotal = Ttotal + (CDbl(txtAdults.Text) - CInt(dmaxAdult)) * rs2("Ttotal").Value
+                                    Ttotal = Ttotal + (CDbl(txtAdults.Text) - CInt(dmaxAdult)) * IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
 
                                     ''child price
                                     check_RS2()
@@ -144,13 +144,13 @@ Partial Friend Class frmViewArchive
                                     If CDbl(txtChilds.Text) > dmaxchild Then
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(1) & " AND rateBuilderAType = " & CStr(1) & " AND rateBuilderAdults = " & CStr(0) & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * rs2("Ttotal").Value
+                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     End If
                                 Else
                                     For i = 1 To CInt(txtAdults.Text) Step 1
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(1) & " AND rateBuilderAType = " & CStr(0) & " AND rateBuilderAdults = " & i & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + rs2("Ttotal").Value
+                                        Ttotal = Ttotal + IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     Next
                                     ''child price
                                     check_RS2()
@@ -159,7 +159,7 @@ Partial Friend Class frmViewArchive
                                     If CDbl(txtChilds.Text) > dmaxchild Then
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(1) & " AND rateBuilderAType = " & CStr(1) & " AND rateBuilderAdults = " & CStr(0) & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * rs2("Ttotal").Value
+                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     End If
                                 End If
                             Else
@@ -171,11 +171,11 @@ Partial Friend Class frmViewArchive
                                     For i = 1 To dmaxAdult Step 1
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(0) & " AND rateBuilderAType = " & CStr(0) & " AND rateBuilderAdults = " & i & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + rs2("Ttotal").Value
+                                        Ttotal = Ttotal + IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     Next
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(0) & " AND rateBuilderAType = " & CStr(0) & " AND rateBuilderAdults = " & CStr(0) & " AND room_res_no = " & RRno, Cnn)
-                                    Ttotal = Ttotal + (CDbl(txtAdults.Text) - CInt(dmaxAdult)) * rs2("Ttotal").Value
+                                    Ttotal = Ttotal + (CDbl(txtAdults.Text) - CInt(dmaxAdult)) * IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
 
                                     ''child price
                                     check_RS2()
@@ -184,13 +184,13 @@ Partial Friend Class frmViewArchive
                                     If CDbl(txtChilds.Text) > dmaxchild Then
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(0) & " AND rateBuilderAType = " & CStr(1) & " AND rateBuilderAdults = " & CStr(0) & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * rs2("Ttotal").Value
+                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     End If
                                 Else
                                     For i = 1 To CInt(txtAdults.Text) Step 1
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(0) & " AND rateBuilderAType = " & CStr(0) & " AND rateBuilderAdults = " & i & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + rs2("Ttotal").Value
+                                        Ttotal = Ttotal + IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     Next
                                     ''child price
                                     check_RS2()
@@ -199,7 +199,7 @@ Partial Friend Class frmViewArchive
                                     If CDbl(txtChilds.Text) > dmaxchild Then
                                         check_RS2()
                                         rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_reservation_rate_builder where rateBuilderRateID = " & rstemp("rateID").Value & " AND rateBuilderWType = " & CStr(0) & " AND rateBuilderAType = " & CStr(1) & " AND rateBuilderAdults = " & CStr(0) & " AND room_res_no = " & RRno, Cnn)
-                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * rs2("Ttotal").Value
+                                        Ttotal = Ttotal + (CDbl(txtChilds.Text) - dmaxchild) * IIf(IsDBNull(rs2("Ttotal").Value), 0, rs2("Ttotal").Value)
                                     End If
                                 End If
                             End If

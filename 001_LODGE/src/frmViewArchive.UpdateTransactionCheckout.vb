@@ -122,24 +122,24 @@ Partial Friend Class frmViewArchive
                                 For x = 1 To tempmaxadult
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & x & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + rs2.Fields("Ttotal").Value
+                                    totalprice = totalprice + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                 Next
                                 check_RS2()
                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & tempstr, Cnn)
-                                totalprice = totalprice + ((CDbl(txtAdults.Text) - tempmaxadult) * rs2.Fields("Ttotal").Value)
+                                totalprice = totalprice + ((CDbl(txtAdults.Text) - tempmaxadult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                 check_RS2()
                                 rs2.Open("select rateChildNotChargable from room_transaction_rate where rateID = " & rstemp.Fields("rateID").Value & " AND room_no='" & lblRoomNo.Text & "' AND room_trans_no = " & tempstr, Cnn)
                                 x2 = rs2.Fields("rateChildNotChargable").Value
                                 If CDbl(txtChilds.Text) > x2 Then
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * rs2.Fields("Ttotal").Value)
+                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                 End If
                             Else
                                 For x = 1 To CInt(txtAdults.Text)
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & x & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + rs2.Fields("Ttotal").Value
+                                    totalprice = totalprice + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                 Next
                                 check_RS2()
                                 rs2.Open("select rateChildNotChargable from room_transaction_rate where rateID = " & rstemp.Fields("rateID").Value & " AND room_no='" & lblRoomNo.Text & "' AND room_trans_no = " & tempstr, Cnn)
@@ -147,7 +147,7 @@ Partial Friend Class frmViewArchive
                                 If CDbl(txtChilds.Text) > x2 Then
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 1 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * rs2.Fields("Ttotal").Value)
+                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                 End If
                             End If
 
@@ -161,11 +161,11 @@ Partial Friend Class frmViewArchive
                                 For x = 1 To tempmaxadult
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & x & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + rs2.Fields("Ttotal").Value
+                                    totalprice = totalprice + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                 Next
                                 check_RS2()
                                 rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & tempstr, Cnn)
-                                totalprice = totalprice + ((CDbl(txtAdults.Text) - tempmaxadult) * rs2.Fields("Ttotal").Value)
+                                totalprice = totalprice + ((CDbl(txtAdults.Text) - tempmaxadult) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
 
                                 check_RS2()
                                 rs2.Open("select rateChildNotChargable from room_transaction_rate where rateID = " & rstemp.Fields("rateID").Value & " AND room_no='" & lblRoomNo.Text & "' AND room_trans_no = " & tempstr, Cnn)
@@ -173,13 +173,13 @@ Partial Friend Class frmViewArchive
                                 If CDbl(txtChilds.Text) > x2 Then
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * rs2.Fields("Ttotal").Value)
+                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                 End If
                             Else
                                 For x = 1 To CInt(txtAdults.Text)
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 0 & " AND rateBuilderAdults = " & x & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + rs2.Fields("Ttotal").Value
+                                    totalprice = totalprice + IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value)
                                 Next
                                 check_RS2()
                                 rs2.Open("select rateChildNotChargable from room_transaction_rate where rateID = " & rstemp.Fields("rateID").Value & " AND room_no='" & lblRoomNo.Text & "' AND room_trans_no = " & tempstr, Cnn)
@@ -187,7 +187,7 @@ Partial Friend Class frmViewArchive
                                 If CDbl(txtChilds.Text) > x2 Then
                                     check_RS2()
                                     rs2.Open("select Sum([rateBuilderAllocatedAccPrice]) AS Ttotal from room_transaction_rate_builder where rateBuilderRateID = " & rstemp.Fields("rateID").Value & " AND rateBuilderWType = " & 0 & " AND rateBuilderAType = " & 1 & " AND rateBuilderAdults = " & 0 & " AND room_trans_no = " & tempstr, Cnn)
-                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * rs2.Fields("Ttotal").Value)
+                                    totalprice = totalprice + ((CDbl(txtChilds.Text) - x2) * IIf(IsDBNull(rs2.Fields("Ttotal").Value), 0, rs2.Fields("Ttotal").Value))
                                 End If
                             End If
                         End If

@@ -824,6 +824,20 @@ Public Class AreaGTests
             ' The added night is the Sunday: the weekend price of two adults.
             Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))
             Assert.Equal(RateID, Count("select rateID from room_reservation_rate where room_res_no = " & resNo))
+
+            ' Five adults in a room for five, a week on: the rate prices four places, as the rate form makes it, and the fifth adult nothing.
+            Cnn.Execute("update room set maxAdult = 5")
+            Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
+            Dim fiveNo = Reservation(fri.AddDays(7), fri.AddDays(9))
+            Cnn.Execute("update room_reservation set room_adults = 5 where room_res_no = " & fiveNo)
+            Dim v As New frmViewArchive
+            v.Show()
+            v.SSTab1.SelectedIndex = 0
+            ClickRow(v.ll, CStr(fiveNo))
+            v.DTPicker2.Value = fri.AddDays(10)
+            Click(v.Command3)
+            v.Dispose()
+            Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & fiveNo & " and room_night_audit_date = '" & fri.AddDays(9) & "'")))
         End Using
 
         ' With no night priced and no rate for the night added, the letter is reprinted with a total of 0.00.
@@ -897,6 +911,18 @@ Public Class AreaGTests
             Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select checkout_date from archive where room_trans_no = " & transNo)))
             ' The added night is the Friday: the weekday price of two adults.
             Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
+
+            ' Five adults in a room for five: the stay's rate prices four places, as the rate form makes it, and the fifth adult nothing.
+            Cnn.Execute("update room set maxAdult = 5")
+            Cnn.Execute("update room_transaction set room_adults = 5 where room_trans_no = " & transNo)
+            Cnn.Execute("insert into room_transaction_rate_builder (room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from room_transaction_rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
+            Dim v As New frmViewArchive
+            v.Show()
+            ClickRow(v.l, CStr(transNo))
+            v.DTPicker1.Value = fri.AddDays(2)
+            Click(v.Command1)
+            v.Dispose()
+            Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
         End Using
     End Sub
 
