@@ -444,8 +444,9 @@ Friend Class frmSplitTenderBanq
 		dblSum = CDec(lblCash.Text) + CDec(lblCheque.Text) + CDec(lblCredit.Text) + CDec(lblDebit.Text) + g_SplitAccount
 		
 		' The confirmation comes first. A short tender then exits without any message and keeps
-		' the form open.
+		' the form open. Refusing drops an account tender, so the caller posts no account sale.
 		If (MsgBox("Are you sure you wish to continue?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Amount Tendering!") = MsgBoxResult.No) Then
+			g_SplitAccount = 0 : pyAccountSplit = False
 			Exit Sub
 		ElseIf dblSum < CDec(lblDue.Text) Then 
 			Exit Sub
