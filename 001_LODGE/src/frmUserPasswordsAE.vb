@@ -51,8 +51,13 @@ Friend Class frmUserPasswordsAE
         End Try
     End Sub
     
+    ''' <summary>
+    ''' Each permission button saves the user first. A new user that was not saved (refused or
+    ''' failed) has no id yet, so no permissions open.
+    ''' </summary>
     Private Sub cmdCheckedIn_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCheckedIn.Click
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 6
             .loadItem(UserID)
@@ -61,6 +66,7 @@ Friend Class frmUserPasswordsAE
     End Sub
     Private Sub cmdConfirmedReservations_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdConfirmedReservations.Click
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 7
             .loadItem(UserID)
@@ -71,6 +77,7 @@ Friend Class frmUserPasswordsAE
 	Private Sub cmdMaintenancePermissions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdMaintenancePermissions.Click
 		
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 2
             .loadItem(UserID)
@@ -79,6 +86,7 @@ Friend Class frmUserPasswordsAE
     End Sub
     Private Sub cmdReportingPermissions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReportingPermissions.Click
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 5
             .loadItem(UserID)
@@ -87,6 +95,7 @@ Friend Class frmUserPasswordsAE
     End Sub
     Private Sub cmdReservationPermissions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReservationPermissions.Click
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 3
             .loadItem(UserID)
@@ -95,6 +104,7 @@ Friend Class frmUserPasswordsAE
     End Sub
     Private Sub cmdRoomPermissions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRoomPermissions.Click
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 4
             .loadItem(UserID)
@@ -175,6 +185,7 @@ Friend Class frmUserPasswordsAE
 	Private Sub cmdUpdatePermissions_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUpdatePermissions.Click
 		
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 1
             .loadItem(UserID)
@@ -236,6 +247,7 @@ Friend Class frmUserPasswordsAE
 
     Private Sub UnConfirmedReservations_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles UnConfirmedReservations.Click
         SaveUser()
+        If blnAdd Then Exit Sub
         With frmPermissions
             .BitType = 8
             .loadItem(UserID)

@@ -450,12 +450,16 @@ Public Class AreaGTests
                                         End Sub)
             d.On(Of frmUserPasswords)(Sub(u)
                                           DoubleClickRow(u.lvwUserPasswords, "2")
+                                          ' A new user refused for its empty name gets no permissions window.
+                                          Click(u.cmdNew)
                                           Click(u.Command2)
                                       End Sub)
             Forms.frmMain.doMenuForms("frmuserpasswords")
             ' The first two by name: "Check In Info" (32) and "Checkout" (4).
             Assert.Equal(36, Count("select CheckedInReservationsSecuritBit from user_login where user_id = 2"))
             Assert.Equal(1, Count("select UnconfirmedReservationsSecuritBit from user_login where user_id = 2"))
+            Assert.True(d.SaidAny("Please enter the user name"))
+            Assert.Equal(1, d.Windows.Where(Function(w) w = "frmPermissions").Count())
         End Using
     End Sub
 
