@@ -463,7 +463,7 @@ Partial Friend Class frmSplitTender
         If t_SplitTender = 1 Then
             lblCash.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
         ElseIf t_SplitTender = 2 Then
-            lblCheque.Text = FormatNumber(IIf(txtAction.Text = "", 0, txtAction.Text) / 100, 2)
+            lblCheque.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
         ElseIf t_SplitTender = 3 Then
             lblCredit.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
         ElseIf t_SplitTender = 4 Then

@@ -505,7 +505,7 @@ Friend Class frmSplitTenderBanq
 		
 		Dim dblSum As Decimal
 		
-		' Cheque keeps an empty box as empty. The IIf below treats "" as 0. The other fields
+		' Cheque keeps an empty box as empty, which Val below reads as 0. The other fields
 		' rewrite "" as "0".
 		If t_SplitTender = 2 Then
 			
@@ -516,19 +516,19 @@ Friend Class frmSplitTenderBanq
 		If t_SplitTender = 1 Then
 			
 			' Typed digits are read as cents. "1250" shows as 12.50.
-			lblCash.Text = FormatNumber(CDbl(txtAction.Text) / 100, 2)
+			lblCash.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
 			
 		ElseIf t_SplitTender = 2 Then 
 			
-            lblCheque.Text = FormatNumber(IIf(txtAction.Text = "", 0, txtAction.Text) / 100, 2)
+            lblCheque.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
             
 		ElseIf t_SplitTender = 3 Then 
 			
-            lblCredit.Text = FormatNumber(CDbl(txtAction.Text) / 100, 2)
+            lblCredit.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
 
         ElseIf t_SplitTender = 4 Then
 			
-            lblDebit.Text = FormatNumber(CDbl(txtAction.Text) / 100, 2)
+            lblDebit.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
             
 		End If
 		

@@ -322,6 +322,31 @@ Public Class AreaBTests
         Assert.Equal("Confirmed", listed)
     End Sub
 
+    ' B5: Banqueting > Banquet Check-out: a letter typed in the amount is passed over, as the room
+    ' check-out's pad does: "85000x" is 850.00 in cash, and the booking is paid.
+    <Fact>
+    Public Sub CheckOut_LetterInAmount_PaidInCash()
+        Start()
+        SeedBanquet()
+        SeedBooking(Today)
+        Exec("update banquet_reservation set status = 'Confirmed'")
+        OBDialogs.FromMenu("frmbanquetout",
+            OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(f)
+                                                           f.lv.Items(0).Selected = True
+                                                           OBDialogs.CallPrivate(f.lv, "OnClick", EventArgs.Empty)
+                                                           f.cmdOut.PerformClick()
+                                                           ' As Windows does once the tender pad and the invoice are gone.
+                                                           f.Enabled = True
+                                                           f.Close()
+                                                       End Sub),
+            OBDialogs.Answer("OK", "Checkout this Customer"),
+            OBDialogs.Window(Of LODGE.frmSplitTenderBanq)(Sub(p) OBDialogs.Tender(p, "85000x")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.cmdClose.PerformClick()))
+        Assert.Equal(850D, CDec(TestDb.Scalar("select cash from payment")))
+        Assert.True(CBool(TestDb.Scalar("select Paid from banquet_reservation")))
+    End Sub
+
     ' B6: Update > Banquet Database: a hall added through the hall list is saved and listed.
     <Fact>
     Public Sub Halls_AddListed()

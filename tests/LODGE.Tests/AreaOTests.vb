@@ -233,6 +233,28 @@ Public Class AreaOTests
         Assert.Equal(0D, LODGE.g_SplitCredit)
     End Sub
 
+    ' A letter typed in the cheque amount is passed over, as in the other tenders: "5000x" is a
+    ' cheque of 50.00.
+    <Fact>
+    Public Sub Tender_LetterInCheque_Ignored()
+        Start()
+        SeedStay()
+        CheckoutForm()
+        Dim cheque As String = Nothing
+        Using d As New OBDialogs(
+            OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p)
+                                                          OBDialogs.CallPrivate(p, "lblCheque_Click", p, EventArgs.Empty)
+                                                          p.txtAction.Text = "5000x"
+                                                          cheque = p.lblCheque.Text
+                                                          p.cmdExit.PerformClick()
+                                                      End Sub))
+            LODGE.My.MyProject.Forms.frmSplitTender.ShowDialog()
+            d.WaitAll()
+            d.AssertNone()
+        End Using
+        Assert.Equal("50.00", cheque)
+    End Sub
+
     ' O2: "on account" puts the whole due on the chosen POS debtor: an account debit in the POS
     ' product's database and the debtor's current balance.
     <Fact>
