@@ -127,6 +127,8 @@ Public Class frmBanqDashBoard
             End If
 
         Catch ex As Exception
+            MsgBox("There occured an error!.. " & ex.Message)
+            WriteLog("There occured an error in frmBanqDashBoard->FillGrid()!.. " & vbNewLine & ex.Message)
         End Try
     End Sub
 

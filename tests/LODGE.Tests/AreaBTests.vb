@@ -266,7 +266,8 @@ Public Class AreaBTests
 
     ' B3: Banqueting > Show Banqueting Bookings, day view: each booking in the hour row it starts in,
     ' of its hall, on the day of the event; a start at 11:30 in "11 AM - 12 PM", one at 23:30 in
-    ' "11 PM - 12 AM".
+    ' "11 PM - 12 AM". A booking without a start time, which stops the filling, is reported (in
+    ' the month view the dashboard opens with, and in the day view).
     <Fact>
     Public Sub Dashboard_DayView_ShowsBookingOnEventDay()
         Start()
@@ -274,8 +275,10 @@ Public Class AreaBTests
         Dim day = Today.AddDays(20)
         SeedBooking(day)
         SeedBooking(day, 2, "Late Club", "23:30:00")
+        SeedBooking(day, 3, "No Time")
+        Exec("update banquet_reservation set time_start = null where banquet_res_no = 3")
         Dim rows As New List(Of String)
-        OBDialogs.FromMenu("frmbanqdashboard", OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+        OBDialogs.FromMenu("frmbanqdashboard", OBDialogs.Answer("OK", "error"), OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
                                                                                   f.cmbType.SelectedIndex = 1
                                                                                   f.dtStart.Value = day
                                                                                   f.btnShow.PerformClick()
@@ -283,7 +286,7 @@ Public Class AreaBTests
                                                                                       rows.Add(f.Grd1.Rows(i).Cells(0).Value & ": " & CStr(f.Grd1.Rows(i).Cells(1).Value))
                                                                                   Next
                                                                                   f.btnExit.PerformClick()
-                                                                              End Sub))
+                                                                              End Sub), OBDialogs.Answer("OK", "error"))
         Assert.Equal({"11 AM - 12 PM: 1 - Beta Club", "11 PM - 12 AM: 2 - Late Club"}, rows.ToArray())
     End Sub
 
