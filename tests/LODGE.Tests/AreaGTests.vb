@@ -798,6 +798,17 @@ Public Class AreaGTests
         Return Count("select max(room_res_no) from room_reservation")
     End Function
 
+    ''' <summary>Extends reservation resNo to departure in the Room Update window's reservation tab.</summary>
+    Private Shared Sub ExtendReservation(ByVal resNo As Integer, ByVal departure As Date)
+        Dim f As New frmViewArchive
+        f.Show()
+        f.SSTab1.SelectedIndex = 0
+        ClickRow(f.ll, CStr(resNo))
+        f.DTPicker2.Value = departure
+        Click(f.Command3)
+        f.Dispose()
+    End Sub
+
     <Fact>
     Public Sub CheckoutDate_ExtendingAReservationPricesTheAddedNight()
         Seed()
@@ -834,13 +845,7 @@ Public Class AreaGTests
             Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
             Dim fiveNo = Reservation(fri.AddDays(7), fri.AddDays(9))
             Cnn.Execute("update room_reservation set room_adults = 5 where room_res_no = " & fiveNo)
-            Dim v As New frmViewArchive
-            v.Show()
-            v.SSTab1.SelectedIndex = 0
-            ClickRow(v.ll, CStr(fiveNo))
-            v.DTPicker2.Value = fri.AddDays(10)
-            Click(v.Command3)
-            v.Dispose()
+            ExtendReservation(fiveNo, fri.AddDays(10))
             Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & fiveNo & " and room_night_audit_date = '" & fri.AddDays(9) & "'")))
         End Using
 
@@ -848,13 +853,7 @@ Public Class AreaGTests
         Cnn.Execute("delete from room_reservation_night_audit")
         Cnn.Execute("delete from room_rate")
         Using d As New OBDialogs(DialogResult.OK)
-            Dim f As New frmViewArchive
-            f.Show()
-            f.SSTab1.SelectedIndex = 0
-            ClickRow(f.ll, CStr(resNo))
-            f.DTPicker2.Value = fri.AddDays(4)
-            Click(f.Command3)
-            f.Dispose()
+            ExtendReservation(resNo, fri.AddDays(4))
             IO.File.Delete(template)
             Assert.Contains("the total amount of " & FormatCurrency(0, 2), CType(d.Reports.Single(), cryReservation).lblBody.Text)
         End Using
