@@ -444,8 +444,9 @@ Friend Class frmSplitTenderBanq
 		dblSum = CDec(lblCash.Text) + CDec(lblCheque.Text) + CDec(lblCredit.Text) + CDec(lblDebit.Text) + g_SplitAccount
 		
 		' The confirmation comes first. A short tender then exits without any message and keeps
-		' the form open.
+		' the form open. Refusing drops an account tender, so the caller posts no account sale.
 		If (MsgBox("Are you sure you wish to continue?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Amount Tendering!") = MsgBoxResult.No) Then
+			g_SplitAccount = 0 : pyAccountSplit = False
 			Exit Sub
 		ElseIf dblSum < CDec(lblDue.Text) Then 
 			Exit Sub
@@ -504,7 +505,7 @@ Friend Class frmSplitTenderBanq
 		
 		Dim dblSum As Decimal
 		
-		' Cheque keeps an empty box as empty. The IIf below treats "" as 0. The other fields
+		' Cheque keeps an empty box as empty, which Val below reads as 0. The other fields
 		' rewrite "" as "0".
 		If t_SplitTender = 2 Then
 			
@@ -515,19 +516,19 @@ Friend Class frmSplitTenderBanq
 		If t_SplitTender = 1 Then
 			
 			' Typed digits are read as cents. "1250" shows as 12.50.
-			lblCash.Text = FormatNumber(CDbl(txtAction.Text) / 100, 2)
+			lblCash.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
 			
 		ElseIf t_SplitTender = 2 Then 
 			
-            lblCheque.Text = FormatNumber(IIf(txtAction.Text = "", 0, txtAction.Text) / 100, 2)
+            lblCheque.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
             
 		ElseIf t_SplitTender = 3 Then 
 			
-            lblCredit.Text = FormatNumber(CDbl(txtAction.Text) / 100, 2)
+            lblCredit.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
 
         ElseIf t_SplitTender = 4 Then
 			
-            lblDebit.Text = FormatNumber(CDbl(txtAction.Text) / 100, 2)
+            lblDebit.Text = FormatNumber(Val(txtAction.Text) / 100, 2)
             
 		End If
 		

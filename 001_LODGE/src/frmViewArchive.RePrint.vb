@@ -16,7 +16,7 @@ Partial Friend Class frmViewArchive
         Dim f As Object
         Dim mBody
         Dim cDep
-        Dim tDeposit As Short
+        Dim tDeposit As Decimal
 
         check_RS()
         ' A non-numeric reservation number throws before any query runs.
@@ -39,7 +39,7 @@ Partial Friend Class frmViewArchive
         r.lblNameInv.SetText(UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("last_name").Value))
         r.lblAddInv.SetText(UCase(rs2.Fields("address").Value))
         r.lblTaxInv.SetText(UCase("TAX No. : " & Microsoft.VisualBasic.IIf(IsDBNull(rs2.Fields("tax_no").Value) = True, " ", rs2.Fields("tax_no").Value)))
-        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value) & " " & UCase(rs2.Fields("last_name").Value))
+        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value & "") & " " & UCase(rs2.Fields("last_name").Value))
 
         ' Reopens the guest recordset for the invoice party, falling back to the booking guest
         ' when inv_guest_id is null; the invoice and greeting labels set above are replaced, while
@@ -50,7 +50,7 @@ Partial Friend Class frmViewArchive
         r.lblAddInv.SetText(UCase(rs2.Fields("address").Value))
         r.lblTaxInv.SetText(UCase("TAX No. : " & Microsoft.VisualBasic.IIf(IsDBNull(rs2.Fields("tax_no").Value) = True, " ", rs2.Fields("tax_no").Value)))
 
-        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value) & " " & UCase(rs2.Fields("last_name").Value))
+        r.lblDear.SetText("Dear " & UCase(rs2.Fields("first_name").Value) & " " & UCase(rs2.Fields("mi").Value & "") & " " & UCase(rs2.Fields("last_name").Value))
 
 
         r.lblSDate.SetText(rs.Fields("date_reserved"))
@@ -114,7 +114,7 @@ Partial Friend Class frmViewArchive
             check_RStemp()
             rstemp.Open("SELECT SUM(room_reservation_night_audit.room_night_audit_total) as sTotal From room_reservation_night_audit WHERE (((room_reservation_night_audit.room_res_no)=" & CInt(resNo) & "));", Cnn)
             If rstemp.RecordCount <> 0 Then
-                cDep = rstemp.Fields("sTotal").Value
+                cDep = Microsoft.VisualBasic.IIf(IsDBNull(rstemp.Fields("sTotal").Value) = True, 0, rstemp.Fields("sTotal").Value)
             Else
                 cDep = 0
             End If

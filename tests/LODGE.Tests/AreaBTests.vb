@@ -266,7 +266,8 @@ Public Class AreaBTests
 
     ' B3: Banqueting > Show Banqueting Bookings, day view: each booking in the hour row it starts in,
     ' of its hall, on the day of the event; a start at 11:30 in "11 AM - 12 PM", one at 23:30 in
-    ' "11 PM - 12 AM".
+    ' "11 PM - 12 AM". A booking without a start time, which stops the filling, is reported (in
+    ' the month view the dashboard opens with, and in the day view).
     <Fact>
     Public Sub Dashboard_DayView_ShowsBookingOnEventDay()
         Start()
@@ -274,8 +275,10 @@ Public Class AreaBTests
         Dim day = Today.AddDays(20)
         SeedBooking(day)
         SeedBooking(day, 2, "Late Club", "23:30:00")
+        SeedBooking(day, 3, "No Time")
+        Exec("update banquet_reservation set time_start = null where banquet_res_no = 3")
         Dim rows As New List(Of String)
-        OBDialogs.FromMenu("frmbanqdashboard", OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
+        OBDialogs.FromMenu("frmbanqdashboard", OBDialogs.Answer("OK", "error"), OBDialogs.Window(Of LODGE.frmBanqDashBoard)(Sub(f)
                                                                                   f.cmbType.SelectedIndex = 1
                                                                                   f.dtStart.Value = day
                                                                                   f.btnShow.PerformClick()
@@ -283,7 +286,7 @@ Public Class AreaBTests
                                                                                       rows.Add(f.Grd1.Rows(i).Cells(0).Value & ": " & CStr(f.Grd1.Rows(i).Cells(1).Value))
                                                                                   Next
                                                                                   f.btnExit.PerformClick()
-                                                                              End Sub))
+                                                                              End Sub), OBDialogs.Answer("OK", "error"))
         Assert.Equal({"11 AM - 12 PM: 1 - Beta Club", "11 PM - 12 AM: 2 - Late Club"}, rows.ToArray())
     End Sub
 
@@ -320,6 +323,31 @@ Public Class AreaBTests
             OBDialogs.Answer("OK", "has been confirmed"))
         Assert.Equal("Confirmed", TestDb.Scalar("select status from banquet_reservation where banquet_res_no = 1"))
         Assert.Equal("Confirmed", listed)
+    End Sub
+
+    ' B5: Banqueting > Banquet Check-out: a letter typed in the amount is passed over, as the room
+    ' check-out's pad does: "85000x" is 850.00 in cash, and the booking is paid.
+    <Fact>
+    Public Sub CheckOut_LetterInAmount_PaidInCash()
+        Start()
+        SeedBanquet()
+        SeedBooking(Today)
+        Exec("update banquet_reservation set status = 'Confirmed'")
+        OBDialogs.FromMenu("frmbanquetout",
+            OBDialogs.Window(Of LODGE.frmConfirmation)(Sub(f)
+                                                           f.lv.Items(0).Selected = True
+                                                           OBDialogs.CallPrivate(f.lv, "OnClick", EventArgs.Empty)
+                                                           f.cmdOut.PerformClick()
+                                                           ' As Windows does once the tender pad and the invoice are gone.
+                                                           f.Enabled = True
+                                                           f.Close()
+                                                       End Sub),
+            OBDialogs.Answer("OK", "Checkout this Customer"),
+            OBDialogs.Window(Of LODGE.frmSplitTenderBanq)(Sub(p) OBDialogs.Tender(p, "85000x")),
+            OBDialogs.Answer("Yes", "continue"),
+            OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.cmdClose.PerformClick()))
+        Assert.Equal(850D, CDec(TestDb.Scalar("select cash from payment")))
+        Assert.True(CBool(TestDb.Scalar("select Paid from banquet_reservation")))
     End Sub
 
     ' B6: Update > Banquet Database: a hall added through the hall list is saved and listed.

@@ -450,12 +450,16 @@ Public Class AreaGTests
                                         End Sub)
             d.On(Of frmUserPasswords)(Sub(u)
                                           DoubleClickRow(u.lvwUserPasswords, "2")
+                                          ' A new user refused for its empty name gets no permissions window.
+                                          Click(u.cmdNew)
                                           Click(u.Command2)
                                       End Sub)
             Forms.frmMain.doMenuForms("frmuserpasswords")
             ' The first two by name: "Check In Info" (32) and "Checkout" (4).
             Assert.Equal(36, Count("select CheckedInReservationsSecuritBit from user_login where user_id = 2"))
             Assert.Equal(1, Count("select UnconfirmedReservationsSecuritBit from user_login where user_id = 2"))
+            Assert.True(d.SaidAny("Please enter the user name"))
+            Assert.Equal(1, d.Windows.Where(Function(w) w = "frmPermissions").Count())
         End Using
     End Sub
 
@@ -569,7 +573,7 @@ Public Class AreaGTests
     End Sub
 
     <Fact>
-    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameGoesToTheLicenceServiceWhichRefusesIt()
+    Public Sub CompanyName_ApostropheAndEmptyAreRefused_AndANewNameGoesToTheLicenceServiceWhichRefusesIt_OrWithNoConnectionSaysSo()
         TestDb.Reset()
         ' As the start-up splash does before the main window.
         LicenseMgmt.ConfigureLicenseClient()
@@ -592,10 +596,20 @@ Public Class AreaGTests
                                               Assert.False(f.IsDisposed)
                                               Assert.Equal(before + 1, d.Said.Count)
                                               Assert.False(d.SaidAny("Conversion from type"))
-                                              Click(f.cmdCancel)
+                                              ' With no connection to the licence host the user is told so and
+                                              ' the button is left for another try.
+                                              Dim host = LicenseMgmt.serviceHostAddress
+                                              LicenseMgmt.serviceHostAddress = "licence.invalid"
+                                              Try
+                                                  Click(f.cmdOK)
+                                              Finally
+                                                  LicenseMgmt.serviceHostAddress = host
+                                              End Try
+                                              Assert.True(d.SaidAny("Please check your internet connection!"))
                                           End Sub)
             d.On(Of frmCompany)(Sub(c)
                                     Click(c.cmdChangeCompanyName)
+                                    Assert.True(c.cmdChangeCompanyName.Enabled)
                                     Click(c.cmdExit)
                                 End Sub)
             Forms.frmMain.doMenuForms("frmcompany")
@@ -784,12 +798,26 @@ Public Class AreaGTests
         Return Count("select max(room_res_no) from room_reservation")
     End Function
 
+    ''' <summary>Extends reservation resNo to departure in the Room Update window's reservation tab.</summary>
+    Private Shared Sub ExtendReservation(ByVal resNo As Integer, ByVal departure As Date)
+        Dim f As New frmViewArchive
+        f.Show()
+        f.SSTab1.SelectedIndex = 0
+        ClickRow(f.ll, CStr(resNo))
+        f.DTPicker2.Value = departure
+        Click(f.Command3)
+        f.Dispose()
+    End Sub
+
     <Fact>
     Public Sub CheckoutDate_ExtendingAReservationPricesTheAddedNight()
         Seed()
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri, fri.AddDays(2))
         Cnn.Execute("update company set Company_DepositDays = 10")
+        ' A deposit of 40000, a guest without a middle initial.
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (" & resNo & ", 1, '101', '" & Today & "', 40000, 40000)")
+        Cnn.Execute("update guest set mi = NULL")
         ' The letter's body beside the program, so that the reprint fills it.
         Dim template = Application.StartupPath & "\4LODGE.txt"
         IO.File.Copy(IO.Path.Combine(TestDb.Root, "001_LODGE", "src", "4LODGE.txt"), template, True)
@@ -803,14 +831,31 @@ Public Class AreaGTests
                                         Click(f.Command4)
                                     End Sub)
             Forms.frmMain.doMenuForms("frmviewarchive")
-            IO.File.Delete(template)
             Assert.True(d.SaidAny("Checkout Date in reservation Updated!"))
             ' The letter is reprinted, the deposit due the company's deposit days from today.
             Assert.Contains(", by " & Today.AddDays(10) & ".", CType(d.Reports.Single(), cryReservation).lblBody.Text)
+            Assert.Equal(FormatCurrency(40000, 2), CType(d.Reports.Single(), cryReservation).lbldep.Text)
             Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
             ' The added night is the Sunday: the weekend price of two adults.
             Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))
             Assert.Equal(RateID, Count("select rateID from room_reservation_rate where room_res_no = " & resNo))
+
+            ' Five adults in a room for five, a week on: the rate prices four places, as the rate form makes it, and the fifth adult nothing.
+            Cnn.Execute("update room set maxAdult = 5")
+            Cnn.Execute("insert into rate_builder (rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
+            Dim fiveNo = Reservation(fri.AddDays(7), fri.AddDays(9))
+            Cnn.Execute("update room_reservation set room_adults = 5 where room_res_no = " & fiveNo)
+            ExtendReservation(fiveNo, fri.AddDays(10))
+            Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & fiveNo & " and room_night_audit_date = '" & fri.AddDays(9) & "'")))
+        End Using
+
+        ' With no night priced and no rate for the night added, the letter is reprinted with a total of 0.00.
+        Cnn.Execute("delete from room_reservation_night_audit")
+        Cnn.Execute("delete from room_rate")
+        Using d As New OBDialogs(DialogResult.OK)
+            ExtendReservation(resNo, fri.AddDays(4))
+            IO.File.Delete(template)
+            Assert.Contains("the total amount of " & FormatCurrency(0, 2), CType(d.Reports.Single(), cryReservation).lblBody.Text)
         End Using
     End Sub
 
@@ -869,6 +914,18 @@ Public Class AreaGTests
             Assert.Equal(fri.AddDays(1), CDate(TestDb.Scalar("select checkout_date from archive where room_trans_no = " & transNo)))
             ' The added night is the Friday: the weekday price of two adults.
             Assert.Equal(Day1 + Day2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri & "'")))
+
+            ' Five adults in a room for five: the stay's rate prices four places, as the rate form makes it, and the fifth adult nothing.
+            Cnn.Execute("update room set maxAdult = 5")
+            Cnn.Execute("update room_transaction set room_adults = 5 where room_trans_no = " & transNo)
+            Cnn.Execute("insert into room_transaction_rate_builder (room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, rateBuilderAdults) select room_trans_no, room_no, rateBuilderID, rateBuilderRateID, rateBuilderAllocatedAccID, rateBuilderAllocatedAccPrice, rateBuilderWType, rateBuilderAType, p.n from room_transaction_rate_builder, (select 3 as n union select 4) p where rateBuilderAdults = 2")
+            Dim v As New frmViewArchive
+            v.Show()
+            ClickRow(v.l, CStr(transNo))
+            v.DTPicker1.Value = fri.AddDays(2)
+            Click(v.Command1)
+            v.Dispose()
+            Assert.Equal(End1 + 3 * End2, CDec(TestDb.Scalar("select room_night_audit_total from room_transaction_night_audit where room_trans_no = " & transNo & " and room_night_audit_date = '" & fri.AddDays(1) & "'")))
         End Using
     End Sub
 

@@ -550,13 +550,20 @@ Public Class AreaPTests
                                         r.Close()
                                     End Sub)
         GetType(frmMain).GetMethod("GenerateVATReport", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms().frmMain, New Object() {#11/2/2026#, #11/3/2026#})
+        Dim legacy = LegacyReport(Sub(f)
+                                      f.dtVATS.Value = #11/2/2026# : f.dtVATE.Value = #11/3/2026#
+                                      Click(f, "cmdVATReport_Click")
+                                  End Sub)
 
-        ' The payments of 120 and 80: 200 at the company's 15% is a VAT of 30 on 170.
-        Assert.NotNull(shown)
-        Assert.Contains("VAT Report", shown)
-        Assert.Contains("My Lodge", shown)
-        Assert.Contains(FormatCurrency(30, 2), shown)
-        Assert.Contains(FormatCurrency(170, 2), shown)
+        ' The payments of 120 and 80, VAT included: 200 at the company's 15% holds a VAT of 26.09 on 173.91, in the
+        ' main window's report and in the legacy Reports window's.
+        For Each seen In {shown, legacy}
+            Assert.NotNull(seen)
+            Assert.Contains("VAT Report", seen)
+            Assert.Contains("My Lodge", seen)
+            Assert.Contains(FormatCurrency(26.09, 2), seen)
+            Assert.Contains(FormatCurrency(173.91, 2), seen)
+        Next
         Assert.Empty(Messages)
     End Sub
 
@@ -725,12 +732,15 @@ Public Class AreaPLetterTests
         Dim shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
         Assert.Contains("Standard  @  " & FormatCurrency(Day1, 2), shown)
 
+        ' Without a rate or a priced night.
         Reservation()
         Cnn.Execute("delete from room_reservation_rate where room_res_no = 40")
+        Cnn.Execute("delete from room_reservation_night_audit where room_res_no = 40")
         Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
         shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
         Assert.Contains("UNKNOWN", shown)
         Assert.Contains(FormatCurrency(40000, 2), shown)
+        Assert.Contains("come to " & FormatCurrency(0, 2), shown)
     End Sub
 
     <Fact>
