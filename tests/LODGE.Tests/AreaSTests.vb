@@ -418,8 +418,11 @@ Public Class AreaSTests
     Public Sub S9_NightAudit_OneDayBehind_ClosesTheDayShowsTheReportAndOpensTomorrow()
         LoggedOn()
         BackupUtility()
-        Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-1) & "'")
+        ' An earlier audit, then the open day's.
+        Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-2) & "'")
+        Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" & Today.AddDays(-1) & "', 1)")
         Cnn.Execute("insert into Declaration (Declaration_Date, Declaration_PersonID, Declaration_Cash) values ('" & Now & "', 2, 100)")
+        Dim openID = Count("select max(night_auditID) from night_audit")
         Posting(Today.AddDays(-1))
         Posting(Today)
         Using d As New OBDialogs("completed=OK")
@@ -429,23 +432,8 @@ Public Class AreaSTests
             ' Then month end is offered, on the month's last day only.
             Assert.Equal(Today.AddDays(1).Day = 1, d.SaidAny("This is the last day of the month!"))
         End Using
-        Assert.Equal(2, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and NightAuditID = 1"))
+        Assert.Equal(2, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and NightAuditID = " & openID))
         Assert.Equal(1, Count("select count(*) from night_audit where night_audit_Date = '" & Today.AddDays(1) & "' and MonthEndId = 1"))
-    End Sub
-
-    <Fact>
-    Public Sub S9_NightAudit_OneDayBehind_AfterEarlierAudits_MarksTheOpenDaysPostingsWithItsID()
-        LoggedOn()
-        BackupUtility()
-        Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-2) & "'")
-        Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" & Today.AddDays(-1) & "', 1)")
-        Cnn.Execute("insert into Declaration (Declaration_Date, Declaration_PersonID, Declaration_Cash) values ('" & Now & "', 2, 100)")
-        Dim openID = Count("select max(night_auditID) from night_audit")
-        Posting(Today.AddDays(-1))
-        Using d As New OBDialogs("completed=OK")
-            Run(NewMain(), "NightAuditRun", True)
-        End Using
-        Assert.Equal(1, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and NightAuditID = " & openID))
     End Sub
 
     <Fact>
