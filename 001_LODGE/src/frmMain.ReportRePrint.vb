@@ -76,8 +76,13 @@ Partial Friend Class frmMain
         check_RStemp()
         rstemp.Open("select * from deposit where room_trans_no = " & rs.Fields("room_trans_no").Value & " and guest_id = " & rs.Fields("guest_id").Value & " and room_no = '" & Replace(rs.Fields("room_no").Value & "", "'", "''") & "'", Cnn)
         If rstemp.RecordCount > 0 Then
-            cr.lbldep.SetText(IIf(IsDBNull(rstemp.Fields("deposit").Value), "0.00", FormatCurrency(rstemp.Fields("deposit").Value, 2)))
-            Dim dep As Decimal = IIf(IsDBNull(rstemp.Fields("deposit").Value), 0, rstemp.Fields("deposit").Value)
+            ' A deposit taken in several parts has a row for each: the card shows their total.
+            Dim dep As Decimal
+            Do While Not rstemp.EOF
+                dep += IIf(IsDBNull(rstemp.Fields("deposit").Value), 0, rstemp.Fields("deposit").Value)
+                rstemp.MoveNext()
+            Loop
+            cr.lbldep.SetText(FormatCurrency(dep, 2))
         Else
             cr.lbldep.SetText("0.00")
         End If

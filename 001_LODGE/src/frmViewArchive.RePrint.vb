@@ -79,10 +79,14 @@ Partial Friend Class frmViewArchive
         check_RStemp()
         rstemp.Open("select * from deposit where room_res_no = " & rs.Fields("room_res_no").Value & " and guest_id = " & rs.Fields("guest_id").Value & " and room_no = '" & Replace(rs.Fields("room_no").Value & "", "'", "''") & "'", Cnn)
         If rstemp.RecordCount > 0 Then
-            r.lbldep.SetText(Microsoft.VisualBasic.IIf(IsDBNull(rstemp.Fields("deposit").Value) = True, "0.00", FormatCurrency(rstemp.Fields("deposit").Value, 2)))
-            tDeposit = Microsoft.VisualBasic.IIf(IsDBNull(rstemp.Fields("deposit").Value) = True, 0, rstemp.Fields("deposit").Value)
-            ' A zero or null deposit retitles the document as a quotation; any other amount leaves
-            ' the report's own heading.
+            ' A deposit taken in several parts has a row for each: the letter shows their total.
+            Do While Not rstemp.EOF
+                tDeposit += Microsoft.VisualBasic.IIf(IsDBNull(rstemp.Fields("deposit").Value) = True, 0, rstemp.Fields("deposit").Value)
+                rstemp.MoveNext()
+            Loop
+            r.lbldep.SetText(FormatCurrency(tDeposit, 2))
+            ' A zero total retitles the document as a quotation; any other amount leaves the
+            ' report's own heading.
             If tDeposit = 0 Then
                 r.lblInv.SetText("Quotation for your reservation")
             End If

@@ -815,8 +815,8 @@ Public Class AreaGTests
         Dim fri = NextFriday()
         Dim resNo = Reservation(fri, fri.AddDays(2))
         Cnn.Execute("update company set Company_DepositDays = 10")
-        ' A deposit of 40000, a guest without a middle initial.
-        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (" & resNo & ", 1, '101', '" & Today & "', 40000, 40000)")
+        ' A deposit of 40000 and one of 500, a guest without a middle initial.
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (" & resNo & ", 1, '101', '" & Today & "', 40000, 40000), (" & resNo & ", 1, '101', '" & Today & "', 500, 500)")
         Cnn.Execute("update guest set mi = NULL")
         ' The letter's body beside the program, so that the reprint fills it.
         Dim template = Application.StartupPath & "\4LODGE.txt"
@@ -834,7 +834,7 @@ Public Class AreaGTests
             Assert.True(d.SaidAny("Checkout Date in reservation Updated!"))
             ' The letter is reprinted, the deposit due the company's deposit days from today.
             Assert.Contains(", by " & Today.AddDays(10) & ".", CType(d.Reports.Single(), cryReservation).lblBody.Text)
-            Assert.Equal(FormatCurrency(40000, 2), CType(d.Reports.Single(), cryReservation).lbldep.Text)
+            Assert.Equal(FormatCurrency(40500, 2), CType(d.Reports.Single(), cryReservation).lbldep.Text)
             Assert.Equal(fri.AddDays(3), CDate(TestDb.Scalar("select lenght_of_stay from room_reservation where room_res_no = " & resNo)))
             ' The added night is the Sunday: the weekend price of two adults.
             Assert.Equal(End1 + End2, CDec(TestDb.Scalar("select room_night_audit_total from room_reservation_night_audit where room_res_no = " & resNo & " and room_night_audit_date = '" & fri.AddDays(2) & "'")))

@@ -736,10 +736,11 @@ Public Class AreaPLetterTests
         Reservation()
         Cnn.Execute("delete from room_reservation_rate where room_res_no = 40")
         Cnn.Execute("delete from room_reservation_night_audit where room_res_no = 40")
-        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
+        ' The deposit taken in two parts: the card shows their total.
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000), (40, 1, '102', '" & Today & "', 500, 500)")
         shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
         Assert.Contains("UNKNOWN", shown)
-        Assert.Contains(FormatCurrency(40000, 2), shown)
+        Assert.Contains(FormatCurrency(40500, 2), shown)
         Assert.Contains("come to " & FormatCurrency(0, 2), shown)
     End Sub
 
