@@ -20,7 +20,7 @@ Partial Friend Class frmMain
         Dim fs As Scripting.FileSystemObject
         Dim fldr As Object
         fs = New Scripting.FileSystemObject
-        Dim days As Short, pp As Short
+        Dim days As Short, pp As Decimal
         Dim rpt2 As Object = New cryReservation
         Dim FILE_NAME, TextLines, mysum As Object
 
@@ -76,10 +76,14 @@ Partial Friend Class frmMain
         ' rows are ignored.
         rstemp.Open("select * from deposit where room_res_no = " & rs.Fields("room_res_no").Value & " and guest_id = " & rs.Fields("guest_id").Value & " and room_no = '" & Replace(rs.Fields("room_no").Value & "", "'", "''") & "'", Cnn)
         If rstemp.RecordCount > 0 Then
-            rpt2.lbldep.SetText(IIf(IsDBNull(rstemp.Fields("deposit").Value), "0.00", FormatCurrency(rstemp.Fields("deposit").Value, 2)))
-            pp = (IIf(IsDBNull(rstemp.Fields("deposit").Value), 0, rstemp.Fields("deposit").Value))
-            ' Only a zero or Null deposit turns the letter into a quotation. Any other amount
-            ' leaves the heading as it is.
+            ' A deposit taken in several parts has a row for each: the letter shows their total.
+            Do While Not rstemp.EOF
+                pp += (IIf(IsDBNull(rstemp.Fields("deposit").Value), 0, rstemp.Fields("deposit").Value))
+                rstemp.MoveNext()
+            Loop
+            rpt2.lbldep.SetText(FormatCurrency(pp, 2))
+            ' Only a zero total turns the letter into a quotation. Any other amount leaves the
+            ' heading as it is.
             If pp = 0 Then
                 rpt2.lblInv.SetText("Quotation for your reservation")
             End If

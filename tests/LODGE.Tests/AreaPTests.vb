@@ -767,6 +767,12 @@ Public Class AreaPLetterTests
 
         Assert.Contains("Quotation for your reservation", shown)
         Assert.Contains("a deposit of 20.00% of the total amount of " & FormatCurrency(360, 2) & ", that is " & FormatCurrency(72, 2) & ", by " & Today.AddDays(10), shown)
+
+        ' The older reprint of the letter, the deposit taken in two parts: it shows their total and is no quotation.
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 0.4, 0.4), (40, 1, '102', '" & Today & "', 40000, 40000)")
+        shown = FromCell("4LODGE.txt", Sub(m) GetType(frmMain).GetMethod("GenerateRePrint_OLD", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, New Object() {40}))
+        Assert.Contains(FormatCurrency(40000.4, 2), shown)
+        Assert.DoesNotContain("Quotation for your reservation", shown)
     End Sub
 
     ''' <summary>The one mail the mail sink (on the port the program's SmtpPort setting names) received while send ran.</summary>
