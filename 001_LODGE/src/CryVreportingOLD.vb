@@ -87,6 +87,50 @@ Public Class CryVreportingOLD
     End Property
 
 
+    ' The objects that the old VAT report sets in the older call form (x.txtInSales.SetText(...)).
+
+    Public ReadOnly Property txtCompanyName() As TextObject
+        Get
+            Return CType(Section1.ReportObjects("txtCompanyName"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtFilter() As TextObject
+        Get
+            Return CType(Section1.ReportObjects("txtFilter"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtInSales() As TextObject
+        Get
+            Return CType(Section6.ReportObjects("txtInSales"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtExSales() As TextObject
+        Get
+            Return CType(Section6.ReportObjects("txtExSales"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtTaxSales() As TextObject
+        Get
+            Return CType(Section6.ReportObjects("txtTaxSales"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtVatSales() As TextObject
+        Get
+            Return CType(Section6.ReportObjects("txtVatSales"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtNonTaxSales() As TextObject
+        Get
+            Return CType(Section6.ReportObjects("txtNonTaxSales"), TextObject)
+        End Get
+    End Property
+
 End Class
 '''<summary>
 ''' Represents the cached version of the strongly-typed ReportDocument class.

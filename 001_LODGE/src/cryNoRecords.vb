@@ -82,4 +82,18 @@ Public Class cryNoRecords
         End Get
     End Property
 
+    ' The objects that the old VAT report sets in the older call form (z.txtTitle.SetText(...)).
+
+    Public ReadOnly Property txtCompanyName() As TextObject
+        Get
+            Return CType(Section1.ReportObjects("txtCompanyName"), TextObject)
+        End Get
+    End Property
+
+    Public ReadOnly Property txtTitle() As TextObject
+        Get
+            Return CType(Section1.ReportObjects("txtTitle"), TextObject)
+        End Get
+    End Property
+
 End Class

@@ -11,7 +11,7 @@ Partial Friend Class frmMain
         Inherits System.Windows.Forms.Form
 
     Private Sub mnuRptVATReport_Click_OLD()
-        Dim x, z As Object
+        Dim x As New CryVreportingOLD, z As New cryNoRecords
 
         On Error GoTo ErrorHandler
         Cursor.Current = Cursors.WaitCursor

@@ -338,6 +338,12 @@ Public Class AreaPTests
     <Fact>
     Public Sub VatReportSplitsTheLoadedChargesAtTheCompanyRate()
         ReportShows(#11/2/2026#, #11/3/2026#, "rptvatreport", "117.39")
+        ' The older VAT report routine, on the same nights, shows the same VAT.
+        Viewed = Nothing
+        WhenViewed()
+        GetType(frmMain).GetMethod("mnuRptVATReport_Click_OLD", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms().frmMain, Nothing)
+        Assert.Contains("VAT: 117.39", Viewed)
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>
