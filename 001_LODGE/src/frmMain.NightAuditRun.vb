@@ -8,7 +8,8 @@ Partial Friend Class frmMain
 
     ''' <summary>
     ''' Closes the business day. The number of days between the open night-audit date and today
-    ''' picks the path: nothing, today only, yesterday plus today, or a catch-up over missed days.
+    ''' picks the path: nothing, today only, yesterday plus today (yesterday alone before the
+    ''' allowed time), or a catch-up over missed days.
     ''' Passing False hides the too-early message.
     ''' </summary>
     Private Sub NightAuditRun(Optional ByVal ShowBeforeTimeMessage As Boolean = True)
@@ -106,12 +107,16 @@ Partial Friend Class frmMain
                 If rstemp.RecordCount = 1 Then
                     Cnn.Execute("update room_transaction_night_audit set room_night_audit_done=1, NightAuditID=" & rstemp.Fields("night_auditID").Value & " where room_night_audit_date = '" & S1 & "'")
                 End If
+                ' Before the allowed time, today stays open, as in the catch-up below: only the
+                ' open date (yesterday) closes and today becomes the open date.
+                Dim closeDate As Date = Today
+                If TimeOfDay < check_arrival Then closeDate = Today.AddDays(-1)
                 check_RS2()
                 rs2.Open("SELECT MAX(night_auditID) AS id From night_audit;", Cnn)
-                ' Today's postings take the newest audit ID, the same ID the report is run for.
-                Cnn.Execute("update room_transaction_night_audit set room_night_audit_done=1, NightAuditID=" & rs2.Fields("id").Value & " where room_night_audit_date = '" & Today() & "'")
+                ' The close date's postings take the newest audit ID, the one the report is run for.
+                Cnn.Execute("update room_transaction_night_audit set room_night_audit_done=1, NightAuditID=" & rs2.Fields("id").Value & " where room_night_audit_date = '" & closeDate & "'")
                 NightAuditReport(rs2.Fields("id").Value)
-                Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" + CStr(Today.AddDays(1)) + "', " + CStr(MonthEndId) + ")")
+                Cnn.Execute("insert into night_audit (night_audit_Date, MonthEndId) values ('" + CStr(closeDate.AddDays(1)) + "', " + CStr(MonthEndId) + ")")
                 MsgBox("Night Audit process has been completed.", MsgBoxStyle.Critical, "4LODGE Night Audit")
             ElseIf nacf_short > 1 Then
                 'Take backup

@@ -434,6 +434,19 @@ Public Class AreaSTests
         End Using
         Assert.Equal(2, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and NightAuditID = " & openID))
         Assert.Equal(1, Count("select count(*) from night_audit where night_audit_Date = '" & Today.AddDays(1) & "' and MonthEndId = 1"))
+        ' The same audit before the allowed time closes the open day alone and opens today.
+        If TimeOfDay >= #11:58:00 PM# Then Return
+        Cnn.Execute("delete from night_audit where night_audit_Date = '" & Today.AddDays(1) & "'")
+        Cnn.Execute("update room_transaction_night_audit set room_night_audit_done = 0")
+        Cnn.Execute("update company set Company_NightAudit = '2359'")
+        Using d As New OBDialogs("completed=OK")
+            NewMain().doMenuForms("frmnightaudit")
+            Assert.True(d.SaidAny("Night Audit process has been completed."))
+        End Using
+        Assert.Equal(1, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and room_night_audit_date = '" & Today.AddDays(-1) & "'"))
+        Assert.Equal(0, Count("select count(*) from room_transaction_night_audit where room_night_audit_done = 1 and room_night_audit_date = '" & Today & "'"))
+        Assert.Equal(1, Count("select count(*) from night_audit where night_audit_Date = '" & Today & "' and MonthEndId = 1"))
+        Assert.Equal(0, Count("select count(*) from night_audit where night_audit_Date > '" & Today & "'"))
     End Sub
 
     <Fact>
