@@ -141,7 +141,7 @@ Partial Friend Class frmMain
                 Dim lastNightAuditDate As DateTime = DateAndTime.Today
                 ' Before the allowed time, today stays open and the loop stops at yesterday. For
                 ' example, with the open date the 1st and the time 05:00 on the 5th against an
-                ' allowed time of 06:00, the loop covers the 2nd to the 4th and the 5th becomes
+                ' allowed time of 06:00, the loop covers the 1st to the 4th and the 5th becomes
                 ' the open date.
                 If TimeOfDay < check_arrival Then lastNightAuditDate = lastNightAuditDate.AddDays(-1)
                 Dim NightAuditReportPerDayStatus As Boolean = False
@@ -152,8 +152,8 @@ Partial Friend Class frmMain
                 End If
                 Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                 ' OLE Automation dates count whole days as integers, so each step is one calendar
-                ' day. The loop starts the day after the open audit date.
-                For nadts = CDate(S1).ToOADate + 1 To lastNightAuditDate.ToOADate Step +1
+                ' day. The loop starts at the open audit date, whose row exists already.
+                For nadts = CDate(S1).ToOADate To lastNightAuditDate.ToOADate Step +1
                     'Run NightAudit for these dates
                     Cnn.Execute("if not exists(select * from night_audit where night_audit_Date='" & (Date.FromOADate(nadts)) & "') insert into night_audit (night_audit_Date, MonthEndId) values ('" & (Date.FromOADate(nadts)) & "', " & CStr(MonthEndId) & ")")
                     check_RS2()

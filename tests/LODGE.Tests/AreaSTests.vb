@@ -470,14 +470,18 @@ Public Class AreaSTests
         Cnn.Execute("update night_audit set night_audit_Date = '" & Today.AddDays(-3) & "'")
         Cnn.Execute("insert into Declaration (Declaration_Date, Declaration_PersonID, Declaration_Cash) values ('" & Now & "', 2, 100)")
         Posting(Today.AddDays(-2))
+        ' The open day's own posting too.
+        Posting(Today.AddDays(-3))
         Using d As New OBDialogs("for all missed days=Yes", "completed=OK", "Night Audit date is different=OK")
             Run(NewMain(), "NightAuditRun", True)
             Assert.True(d.SaidAny("A Night Audit has not been done for the last 3 day(s)."))
         End Using
-        For Each back In {2, 1, 0, -1}
+        For Each back In {3, 2, 1, 0, -1}
             Assert.Equal(1, Count("select count(*) from night_audit where night_audit_Date = '" & Today.AddDays(-back) & "' and MonthEndId = 1"))
         Next
-        Assert.Equal(Count("select night_auditID from night_audit where night_audit_Date = '" & Today.AddDays(-2) & "'"), Count("select NightAuditID from room_transaction_night_audit where room_night_audit_done = 1"))
+        For Each back In {3, 2}
+            Assert.Equal(Count("select night_auditID from night_audit where night_audit_Date = '" & Today.AddDays(-back) & "'"), Count("select NightAuditID from room_transaction_night_audit where room_night_audit_done = 1 and room_night_audit_date = '" & Today.AddDays(-back) & "'"))
+        Next
     End Sub
 
     <Fact>
