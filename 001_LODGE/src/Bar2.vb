@@ -72,9 +72,9 @@ Friend Class Bar2
                 Call check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
                 Cnn.Execute("update room_transaction set total_charges = " & totalcharj.Text & " where status<>1 and room_no = '" & Replace(Combo1.Text, "'", "''") & "'")
+                Close()
+                frmBar.Close()
             End If
-            Close()
-            frmBar.Close()
         ElseIf bar = "c" Then
             If txtName.Text = "" Then
                 MsgBox("Please enter the Reference Name of the person who charges...", MsgBoxStyle.Information, "4LODGE")

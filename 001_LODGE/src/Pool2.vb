@@ -97,11 +97,11 @@ Friend Class Pool2
                 check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
                 Cnn.Execute("update room_transaction set total_charges = " & SqlNumber(totalcharj.Text) & " where status<>1 and room_no = " & SqlText(Combo1.Text))
+
+                Me.Close()
+
+                frmPool.Close()
             End If
-
-            Me.Close()
-
-            frmPool.Close()
 
         ElseIf bar = "c" Then
             If txtName.Text = "" Then

@@ -526,11 +526,13 @@ Public Class AreaBTests
     End Sub
 
     ' B11: Transaction > Bar: a bar order charged to the guest's room lands on the stay, in cents.
+    ' Saved with the room cleared, the form stays open until a room is picked.
     <Fact>
     Public Sub BarOrder_ChargedToRoom()
         Start()
         SeedStay()
         Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25.25, 12)")
+        Dim stayed As Boolean
         OBDialogs.FromMenu("frmbar",
             OBDialogs.Window(Of LODGE.frmBar)(Sub(f)
                                                   f.l.Items(0).Selected = True
@@ -542,8 +544,14 @@ Public Class AreaBTests
             OBDialogs.Input("2"),
             OBDialogs.Window(Of LODGE.Bar2)(Sub(w)
                                                 w.Option2.Checked = True
+                                                w.Combo1.Text = ""
+                                                w.Command1.PerformClick()
+                                                stayed = w.Visible
+                                                w.Combo1.Text = "101"
+                                                OBDialogs.CallPrivate(w.Combo1, "OnSelectedIndexChanged", EventArgs.Empty)
                                                 w.Command1.PerformClick()
                                             End Sub))
+        Assert.True(stayed)
         Assert.Equal(50.5D, CDec(TestDb.Scalar("select amount from charges where trans_code = 4")))
         Assert.Equal(200.5D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
@@ -593,7 +601,7 @@ Public Class AreaBTests
         Assert.Equal(70D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
     End Sub
 
-    ' The same for a pool order charged to the room (150 + 70).
+    ' The same for a pool order charged to the room (150 + 70), saved first with the room cleared.
     <Fact>
     Public Sub PoolOrder_ChargedToRoom_LeavesCheckedOutStay()
         Start()
@@ -601,6 +609,7 @@ Public Class AreaBTests
         Exec("update room_transaction set room_trans_no = 2 where room_trans_no = 1")
         Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, total_charges, status) values (1, " & D(Today.AddDays(-9)) & ", 1, '101', " & D(Today.AddDays(-7)) & ", 60, 1)")
         Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        Dim stayed As Boolean
         OBDialogs.FromMenu("frmpool",
             OBDialogs.Window(Of LODGE.frmPool)(Sub(f)
                                                    f.l.Items(0).Selected = True
@@ -612,8 +621,14 @@ Public Class AreaBTests
             OBDialogs.Input("2"),
             OBDialogs.Window(Of LODGE.Pool2)(Sub(w)
                                                  w.Option2.Checked = True
+                                                 w.Combo1.Text = ""
+                                                 w.Command1.PerformClick()
+                                                 stayed = w.Visible
+                                                 w.Combo1.Text = "101"
+                                                 OBDialogs.CallPrivate(w.Combo1, "OnSelectedIndexChanged", EventArgs.Empty)
                                                  w.Command1.PerformClick()
                                              End Sub))
+        Assert.True(stayed)
         Assert.Equal(220D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 2")))
         Assert.Equal(60D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
