@@ -197,6 +197,7 @@ Friend Class Bar2
 			Command1.Enabled = True
 			Call check_RS()
 			rs.Open("select * from room_transaction where status<>1 and room_no = '" & Replace(Combo1.Text, "'", "''") & "'", Cnn)
+			If rs.RecordCount = 0 Then Exit Sub
 			tot.Text = rs.Fields(5).Value
 			totcharj = rs.Fields(5).Value + lblTP.Text
 			totalcharj.Text = totcharj
@@ -247,7 +248,7 @@ Friend Class Bar2
 		If Not IsNumeric(txtGID.Text) Then Exit Sub
 		Call check_RStemp()
 		rstemp.Open("select * from guest where guest_id = " & txtGID.Text, Cnn)
-		Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
+		If rstemp.RecordCount > 0 Then Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
 	End Sub
 	
 	Private Sub txtName_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtName.TextChanged

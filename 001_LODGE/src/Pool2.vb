@@ -289,6 +289,7 @@ Friend Class Pool2
             Command1.Enabled = True
             check_RS()
             rs.Open("select * from room_transaction where status<>1 and room_no = " & SqlText(Combo1.Text), Cnn)
+            If rs.RecordCount = 0 Then Exit Sub
             tot.Text = rs.Fields(5).Value
             totcharj = rs.Fields(5).Value + lblTP.Text
             totalcharj.Text = CStr(totcharj)
@@ -329,7 +330,7 @@ Friend Class Pool2
         check_RStemp()
         rstemp.Open("select * from guest where guest_id = " & SqlNumber(txtGID.Text), Cnn)
         ' Shows the guest as "field1, field2 field3." using columns 1 to 3 of the guest row.
-        Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
+        If rstemp.RecordCount > 0 Then Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
 
     End Sub
     Private Sub txtName_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtName.TextChanged
