@@ -369,7 +369,7 @@ Friend Class Pool2
                 lblTP.Text = rs1.Fields(3).Value
                 lblGNo.Text = rs1.Fields(1).Value
                 Label11.Text = rs1.Fields(0).Value
-                Label9.Text = FormatNumber(CDec(rs1.Fields(3).Value), 0)
+                Label9.Text = FormatNumber(CDec(rs1.Fields(3).Value), 2)
                 ' The OR number joins the month-day stamp, the pool transaction number and the
                 ' transaction code. For example, "0314" & "27" & "PL" gives "031427PL". SqlNumber
                 ' sends it unquoted only when it is all digits.
@@ -392,7 +392,7 @@ Last:
         Dim s As Decimal = VoidSelectedLine(lvtran, "pool", "pool_details", "pool_trans_no", "swimmingpool_no", Val(txtsearch.Text))
         If s < 0 Then Exit Sub
         lblTP.Text = s
-        Label9.Text = FormatNumber(s, 0)
+        Label9.Text = FormatNumber(s, 2)
         frmPool.Gtotal = s
         totcharj = Val(tot.Text) + s
         totalcharj.Text = totcharj

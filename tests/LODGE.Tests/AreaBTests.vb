@@ -582,14 +582,14 @@ Public Class AreaBTests
         Assert.Equal(60D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
-    ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment. A guest id with no
-    ' guest row leaves the walk-in shown, and the charge to a room, with no stay to charge, saves
-    ' nothing and leaves the form open for the payment.
+    ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment, its total shown in
+    ' cents. A guest id with no guest row leaves the walk-in shown, and the charge to a room, with no
+    ' stay to charge, saves nothing and leaves the form open for the payment.
     <Fact>
     Public Sub PoolOrder_PaidCash()
         Start()
         SeedStay()
-        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35.25)")
         ' A settle form an earlier test closed would show its labels again.
         LODGE.My.MyProject.Forms.Pool2 = Nothing
         Dim shown As String = Nothing
@@ -603,16 +603,16 @@ Public Class AreaBTests
             OBDialogs.Input("2"),
             OBDialogs.Window(Of LODGE.Pool2)(Sub(w)
                                                  w.txtGID.Text = "9"
-                                                 shown = w.Label4.Text
+                                                 shown = w.Label9.Text & "|" & w.Label4.Text
                                                  w.Option2.Checked = True
                                                  w.Command1.PerformClick()
                                                  w.Option1.Checked = True
                                                  w.Command1.PerformClick()
                                              End Sub))
-        Assert.Equal("Walk-In Guest", shown)
+        Assert.Equal("70.50|Walk-In Guest", shown)
         Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from charges where trans_code = 5")))
-        Assert.Equal(70D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
-        Assert.Equal(70D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
+        Assert.Equal(70.5D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
+        Assert.Equal(70.5D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
     End Sub
 
     ' The same for a pool order charged to the room (150 + 70), saved first with the room cleared.
