@@ -285,7 +285,7 @@ Partial Friend Class frmSplitTender
             If CDbl(lblCheque.Text) > 0 Then
                 ' The text box holds the amount in cents. For example, 12.50 becomes "1250", and
                 ' amountChange divides by 100 to restore it.
-                txtAction.Text = CDec(lblCheque.Text) * 100
+                txtAction.Text = CLng(CDec(lblCheque.Text) * 100)
             Else
                 txtAction.Text = ""
             End If
@@ -301,7 +301,7 @@ Partial Friend Class frmSplitTender
             lblCredit.BackColor = Color.White
             t_SplitTender = t_SplitTender + 1
             If CDbl(lblCredit.Text) > 0 Then
-                txtAction.Text = CDec(lblCredit.Text) * 100
+                txtAction.Text = CLng(CDec(lblCredit.Text) * 100)
             Else
                 txtAction.Text = ""
             End If
@@ -315,7 +315,7 @@ Partial Friend Class frmSplitTender
             lblDebit.BackColor = Color.White
             t_SplitTender = t_SplitTender + 1
             If CDbl(lblDebit.Text) > 0 Then
-                txtAction.Text = CDec(lblDebit.Text) * 100
+                txtAction.Text = CLng(CDec(lblDebit.Text) * 100)
             Else
                 txtAction.Text = ""
             End If
@@ -329,7 +329,7 @@ Partial Friend Class frmSplitTender
             lblCash.BackColor = Color.White
             t_SplitTender = 1
             If CDbl(lblCash.Text) > 0 Then
-                txtAction.Text = CDec(lblCash.Text) * 100
+                txtAction.Text = CLng(CDec(lblCash.Text) * 100)
             Else
                 txtAction.Text = ""
             End If

@@ -314,7 +314,7 @@ Friend Class frmSplitTenderBanq
 			
 			If CDbl(lblCheque.Text) > 0 Then
                 ' txtAction holds the amount in cents. A label of 12.50 loads as "1250".
-                txtAction.Text = CStr(CDec(lblCheque.Text) * 100)
+                txtAction.Text = CStr(CLng(CDec(lblCheque.Text) * 100))
             Else
                 txtAction.Text = ""
 			End If
@@ -333,7 +333,7 @@ Friend Class frmSplitTenderBanq
 			lblCredit.BackColor = System.Drawing.Color.White
 			t_SplitTender = t_SplitTender + 1
 			If CDbl(lblCredit.Text) > 0 Then
-                txtAction.Text = CStr(CDec(lblCredit.Text) * 100)
+                txtAction.Text = CStr(CLng(CDec(lblCredit.Text) * 100))
             Else
                 txtAction.Text = ""
 			End If
@@ -350,7 +350,7 @@ Friend Class frmSplitTenderBanq
 			lblDebit.BackColor = System.Drawing.Color.White
 			t_SplitTender = t_SplitTender + 1
 			If CDbl(lblDebit.Text) > 0 Then
-                txtAction.Text = CStr(CDec(lblDebit.Text) * 100)
+                txtAction.Text = CStr(CLng(CDec(lblDebit.Text) * 100))
             Else
                 txtAction.Text = ""
 			End If
@@ -367,7 +367,7 @@ Friend Class frmSplitTenderBanq
 			lblCash.BackColor = System.Drawing.Color.White
 			t_SplitTender = 1
 			If CDbl(lblCash.Text) > 0 Then
-                txtAction.Text = CStr(CDec(lblCash.Text) * 100)
+                txtAction.Text = CStr(CLng(CDec(lblCash.Text) * 100))
             Else
                 txtAction.Text = ""
 			End If

@@ -326,7 +326,8 @@ Public Class AreaBTests
     End Sub
 
     ' B5: Banqueting > Banquet Check-out: a letter typed in the amount is passed over, as the room
-    ' check-out's pad does: "85000x" is 850.00 in cash, and the booking is paid.
+    ' check-out's pad does: "85000x" is 850.00 in cash, and the booking is paid. The cash is typed
+    ' as 85.00, Enter goes to the cheque and back on the cash "0x" is typed after it.
     <Fact>
     Public Sub CheckOut_LetterInAmount_PaidInCash()
         Start()
@@ -343,7 +344,12 @@ Public Class AreaBTests
                                                            f.Close()
                                                        End Sub),
             OBDialogs.Answer("OK", "Checkout this Customer"),
-            OBDialogs.Window(Of LODGE.frmSplitTenderBanq)(Sub(p) OBDialogs.Tender(p, "85000x")),
+            OBDialogs.Window(Of LODGE.frmSplitTenderBanq)(Sub(p)
+                                                              p.txtAction.Text = "8500"
+                                                              OBDialogs.CallPrivate(p, "picDigitEnter_Click")
+                                                              OBDialogs.CallPrivate(p, "lblCash_Click", p, EventArgs.Empty)
+                                                              OBDialogs.Tender(p, p.txtAction.Text & "0x")
+                                                          End Sub),
             OBDialogs.Answer("Yes", "continue"),
             OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.cmdClose.PerformClick()))
         Assert.Equal(850D, CDec(TestDb.Scalar("select cash from payment")))

@@ -234,18 +234,22 @@ Public Class AreaOTests
     End Sub
 
     ' A letter typed in the cheque amount is passed over, as in the other tenders: "5000x" is a
-    ' cheque of 50.00.
+    ' cheque of 50.00. Back on the cheque after cash, a 0 typed after it makes it 500.00.
     <Fact>
     Public Sub Tender_LetterInCheque_Ignored()
         Start()
         SeedStay()
         CheckoutForm()
-        Dim cheque As String = Nothing
+        Dim cheque As String = Nothing, again As String = Nothing
         Using d As New OBDialogs(
             OBDialogs.Window(Of LODGE.frmSplitTender)(Sub(p)
                                                           OBDialogs.CallPrivate(p, "lblCheque_Click", p, EventArgs.Empty)
                                                           p.txtAction.Text = "5000x"
                                                           cheque = p.lblCheque.Text
+                                                          OBDialogs.CallPrivate(p, "lblCash_Click", p, EventArgs.Empty)
+                                                          OBDialogs.CallPrivate(p, "lblCheque_Click", p, EventArgs.Empty)
+                                                          p.txtAction.Text &= "0"
+                                                          again = p.lblCheque.Text
                                                           p.cmdExit.PerformClick()
                                                       End Sub))
             LODGE.My.MyProject.Forms.frmSplitTender.ShowDialog()
@@ -253,6 +257,7 @@ Public Class AreaOTests
             d.AssertNone()
         End Using
         Assert.Equal("50.00", cheque)
+        Assert.Equal("500.00", again)
     End Sub
 
     ' O2: "on account" puts the whole due on the chosen POS debtor: an account debit in the POS
