@@ -113,6 +113,7 @@ err_Renamed:
         ron = "edit"
 
         Dim lvd As Object = Me.lvD
+        If lvd.SelectedItem Is Nothing Then Exit Sub
         LiquorData.data(0).Text = lvd.SelectedItem.Text
         LiquorData.data(0).ReadOnly = True
         For i = 1 To 6
@@ -147,6 +148,7 @@ err_Renamed:
         ron = "edit"
 
         Dim lvp As Object = Me.lvP
+        If lvp.SelectedItem Is Nothing Then Exit Sub
 
         PoolData.data(0).Text = lvp.SelectedItem.Text
         PoolData.data(0).ReadOnly = True

@@ -654,7 +654,7 @@ Public Class AreaBTests
     End Sub
 
     ' B13: Update > Extra Charges, Liquor tab: a liquor item added is saved with its stock, prices,
-    ' re-order point and expiry date, and listed.
+    ' re-order point and expiry date, and listed. Edit with no item picked opens nothing.
     <Fact>
     Public Sub LiquorItems_AddListed()
         Start()
@@ -663,6 +663,7 @@ Public Class AreaBTests
         OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 1
+                                                      f.BtnEdit2.PerformClick()
                                                       f.BtnAdd2.PerformClick()
                                                       listed = f.lvD.ListItems(1).SubItems(1) & "|" & f.lvD.ListItems(1).SubItems(5)
                                                       f.Command1.PerformClick()
@@ -683,7 +684,7 @@ Public Class AreaBTests
     End Sub
 
     ' B14: Update > Extra Charges, Swimming Pool tab: a pool item edited keeps its number and takes
-    ' the new price.
+    ' the new price. Edit with the item unpicked (a click below it) opens nothing.
     <Fact>
     Public Sub PoolItems_EditSaved()
         Start()
@@ -692,6 +693,8 @@ Public Class AreaBTests
         OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 2
+                                                      f.lvP.Items(0).Selected = False
+                                                      f.BtnEdit3.PerformClick()
                                                       f.lvP.Items(0).Selected = True
                                                       f.BtnEdit3.PerformClick()
                                                       listed = f.lvP.ListItems(1).SubItems(2)
