@@ -97,11 +97,11 @@ Friend Class Pool2
                 check_RS1()
                 rs1.Open("select * from room_transaction", Cnn)
                 Cnn.Execute("update room_transaction set total_charges = " & SqlNumber(totalcharj.Text) & " where status<>1 and room_no = " & SqlText(Combo1.Text))
+
+                Me.Close()
+
+                frmPool.Close()
             End If
-
-            Me.Close()
-
-            frmPool.Close()
 
         ElseIf bar = "c" Then
             If txtName.Text = "" Then
@@ -289,6 +289,7 @@ Friend Class Pool2
             Command1.Enabled = True
             check_RS()
             rs.Open("select * from room_transaction where status<>1 and room_no = " & SqlText(Combo1.Text), Cnn)
+            If rs.RecordCount = 0 Then Exit Sub
             tot.Text = rs.Fields(5).Value
             totcharj = rs.Fields(5).Value + lblTP.Text
             totalcharj.Text = CStr(totcharj)
@@ -329,7 +330,7 @@ Friend Class Pool2
         check_RStemp()
         rstemp.Open("select * from guest where guest_id = " & SqlNumber(txtGID.Text), Cnn)
         ' Shows the guest as "field1, field2 field3." using columns 1 to 3 of the guest row.
-        Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
+        If rstemp.RecordCount > 0 Then Label4.Text = rstemp.Fields(1).Value & ", " & rstemp.Fields(2).Value & " " & rstemp.Fields(3).Value & "."
 
     End Sub
     Private Sub txtName_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtName.TextChanged
@@ -368,7 +369,7 @@ Friend Class Pool2
                 lblTP.Text = rs1.Fields(3).Value
                 lblGNo.Text = rs1.Fields(1).Value
                 Label11.Text = rs1.Fields(0).Value
-                Label9.Text = FormatNumber(CDec(rs1.Fields(3).Value), 0)
+                Label9.Text = FormatNumber(CDec(rs1.Fields(3).Value), 2)
                 ' The OR number joins the month-day stamp, the pool transaction number and the
                 ' transaction code. For example, "0314" & "27" & "PL" gives "031427PL". SqlNumber
                 ' sends it unquoted only when it is all digits.
@@ -391,7 +392,7 @@ Last:
         Dim s As Decimal = VoidSelectedLine(lvtran, "pool", "pool_details", "pool_trans_no", "swimmingpool_no", Val(txtsearch.Text))
         If s < 0 Then Exit Sub
         lblTP.Text = s
-        Label9.Text = FormatNumber(s, 0)
+        Label9.Text = FormatNumber(s, 2)
         frmPool.Gtotal = s
         totcharj = Val(tot.Text) + s
         totalcharj.Text = totcharj

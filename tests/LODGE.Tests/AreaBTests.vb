@@ -326,7 +326,8 @@ Public Class AreaBTests
     End Sub
 
     ' B5: Banqueting > Banquet Check-out: a letter typed in the amount is passed over, as the room
-    ' check-out's pad does: "85000x" is 850.00 in cash, and the booking is paid.
+    ' check-out's pad does: "85000x" is 850.00 in cash, and the booking is paid. The cash is typed
+    ' as 85.00, Enter goes to the cheque and back on the cash "0x" is typed after it.
     <Fact>
     Public Sub CheckOut_LetterInAmount_PaidInCash()
         Start()
@@ -343,7 +344,12 @@ Public Class AreaBTests
                                                            f.Close()
                                                        End Sub),
             OBDialogs.Answer("OK", "Checkout this Customer"),
-            OBDialogs.Window(Of LODGE.frmSplitTenderBanq)(Sub(p) OBDialogs.Tender(p, "85000x")),
+            OBDialogs.Window(Of LODGE.frmSplitTenderBanq)(Sub(p)
+                                                              p.txtAction.Text = "8500"
+                                                              OBDialogs.CallPrivate(p, "picDigitEnter_Click")
+                                                              OBDialogs.CallPrivate(p, "lblCash_Click", p, EventArgs.Empty)
+                                                              OBDialogs.Tender(p, p.txtAction.Text & "0x")
+                                                          End Sub),
             OBDialogs.Answer("Yes", "continue"),
             OBDialogs.Window(Of LODGE.frmReportShow)(Sub(r) r.cmdClose.PerformClick()))
         Assert.Equal(850D, CDec(TestDb.Scalar("select cash from payment")))
@@ -526,11 +532,13 @@ Public Class AreaBTests
     End Sub
 
     ' B11: Transaction > Bar: a bar order charged to the guest's room lands on the stay, in cents.
+    ' Saved with the room cleared, the form stays open until a room is picked.
     <Fact>
     Public Sub BarOrder_ChargedToRoom()
         Start()
         SeedStay()
         Exec("insert into liquor (liquor_no, description, quantity, price, selling_price, ROP) values (1, 'Lager', 48, 8, 25.25, 12)")
+        Dim stayed As Boolean
         OBDialogs.FromMenu("frmbar",
             OBDialogs.Window(Of LODGE.frmBar)(Sub(f)
                                                   f.l.Items(0).Selected = True
@@ -542,8 +550,14 @@ Public Class AreaBTests
             OBDialogs.Input("2"),
             OBDialogs.Window(Of LODGE.Bar2)(Sub(w)
                                                 w.Option2.Checked = True
+                                                w.Combo1.Text = ""
+                                                w.Command1.PerformClick()
+                                                stayed = w.Visible
+                                                w.Combo1.Text = "101"
+                                                OBDialogs.CallPrivate(w.Combo1, "OnSelectedIndexChanged", EventArgs.Empty)
                                                 w.Command1.PerformClick()
                                             End Sub))
+        Assert.True(stayed)
         Assert.Equal(50.5D, CDec(TestDb.Scalar("select amount from charges where trans_code = 4")))
         Assert.Equal(200.5D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
@@ -574,12 +588,17 @@ Public Class AreaBTests
         Assert.Equal(60D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
-    ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment.
+    ' B12: Transaction > Pool: a walk-in's pool order paid in cash is a payment, its total shown in
+    ' cents. A guest id with no guest row leaves the walk-in shown, and the charge to a room, with no
+    ' stay to charge, saves nothing and leaves the form open for the payment.
     <Fact>
     Public Sub PoolOrder_PaidCash()
         Start()
         SeedStay()
-        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35.25)")
+        ' A settle form an earlier test closed would show its labels again.
+        LODGE.My.MyProject.Forms.Pool2 = Nothing
+        Dim shown As String = Nothing
         OBDialogs.FromMenu("frmpool",
             OBDialogs.Window(Of LODGE.frmPool)(Sub(f)
                                                    f.cboGuestType.SelectedIndex = 1
@@ -588,12 +607,21 @@ Public Class AreaBTests
                                                    f.Command1.PerformClick()
                                                End Sub),
             OBDialogs.Input("2"),
-            OBDialogs.Window(Of LODGE.Pool2)(Sub(w) w.Command1.PerformClick()))
-        Assert.Equal(70D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
-        Assert.Equal(70D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
+            OBDialogs.Window(Of LODGE.Pool2)(Sub(w)
+                                                 w.txtGID.Text = "9"
+                                                 shown = w.Label9.Text & "|" & w.Label4.Text
+                                                 w.Option2.Checked = True
+                                                 w.Command1.PerformClick()
+                                                 w.Option1.Checked = True
+                                                 w.Command1.PerformClick()
+                                             End Sub))
+        Assert.Equal("70.50|Walk-In Guest", shown)
+        Assert.Equal(0, CInt(TestDb.Scalar("select count(*) from charges where trans_code = 5")))
+        Assert.Equal(70.5D, CDec(TestDb.Scalar("select total from payment where trans_code = 5")))
+        Assert.Equal(70.5D, CDec(TestDb.Scalar("select total from pool where room_trans_no = 0")))
     End Sub
 
-    ' The same for a pool order charged to the room (150 + 70).
+    ' The same for a pool order charged to the room (150 + 70), saved first with the room cleared.
     <Fact>
     Public Sub PoolOrder_ChargedToRoom_LeavesCheckedOutStay()
         Start()
@@ -601,6 +629,7 @@ Public Class AreaBTests
         Exec("update room_transaction set room_trans_no = 2 where room_trans_no = 1")
         Exec("insert into room_transaction (room_trans_no, room_trans_date, guest_id, room_no, lenght_of_stay, total_charges, status) values (1, " & D(Today.AddDays(-9)) & ", 1, '101', " & D(Today.AddDays(-7)) & ", 60, 1)")
         Exec("insert into swimmingpool (swimmingpool_no, description, price) values (1, 'Day pass', 35)")
+        Dim stayed As Boolean
         OBDialogs.FromMenu("frmpool",
             OBDialogs.Window(Of LODGE.frmPool)(Sub(f)
                                                    f.l.Items(0).Selected = True
@@ -612,14 +641,20 @@ Public Class AreaBTests
             OBDialogs.Input("2"),
             OBDialogs.Window(Of LODGE.Pool2)(Sub(w)
                                                  w.Option2.Checked = True
+                                                 w.Combo1.Text = ""
+                                                 w.Command1.PerformClick()
+                                                 stayed = w.Visible
+                                                 w.Combo1.Text = "101"
+                                                 OBDialogs.CallPrivate(w.Combo1, "OnSelectedIndexChanged", EventArgs.Empty)
                                                  w.Command1.PerformClick()
                                              End Sub))
+        Assert.True(stayed)
         Assert.Equal(220D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 2")))
         Assert.Equal(60D, CDec(TestDb.Scalar("select total_charges from room_transaction where room_trans_no = 1")))
     End Sub
 
     ' B13: Update > Extra Charges, Liquor tab: a liquor item added is saved with its stock, prices,
-    ' re-order point and expiry date, and listed.
+    ' re-order point and expiry date, and listed. Edit with no item picked opens nothing.
     <Fact>
     Public Sub LiquorItems_AddListed()
         Start()
@@ -628,6 +663,7 @@ Public Class AreaBTests
         OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 1
+                                                      f.BtnEdit2.PerformClick()
                                                       f.BtnAdd2.PerformClick()
                                                       listed = f.lvD.ListItems(1).SubItems(1) & "|" & f.lvD.ListItems(1).SubItems(5)
                                                       f.Command1.PerformClick()
@@ -648,7 +684,7 @@ Public Class AreaBTests
     End Sub
 
     ' B14: Update > Extra Charges, Swimming Pool tab: a pool item edited keeps its number and takes
-    ' the new price.
+    ' the new price. Edit with the item unpicked (a click below it) opens nothing.
     <Fact>
     Public Sub PoolItems_EditSaved()
         Start()
@@ -657,6 +693,8 @@ Public Class AreaBTests
         OBDialogs.FromMenu("frmothers2",
             OBDialogs.Window(Of LODGE.frmOthers2)(Sub(f)
                                                       f.SSTab1.SelectedIndex = 2
+                                                      f.lvP.Items(0).Selected = False
+                                                      f.BtnEdit3.PerformClick()
                                                       f.lvP.Items(0).Selected = True
                                                       f.BtnEdit3.PerformClick()
                                                       listed = f.lvP.ListItems(1).SubItems(2)

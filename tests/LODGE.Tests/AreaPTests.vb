@@ -338,6 +338,12 @@ Public Class AreaPTests
     <Fact>
     Public Sub VatReportSplitsTheLoadedChargesAtTheCompanyRate()
         ReportShows(#11/2/2026#, #11/3/2026#, "rptvatreport", "117.39")
+        ' The older VAT report routine, on the same nights, shows the same VAT.
+        Viewed = Nothing
+        WhenViewed()
+        GetType(frmMain).GetMethod("mnuRptVATReport_Click_OLD", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms().frmMain, Nothing)
+        Assert.Contains("VAT: 117.39", Viewed)
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>
@@ -736,10 +742,11 @@ Public Class AreaPLetterTests
         Reservation()
         Cnn.Execute("delete from room_reservation_rate where room_res_no = 40")
         Cnn.Execute("delete from room_reservation_night_audit where room_res_no = 40")
-        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000)")
+        ' The deposit taken in two parts: the card shows their total.
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 40000, 40000), (40, 1, '102', '" & Today & "', 500, 500)")
         shown = FromCell("4LODGE_SIGN-IN.txt", Sub(m) m.mnuConfirmationC_Click(Nothing, EventArgs.Empty), "Are you sure you wish to Check-In=Yes")
         Assert.Contains("UNKNOWN", shown)
-        Assert.Contains(FormatCurrency(40000, 2), shown)
+        Assert.Contains(FormatCurrency(40500, 2), shown)
         Assert.Contains("come to " & FormatCurrency(0, 2), shown)
     End Sub
 
@@ -766,6 +773,12 @@ Public Class AreaPLetterTests
 
         Assert.Contains("Quotation for your reservation", shown)
         Assert.Contains("a deposit of 20.00% of the total amount of " & FormatCurrency(360, 2) & ", that is " & FormatCurrency(72, 2) & ", by " & Today.AddDays(10), shown)
+
+        ' The older reprint of the letter, the deposit taken in two parts: it shows their total and is no quotation.
+        Cnn.Execute("insert into deposit (room_res_no, guest_id, room_no, date_reserved, deposit, cash) values (40, 1, '102', '" & Today & "', 0.4, 0.4), (40, 1, '102', '" & Today & "', 40000, 40000)")
+        shown = FromCell("4LODGE.txt", Sub(m) GetType(frmMain).GetMethod("GenerateRePrint_OLD", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(m, New Object() {40}))
+        Assert.Contains(FormatCurrency(40000.4, 2), shown)
+        Assert.DoesNotContain("Quotation for your reservation", shown)
     End Sub
 
     ''' <summary>The one mail the mail sink (on the port the program's SmtpPort setting names) received while send ran.</summary>
